@@ -1,0 +1,4 @@
+Partial Public Class FrmEntradaNFe
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmEntradaNFe
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuFerramentasManutencoesSelecionarContabilizacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PesquisarReparoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerNotificacao As System.Windows.Forms.Timer
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents labelHost As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelHostname As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelSeparador1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelUsuario As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelUsername As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelSeparador2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelEmpresa As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelNomeEmpresa As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelSeparador3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelRegional As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelNomeRegional As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelSeparador4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblDataAtiva As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelSeparador5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelVersao As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents labelNumeroVersao As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents FísicoFinanceiroMensalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LaudosDesatRecupDespesasReparoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LaudoDeEquipGeralIndivudualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnáliseArquivoGISXAlmoxarifadoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator29 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ProgramaçãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgramaçãoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AlterarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreçoMédioMateriaisLaudoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AtualizarEstruturaPadraoMenus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EstoqueSegurançaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btSolicitacaoMaterial As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btCotacaoPreco As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btAutCompras As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btODC As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FluxoComprasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btFluxoCompras As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator33 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SolicitaçãoDeCompraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btSolicitacaoCompra As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DocumentoDeEntregaDeMateriaisDRMToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrdemDeCompraODCVidaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator34 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btProjetos As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btOrcamento As System.Windows.Forms.ToolStripButton
+End Class

@@ -1,0 +1,138 @@
+Partial Public Class frmCadOrdem_vida
+    Inherits System.Windows.Forms.Form
+
+    Public Class clsMeuItemData
+        'Classe auxiliar para carregar a combo infinita
+        Public pobjValor As Object
+        Public pstrDescricao As String
+        Public Sub New(ByVal aobjNovoValor As Object, ByVal astrNovaDescricao As String)
+            pobjValor = aobjNovoValor
+            pstrDescricao = astrNovaDescricao
+        End Sub
+
+        ''' <summary>
+        ''' A list shows this description while pobjValor keeps the underlying value.
+        ''' </summary>
+        Public Overrides Function ToString() As String
+            Return pstrDescricao
+        End Function
+    End Class
+
+
+    Public Structure pstuMsgForm 'Estrutura para gurdar dados dos campos do formulário
+        'para envia-las a função confere que faz a checagem dos dados de entrada
+        Dim strCampo As Object
+        Dim strDescricao As String
+    End Structure
+
+    Private Sub btPesConcessao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim frm As New frmPesquisaSimples
+        With frm
+            .p1FormOrigem = Me
+            ' The method name is passed as plain text, so it must match the Public method
+            ' BuscaDadosConcessao exactly; renaming it is not caught at compile time.
+            .p2MetodoOrigem = "BuscaDadosConcessao"
+            .p3Tabela = banco_vida & ".cad_contrato_concessao"
+            .p4CriterioOpcional = ""
+            .p5OrdemListagem = "id"
+            .Show(Me)
+        End With
+    End Sub
+
+    Public Sub BuscaDadosConcessao(ByVal aintId As Integer)
+        Dim strSQL As String
+        Dim rst As New ADODB.Recordset
+        strSQL = "SELECT *  " & _
+                 "FROM " & banco_vida & ".cad_contrato_concessao WHERE id = " & aintId
+        If Consultar(strSQL, rst, True, False) Then
+            With rst
+                If .RecordCount > 0 Then
+                    txtId_contrato_concessao.Text = IIf(String.IsNullOrEmpty(.Fields("id").Value.ToString), "", .Fields("id").Value.ToString)
+                    txtDescr_concessao.Text = IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString), "", .Fields("descricao").Value.ToString)
+                Else
+                    ' When no contract matches, the typed id stays and only the description is
+                    ' cleared.
+                    txtDescr_concessao.Text = ""
+                End If
+                ' A State of 1 is adStateOpen, so only an open recordset is closed.
+                If .State = 1 Then .Close()
+            End With
+        End If
+    End Sub
+
+    Private Sub txtId_contrato_concessao_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Len(Trim(txtId_contrato_concessao.Text)) > 0 Then
+            ' The text must be numeric; CInt raises an exception for anything else.
+            BuscaDadosConcessao(CInt(txtId_contrato_concessao.Text))
+
+        Else
+            txtDescr_concessao.Text = ""
+        End If
+    End Sub
+
+    Private Sub btImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    End Sub
+
+
+    Private Sub btDuplicar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        If MsgBox("Confirma duplicar o Espelho?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, gstrTituloMensagem) = MsgBoxResult.Yes Then
+
+            ' Only the order id and the related-order fields are cleared; every other field keeps
+            ' the duplicated values.
+            txtId_ordem.Text = ""
+            chkExisteOrdemRelacionada.Checked = False
+            txtId_tipo_ordem_relacionada.Text = ""
+            txtCod_tipo_ordem_relacionada.Text = ""
+            txtSub_ordem_relacionada.Text = ""
+            txtDescr_tipo_ordem_relacionada.Text = ""
+
+            btSalvar.Enabled = True
+            btExcluir.Enabled = True
+
+        End If
+
+    End Sub
+
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+        ' The centro_custo table is qualified with this database name, so an empty name stops the
+        ' search here.
+        If banco_almox <> "" Then
+
+            Dim obj As New frmPesquisaSimples
+            With obj
+                .p1FormOrigem = Me
+                ' The text must match the Public method LocalizarCentroCusto exactly; a rename is
+                ' not caught at compile time.
+                .p2MetodoOrigem = "LocalizarCentroCusto"
+                .p3Tabela = banco_almox & ".centro_custo"
+                .p5OrdemListagem = "id"
+                .p6Colunas = p6CentroCusto
+                .p7ColunasLista = p7CentroCusto
+                .p8ColunasFiltro = p8CentroCusto
+                .Show(Me)
+            End With
+
+        Else
+            MsgBox("É necessário informar a propriedade integracao.bd.almox, para executar a pesquisa do Orçamento.", MsgBoxStyle.Exclamation, gstrTituloMensagem)
+        End If
+
+    End Sub
+
+    Public Sub LocalizarCentroCusto(descricao As String)
+        txtCentroCusto.Text = descricao
+    End Sub
+
+
+    Private Sub txtId_contrato_TextChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub frmCadOrdem_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The owner is raised before Dispose releases this form.
+        If Not Me.Owner Is Nothing Then
+            Me.Owner.BringToFront()
+        End If
+        Me.Dispose()
+    End Sub
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmEntradaDRM
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents labelCodigoAux As System.Windows.Forms.Label
+    Friend WithEvents labelSelNenhuma As System.Windows.Forms.LinkLabel
+    Friend WithEvents labelSelTodas As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtQuantMax As System.Windows.Forms.TextBox
+    Friend WithEvents lblMax As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btPesqInutilizacao As System.Windows.Forms.ToolStripButton
+    Friend WithEvents chkInfoManual As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCodigoTransito As System.Windows.Forms.TextBox
+    Friend WithEvents txtUC As System.Windows.Forms.TextBox
+    Friend WithEvents chkIPI_Base_ICMS As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCstIcms As System.Windows.Forms.TextBox
+    Friend WithEvents txtTipoOrdem As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents lvVencimentoNF As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader19 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btRemoveVencimento As System.Windows.Forms.Button
+    Friend WithEvents btAddVencimento As System.Windows.Forms.Button
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtValorDif As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents txtAliqDif As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtValorDesconto As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents txtValorICMSSubstituicao As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txtSerieNf As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtChaveEletronica As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtValorTotalNF As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents dtpDataEmissao As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtDescrFornecedor As System.Windows.Forms.TextBox
+    Friend WithEvents btLimpaPesquisarFornecedor As System.Windows.Forms.Button
+    Friend WithEvents btPesquisaFornecedor As System.Windows.Forms.Button
+    Friend WithEvents txtCodigoFornecedor As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtCFOP As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtNumeroNF As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtValorVencimentoNF As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents txtDtVencimentoNF As System.Windows.Forms.DateTimePicker
+End Class

@@ -1,0 +1,67 @@
+Partial Class frmEntradaNFServicos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigoMaterial As System.Windows.Forms.TextBox
+    Friend WithEvents btPesquisarMaterial As System.Windows.Forms.Button
+    Friend WithEvents btLimparPesquisarMaterial As System.Windows.Forms.Button
+    Friend WithEvents txtDescrMaterial As System.Windows.Forms.TextBox
+    Friend WithEvents txtUnidade As System.Windows.Forms.TextBox
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents txtMaterialCFOP As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents cboParcela As System.Windows.Forms.ComboBox
+    Friend WithEvents txtAliqICMSMaterial As System.Windows.Forms.TextBox
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents txtValorICMSUnitarioMat As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtAliqicmsSub As System.Windows.Forms.TextBox
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents txtValorICMSSubst As System.Windows.Forms.TextBox
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents chkCIAP As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
+    Friend WithEvents btAddMaterial As System.Windows.Forms.Button
+    Friend WithEvents btDelMaterial As System.Windows.Forms.Button
+    Friend WithEvents btExcluirTudo As System.Windows.Forms.Button
+    Friend WithEvents listMaterial As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader20 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader21 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader27 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents txtValorTotalMaterial As System.Windows.Forms.TextBox
+    Friend WithEvents ColumnHeader29 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader30 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader22 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader23 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader25 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader26 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader28 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader31 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents dtLancamento As System.Windows.Forms.DateTimePicker
+    Friend WithEvents MSK_dataLancamento As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskDataEmissao As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MskVEncimento As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents btHabilitar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtDescricaoCentroCusto As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCodigoCentroCusto As System.Windows.Forms.TextBox
+    Friend WithEvents btPesquisarCentroCusto As System.Windows.Forms.Button
+    Friend WithEvents btApagarCentroCusto As System.Windows.Forms.Button
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents txtMotivoCancelar As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents txtCNPJFornec As System.Windows.Forms.TextBox
+    Friend WithEvents txtIdUfFornecedor As System.Windows.Forms.TextBox
+    Friend WithEvents ChkDarf As System.Windows.Forms.CheckBox
+    Friend WithEvents txtLocDestino As System.Windows.Forms.TextBox
+    Friend WithEvents btPesquisaLocDestino As System.Windows.Forms.Button
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmFabricacao
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmOrcamentoAcompanhamento
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,292 @@
+Imports Modulos
+Imports System.ComponentModel
+
+Partial Public Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    'Exigido pelo Windows Form Designer
+
+#Region "Variaveis"
+#End Region
+
+#Region "Formulário"
+    Private Sub frmPrincipal_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' Notifications are shown once per timer interval, on the UI thread.
+    ''' </summary>
+    Private Sub TimerNotificacao_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerNotificacao.Tick
+        ExibirNotificacao()
+    End Sub
+
+    Private Sub FísicoFinanceiroMensalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FísicoFinanceiroMensalToolStripMenuItem.Click
+        ' Each click creates a new instance, so the same screen can be open several times.
+        ' Show(Me) makes the main window its owner, so the screen stays above it and minimizes and
+        ' closes with it.
+        Dim frmX As New frmExportacaoFisicoMensal
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub LaudosDesatRecupDespesasReparoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LaudosDesatRecupDespesasReparoToolStripMenuItem.Click
+        Dim frmX As New frmCadastroLaudo
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub LaudoDeEquipGeralIndivudualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LaudoDeEquipGeralIndivudualToolStripMenuItem.Click
+        Dim frmX As New frmCadastroLaudoEquipGeral
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub AnáliseArquivoGISXAlmoxarifadoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnáliseArquivoGISXAlmoxarifadoToolStripMenuItem.Click
+        Dim frmX As New frmOrcamentoAnaliseGIS
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub ProgramaçãoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ProgramaçãoToolStripMenuItem1.Click
+        Dim frmX As New frmProgramacaoM_1
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub PreçoMédioMateriaisLaudoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PreçoMédioMateriaisLaudoToolStripMenuItem.Click
+        Dim frmX As New frmPMMateriaisLaudoAlterar
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub AtualizarEstruturaPadraoMenus_Click(sender As Object, e As EventArgs) Handles AtualizarEstruturaPadraoMenus.Click
+        Dim frmX As New frmAguarde
+        frmX.Show(Me)
+        ' The permission structure is rebuilt from the items under MenuPrincipal, so items added
+        ' to or removed from this menu change what gets recorded. The wait form stays open only
+        ' while this call is running.
+        GravaMenusSistema(MenuPrincipal, True)
+        frmX.Close()
+    End Sub
+
+    Private Sub EstoqueSegurançaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EstoqueSegurançaToolStripMenuItem.Click
+        Dim frmX As New frmRelEstoqueSeguranca
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub btSolicitacaoMaterial_Click(sender As Object, e As EventArgs) Handles btSolicitacaoMaterial.Click
+        Dim frmX As New frmCadastroPCM
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub btCotacaoPreco_Click(sender As Object, e As EventArgs) Handles btCotacaoPreco.Click
+        Dim frmX As New frmCadastroPCMCotacao
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub btAutCompras_Click(sender As Object, e As EventArgs) Handles btAutCompras.Click
+        Dim frmX As New frmCadastroPCMAutorizacaoCompra
+        frmX.Show(Me)
+    End Sub
+    Private Sub btPedidoCompras_Click(sender As Object, e As EventArgs)
+        Dim frmX As New frmCadastroPCM
+        frmX.Show(Me)
+    End Sub
+    Private Sub btODC_Click(sender As Object, e As EventArgs) Handles btODC.Click
+        Dim frmX As New frmCadastroCustoODC
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub btEntregaMat_Click(sender As Object, e As EventArgs)
+        Dim frmX As New frmSolicitacaoMaterialEntrega
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub FluxoComprasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FluxoComprasToolStripMenuItem.Click
+        Dim frmX As New frmFluxoCompras
+        frmX.Show(Me)
+    End Sub
+
+    ''' <summary>
+    ''' The menu item and the toolbar button open the same screen through separate handlers. A
+    ''' change to one should be made to the other.
+    ''' </summary>
+    Private Sub btFluxoCompras_Click(sender As Object, e As EventArgs) Handles btFluxoCompras.Click
+        Dim frmX As New frmFluxoCompras
+        frmX.Show(Me)
+    End Sub
+    Private Sub btSolicitacaoCompra_Click(sender As Object, e As EventArgs) Handles btSolicitacaoCompra.Click
+        Dim frmX As New frmPCMSolicitacaoCompra
+        frmX.Show(Me)
+    End Sub
+    Private Sub DocumentoDeEntregaDeMateriaisDRMToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DocumentoDeEntregaDeMateriaisDRMToolStripMenuItem.Click
+        Dim frmX As New frmEntradaDRM
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub frmPrincipal_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        ' In ADODB a State of 1 means the connection is open. Close is called only in that state,
+        ' so a connection that was never opened or is already closed is left alone.
+        If classMySQL.dbConnection.State = 1 Then classMySQL.dbConnection.Close()
+    End Sub
+
+    Private Sub EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem.Click
+        Dim frmX As New frmEntrada
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub SolicitaçãoDeCompraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SolicitaçãoDeCompraToolStripMenuItem.Click
+        Dim frmX As New frmPCMSolicitacaoCompra
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub OrdemDeCompraODCVidaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OrdemDeCompraODCVidaToolStripMenuItem.Click
+        ' An empty "integracao.bd.vida" setting means the Vida integration is not configured. In
+        ' that case only the message is shown and the order form is never created.
+        If getConfig("integracao.bd.vida", "") <> "" Then
+            Dim frmX As New frmCadOrdem_vida
+            frmX.Show(Me)
+        Else
+            MsgBox("Não foram encontradas parametrizações para o sistema Vida.NET.", MsgBoxStyle.Information, "Integração Vida.NET")
+        End If
+    End Sub
+
+    Private Sub btProjetos_Click(sender As Object, e As EventArgs) Handles btProjetos.Click
+        Dim frmX As New frmCadastroOrcProjeto
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub btOrcamento_Click(sender As Object, e As EventArgs) Handles btOrcamento.Click
+        Dim frmX As New frmOrcamento
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+        Dim frmX As New frmEntradaNFServicos
+        frmX.Show(Me)
+    End Sub
+
+    ''' <summary>
+    ''' This handler belongs to btNFServicos despite its name. It opens the same screen as
+    ''' ToolStripMenuItem1.
+    ''' </summary>
+    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles btNFServicos.Click
+        Dim frmX As New frmEntradaNFServicos
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub ContabilizaçãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContabilizaçãoToolStripMenuItem.Click
+        Dim frmX As New frmCadastroContabilizacao
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+        Dim frmX As New frmCadastroParticipacaoFinanceira
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub GrupotensaoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GrupotensaoToolStripMenuItem.Click
+        Dim frmX As New frmCadastroGrupoTensao
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub TipoAssinanteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TipoAssinanteToolStripMenuItem.Click
+        Dim frmX As New frmCadastroTipoAssinante
+        frmX.Show(Me)
+
+    End Sub
+
+    Private Sub ClasseConsumoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClasseConsumoToolStripMenuItem.Click
+        Dim frmX As New frmCadastroClasseConsumo
+        frmX.Show(Me)
+
+    End Sub
+
+    Private Sub ClasseConsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClasseConsToolStripMenuItem.Click
+        Dim frmX As New frmCadastroClasseComunicacao
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub ImpostoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImpostoToolStripMenuItem.Click
+        Dim frmX As New frmCadastroImposto
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub SairToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SairToolStripMenuItem.Click
+        ' The exit is logged first because End stops the process at once. Nothing after it runs,
+        ' including Application.Exit and any FormClosing handler, so any cleanup or logging on
+        ' exit has to come before End.
+        GravaRastreamento("Saiu do sistema.")
+        End : Application.Exit()
+    End Sub
+
+#End Region
+
+    Private Sub btNotasEnergia_Click(sender As Object, e As EventArgs) Handles btNotasEnergia.Click
+        Dim frmX As New FrmEntradaNFe
+        frmX.Show(Me)
+    End Sub
+
+
+    Private Sub RelatórioDeUnitizaçãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RelatórioDeUnitizaçãoToolStripMenuItem.Click
+        Dim frmX As New frmRelatorioUnitizacao
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub btCombustivel_Click(sender As Object, e As EventArgs) Handles btCombustivel.Click
+        Dim frmX As New FrmEntradaCombustivel
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub EntradasPorComprasDANFEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EntradasPorComprasDANFEToolStripMenuItem.Click
+        ' Unlike the other screens, the exports open modally and without an owner, so the main
+        ' window is blocked until the export closes. The string argument selects what
+        ' FrmExportacaoCompras exports. This item passes "DANFE".
+        Dim frmX As New FrmExportacaoCompras("DANFE")
+        frmX.ShowDialog()
+    End Sub
+
+    Private Sub EntradasPorComprasDANFEToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EntradasPorComprasDANFEToolStripMenuItem1.Click
+        ' This opens the same export form as the DANFE item, but with "SERVICO". The menu item's
+        ' name does not reflect what it exports.
+        Dim frmX As New FrmExportacaoCompras("SERVICO")
+        frmX.ShowDialog()
+    End Sub
+
+    Private Sub btAvaliacao_Click(sender As Object, e As EventArgs) Handles btAvaliacao.Click
+        Dim frmX As New FrmAvaliaFornecedor
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub btCodigoServico_Click(sender As Object, e As EventArgs) Handles btCodigoServico.Click
+        Dim frmX As New FrmCadastroCodServico
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub FechamentoCompetênciaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FechamentoCompetênciaToolStripMenuItem.Click
+        Dim frmX As New FrmFechamentoCompetencia
+        frmX.Show(Me)
+    End Sub
+
+    Private Sub EntradasPorComprasDANFEAnalíticaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EntradasPorComprasDANFEAnalíticaToolStripMenuItem.Click
+        ' "DANFE_ANALITICA" is a third mode of the same export form.
+        Dim frmX As New FrmExportacaoCompras("DANFE_ANALITICA")
+        frmX.ShowDialog()
+    End Sub
+
+    Private Sub btMaterialImposto_Click(sender As Object, e As EventArgs) Handles btMaterialImposto.Click
+        Dim frm As New frmCadastroMaterialImposto
+        frm.Show(Me)
+
+
+    End Sub
+
+    'Descartar substituições de formulário para limpar a lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The Finally makes sure the base form is disposed even if disposing the components
+        ' throws.
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+End Class

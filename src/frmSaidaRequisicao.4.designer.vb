@@ -1,0 +1,4 @@
+Partial Class frmSaidaRequisicao
+    Inherits System.Windows.Forms.Form
+
+End Class
