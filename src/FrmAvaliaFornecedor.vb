@@ -108,13 +108,13 @@ Partial Public Class FrmAvaliaFornecedor
 
     End Sub
 
-    Private Sub btAvaliarPeriodo_Click(sender As Object, e As EventArgs)
+    Private Sub btAvaliarPeriodo_Click(sender As Object, e As EventArgs) Handles btAvaliarPeriodo.Click
         ' Modal: this screen waits until the period dialog closes.
         Dim f As New FrmAvaliaFornecedorPeriodo
         f.ShowDialog()
     End Sub
 
-    Private Sub txtIdPCM_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtIdPCM_KeyDown(sender As Object, e As KeyEventArgs) Handles txtIdPCM.KeyDown
         If txtIdPCM.Text <> "" And e.KeyCode = Keys.Enter Then
             ' Stops the Enter key from also being handled by the text box.
             e.SuppressKeyPress = True
@@ -123,6 +123,26 @@ Partial Public Class FrmAvaliaFornecedor
     End Sub
 
 #End Region
+
+
+    ''' <summary>
+    ''' Shows the PCM with this number: its code and its description.
+    ''' </summary>
+    Public Sub LocalizarPCM(ByVal codigo As Integer)
+        Dim rst As New Recordset
+
+        txtIdPCM.Text = ""
+        txtPCM.Text = ""
+        If Consultar("SELECT `id`, `descricao` FROM `pcm` WHERE `id` = " & codigo, rst, True, False) Then
+            If rst.RecordCount > 0 Then
+                txtIdPCM.Text = Format(codigo, "00000")
+                txtPCM.Text = rst.Fields("descricao").Value.ToString
+            Else
+                MsgBox("PCM não encontrado!", MsgBoxStyle.Exclamation, "Atenção")
+            End If
+            rst.Close()
+        End If
+    End Sub
 
 
 End Class

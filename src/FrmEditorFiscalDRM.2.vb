@@ -45,7 +45,7 @@ Partial Public Class FrmEditorFiscalDRM
 
         ' Both note type lists are filled before the record's data is loaded, and this order is
         ' kept on every load.
-        carregarTipoNota()
+        carregarTipoNota(cmbTipoNotaFiscal)
         carregarTipoNotaTransporte()
 
         ' This reads txtCodigoAux.Text, not iInt_id_drm, so a change to how the box is filled

@@ -141,7 +141,7 @@ Partial Public Class FrmEditorFiscalDRM
 
     End Sub
 
-    Public Function DesFormatar(ByVal texto) As String
+    Public Shared Function DesFormatar(ByVal texto) As String
 
         ' Removes mask punctuation, e.g. "12.345.678/0001-95" becomes "12345678000195". The
         ' parameter is untyped, so Replace is resolved at run time.
@@ -348,7 +348,7 @@ Partial Public Class FrmEditorFiscalDRM
         End If
     End Sub
 
-    Private Sub carregarTipoNota()
+    Friend Shared Sub carregarTipoNota(ByVal cmbTipoNotaFiscal As ComboBox)
         Dim sql As String
         Dim rst As New ADODB.Recordset
         sql = "select * from tipo_nota order by id"

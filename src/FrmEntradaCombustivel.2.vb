@@ -101,9 +101,9 @@ Partial Public Class FrmEntradaCombustivel
                     txtTotalVencimentoNF.Text = "0,00"
 
                     If empresa = "pribenia" Then
-                        LocalizarCentroCusto(36)
+                        LocalizarCentroCusto(36, TxtCodigoCentroCusto, txtDescricaoCentroCusto)
                     ElseIf empresa = "alneto" Then
-                        LocalizarCentroCusto(887)
+                        LocalizarCentroCusto(887, TxtCodigoCentroCusto, txtDescricaoCentroCusto)
                     End If
 
                     chk_exportarContabilidade.Checked = True
@@ -321,7 +321,7 @@ Partial Public Class FrmEntradaCombustivel
 
                             ' Called once per item so the material total tracks the rows added so
                             ' far.
-                            SomaMaterial()
+                            frmEntradaDRM.SomaMaterial(listMaterial, txtValorTotalMaterial)
                         Next
                     End If
 
@@ -329,7 +329,7 @@ Partial Public Class FrmEntradaCombustivel
                     lvVencimentoNF.Items.Add(MskEmissao.Text)
                     lvVencimentoNF.Items(lvVencimentoNF.Items.Count - 1).SubItems.Add(txtNumeroNF.Text)
                     lvVencimentoNF.Items(lvVencimentoNF.Items.Count - 1).SubItems.Add(txtValorTotalNF.Text)
-                    SomaValorVencimentoNF()
+                    SomaValorVencimentoNF(lvVencimentoNF, txtTotalVencimentoNF)
                 End If
 
             Else
@@ -347,10 +347,10 @@ Partial Public Class FrmEntradaCombustivel
 
     End Sub
 
-    Private Sub FrmEntradaCombustivel_Load(sender As Object, e As EventArgs)
-        carregarTipoNota()
+    Private Sub FrmEntradaCombustivel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        FrmEditorFiscalDRM.carregarTipoNota(cmbTipoNotaFiscal)
 
-        CarregarDestino()
+        frmEntradaNFServicos.CarregaAlmox(cmbAlmox, 1, 1)
 
         lblStatus.Image = imgList.Images(0)
         lblStatusDescr.Text = "Entrada não efetivada"
@@ -476,7 +476,7 @@ Partial Public Class FrmEntradaCombustivel
         End If
     End Sub
 
-    Private Sub cmbAlmox_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbAlmox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbAlmox.SelectedIndexChanged
         PesquisaContas()
     End Sub
 
@@ -514,7 +514,7 @@ Partial Public Class FrmEntradaCombustivel
         End If
     End Sub
 
-    Private Sub cmbConta_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbConta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbConta.SelectedIndexChanged
         ' Relies on PesquisaContas writing the id zero-padded to five characters, for example 42
         ' becomes "00042 :: ...". An id longer than five digits would be cut short here.
         getContas(CInt(Strings.Left(cmbConta.SelectedItem, 5)))
@@ -573,12 +573,12 @@ Partial Public Class FrmEntradaCombustivel
         End If
     End Sub
 
-    Private Sub btSelecionarXML_Click(sender As Object, e As EventArgs)
+    Private Sub btSelecionarXML_Click(sender As Object, e As EventArgs) Handles btSelecionarXML.Click
         Dim frm As New FrmSelecionarCombustivelXML
         frm.ShowDialog()
     End Sub
 
-    Private Sub btSalvar_Click(sender As Object, e As EventArgs)
+    Private Sub btSalvar_Click(sender As Object, e As EventArgs) Handles btSalvar.Click
         salvar()
     End Sub
 End Class

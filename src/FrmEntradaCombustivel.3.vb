@@ -28,7 +28,7 @@ Partial Public Class FrmEntradaCombustivel
         End If
 
         'Verifica o fechamento de estoque
-        If Not VerificarFechamento(MsgInconformidade) Then
+        If Not frmEntrada.VerificarFechamento(MsgInconformidade, dtpDataRecebimento.Value) Then
             MsgBox(MsgInconformidade, MsgBoxStyle.Exclamation, "Informação requerida")
             Return
         End If
@@ -71,7 +71,7 @@ Partial Public Class FrmEntradaCombustivel
 
                 If _continue Then
                     Dim msgNota As String = ""
-                    If Not Me.validaCamposChaveEletronica(msgNota, txtChaveEletronica.Text) Then
+                    If Not validaCamposChaveEletronica(msgNota, txtChaveEletronica.Text, dtpDataEmissao.Value, txtCNPJFornec.Text, cmbTipoNotaFiscal.Text, txtIdUfFornecedor.Text, txtSerieNf.Text, txtNumeroNF.Text) Then
                         MsgBox(msgNota, MsgBoxStyle.Exclamation, "Atenção")
                         _continue = False
                     End If
@@ -132,7 +132,7 @@ Partial Public Class FrmEntradaCombustivel
             'salva os lançamentos contábeis e financeiros da DRM
             '-----------------------------------------------------------
             If chk_exportarContabilidade.Checked Then
-                If Not LanctoDiario(id_entrada) Then
+                If Not frmEntradaDRM.LanctoDiario(id_entrada, dtpDataRecebimento.Value) Then
                     MsgBox("Ocorreu um erro na gravação das informações no diário!", MsgBoxStyle.Critical, "Informação requerida")
                     'Rollback
                     Executar("ROLLBACK;", True, True)
@@ -141,7 +141,7 @@ Partial Public Class FrmEntradaCombustivel
             End If
 
             If CDbl(txtTotalVencimentoNF.Text) > 0 Then
-                If Not LanctoFinanceiro(id_entrada) Then
+                If Not frmEntradaDRM.LanctoFinanceiro(id_entrada, dtpDataRecebimento.Value) Then
                     MsgBox("Ocorreu um erro na gravação das informações no financeiro!", MsgBoxStyle.Critical, "Informação requerida")
                     'Rollback
                     Executar("ROLLBACK;", True, True)
@@ -194,7 +194,7 @@ Partial Public Class FrmEntradaCombustivel
 
     End Sub
 
-    Private Function validaCamposChaveEletronica(ByRef mensagemNota As String, chaveEletronica As String) As Boolean
+    Friend Shared Function validaCamposChaveEletronica(ByRef mensagemNota As String, chaveEletronica As String, dataEmissao As Date, cnpjFornecedor As String, tipoNotaFiscal As String, idUfFornecedor As String, serieNf As String, numeroNF As String) As Boolean
 
         Dim uf As String = chaveEletronica.Substring(0, 2)
         Dim ano As String = chaveEletronica.Substring(2, 2)
@@ -204,29 +204,29 @@ Partial Public Class FrmEntradaCombustivel
         Dim serie As String = chaveEletronica.Substring(22, 3)
         Dim numero As String = chaveEletronica.Substring(25, 9)
         Dim anoMesChaveEletronica As String = ano & mes
-        Dim mesForm As String = Format(Month(dtpDataEmissao.Value), "00")
-        Dim anoForm As String = Mid(CStr(Year(dtpDataEmissao.Value)), 3, 2)
+        Dim mesForm As String = Format(Month(dataEmissao), "00")
+        Dim anoForm As String = Mid(CStr(Year(dataEmissao)), 3, 2)
         Dim anoMesForm As String = anoForm & mesForm
-        Dim cnpjForm As String = DesFormatar(txtCNPJFornec.Text)
+        Dim cnpjForm As String = FrmEditorFiscalDRM.DesFormatar(cnpjFornecedor)
         Dim modeloNotaForm As String = ""
-        Dim idEstado As String = txtIdUfFornecedor.Text
-        Dim serieForm As String = txtSerieNf.Text.PadLeft(3, "0"c)
-        Dim nroNotaForm As String = txtNumeroNF.Text.PadLeft(9, "0"c)
+        Dim idEstado As String = idUfFornecedor
+        Dim serieForm As String = serieNf.PadLeft(3, "0"c)
+        Dim nroNotaForm As String = numeroNF.PadLeft(9, "0"c)
 
         'separa o modelo da nota de acordo com o combobox tipoNotaFiscal
-        If CDbl(Mid(cmbTipoNotaFiscal.Text, 1, 1)) = 1 Then
+        If CDbl(Mid(tipoNotaFiscal, 1, 1)) = 1 Then
             modeloNotaForm = "65"
-        ElseIf CDbl(Mid(cmbTipoNotaFiscal.Text, 1, 1)) = 2 Then
+        ElseIf CDbl(Mid(tipoNotaFiscal, 1, 1)) = 2 Then
             modeloNotaForm = "55"
-        ElseIf CDbl(Mid(cmbTipoNotaFiscal.Text, 1, 1)) = 3 Then
+        ElseIf CDbl(Mid(tipoNotaFiscal, 1, 1)) = 3 Then
             modeloNotaForm = "57"
-        ElseIf CDbl(Mid(cmbTipoNotaFiscal.Text, 1, 1)) = 4 Then
+        ElseIf CDbl(Mid(tipoNotaFiscal, 1, 1)) = 4 Then
             modeloNotaForm = "22"
-        ElseIf CDbl(Mid(cmbTipoNotaFiscal.Text, 1, 1)) = 5 Then
+        ElseIf CDbl(Mid(tipoNotaFiscal, 1, 1)) = 5 Then
             modeloNotaForm = "66"
-        ElseIf CDbl(Mid(cmbTipoNotaFiscal.Text, 1, 1)) = 6 Then
+        ElseIf CDbl(Mid(tipoNotaFiscal, 1, 1)) = 6 Then
             modeloNotaForm = "67"
-        ElseIf CDbl(Mid(cmbTipoNotaFiscal.Text, 1, 1)) = 7 Then
+        ElseIf CDbl(Mid(tipoNotaFiscal, 1, 1)) = 7 Then
             modeloNotaForm = "62"
         End If
 

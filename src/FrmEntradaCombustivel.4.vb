@@ -150,7 +150,7 @@ Partial Public Class FrmEntradaCombustivel
     ''' Backslashes are doubled because MySQL reads them as escapes inside quoted literals. Quotes
     ''' are doubled so they stay text, e.g. O'Neil\ becomes O''Neil\\.
     ''' </summary>
-    Private Function EscaparTextoSql(valor As String) As String
+    Private Shared Function EscaparTextoSql(valor As String) As String
         Return Replace(Replace(valor, "\", "\\"), "'", "''")
     End Function
 
@@ -287,7 +287,7 @@ Partial Public Class FrmEntradaCombustivel
         ' The duplicate lookup runs only when every other check passed, so the database is queried
         ' only for a complete form.
         If exec Then
-            If VerificarNotaFiscal(Mensagem1) = False Then
+            If VerificarNotaFiscal(Mensagem1, txtNumeroNF.Text, txtCodigoFornecedor.Text, txtCodigoAux.Text) = False Then
                 exec = False
                 mensagem = mensagem & Mensagem1 & vbNewLine
             End If
@@ -302,17 +302,17 @@ Partial Public Class FrmEntradaCombustivel
     ''' when either field is empty. Unlike the caller, it overwrites mensagem instead of appending
     ''' to it.
     ''' </summary>
-    Private Function VerificarNotaFiscal(ByRef mensagem As String) As Boolean
+    Friend Shared Function VerificarNotaFiscal(ByRef mensagem As String, ByVal numeroNF As String, ByVal codigoFornecedor As String, ByVal codigoAux As String) As Boolean
 
         Dim exec As Boolean = True
         Dim rst_verificacao_nota_servicos As New ADODB.Recordset
         Dim rst_verificacao_nota_compras As New ADODB.Recordset
         Dim instrucao As String
 
-        If txtNumeroNF.Text = "" Then
+        If numeroNF = "" Then
             exec = True
         Else
-            If txtCodigoFornecedor.Text = "" Then
+            If codigoFornecedor = "" Then
                 exec = True
             Else
 
@@ -322,12 +322,12 @@ Partial Public Class FrmEntradaCombustivel
                 ' stored number with the typed text, so "0123" and "123" do not match.
                 instrucao &= "WHEN numero_nf LIKE '0%' THEN TRIM(LEADING '0' FROM numero_nf) ELSE numero_nf END AS numero_nf, natureza " & vbNewLine
                 instrucao &= "FROM entrada " & vbNewLine
-                instrucao &= "WHERE numero_nf = '" & EscaparTextoSql(txtNumeroNF.Text) & "'" & vbNewLine
-                instrucao &= "AND id_fornecedor = '" & EscaparTextoSql(txtCodigoFornecedor.Text) & "' " & vbNewLine
+                instrucao &= "WHERE numero_nf = '" & EscaparTextoSql(numeroNF) & "'" & vbNewLine
+                instrucao &= "AND id_fornecedor = '" & EscaparTextoSql(codigoFornecedor) & "' " & vbNewLine
                 ' Excludes the record being edited so it does not count as its own duplicate. CInt
                 ' throws on non-numeric text and is not caught here.
-                If txtCodigoAux.Text <> "" Then
-                    instrucao &= " AND id <> " & CInt(txtCodigoAux.Text) & " " & vbNewLine
+                If codigoAux <> "" Then
+                    instrucao &= " AND id <> " & CInt(codigoAux) & " " & vbNewLine
                 End If
                 instrucao &= "AND natureza = 'Compras'  AND data_cancelamento is null" & vbNewLine
 
@@ -348,10 +348,10 @@ Partial Public Class FrmEntradaCombustivel
                         instrucao &= "CASE " & vbNewLine
                         instrucao &= "WHEN numero_nf LIKE '0%' THEN TRIM(LEADING '0' FROM numero_nf) ELSE numero_nf END AS numero_nf " & vbNewLine
                         instrucao &= "FROM entrada_servicos " & vbNewLine
-                        instrucao &= "WHERE numero_nf = '" & EscaparTextoSql(txtNumeroNF.Text) & "'" & vbNewLine
-                        instrucao &= "AND id_fornecedor = '" & EscaparTextoSql(txtCodigoFornecedor.Text) & "'"
-                        If txtCodigoAux.Text <> "" Then
-                            instrucao &= " AND id <> " & CInt(txtCodigoAux.Text) & " " & vbNewLine
+                        instrucao &= "WHERE numero_nf = '" & EscaparTextoSql(numeroNF) & "'" & vbNewLine
+                        instrucao &= "AND id_fornecedor = '" & EscaparTextoSql(codigoFornecedor) & "'"
+                        If codigoAux <> "" Then
+                            instrucao &= " AND id <> " & CInt(codigoAux) & " " & vbNewLine
                         End If
 
                         If modMySQL.Consultar(instrucao, rst_verificacao_nota_servicos, True, False) Then

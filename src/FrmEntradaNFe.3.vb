@@ -160,9 +160,9 @@ Partial Public Class FrmEntradaNFe
                     ' Uses the same flag that FrmEntradaNFe_Load uses to pick which centre-cost
                     ' controls are visible.
                     If preencheCentroCusto = "S" Then
-                        LocalizarCentroCustoSR(codigoCentroCusto)
+                        LocalizarCentroCusto(codigoCentroCusto, txtIDCentroCustoSR, txtCentroCustoSR)
                     Else
-                        LocalizarCentroCusto(codigoCentroCusto)
+                        LocalizarCentroCusto(codigoCentroCusto, TxtCodigoCentroCusto, txtDescricaoCentroCusto)
                     End If
 
                     chk_exportarContabilidade.Checked = True
@@ -385,7 +385,7 @@ Partial Public Class FrmEntradaNFe
                             listMaterial.Items.Item(listMaterial.Items.Count - 1).SubItems.Add("UN")
                             ' Totals are recomputed after each row, so they stay current during
                             ' the loop.
-                            SomaMaterial()
+                            frmEntradaDRM.SomaMaterial(listMaterial, txtValorTotalMaterial)
 
                         Next
 
@@ -414,7 +414,7 @@ Partial Public Class FrmEntradaNFe
                                 lvVencimentoNF.Items(lvVencimentoNF.Items.Count - 1).SubItems.Add(txtNumeroNF.Text)
                                 lvVencimentoNF.Items(lvVencimentoNF.Items.Count - 1).SubItems.Add(dupValor)
 
-                                SomaValorVencimentoNF()
+                                FrmEntradaCombustivel.SomaValorVencimentoNF(lvVencimentoNF, txtTotalVencimentoNF)
                             Next
                         End If
 
@@ -471,7 +471,7 @@ Partial Public Class FrmEntradaNFe
 
 
         carregarTipoNota()
-        CarregarDestino()
+        frmEntradaNFServicos.CarregaAlmox(cmbAlmox, 1, 1)
         lblStatus.Image = imgList.Images(0)
         lblStatusDescr.Text = "Entrada não efetivada"
         limpaCampos()

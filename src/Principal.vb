@@ -317,7 +317,7 @@ Module modMySQL
                 adtgDados.Columns.Clear()
                 ' The ADO recordset is loaded into the DataSet as table "Tabela", which DataMember
                 ' must match.
-                Adaptador.Fill(ds, prs, "Tabela")
+                ds.Tables.Add(prs.ToDataTable("Tabela"))
                 With adtgDados
                     .DataSource = ds
                     .DataMember = "Tabela"

@@ -151,13 +151,13 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub ExecutarGotFocus(sender As Object, e As EventArgs)
+    Private Sub ExecutarGotFocus(sender As Object, e As EventArgs) Handles txtUniao_est_mun.GotFocus, txtPart_fin_cons.GotFocus, txtDoacoes_subvencoes.GotFocus, txtPee.GotFocus, txtPesq_desenv.GotFocus, txtUniversalizacao.GotFocus, txtOutros.GotFocus, txtMaterialODD.GotFocus, txtPessoalODD.GotFocus, txtServ_terceirosODD.GotFocus, txtTransporteODD.GotFocus, txtAdministracaoODD.GotFocus, txtOutros_custosODD.GotFocus, txtMaterial.GotFocus, txtPessoal.GotFocus, txtServ_terceiros.GotFocus, txtTransporte.GotFocus, txtAdministracao.GotFocus, txtOutros_custos.GotFocus, txtJoa.GotFocus, txtMaterial_desat.GotFocus, txtEnc_financeiro.GotFocus, txtPerc_financiado.GotFocus
 
         sender.SelectAll()
 
     End Sub
 
-    Private Sub FormatarValor_LostFocus(sender As Object, e As EventArgs)
+    Private Sub FormatarValor_LostFocus(sender As Object, e As EventArgs) Handles txtUniao_est_mun.LostFocus, txtPart_fin_cons.LostFocus, txtDoacoes_subvencoes.LostFocus, txtPee.LostFocus, txtPesq_desenv.LostFocus, txtUniversalizacao.LostFocus, txtOutros.LostFocus, txtMaterialODD.LostFocus, txtPessoalODD.LostFocus, txtServ_terceirosODD.LostFocus, txtTransporteODD.LostFocus, txtAdministracaoODD.LostFocus, txtOutros_custosODD.LostFocus, txtMaterial.LostFocus, txtPessoal.LostFocus, txtServ_terceiros.LostFocus, txtTransporte.LostFocus, txtAdministracao.LostFocus, txtOutros_custos.LostFocus, txtJoa.LostFocus, txtMaterial_desat.LostFocus, txtEnc_financeiro.LostFocus
 
         sender.Text = FormatarDecimal(sender.Text)
 
@@ -178,7 +178,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub txtPerc_financiado_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtPerc_financiado_LostFocus(sender As Object, e As EventArgs) Handles txtPerc_financiado.LostFocus
         If Len(Trim(RetirarCaracter(txtPerc_financiado.Text, ",.-"))) > 0 Then
             If CDbl(txtPerc_financiado.Text) > CDbl("100,00") Then
                 txtPerc_financiado.Text = "100,00"
@@ -190,11 +190,11 @@ Partial Public Class frmCadOrdem_vida
         txtPerc_financiado.Text = Format(txtPerc_financiado.Text, "standard")
     End Sub
 
-    Private Sub SomenteDouble_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub SomenteDouble_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtUniao_est_mun.KeyPress, txtPart_fin_cons.KeyPress, txtDoacoes_subvencoes.KeyPress, txtPee.KeyPress, txtPesq_desenv.KeyPress, txtUniversalizacao.KeyPress, txtOutros.KeyPress, txtMaterialODD.KeyPress, txtPessoalODD.KeyPress, txtServ_terceirosODD.KeyPress, txtTransporteODD.KeyPress, txtAdministracaoODD.KeyPress, txtOutros_custosODD.KeyPress, txtMaterial.KeyPress, txtPessoal.KeyPress, txtServ_terceiros.KeyPress, txtTransporte.KeyPress, txtAdministracao.KeyPress, txtOutros_custos.KeyPress, txtJoa.KeyPress, txtMaterial_desat.KeyPress, txtEnc_financeiro.KeyPress, txtPerc_financiado.KeyPress
         somenteDouble(e.KeyChar, sender, False)
     End Sub
 
-    Private Sub txtId_contrato_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtId_contrato_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtId_contrato.KeyDown
         If e.KeyCode = Keys.F3 Then
             btPesContrato.PerformClick()
         ElseIf e.KeyCode = Keys.Enter And IsNumeric(txtId_contrato.Text) Then
@@ -202,7 +202,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub txtId_programa_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtId_programa_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtId_programa.KeyDown
         If e.KeyCode = Keys.F3 Then
             btPesPrograma.PerformClick()
         ElseIf e.KeyCode = Keys.Enter And IsNumeric(txtId_programa.Text) Then
@@ -210,7 +210,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub txtId_item_orc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtId_item_orc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtId_item_orc.KeyDown
         If e.KeyCode = Keys.F3 Then
             btPesOrc.PerformClick()
         ElseIf e.KeyCode = Keys.Enter And IsNumeric(txtId_item_orc.Text) Then
@@ -218,7 +218,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub txtCod_engenheiro_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCod_engenheiro_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCod_engenheiro.KeyDown
         If e.KeyCode = Keys.F3 Then
             btPesEngenheiro.PerformClick()
         ElseIf e.KeyCode = Keys.Enter And IsNumeric(txtCod_engenheiro.Text) Then
@@ -226,7 +226,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub txtId_tipo_instalacao_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtId_tipo_instalacao_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtId_tipo_instalacao.KeyDown
         If e.KeyCode = Keys.F3 Then
             btnPesTipoInstalacao.PerformClick()
         ElseIf e.KeyCode = Keys.Enter And IsNumeric(txtId_tipo_instalacao.Text) Then
@@ -234,7 +234,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub txtCM1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCM1_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCM1.KeyDown
 
         If e.KeyCode = Keys.F3 Then
             btnPesCM1.PerformClick()
@@ -244,7 +244,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub txtCM2_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCM2_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCM2.KeyDown
 
         If e.KeyCode = Keys.F3 Then
             btnPesCM2.PerformClick()
@@ -255,7 +255,7 @@ Partial Public Class frmCadOrdem_vida
     End Sub
 
 
-    Private Sub txtCM3_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCM3_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCM3.KeyDown
 
         If e.KeyCode = Keys.F3 Then
             btnPesCM3.PerformClick()
@@ -265,11 +265,11 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub SomenteInteger_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub SomenteInteger_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtId_contrato.KeyPress, txtId_programa.KeyPress, txtId_item_orc.KeyPress, txtId_tipo_instalacao.KeyPress, txtCM1.KeyPress, txtCM2.KeyPress, txtCM3.KeyPress, txtId_contrato_concessao.KeyPress
         somenteInteger(e.KeyChar, sender, False)
     End Sub
 
-    Private Sub btnPesPrograma_Click(sender As Object, e As EventArgs)
+    Private Sub btnPesPrograma_Click(sender As Object, e As EventArgs) Handles btPesPrograma.Click
 
         Dim frmPes As New frmPesquisaSimples
 
@@ -315,7 +315,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub txtId_programa_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtId_programa_LostFocus(sender As Object, e As EventArgs) Handles txtId_programa.LostFocus
 
         If Len(Trim(txtId_programa.Text)) > 0 Then
             txtId_programa.Text = txtId_programa.Text
@@ -326,7 +326,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub btnPesOrdem_Click(sender As Object, e As EventArgs)
+    Private Sub btnPesOrdem_Click(sender As Object, e As EventArgs) Handles btPesOrdem.Click
 
 
         Dim frmPes As New frmPesquisaSimples
@@ -413,7 +413,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub btnPesOrc_Click(sender As Object, e As EventArgs)
+    Private Sub btnPesOrc_Click(sender As Object, e As EventArgs) Handles btPesOrc.Click
 
         Dim frmPes As New frmPesquisaSimples
 
@@ -466,7 +466,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub txtId_item_orc_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtId_item_orc_LostFocus(sender As Object, e As EventArgs) Handles txtId_item_orc.LostFocus
         If Len(Trim(txtId_item_orc.Text)) > 0 Then
             txtId_item_orc.Text = Formatar(txtId_item_orc.Text, "######", True)
             BuscaDadosItemOrc(CInt(txtId_item_orc.Text))
@@ -475,7 +475,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub btnPesContrato_Click(sender As Object, e As EventArgs)
+    Private Sub btnPesContrato_Click(sender As Object, e As EventArgs) Handles btPesContrato.Click
 
         Dim frmPes As New frmPesquisaSimples
 
@@ -521,7 +521,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub txtId_contrato_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtId_contrato_LostFocus(sender As Object, e As EventArgs) Handles txtId_contrato.LostFocus
 
         If Len(Trim(txtId_contrato.Text)) > 0 Then
             txtId_contrato.Text = txtId_contrato.Text
@@ -531,7 +531,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub btnPesengenheiro_Click(sender As Object, e As EventArgs)
+    Private Sub btnPesengenheiro_Click(sender As Object, e As EventArgs) Handles btPesEngenheiro.Click
 
         Dim frmPes As New frmPesquisaSimples
 
@@ -574,7 +574,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub txtCod_engenheiro_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtCod_engenheiro_LostFocus(sender As Object, e As EventArgs) Handles txtCod_engenheiro.LostFocus
         If Len(Trim(txtCod_engenheiro.Text)) > 0 Then
             BuscaDadosEngenheiro(txtCod_engenheiro.Text)
         Else

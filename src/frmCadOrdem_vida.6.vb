@@ -50,7 +50,7 @@ Partial Public Class frmCadOrdem_vida
         Next
     End Sub
 
-    Private Sub chkExisteOrdemRelacionada_Click(sender As Object, e As EventArgs)
+    Private Sub chkExisteOrdemRelacionada_Click(sender As Object, e As EventArgs) Handles chkExisteOrdemRelacionada.Click
         If chkExisteOrdemRelacionada.Checked Then
             gbxOrdemRelacionada.Visible = True
             txtId_tipo_ordem_relacionada.Visible = False
@@ -78,7 +78,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub btPesNumOrc_Click(sender As Object, e As EventArgs)
+    Private Sub btPesNumOrc_Click(sender As Object, e As EventArgs) Handles btPesNumOrc.Click
         If banco_almox <> "" Then
             Dim pPesquisa As New frmPesquisaSimples
             With pPesquisa
@@ -307,7 +307,7 @@ Partial Public Class frmCadOrdem_vida
     End Sub
 
 
-    Private Sub btnPesTipoInstalacao_Click(sender As Object, e As EventArgs)
+    Private Sub btnPesTipoInstalacao_Click(sender As Object, e As EventArgs) Handles btnPesTipoInstalacao.Click
         Dim pPesquisa As New frmPesquisaSimples
         With pPesquisa
             .p1FormOrigem = Me
@@ -348,7 +348,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub txtId_tipo_instalacao_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtId_tipo_instalacao_LostFocus(sender As Object, e As EventArgs) Handles txtId_tipo_instalacao.LostFocus
         ' A blank id only clears the description. The modular centre fields keep their current
         ' state.
         If Len(Trim(txtId_tipo_instalacao.Text)) > 0 Then
@@ -359,7 +359,7 @@ Partial Public Class frmCadOrdem_vida
     End Sub
 
 #Region " Centro Modular"
-    Private Sub btnPesCM1_Click(sender As Object, e As EventArgs)
+    Private Sub btnPesCM1_Click(sender As Object, e As EventArgs) Handles btnPesCM1.Click
         Dim pPesquisa As New frmPesquisaSimples
         With pPesquisa
             .p1FormOrigem = Me
@@ -376,7 +376,7 @@ Partial Public Class frmCadOrdem_vida
         txtDescriCM1.Text = BuscaDadosCentroModular(1, pIdCentroModular)
     End Sub
 
-    Private Sub txtCM1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtCM1_LostFocus(sender As Object, e As EventArgs) Handles txtCM1.LostFocus
         ' A blank code clears the description without a lookup.
         If Len(Trim(txtCM1.Text)) > 0 Then
             txtDescriCM1.Text = BuscaDadosCentroModular(1, txtCM1.Text)
@@ -386,7 +386,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub btnPesCM2_Click(sender As Object, e As EventArgs)
+    Private Sub btnPesCM2_Click(sender As Object, e As EventArgs) Handles btnPesCM2.Click
         Dim pPesquisa As New frmPesquisaSimples
         With pPesquisa
             .p1FormOrigem = Me
@@ -400,7 +400,7 @@ Partial Public Class frmCadOrdem_vida
     Public Sub BuscaDadosCM2(pIdCentroModular As Integer)
         txtDescriCM2.Text = BuscaDadosCentroModular(2, pIdCentroModular)
     End Sub
-    Private Sub txtCM2_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtCM2_LostFocus(sender As Object, e As EventArgs) Handles txtCM2.LostFocus
         If Len(Trim(txtCM2.Text)) > 0 Then
             txtDescriCM2.Text = BuscaDadosCentroModular(2, txtCM2.Text)
         Else
@@ -408,7 +408,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub btnPesCM3_Click(sender As Object, e As EventArgs)
+    Private Sub btnPesCM3_Click(sender As Object, e As EventArgs) Handles btnPesCM3.Click
         Dim pPesquisa As New frmPesquisaSimples
         With pPesquisa
             .p1FormOrigem = Me
@@ -423,7 +423,7 @@ Partial Public Class frmCadOrdem_vida
         txtDescriCM3.Text = BuscaDadosCentroModular(3, pIdCentroModular)
     End Sub
 
-    Private Sub txtCM3_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtCM3_LostFocus(sender As Object, e As EventArgs) Handles txtCM3.LostFocus
         If Len(Trim(txtCM3.Text)) > 0 Then
             txtDescriCM3.Text = BuscaDadosCentroModular(3, txtCM3.Text)
         Else

@@ -25,7 +25,7 @@ Partial Public Class frmCadOrdem_vida
         Dim strDescricao As String
     End Structure
 
-    Private Sub btPesConcessao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btPesConcessao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesConcessao.Click
         Dim frm As New frmPesquisaSimples
         With frm
             .p1FormOrigem = Me
@@ -60,7 +60,7 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub txtId_contrato_concessao_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtId_contrato_concessao_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtId_contrato_concessao.LostFocus
         If Len(Trim(txtId_contrato_concessao.Text)) > 0 Then
             ' The text must be numeric; CInt raises an exception for anything else.
             BuscaDadosConcessao(CInt(txtId_contrato_concessao.Text))
@@ -70,11 +70,11 @@ Partial Public Class frmCadOrdem_vida
         End If
     End Sub
 
-    Private Sub btImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btImprimir.Click
     End Sub
 
 
-    Private Sub btDuplicar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btDuplicar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDuplicar.Click
 
         If MsgBox("Confirma duplicar o Espelho?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, gstrTituloMensagem) = MsgBoxResult.Yes Then
 
@@ -94,7 +94,7 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' The centro_custo table is qualified with this database name, so an empty name stops the
         ' search here.
         If banco_almox <> "" Then
@@ -124,7 +124,7 @@ Partial Public Class frmCadOrdem_vida
     End Sub
 
 
-    Private Sub txtId_contrato_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtId_contrato_TextChanged(sender As Object, e As EventArgs) Handles txtId_contrato.TextChanged
 
     End Sub
 

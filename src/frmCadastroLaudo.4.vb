@@ -118,7 +118,7 @@ Partial Public Class frmCadastroLaudo
 
     End Sub
 
-    Private Sub btCancelarEfetivacao_Click(sender As Object, e As System.EventArgs)
+    Private Sub btCancelarEfetivacao_Click(sender As Object, e As System.EventArgs) Handles btCancelarEfetivacao.Click
 
         If MsgBox("Desja cancelar os dados de Envio para Reparo?" & vbNewLine & vbNewLine & _
                   "Atenção: Todas as individualizações serão perdidas, sendo necessário informá-las novamente.", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Atenção") = MsgBoxResult.Yes Then

@@ -162,14 +162,14 @@ Partial Public Class frmCadastroPCM
         End If
     End Sub
 
-    Private Sub btLimparPesquisaSetor_Click(sender As Object, e As EventArgs)
+    Private Sub btLimparPesquisaSetor_Click(sender As Object, e As EventArgs) Handles btLimparPesquisaSetor.Click
         txtCodigoSetor.Text = ""
         txtDescrSetor.Text = ""
         cmbCentroCusto.Items.Clear()
 
     End Sub
 
-    Private Sub btPesquisarSetor_Click(sender As Object, e As EventArgs)
+    Private Sub btPesquisarSetor_Click(sender As Object, e As EventArgs) Handles btPesquisarSetor.Click
         Dim frmPesq As New frmPesquisaSimples
         frmPesq.p1FormOrigem = Me
         frmPesq.p2MetodoOrigem = "LocalizarSetor"
@@ -281,7 +281,7 @@ Partial Public Class frmCadastroPCM
     End Sub
 
 
-    Private Sub btLimparPesqMaterial_Click(sender As Object, e As EventArgs)
+    Private Sub btLimparPesqMaterial_Click(sender As Object, e As EventArgs) Handles btLimparPesqMaterial.Click
 
         txtCodigoMat.Text = ""
         txtDescrMaterial.Text = ""
@@ -290,13 +290,13 @@ Partial Public Class frmCadastroPCM
 
     End Sub
 
-    Private Sub btAddMaterial_Click(sender As Object, e As EventArgs)
+    Private Sub btAddMaterial_Click(sender As Object, e As EventArgs) Handles btAddMaterial.Click
         Call addMaterial()
         txtCodigoMat.Focus()
 
     End Sub
 
-    Private Sub btDelMaterial_Click(sender As Object, e As EventArgs)
+    Private Sub btDelMaterial_Click(sender As Object, e As EventArgs) Handles btDelMaterial.Click
         Call DelMaterial()
         txtCodigoMat.Focus()
 
@@ -314,7 +314,7 @@ Partial Public Class frmCadastroPCM
         Call AjustarSeqItens()
 
     End Sub
-    Private Sub btPesqMaterial_Click(sender As Object, e As EventArgs)
+    Private Sub btPesqMaterial_Click(sender As Object, e As EventArgs) Handles btPesqMaterial.Click
 
         Dim frmPesq As New frmPesquisaSimples
         frmPesq.p1FormOrigem = Me
@@ -375,7 +375,7 @@ Partial Public Class frmCadastroPCM
         End If
     End Sub
 
-    Private Sub txtCodigoSetor_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoSetor_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoSetor.KeyDown
 
         If txtCodigoSetor.Text <> "" And e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
@@ -398,11 +398,11 @@ Partial Public Class frmCadastroPCM
 
     End Sub
 
-    Private Sub txtCodigoSetor_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoSetor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoSetor.KeyPress
         somenteInteger(e.KeyChar, txtCodigoSetor, False)
     End Sub
 
-    Private Sub txtCodigoPCM_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoPCM_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoPCM.KeyDown
 
         If txtCodigoPCM.Text <> "" And e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
@@ -424,16 +424,16 @@ Partial Public Class frmCadastroPCM
 
     End Sub
 
-    Private Sub txtCodigoPCM_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoPCM_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoPCM.KeyPress
         somenteInteger(e.KeyChar, txtCodigoPCM, False)
     End Sub
 
 
-    Private Sub txtCodigoMat_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtCodigoMat_GotFocus(sender As Object, e As EventArgs) Handles txtCodigoMat.GotFocus
         txtCodigoMat.SelectAll()
     End Sub
 
-    Private Sub txtCodigoMat_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoMat_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoMat.KeyDown
 
         If txtCodigoMat.Text <> "" And e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
@@ -487,12 +487,12 @@ Partial Public Class frmCadastroPCM
 
     End Sub
 
-    Private Sub txtCodigoMat_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoMat_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoMat.KeyPress
         somenteInteger(e.KeyChar, txtCodigoMat, False)
 
     End Sub
 
-    Private Sub txtCodigoRM_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoRM_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoRM.KeyDown
 
         If txtCodigoRM.Text <> "" And e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
@@ -525,12 +525,12 @@ Partial Public Class frmCadastroPCM
 
     End Sub
 
-    Private Sub txtCodigoRM_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoRM_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoRM.KeyPress
         somenteInteger(e.KeyChar, txtCodigoRM, False)
 
     End Sub
 
-    Private Sub txtDataPCM_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtDataPCM_GotFocus(sender As Object, e As EventArgs) Handles txtDataPCM.GotFocus
         txtDataPCM.Refresh()
     End Sub
 

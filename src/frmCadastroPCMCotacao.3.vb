@@ -241,13 +241,13 @@ Partial Public Class frmCadastroPCMCotacao
             Next
         End If
     End Sub
-    Private Sub btLimparPesquisarPCM_Click(sender As Object, e As EventArgs)
+    Private Sub btLimparPesquisarPCM_Click(sender As Object, e As EventArgs) Handles btLimparPesquisarPCM.Click
         txtCodigoPCM.Text = ""
         txtDataPCM.Text = ""
         txtAplicacao.Text = ""
         txtPrazoCotacao.Text = ""
     End Sub
-    Private Sub btPesquisarPCM_Click(sender As Object, e As EventArgs)
+    Private Sub btPesquisarPCM_Click(sender As Object, e As EventArgs) Handles btPesquisarPCM.Click
         Dim Pesquisa As New frmPesquisaSimples
         Pesquisa.p1FormOrigem = Me
         ' The callback method is passed by name as a string, so renaming it is not caught at
@@ -263,11 +263,11 @@ Partial Public Class frmCadastroPCMCotacao
 
         Pesquisa.Show(Me)
     End Sub
-    Private Sub btLimparPesquisarForncedor_Click(sender As Object, e As EventArgs)
+    Private Sub btLimparPesquisarForncedor_Click(sender As Object, e As EventArgs) Handles btLimparPesquisarForncedor.Click
         txtCodigoFornecedor.Text = ""
         txtNomeFornecedor.Text = ""
     End Sub
-    Private Sub btLocalizarFornecedor_Click(sender As Object, e As EventArgs)
+    Private Sub btLocalizarFornecedor_Click(sender As Object, e As EventArgs) Handles btLocalizarFornecedor.Click
         Dim Pesquisa As New frmPesquisaSimples
         Pesquisa.p1FormOrigem = Me
         Pesquisa.p2MetodoOrigem = "LocalizarFornecedor"
@@ -281,11 +281,11 @@ Partial Public Class frmCadastroPCMCotacao
 
         Pesquisa.Show(Me)
     End Sub
-    Private Sub btLimparPesquisarTransportador_Click(sender As Object, e As EventArgs)
+    Private Sub btLimparPesquisarTransportador_Click(sender As Object, e As EventArgs) Handles btLimparPesquisarTransportador.Click
         txtCodigoTransportador.Text = ""
         txtNomeTransportador.Text = ""
     End Sub
-    Private Sub btPesquisarTransportador_Click(sender As Object, e As EventArgs)
+    Private Sub btPesquisarTransportador_Click(sender As Object, e As EventArgs) Handles btPesquisarTransportador.Click
         Dim Pesquisa As New frmPesquisaSimples
         Pesquisa.p1FormOrigem = Me
         Pesquisa.p2MetodoOrigem = "LocalizarTransportador"
@@ -301,17 +301,17 @@ Partial Public Class frmCadastroPCMCotacao
 
         Pesquisa.Show(Me)
     End Sub
-    Private Sub btAddFornecedor_Click(sender As Object, e As EventArgs)
+    Private Sub btAddFornecedor_Click(sender As Object, e As EventArgs) Handles btAddFornecedor.Click
         addFornectTransp()
     End Sub
-    Private Sub btDelFornecedor_Click(sender As Object, e As EventArgs)
+    Private Sub btDelFornecedor_Click(sender As Object, e As EventArgs) Handles btDelFornecedor.Click
         DelFornecTransp()
     End Sub
     ''' <summary>
     ''' Column layout read here: 0 item, 1 material code, 2 description, 3 brand, 4 ICMS, 5 IPI, 6
     ''' unit value, 7 total, 8 quantity, 9 unit.
     ''' </summary>
-    Private Sub listMaterial_Click(sender As Object, e As EventArgs)
+    Private Sub listMaterial_Click(sender As Object, e As EventArgs) Handles listMaterial.Click
         For Each item As ListViewItem In listMaterial.SelectedItems
             txtItem.Text = item.SubItems(0).Text
             txtCodigoMaterial.Text = item.SubItems(1).Text

@@ -11,7 +11,7 @@ Partial Public Class frmCadastroPCMCotacao
 #Region "Aba Materiais"
 
     'Confirmar Preço Material
-    Private Sub btConfirmarPrecoMat_Click(sender As Object, e As EventArgs)
+    Private Sub btConfirmarPrecoMat_Click(sender As Object, e As EventArgs) Handles btConfirmarPrecoMat.Click
 
         ' A quote must be selected first, because the UPDATE below targets pcm_cotacao_det by
         ' id_cotacao. btNovoFornecedor_Click blanks the code, so prices are refused until a quote
@@ -195,19 +195,19 @@ Partial Public Class frmCadastroPCMCotacao
 
     End Sub
 
-    Private Sub btExportar_Click(sender As Object, e As EventArgs)
+    Private Sub btExportar_Click(sender As Object, e As EventArgs) Handles btExportar.Click
 
         ExportarCotacao()
 
     End Sub
 
-    Private Sub btImportar_Click(sender As Object, e As EventArgs)
+    Private Sub btImportar_Click(sender As Object, e As EventArgs) Handles btImportar.Click
 
         ImportarCotacao()
 
     End Sub
 
-    Private Sub btImprimir_Click(sender As Object, e As EventArgs)
+    Private Sub btImprimir_Click(sender As Object, e As EventArgs) Handles btImprimir.Click
 
         If IsNumeric(txtCodigoCotacao.Text) Then
             ' The waiting window stays open only for the duration of the print call.
@@ -218,7 +218,7 @@ Partial Public Class frmCadastroPCMCotacao
 
     End Sub
 
-    Private Sub btImpQuadroComp_Click(sender As Object, e As EventArgs)
+    Private Sub btImpQuadroComp_Click(sender As Object, e As EventArgs) Handles btImpQuadroComp.Click
         If IsNumeric(txtCodigoPCM.Text) Then
             frmAguarde.Show()
             ImpQuadroComparativo(CDbl(txtCodigoPCM.Text))
@@ -226,7 +226,7 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub txtItem_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtItem_KeyDown(sender As Object, e As KeyEventArgs) Handles txtItem.KeyDown
 
         If e.KeyCode = Keys.Enter And txtItem.Text.Length > 0 And txtCodigoCotacao.Text.Length > 0 AndAlso IsNumeric(txtItem.Text) AndAlso IsNumeric(txtCodigoCotacao.Text) Then
 
@@ -277,15 +277,15 @@ Partial Public Class frmCadastroPCMCotacao
 
     End Sub
 
-    Private Sub txtItem_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtItem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtItem.KeyPress
         somenteInteger(e.KeyChar, txtItem, False)
     End Sub
 
-    Private Sub txtValorUnitMaterial_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtValorUnitMaterial_GotFocus(sender As Object, e As EventArgs) Handles txtValorUnitMaterial.GotFocus
         txtValorUnitMaterial.SelectAll()
     End Sub
 
-    Private Sub txtValorUnitMaterial_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtValorUnitMaterial_KeyDown(sender As Object, e As KeyEventArgs) Handles txtValorUnitMaterial.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             ' Enter is suppressed and focus moves to the confirm button, so the next Enter
@@ -297,7 +297,7 @@ Partial Public Class frmCadastroPCMCotacao
 
     End Sub
 
-    Private Sub txtValorUnitMaterial_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValorUnitMaterial_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorUnitMaterial.KeyPress
         somenteDouble(e.KeyChar, txtValorUnitMaterial, False)
     End Sub
 
@@ -306,7 +306,7 @@ Partial Public Class frmCadastroPCMCotacao
 
 #Region "Aba Fornecedor e local Entrega"
 
-    Private Sub txtCodigoPCM_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoPCM_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoPCM.KeyDown
 
         If txtCodigoPCM.Text <> "" And e.KeyCode = Keys.Enter Then
 
@@ -337,11 +337,11 @@ Partial Public Class frmCadastroPCMCotacao
 
     End Sub
 
-    Private Sub txtCodigoPCM_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoPCM_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoPCM.KeyPress
         somenteInteger(e.KeyChar, txtCodigoPCM, False)
     End Sub
 
-    Private Sub txtCodigoFornecedor_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoFornecedor_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoFornecedor.KeyDown
 
         If txtCodigoFornecedor.Text <> "" And e.KeyCode = Keys.Enter Then
 
@@ -367,11 +367,11 @@ Partial Public Class frmCadastroPCMCotacao
 
     End Sub
 
-    Private Sub txtCodigoFornecedor_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoFornecedor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoFornecedor.KeyPress
         somenteInteger(e.KeyChar, txtCodigoFornecedor, False)
     End Sub
 
-    Private Sub txtCodigoTransportador_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoTransportador_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoTransportador.KeyDown
 
         If txtCodigoTransportador.Text <> "" And e.KeyCode = Keys.Enter Then
 
@@ -398,19 +398,19 @@ Partial Public Class frmCadastroPCMCotacao
 
     End Sub
 
-    Private Sub txtCodigoTransportador_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoTransportador_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoTransportador.KeyPress
         somenteInteger(e.KeyChar, txtCodigoTransportador, False)
     End Sub
 
-    Private Sub txtValorFrete_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValorFrete_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorFrete.KeyPress
         somenteDouble(e.KeyChar, txtValorFrete, False)
     End Sub
 
-    Private Sub txtValorTotalMat_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValorTotalMat_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorTotalMat.KeyPress
         somenteDouble(e.KeyChar, txtValorTotalMat, False)
     End Sub
 
-    Private Sub btNovoFornecedor_Click(sender As Object, e As EventArgs)
+    Private Sub btNovoFornecedor_Click(sender As Object, e As EventArgs) Handles btNovoFornecedor.Click
 
         txtCodigoCotacao.Text = ""
         txtDataCotacao.Value = Now

@@ -43,7 +43,11 @@ Partial Public Class frmCadastroPCMCotacao
                     txtCondicoes.Text = IIf(IsDBNull(rsForn.Fields("condicoes").Value), "", rsForn.Fields("condicoes").Value)
                     txtObs.Text = IIf(IsDBNull(rsForn.Fields("observacoes").Value), "", rsForn.Fields("observacoes").Value)
                     txtGarantia.Text = IIf(IsDBNull(rsForn.Fields("garantia").Value), "", rsForn.Fields("garantia").Value)
-                    cmbLocal_Entrega.FindItem(IIf(IsDBNull(rsForn.Fields("id_local_entrega").Value), 0, rsForn.Fields("id_local_entrega").Value), "", "")
+                    ' Selects the delivery place whose item carries id_local_entrega in its ItemData.
+                    cmbLocal_Entrega.SelectedIndex = -1
+                    For Each itemLocal As Object In cmbLocal_Entrega.Items
+                        If CStr(itemLocal.ItemData) = CStr(IIf(IsDBNull(rsForn.Fields("id_local_entrega").Value), 0, rsForn.Fields("id_local_entrega").Value)) Then cmbLocal_Entrega.SelectedItem = itemLocal
+                    Next
                     txtLocal_Entrega.Text = IIf(IsDBNull(rsForn.Fields("local_entrega").Value), "", rsForn.Fields("local_entrega").Value)
                     txtValidade.Text = IIf(IsDBNull(rsForn.Fields("validade").Value), "", rsForn.Fields("validade").Value)
                     txtPrazoEntrega.Text = IIf(IsDBNull(rsForn.Fields("prazo_entrega").Value), "", rsForn.Fields("prazo_entrega").Value)
@@ -101,25 +105,25 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub listFornec_Click(sender As Object, e As System.EventArgs)
+    Private Sub listFornec_Click(sender As Object, e As System.EventArgs) Handles listFornec.Click
         ' localizaCotacao clears listMaterial first, so repeated calls for the same selection do
         ' not duplicate lines.
         localizaCotacao()
     End Sub
 
-    Private Sub listFornec_SelectedIndexChanged(sender As Object, e As System.EventArgs)
+    Private Sub listFornec_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles listFornec.SelectedIndexChanged
         localizaCotacao()
     End Sub
 
-    Private Sub txtCodigoMaterial_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCodigoMaterial_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoMaterial.KeyPress
         somenteInteger(e.KeyChar, txtCodigoMaterial, False)
     End Sub
 
-    Private Sub txtPercICMSMat_GotFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtPercICMSMat_GotFocus(sender As Object, e As System.EventArgs) Handles txtPercICMSMat.GotFocus
         txtPercICMSMat.SelectAll()
     End Sub
 
-    Private Sub txtPercICMSMat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtPercICMSMat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtPercICMSMat.KeyDown
         ' Enter moves through the fields in the order brand, ICMS, IPI, unit value.
         ' SuppressKeyPress also stops the KeyPress event, so somenteDouble never sees the Enter
         ' key.
@@ -129,37 +133,37 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub txtPercICMSMat_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtPercICMSMat_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtPercICMSMat.KeyPress
         somenteDouble(e.KeyChar, txtPercICMSMat, False)
     End Sub
 
-    Private Sub txtPercIPIMat_GotFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtPercIPIMat_GotFocus(sender As Object, e As System.EventArgs) Handles txtPercIPIMat.GotFocus
         txtPercIPIMat.SelectAll()
     End Sub
 
-    Private Sub txtPercIPIMat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtPercIPIMat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtPercIPIMat.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             txtValorUnitMaterial.Focus()
         End If
     End Sub
 
-    Private Sub txtPercIPIMat_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtPercIPIMat_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtPercIPIMat.KeyPress
         somenteDouble(e.KeyChar, txtPercIPIMat, False)
     End Sub
 
-    Private Sub txtMarcaMat_GotFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtMarcaMat_GotFocus(sender As Object, e As System.EventArgs) Handles txtMarcaMat.GotFocus
         txtMarcaMat.SelectAll()
     End Sub
 
-    Private Sub txtMarcaMat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtMarcaMat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtMarcaMat.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             txtPercICMSMat.Focus()
         End If
     End Sub
 
-    Private Sub btExportarPDF_Click(sender As Object, e As System.EventArgs)
+    Private Sub btExportarPDF_Click(sender As Object, e As System.EventArgs) Handles btExportarPDF.Click
         ExportarPDF()
     End Sub
 
@@ -301,16 +305,16 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub txtAliqDif_GotFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtAliqDif_GotFocus(sender As Object, e As System.EventArgs) Handles txtAliqDif.GotFocus
         txtAliqDif.SelectAll()
     End Sub
 
-    Private Sub txtAliqDif_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAliqDif_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtAliqDif.KeyPress
         somenteDouble(e.KeyChar, txtAliqDif, False)
     End Sub
 
 
-    Private Sub txtAliqDif_LostFocus(sender As Object, e As System.EventArgs)
+    Private Sub txtAliqDif_LostFocus(sender As Object, e As System.EventArgs) Handles txtAliqDif.LostFocus
         ' An emptied field becomes "0", not the "0,00" used when a quote is loaded. Either text is
         ' what reaches the aliqIcmsDif report parameter.
         If txtAliqDif.Text = "" Then

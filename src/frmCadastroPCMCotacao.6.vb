@@ -6,7 +6,7 @@ Partial Public Class frmCadastroPCMCotacao
 
 #Region "Métodos: UI"
 
-    Private Sub btAtualizarQtd_Click(sender As Object, e As EventArgs)
+    Private Sub btAtualizarQtd_Click(sender As Object, e As EventArgs) Handles btAtualizarQtd.Click
         If Not IsNumeric(txtCodigoPCM.Text) Then
             Exit Sub
         End If
@@ -143,7 +143,7 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub btAtualizaListaMat_Click(sender As Object, e As EventArgs)
+    Private Sub btAtualizaListaMat_Click(sender As Object, e As EventArgs) Handles btAtualizaListaMat.Click
         Dim stSQL As String
         Dim rs As New Recordset
 
@@ -200,7 +200,7 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub txtFECP_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtFECP_LostFocus(sender As Object, e As EventArgs) Handles txtFECP.LostFocus
         If txtFECP.Text = "" Then
             txtFECP.Text = "0,00"
         Else
@@ -208,22 +208,22 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub txtFECP_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtFECP_GotFocus(sender As Object, e As EventArgs) Handles txtFECP.GotFocus
         txtFECP.SelectAll()
     End Sub
 
-    Private Sub txtFECP_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtFECP_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtFECP.KeyPress
     End Sub
 
-    Private Sub txtSubTrib_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtSubTrib_GotFocus(sender As Object, e As EventArgs) Handles txtSubTrib.GotFocus
         txtSubTrib.SelectAll()
     End Sub
 
-    Private Sub txtSubTrib_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtSubTrib_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSubTrib.KeyPress
         somenteDouble(e.KeyChar, txtSubTrib, False)
     End Sub
 
-    Private Sub txtSubTrib_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtSubTrib_LostFocus(sender As Object, e As EventArgs) Handles txtSubTrib.LostFocus
         If txtSubTrib.Text = "" Then
             txtSubTrib.Text = "0,00"
         Else
@@ -231,7 +231,7 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub txtAliqDif_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtAliqDif_KeyDown(sender As Object, e As KeyEventArgs) Handles txtAliqDif.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Suppressing the key stops Enter from reaching the text box.
             e.SuppressKeyPress = True
@@ -239,21 +239,21 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub txtPercICMSMat_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtPercICMSMat_LostFocus(sender As Object, e As EventArgs) Handles txtPercICMSMat.LostFocus
         ' An empty rate becomes "0" so later numeric conversions do not fail on blank text.
         If txtPercICMSMat.Text = "" Then
             txtPercICMSMat.Text = "0"
         End If
     End Sub
 
-    Private Sub txtPercIPIMat_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtPercIPIMat_LostFocus(sender As Object, e As EventArgs) Handles txtPercIPIMat.LostFocus
         If txtPercIPIMat.Text = "" Then
             txtPercIPIMat.Text = "0"
         End If
     End Sub
 
 
-    Private Sub txtValorUnitMaterial_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtValorUnitMaterial_LostFocus(sender As Object, e As EventArgs) Handles txtValorUnitMaterial.LostFocus
         If txtValorUnitMaterial.Text = "" Then
             txtValorUnitMaterial.Text = "0,00"
         Else
@@ -262,7 +262,7 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub txtQuantidade_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtQuantidade_LostFocus(sender As Object, e As EventArgs) Handles txtQuantidade.LostFocus
         If txtQuantidade.Text = "" Then
             txtQuantidade.Text = "0,00"
         Else
@@ -270,7 +270,7 @@ Partial Public Class frmCadastroPCMCotacao
         End If
     End Sub
 
-    Private Sub txtValorTotalMat_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtValorTotalMat_LostFocus(sender As Object, e As EventArgs) Handles txtValorTotalMat.LostFocus
         If txtValorTotalMat.Text = "" Then
             txtValorTotalMat.Text = "0,00"
         Else
@@ -315,7 +315,7 @@ Partial Public Class frmCadastroPCMCotacao
     End Function
 
     '# Envia Pedido Autorizado por e-mail para todos os fornecedores com Pedido Autorizado
-    Private Sub btEnvioEmail_Click_1(sender As Object, e As EventArgs)
+    Private Sub btEnvioEmail_Click_1(sender As Object, e As EventArgs) Handles btEnvioEmail.Click
         Dim stSQL As String = ""
         Dim rsSQL As New Recordset
         Dim IDContato As Double = 0

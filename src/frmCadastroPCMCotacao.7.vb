@@ -137,7 +137,7 @@ Partial Public Class frmCadastroPCMCotacao
         End Try
     End Function
 
-    Private Sub txtValorUnitMaterial_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtValorUnitMaterial_TextChanged(sender As Object, e As EventArgs) Handles txtValorUnitMaterial.TextChanged
 
     End Sub
 

@@ -9,7 +9,7 @@ Partial Public Class frmEntrada
     ''' Doubles backslashes and single quotes so the value stays inside a single-quoted literal. Use
     ''' it only for values placed between quotes.
     ''' </summary>
-    Private Function EscaparSQL(ByVal valor As String) As String
+    Private Shared Function EscaparSQL(ByVal valor As String) As String
         Return Replace(Replace(valor, "\", "\\"), "'", "''")
     End Function
 
@@ -167,10 +167,10 @@ Partial Public Class frmEntrada
     End Sub
 
     ''' <summary>
-    ''' Returns False and fills mensagem when the month of dtpDataEntrada appears in
+    ''' Returns False and fills mensagem when the month of data appears in
     ''' fechamento_competencia. Otherwise it returns True with an empty message.
     ''' </summary>
-    Private Function VerificarFechamento(ByRef mensagem As String) As Boolean
+    Friend Shared Function VerificarFechamento(ByRef mensagem As String, ByVal data As Date) As Boolean
         'Verificar se existe fechamento para essa data.
         mensagem = ""
 
@@ -178,8 +178,8 @@ Partial Public Class frmEntrada
         Dim txtMes, txtAno, txtAnoMes As String
         ' The key is the four-digit year followed by the two-digit month. The padding keeps a
         ' single-digit month at two digits, so month 3 ends the key in "03" rather than "3".
-        txtMes = Month(dtpDataEntrada.Value).ToString("00")
-        txtAno = Year(dtpDataEntrada.Value)
+        txtMes = Month(data).ToString("00")
+        txtAno = Year(data)
         txtAnoMes = txtAno & txtMes
 
         Dim rs As New ADODB.Recordset
@@ -226,7 +226,7 @@ Partial Public Class frmEntrada
         ' The closed-period check runs only in "compras" mode. In other modes posting goes ahead
         ' without it.
         If frmPrincipal.almox_compras_projeto = "compras" Then
-            If Not VerificarFechamento(mensagem) Then
+            If Not VerificarFechamento(mensagem, dtpDataEntrada.Value) Then
                 MsgBox(mensagem, MsgBoxStyle.Exclamation, "Informação requerida")
                 Exit Sub
             End If
@@ -458,7 +458,7 @@ Partial Public Class frmEntrada
     ''' Checks one debit/credit pair against plano_contas in base_contabil. Returns False and sets a
     ''' code in retornoConta when an account is not found.
     ''' </summary>
-    Private Function VerificarContaContabil(ByRef retornoConta As Integer, ByVal contaDebito As String, ByVal contaCredito As String, ByVal base_contabil As String, ByVal tamanho_campo As Integer) As Boolean
+    Friend Shared Function VerificarContaContabil(ByRef retornoConta As Integer, ByVal contaDebito As String, ByVal contaCredito As String, ByVal base_contabil As String, ByVal tamanho_campo As Integer) As Boolean
         Dim retorno As Boolean = True
         retornoConta = 0
         Dim rs As New ADODB.Recordset

@@ -1300,7 +1300,7 @@ Partial Public Class frmEntrada
                                 If strStatusPagtoFin <> "Aprovado" Then
                                     'Caso 1 = Verifica se existe valor nf e numero de nf.
                                     If CDbl(rs("valor_nf").Value) > 0 And rs("numero_nf").Value <> "" Then
-                                        If Not exportarFinanceiro(txtCodigoAux.Text, dtpDataEntrada.Value, "MATERIAL", txtContaDebito.Text) Then
+                                        If Not exportarFinanceiro(txtCodigoAux.Text, dtpDataEntrada.Value, "MATERIAL", txtContaDebito.Text, 0) Then
                                             blnOk = False
                                             EfetivarEntrada = False
                                         End If

@@ -213,7 +213,7 @@ Partial Public Class frmEntrada
     ''' literal, e.g. O'Neil\A becomes O''Neil\\A. Nothing and DBNull give an empty string. Use it
     ''' only for quoted values, not for numbers or identifiers.
     ''' </summary>
-    Private Function EscaparSql(valor As Object) As String
+    Private Shared Function EscaparSql(valor As Object) As String
         If valor Is Nothing OrElse IsDBNull(valor) Then Return ""
         Return Replace(Replace(valor.ToString, "\", "\\"), "'", "''")
     End Function
@@ -419,7 +419,7 @@ Partial Public Class frmEntrada
     ''' by the config key integracao.bd.vida. Returns False when the order query fails or an
     ''' exception is thrown.
     ''' </summary>
-    Public Function exportarVidaODI(ByVal numero_nf As String, id_espelho As String, dataLancamento As Date, tipo_custo As String, Valor_Doc As Double, valor_icms As Double, ByRef id_retorno_vida As String, fornecedor As String, tipo_calculo_imposto As Integer) As Boolean
+    Public Shared Function exportarVidaODI(ByVal numero_nf As String, id_espelho As String, dataLancamento As Date, tipo_custo As String, Valor_Doc As Double, valor_icms As Double, ByRef id_retorno_vida As String, fornecedor As String, tipo_calculo_imposto As Integer) As Boolean
         Try
             Dim sel1 As String
             Dim sql1 As String

@@ -9,7 +9,7 @@ Partial Public Class frmEntrada
     ''' callers reading the ids by position depend on this order. Returns True even when cad_ordem
     ''' has no row and nothing is inserted.
     ''' </summary>
-    Public Function exportarVidaODC(numeroNF As String, id_espelho As String, dataLancamento As Date, tipo_custo As String, Valor_Doc As Double, valor_icms As Double, nomeFornecedor As String, valorTotalImposto As Double, ByRef id_retorno_vida As String, espelhoODI As String, tipoImposto As String) As Boolean
+    Public Shared Function exportarVidaODC(numeroNF As String, id_espelho As String, dataLancamento As Date, tipo_custo As String, Valor_Doc As Double, valor_icms As Double, nomeFornecedor As String, valorTotalImposto As Double, ByRef id_retorno_vida As String, espelhoODI As String, tipoImposto As String) As Boolean
         Try
 
             Dim baseVida As String = getConfig("integracao.bd.vida", "")
@@ -224,7 +224,7 @@ Partial Public Class frmEntrada
     ''' Maps a local ordem id to its id_vida. The result is 0 when the row is missing or the query
     ''' fails.
     ''' </summary>
-    Private Sub buscarID_ordem_Vida(ByRef id_ordem As Integer, id_espelho As Integer)
+    Private Shared Sub buscarID_ordem_Vida(ByRef id_ordem As Integer, id_espelho As Integer)
         Dim sql As String
         Dim rs As New ADODB.Recordset
 
@@ -243,7 +243,7 @@ Partial Public Class frmEntrada
     ''' <summary>
     ''' Nothing and DBNull become an empty string, so NULL columns from cad_ordem are written as ''.
     ''' </summary>
-    Private Function escaparValor(valor As Object) As String
+    Private Shared Function escaparValor(valor As Object) As String
         If valor Is Nothing OrElse IsDBNull(valor) Then
             Return ""
         End If

@@ -41,7 +41,7 @@ Partial Public Class frmEntradaDRM
                     txtContaTransporteCred.Text = IIf(Not IsDBNull(rsFornec.Fields("conta_ctb").Value), rsFornec.Fields("conta_ctb").Value, "")
                     'cnpj 
                     If Not IsDBNull(rsFornec.Fields("cnpj").Value) Then
-                        cnpj = DesFormatar(rsFornec.Fields("cnpj").Value)
+                        cnpj = FrmEditorFiscalDRM.DesFormatar(rsFornec.Fields("cnpj").Value)
 
                         ' Formats only a 14-digit value, e.g. 12345678000195 becomes
                         ' 12.345.678/0001-95. Any other length is shown as DesFormatar returned
@@ -58,7 +58,7 @@ Partial Public Class frmEntradaDRM
                 Else
                     'cnpj 
                     If Not IsDBNull(rsFornec.Fields("cnpj").Value) Then
-                        cnpj = DesFormatar(rsFornec.Fields("cnpj").Value)
+                        cnpj = FrmEditorFiscalDRM.DesFormatar(rsFornec.Fields("cnpj").Value)
 
                         If Len(cnpj) = 14 Then
                             cnpj = Mid(cnpj, 1, 2) & "." & Mid(cnpj, 3, 3) & "." & Mid(cnpj, 6, 3) & "/" & Mid(cnpj, 9, 4) & "-" & Mid(cnpj, 13, 2)

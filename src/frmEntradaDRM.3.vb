@@ -158,7 +158,7 @@ Partial Public Class frmEntradaDRM
         End If
 
         'Atualiza os totais a informação de material ao remover um item.
-        SomaMaterial()
+        SomaMaterial(listMaterial, txtValorTotalMaterial, txtValorFreteNota.Text)
         ' Destination totals are kept only in purchasing mode.
         If frmPrincipal.almox_compras_projeto = "compras" Then
             SomaValorTotalDestino()
@@ -167,21 +167,21 @@ Partial Public Class frmEntradaDRM
         LimparCamposMaterial(False)
     End Sub
 
-    Private Sub SomaMaterial()
+    Friend Shared Sub SomaMaterial(ByVal lista As ListView, ByVal txtTotal As TextBox, Optional ByVal valorFrete As String = "")
         Dim totalMat As Double = 0
         Dim totalFrete As Double = 0
 
-        If txtValorFreteNota.Text <> "" Then
-            totalFrete = txtValorFreteNota.Text
+        If valorFrete <> "" Then
+            totalFrete = valorFrete
         End If
 
-        For Each item As ListViewItem In listMaterial.Items
+        For Each item As ListViewItem In lista.Items
             ' Column 4 holds the line total. Its text is converted to a number implicitly.
             totalMat += item.SubItems(4).Text
         Next
 
         ' Freight is added once to the sum of the lines.
-        txtValorTotalMaterial.Text = Format(totalMat + totalFrete, "Standard")
+        txtTotal.Text = Format(totalMat + totalFrete, "Standard")
     End Sub
 
     Private Sub btDelMaterial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDelMaterial.Click
@@ -306,7 +306,7 @@ Partial Public Class frmEntradaDRM
         Next
     End Sub
 
-    Private Sub btBuscaContrato_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btBuscaContrato_Click(sender As System.Object, e As System.EventArgs) Handles btBuscaContrato.Click
         Dim frm As New frmPesquisaSimples
 
         frm.p1FormOrigem = Me
@@ -323,7 +323,7 @@ Partial Public Class frmEntradaDRM
         frm.Show(Me)
     End Sub
 
-    Private Sub btExcluirContrato_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btExcluirContrato_Click(sender As System.Object, e As System.EventArgs) Handles btExcluirContrato.Click
         txtNumeroContrato.Text = ""
         txtDescricaoContrato.Text = ""
         txtIdContrato.Text = ""

@@ -27,7 +27,7 @@ Partial Public Class frmEntradaDRM
         'Lançando na Tabela de Diário
         'Excluir dados do diário referente a este lançamento
         'Cada vez que efetivar o sistema deve excluir os dados e recria-los com a efetivação da entrada
-        If (Not LanctoDiarioNovo(txtCodigoAux.Text)) Then
+        If (Not LanctoDiarioCompras(txtCodigoAux.Text, Format(dtpDataRecebimento.Value, "yyyy-MM-dd"))) Then
             erro = False
             mensagem += "Ocorreu um erro na gravação das informações no diário!" & vbCrLf
             Exit Function
@@ -55,7 +55,7 @@ Partial Public Class frmEntradaDRM
         If txtTotalVencimentoNF.Text > 0 Then
             ' Unlike the earlier steps, a failure here does not exit. It is reported through the
             ' return value.
-            If Not LanctoFinanceiro(txtCodigoAux.Text) Then
+            If Not LanctoFinanceiro(txtCodigoAux.Text, dtpDataRecebimento.Value) Then
                 erro = False
                 mensagem += "Ocorreu um erro na gravação das informações no financeiro!" & vbCrLf
             Else
@@ -67,14 +67,14 @@ Partial Public Class frmEntradaDRM
         Return erro
     End Function
 
-    Public Function LanctoFinanceiro(ByVal id_entrada As Integer) As Boolean
+    Public Shared Function LanctoFinanceiro(ByVal id_entrada As Integer, ByVal dataRecebimento As Date) As Boolean
         Dim rst As New ADODB.Recordset, RstTransp As New ADODB.Recordset, SQL As String
         Dim CriaTransp As String = "N"
         LanctoFinanceiro = True
         '''Se TEM IPI carrega o primeiro vencimento'
         SQL = "SELECT * "
         SQL += "FROM `entrada_det_transp_venc` "
-        SQL += "WHERE `id_entrada` = " & Val(txtCodigoAux.Text) & " "
+        SQL += "WHERE `id_entrada` = " & id_entrada & " "
         If Consultar(SQL, rst, True, False) Then
             If rst.RecordCount > 0 Then
                 CriaTransp = "S"
@@ -101,19 +101,19 @@ Partial Public Class frmEntradaDRM
                             If CDbl(rst.Fields("valor_nf").Value) > 0 And rst.Fields("numero_nf").Value <> "" Then
                                 ' Formatting to yyyy-MM-dd and converting back drops the time. For
                                 ' example, 2:30 PM on a receipt date becomes midnight of that day.
-                                If Not exportarFinanceiro(id_entrada, CDate(Format(dtpDataRecebimento.Value, "yyyy-MM-dd")), "MATERIAL", rst.Fields("conta_deb_fornec").Value, 0) Then
+                                If Not exportarFinanceiro(id_entrada, CDate(Format(dataRecebimento, "yyyy-MM-dd")), "MATERIAL", rst.Fields("conta_deb_fornec").Value, 0) Then
                                     LanctoFinanceiro = False
                                 End If
                                 ' Freight export runs whether or not the material export
                                 ' succeeded. Its result does not change the return value.
                                 If CriaTransp = "S" Then
-                                    exportarFinanceiroTransp(txtCodigoAux.Text, dtpDataRecebimento.Value)
+                                    exportarFinanceiroTransp(id_entrada, dataRecebimento)
                                 End If
                             End If
                         Else
                             If rst.Fields("apenas_transporte").Value = 1 Then
                                 If CriaTransp = "S" Then
-                                    exportarFinanceiroTransp(txtCodigoAux.Text, dtpDataRecebimento.Value)
+                                    exportarFinanceiroTransp(id_entrada, dataRecebimento)
                                 End If
                             End If
                         End If

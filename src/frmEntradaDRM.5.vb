@@ -9,7 +9,7 @@ Imports AutoUpdateBatch.modSincronizador
 Partial Public Class frmEntradaDRM
     Inherits System.Windows.Forms.Form
 
-    Private Sub btAtualizaMat_Click(sender As Object, e As EventArgs)
+    Private Sub btAtualizaMat_Click(sender As Object, e As EventArgs) Handles btAtualizaMat.Click
         Dim strSQL As String = ""
         Dim valPro As Double = 0
         Dim vlTotal As Double = CDbl(txtValorTotalMaterial.Text)
@@ -71,105 +71,105 @@ Partial Public Class frmEntradaDRM
         End If
     End Sub
 
-    Private Sub txtFECP_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtFECP_TextChanged(sender As Object, e As EventArgs) Handles txtFECP.TextChanged
         If txtFECP.Text = "" Then
             txtFECP.Text = "0"
         End If
     End Sub
 
-    Private Sub txtLancCustosVeic_Click(sender As Object, e As EventArgs)
+    Private Sub txtLancCustosVeic_Click(sender As Object, e As EventArgs) Handles txtLancCustosVeic.Click
         Dim vVeic As New frmLancamentoCusto()
         vVeic.Show(Me)
     End Sub
 
-    Private Sub txtLancCombVeic_Click(sender As Object, e As EventArgs)
+    Private Sub txtLancCombVeic_Click(sender As Object, e As EventArgs) Handles txtLancCombVeic.Click
         Dim vVeic As New frmCustoCombustivel()
         vVeic.Show(Me)
     End Sub
 
-    Private Sub txtAliqDifTransp_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtAliqDifTransp_TextChanged(sender As Object, e As EventArgs) Handles txtAliqDifTransp.TextChanged
         If txtAliqDifTransp.Text = "" Then
             txtAliqDifTransp.Text = "0"
         End If
     End Sub
 
-    Private Sub txtAliqDifTransp_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAliqDifTransp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqDifTransp.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtAliqDifTransp, False)
     End Sub
 
-    Private Sub txtValorDifTransp_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtValorDifTransp_TextChanged(sender As Object, e As EventArgs) Handles txtValorDifTransp.TextChanged
         If txtValorDifTransp.Text = "" Then
             txtValorDifTransp.Text = "0"
         End If
     End Sub
 
-    Private Sub txtValorDifTransp_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValorDifTransp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorDifTransp.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtValorDifTransp, False)
     End Sub
 
-    Private Sub txtFECPTransp_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtFECPTransp_TextChanged(sender As Object, e As EventArgs) Handles txtFECPTransp.TextChanged
         If txtFECPTransp.Text = "" Then
             txtFECPTransp.Text = "0"
         End If
     End Sub
 
-    Private Sub txtFECPTransp_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtFECPTransp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtFECPTransp.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtFECPTransp, False)
     End Sub
 
-    Private Sub txtAliqDifal_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtAliqDifal_TextChanged(sender As Object, e As EventArgs) Handles txtAliqDifal.TextChanged
         If txtAliqDifal.Text = "" Then
             txtAliqDifal.Text = "0"
         End If
     End Sub
 
-    Private Sub txtValorDifal_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtValorDifal_TextChanged(sender As Object, e As EventArgs) Handles txtValorDifal.TextChanged
         If txtValorDifal.Text = "" Then
             txtValorDifal.Text = "0"
         End If
     End Sub
 
-    Private Sub txtAliqFECP_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtAliqFECP_TextChanged(sender As Object, e As EventArgs) Handles txtAliqFECP.TextChanged
         If txtAliqFECP.Text = "" Then
             txtAliqFECP.Text = "0"
         End If
     End Sub
 
-    Private Sub txtValorFECP_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtValorFECP_TextChanged(sender As Object, e As EventArgs) Handles txtValorFECP.TextChanged
         If txtValorFECP.Text = "" Then
             txtValorFECP.Text = "0"
         End If
     End Sub
 
-    Private Sub txtAliqDifal_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAliqDifal_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqDifal.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtAliqDifal, False)
     End Sub
 
-    Private Sub txtValorDifal_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValorDifal_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorDifal.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtValorDifal, False)
     End Sub
 
-    Private Sub txtAliqFECP_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAliqFECP_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqFECP.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtAliqFECP, False)
     End Sub
 
-    Private Sub txtValorFECP_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValorFECP_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorFECP.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtValorFECP, False)
     End Sub
 
-    Private Sub txtAliqDifal_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtAliqDifal_LostFocus(sender As Object, e As EventArgs) Handles txtAliqDifal.LostFocus
         ' The IPI values are recalculated before the DIFAL value is loaded.
         calcularValoresIPI()
         carregarValorDIFAL()
     End Sub
 
-    Private Sub txtAliqFECP_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtAliqFECP_LostFocus(sender As Object, e As EventArgs) Handles txtAliqFECP.LostFocus
         calcularValoresIPI()
         carregarValorFECP()
     End Sub
 
 
-    Private Sub cmbcfop_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbcfop_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbcfop.SelectedIndexChanged
         'cfop de transporte
 
         If cmbcfop.Text = "Dentro Estado" Then
@@ -181,11 +181,11 @@ Partial Public Class frmEntradaDRM
         End If
     End Sub
 
-    Private Sub txtSerieTransp_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtSerieTransp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSerieTransp.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtSerieTransp, False)
     End Sub
 
-    Private Sub txtValorICMSSubst_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtValorICMSSubst_TextChanged(sender As Object, e As EventArgs) Handles txtValorICMSSubst.TextChanged
         If txtValorICMSSubst.Text = "" Then
             ' "0,00" and "0" both parse with CDbl, so either default keeps later calculations
             ' working.
@@ -193,35 +193,35 @@ Partial Public Class frmEntradaDRM
         End If
     End Sub
 
-    Private Sub txtValorICMSSubst_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValorICMSSubst_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorICMSSubst.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtValorICMSSubst, False)
     End Sub
 
-    Private Sub txtAliqicmsSub_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtAliqicmsSub_TextChanged(sender As Object, e As EventArgs) Handles txtAliqicmsSub.TextChanged
         If txtAliqicmsSub.Text = "" Then
             txtAliqicmsSub.Text = "0"
         End If
     End Sub
 
-    Private Sub txtAliqicmsSub_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAliqicmsSub_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqicmsSub.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtAliqicmsSub, False)
     End Sub
 
-    Private Sub txtAliqicmsSub_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtAliqicmsSub_LostFocus(sender As Object, e As EventArgs) Handles txtAliqicmsSub.LostFocus
         carregarValorICMS_Subst()
     End Sub
 
-    Private Sub txtAliqicmsSubTransp_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtAliqicmsSubTransp_TextChanged(sender As Object, e As EventArgs) Handles txtAliqicmsSubTransp.TextChanged
         If txtAliqicmsSubTransp.Text = "" Then
             txtAliqicmsSubTransp.Text = "0"
         End If
     End Sub
 
-    Private Sub txtAliqicmsSubTransp_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAliqicmsSubTransp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqicmsSubTransp.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtAliqicmsSubTransp, False)
     End Sub
 
-    Private Sub txtAliqicmsSubTransp_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtAliqicmsSubTransp_LostFocus(sender As Object, e As EventArgs) Handles txtAliqicmsSubTransp.LostFocus
 
         Dim valor As Double = CDbl(txtAliqicmsSubTransp.Text)
         Dim frete As Double = CDbl(txtValorFrete.Text)
@@ -233,17 +233,17 @@ Partial Public Class frmEntradaDRM
 
     End Sub
 
-    Private Sub txtValorICMSSubstTransp_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtValorICMSSubstTransp_TextChanged(sender As Object, e As EventArgs) Handles txtValorICMSSubstTransp.TextChanged
         If txtValorICMSSubstTransp.Text = "" Then
             txtValorICMSSubstTransp.Text = "0"
         End If
     End Sub
 
-    Private Sub txtValorICMSSubstTransp_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValorICMSSubstTransp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorICMSSubstTransp.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtValorICMSSubstTransp, False)
     End Sub
 
-    Private Sub txtAliqDifTransp_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtAliqDifTransp_LostFocus(sender As Object, e As EventArgs) Handles txtAliqDifTransp.LostFocus
         Dim valor As Double = CDbl(txtAliqDifTransp.Text)
         Dim frete As Double = CDbl(txtValorFrete.Text)
         ' Same rule as the ICMS substitution for freight: 1000 at 4 gives 40,00.
@@ -253,18 +253,18 @@ Partial Public Class frmEntradaDRM
 
     End Sub
 
-    Private Sub txtAliqFECPTransp_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtAliqFECPTransp_TextChanged(sender As Object, e As EventArgs) Handles txtAliqFECPTransp.TextChanged
         If txtAliqFECPTransp.Text = "" Then
             txtAliqFECPTransp.Text = "0"
         End If
 
     End Sub
 
-    Private Sub txtAliqFECPTransp_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAliqFECPTransp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqFECPTransp.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtAliqFECPTransp, False)
     End Sub
 
-    Private Sub txtAliqFECPTransp_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtAliqFECPTransp_LostFocus(sender As Object, e As EventArgs) Handles txtAliqFECPTransp.LostFocus
         Dim valor As Double = CDbl(txtAliqFECPTransp.Text)
         Dim frete As Double = CDbl(txtValorFrete.Text)
         ' FECP on freight: 1000 at 2 gives 20,00.
@@ -282,7 +282,7 @@ Partial Public Class frmEntradaDRM
     End Sub
 
 
-    Private Sub btAddVencimentoTransp_Click(sender As Object, e As EventArgs)
+    Private Sub btAddVencimentoTransp_Click(sender As Object, e As EventArgs) Handles btAddVencimentoTransp.Click
         If txtCodigoAux.Text <> "" Then
             ' An already effective DRM locks the form and shows the effective status instead of
             ' adding an installment.
@@ -298,7 +298,7 @@ Partial Public Class frmEntradaDRM
         addVencimentoTransp("Normal")
     End Sub
 
-    Private Sub btRemoveVencimentoTranps_Click(sender As Object, e As EventArgs)
+    Private Sub btRemoveVencimentoTranps_Click(sender As Object, e As EventArgs) Handles btRemoveVencimentoTranps.Click
         If txtCodigoAux.Text <> "" Then
             If modPrincipal.IsDrmEfetivada(CInt(txtCodigoAux.Text)) = True Then
                 MsgBox("A DRM " & txtCodigoAux.Text & " já está efetivada!", MsgBoxStyle.Exclamation)
@@ -318,18 +318,18 @@ Partial Public Class frmEntradaDRM
 
     End Sub
 
-    Private Sub lvVencimentoTransp_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub lvVencimentoTransp_DoubleClick(sender As Object, e As EventArgs) Handles lvVencimentoTransp.DoubleClick
         removeVencimentoTransp()
     End Sub
 
 
-    Private Sub txtAliqIPI_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtAliqIPI_TextChanged(sender As Object, e As EventArgs) Handles txtAliqIPI.TextChanged
         If txtAliqIPI.Text = "" Then
             txtAliqIPI.Text = "0"
         End If
     End Sub
 
-    Private Sub txtAliqIPI_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtAliqIPI_LostFocus(sender As Object, e As EventArgs) Handles txtAliqIPI.LostFocus
         Dim valor As Double = CDbl(txtAliqIPI.Text)
         Dim valor_produto As Double = CDbl(txtValorTotalItemMaterial.Text)
         ' IPI is the rate applied to the item total, for example 500 at 10 gives 50,00. The IPI
@@ -342,11 +342,11 @@ Partial Public Class frmEntradaDRM
 
     End Sub
 
-    Private Sub txtAliqIPI_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAliqIPI_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqIPI.KeyPress
         modPrincipal.somenteDouble(e.KeyChar, txtAliqIPI, False)
     End Sub
 
-    Private Sub chkSimplesNacional_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkSimplesNacional_CheckedChanged(sender As Object, e As EventArgs) Handles chkSimplesNacional.CheckedChanged
 
         If chkSimplesNacional.Checked = True Then
             GroupBox12.Enabled = False
@@ -356,7 +356,7 @@ Partial Public Class frmEntradaDRM
         End If
     End Sub
 
-    Private Sub ChkSimplesNacionalTransp_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChkSimplesNacionalTransp_CheckedChanged(sender As Object, e As EventArgs) Handles ChkSimplesNacionalTransp.CheckedChanged
 
         If ChkSimplesNacionalTransp.Checked = True Then
             GroupBox14.Enabled = False
@@ -370,7 +370,7 @@ Partial Public Class frmEntradaDRM
         End If
     End Sub
 
-    Private Sub btHabilitar_Click(sender As Object, e As EventArgs)
+    Private Sub btHabilitar_Click(sender As Object, e As EventArgs) Handles btHabilitar.Click
 
         Dim strSQL As String
         Dim AXrs As New Recordset
@@ -509,11 +509,11 @@ Partial Public Class frmEntradaDRM
         End If
     End Sub
 
-    Private Sub chkItemImobilizado_Click(sender As Object, e As EventArgs)
+    Private Sub chkItemImobilizado_Click(sender As Object, e As EventArgs) Handles chkItemImobilizado.Click
         verificarItemImobilizado()
     End Sub
 
-    Private Sub btPesqCustoODI_Click(sender As Object, e As EventArgs)
+    Private Sub btPesqCustoODI_Click(sender As Object, e As EventArgs) Handles btPesqCustoODI.Click
         Dim sql As String = ""
         Dim bd_real As String = modPrincipal.getConfig("integracao.bd.vida", "")
 
@@ -533,7 +533,7 @@ Partial Public Class frmEntradaDRM
         frm_pesq.Show(Me)
     End Sub
 
-    Private Sub btLimpaCamposODI_Click(sender As Object, e As EventArgs)
+    Private Sub btLimpaCamposODI_Click(sender As Object, e As EventArgs) Handles btLimpaCamposODI.Click
         txtCodEspelhoODI.Text = ""
         txtOrdemODI.Text = ""
         txtSubOrdemODI.Text = ""

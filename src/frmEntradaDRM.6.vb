@@ -15,7 +15,7 @@ Partial Public Class frmEntradaDRM
     ''' returns False only when the diario insert fails; a failed query or an unknown id still
     ''' returns True.
     ''' </summary>
-    Public Function LanctoDiario(ByVal id_entrada As Integer) As Boolean
+    Public Shared Function LanctoDiario(ByVal id_entrada As Integer, ByVal dataRecebimento As Date) As Boolean
         Dim rsEntrDRM As New ADODB.Recordset
         Dim sSQL As String
         Dim NFe As String
@@ -205,7 +205,7 @@ Partial Public Class frmEntradaDRM
                 sSQL &= "`id_docto` = " & id_entrada & ", " & vbNewLine
                 ' The diario date comes from the receiving date picker, not from the receipt's
                 ' data_entrada.
-                sSQL &= "`data` = '" & Format(dtpDataRecebimento.Value, "yyyy-MM-dd") & "', " & vbNewLine
+                sSQL &= "`data` = '" & Format(dataRecebimento, "yyyy-MM-dd") & "', " & vbNewLine
                 sSQL &= "`tipo` = 'E', " & vbNewLine
                 sSQL &= "`historico` = '" & TextoSQL(NFe) & "', " & vbNewLine
                 ' CStr follows the current culture's decimal separator, and MySQL needs a dot, so
@@ -299,7 +299,7 @@ Partial Public Class frmEntradaDRM
     ''' txtCodigoAux must hold an integer, since CInt throws on other text. When VerificarEstorno
     ''' returns False, the receipt is reported as already reversed and the dialog is not opened.
     ''' </summary>
-    Private Sub btEstornoContabil_Click(sender As Object, e As EventArgs)
+    Private Sub btEstornoContabil_Click(sender As Object, e As EventArgs) Handles btEstornoContabil.Click
 
         If txtCodigoAux.Text <> "" Then
             If Not VerificarEstorno() Then

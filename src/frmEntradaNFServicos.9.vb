@@ -8,7 +8,7 @@ Imports Modulos.modFI
 Partial Public Class frmEntradaNFServicos
     Inherits System.Windows.Forms.Form
 
-    Public Sub CarregaAlmox(ByRef cmb As ComboBox, ByVal modo As Byte, ByVal estocado As Byte)
+    Public Shared Sub CarregaAlmox(ByRef cmb As ComboBox, ByVal modo As Byte, ByVal estocado As Byte)
 
         Dim SSQL As String = ""
         Dim rst As New ADODB.Recordset
@@ -240,7 +240,7 @@ Partial Public Class frmEntradaNFServicos
 
         SomaValorCusto()
     End Sub
-    Private Sub dtLancamento_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dtLancamento_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles dtLancamento.KeyPress
         If e.KeyChar = vbCr Then
             e.KeyChar = ""
             SendKeys.Send("{TAB}")

@@ -420,9 +420,4 @@ Partial Public Class frmFabricacao
 
     End Function
 
-    Private Shared Function EscaparTexto(ByVal valor As String) As String
-        If valor Is Nothing Then Return ""
-        Return valor.Replace("\", "\\").Replace("'", "''")
-    End Function
-
 End Class

@@ -533,6 +533,60 @@ Public Class frmImportacaoSistemaAntigo
 
     End Sub
 
+    ' The old system's Access files (.mdb) are reached like the MySQL database in modMySQL, through
+    ' ODBC with the Access driver (on Linux the mdbtools driver registered under the same name).
+    Private dbConnectionMDB As New ADODB.Connection
+
+    Private Function ConectarMDB(ByVal caminho As String, ByVal senha As String) As Boolean
+        Try
+            If dbConnectionMDB.State <> 0 Then dbConnectionMDB.Close()
+            dbConnectionMDB.ConnectionString = "Driver={Microsoft Access Driver (*.mdb)};DBQ=" & caminho & ";Uid=Admin;Pwd=" & senha & ";"
+            dbConnectionMDB.Open()
+            Return True
+        Catch ex As Exception
+            MsgBox("Não foi possível abrir o arquivo " & caminho & ", mensagem: " & ex.Message, MsgBoxStyle.Critical)
+            Return False
+        End Try
+    End Function
+
+    Private Function ConsultarMDB(ByVal sql As String, ByRef rs As ADODB.Recordset) As Boolean
+        Try
+            Dim cmd As New ADODB.Command
+            cmd.ActiveConnection = dbConnectionMDB
+            cmd.CommandType = ADODB.CommandTypeEnum.adCmdText
+            cmd.CommandText = sql
+            rs.LockType = ADODB.LockTypeEnum.adLockOptimistic
+            rs.CursorType = ADODB.CursorTypeEnum.adOpenKeyset
+            rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+            rs.Open(cmd)
+            Return True
+        Catch ex As Exception
+            MsgBox("Erro ao consultar o sistema antigo, mensagem: " & ex.Message, MsgBoxStyle.Critical)
+            GravaErro("Erro na função ConsultarMDB: " & ex.Message, sql)
+            Return False
+        End Try
+    End Function
+
+    Private Function ExecutarMDB(ByVal sql As String) As Boolean
+        Try
+            dbConnectionMDB.Execute(sql)
+            Return True
+        Catch ex As Exception
+            MsgBox("Erro ao executar a expressão no sistema antigo, mensagem: " & ex.Message, MsgBoxStyle.Critical)
+            GravaErro("Erro na função ExecutarMDB: " & ex.Message, sql)
+            Return False
+        End Try
+    End Function
+
+    Private Function DesconectarMDB() As Boolean
+        Try
+            dbConnectionMDB.Close()
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Close()
     End Sub

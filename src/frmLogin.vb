@@ -69,7 +69,7 @@ Public Class frmLogin
         '==========================================================================================
         '~~> LOGIN AUTOMÁTICO//////////////////////////////////////////////////////////////////////
         '==========================================================================================
-        Dim commandLine As String = Command()
+        Dim commandLine As String = Interaction.Command()
         If Strings.Left(commandLine, 3) = "/u:" Then
 
             Dim strSQL As String = ""

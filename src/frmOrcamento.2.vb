@@ -176,7 +176,7 @@ Partial Public Class frmOrcamento
                 If (getConfig("orcamento.codigo.AutoNumeracao", "") = "S") Then
                     ' With auto numbering, id_anual is read back from the first four characters of
                     ' the code built above. Otherwise it holds the year of txtData.
-                    sql &= "id_anual=" & NumeroSql(Left(txtCodigoOrcamentoString.Text, 4)) & ","
+                    sql &= "id_anual=" & NumeroSql(Strings.Left(txtCodigoOrcamentoString.Text, 4)) & ","
                 Else
                     sql &= "id_anual=" & Year(txtData.Value) & ","
                 End If

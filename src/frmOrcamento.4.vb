@@ -197,7 +197,7 @@ Partial Public Class frmOrcamento
         End If
     End Sub
 
-    Private Sub txtCodigoORC_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoORC_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoORC.KeyDown
         If e.KeyCode = Keys.Enter And txtCodigoORC.Text <> "" Then
             Call LocalizarOrcamento(txtCodigoORC.Text, "")
         ElseIf e.KeyCode = Keys.F3 Then
@@ -227,11 +227,11 @@ Partial Public Class frmOrcamento
         somenteInteger(e.KeyChar, txtCodigoEstruRetirada, False)
     End Sub
 
-    Private Sub txtCodigoLogradouro_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtCodigoLogradouro_GotFocus(sender As Object, e As EventArgs) Handles txtCodigoLogradouro.GotFocus
         txtCodigoLogradouro.SelectAll()
     End Sub
 
-    Private Sub txtCodigoLogradouro_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoLogradouro_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoLogradouro.KeyDown
         ' An empty strBD_LinkCenter means the street is looked up in the logra_rua table. Any
         ' other value sends both lookup and search through the LC routines with that value.
         If strBD_LinkCenter.Length = 0 Then
@@ -259,7 +259,7 @@ Partial Public Class frmOrcamento
         End If
     End Sub
 
-    Private Sub txtCodigoLogradouro_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoLogradouro_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoLogradouro.KeyPress
         somenteInteger(e.KeyChar, txtCodigoLogradouro, False)
     End Sub
 
@@ -337,7 +337,7 @@ Partial Public Class frmOrcamento
         somenteInteger(e.KeyChar, txtCodigoMaterialRetirado, False)
     End Sub
 
-    Private Sub txtCodigoORC_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoORC_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoORC.KeyPress
         somenteInteger(e.KeyChar, txtCodigoORC, False)
     End Sub
 
@@ -404,11 +404,11 @@ Partial Public Class frmOrcamento
         somenteInteger(e.KeyChar, txtCodigoServRetirado, False)
     End Sub
 
-    Private Sub txtCodigoServTerceiro_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtCodigoServTerceiro_GotFocus(sender As Object, e As EventArgs) Handles txtCodigoServTerceiro.GotFocus
         txtCodigoServTerceiro.SelectAll()
     End Sub
 
-    Private Sub txtCodigoServTerceiro_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtCodigoServTerceiro_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoServTerceiro.KeyDown
         If e.KeyCode = Keys.Enter And txtCodigoServTerceiro.Text <> "" Then
             e.SuppressKeyPress = True
             LocalizarServicoTerceiro(txtCodigoServTerceiro.Text)
@@ -425,31 +425,31 @@ Partial Public Class frmOrcamento
         End If
     End Sub
 
-    Private Sub txtCodigoServTerceiro_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtCodigoServTerceiro_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoServTerceiro.KeyPress
         somenteInteger(e.KeyChar, txtCodigoServTerceiro, False)
     End Sub
 
-    Private Sub txtExtensaoAT_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtExtensaoAT_GotFocus(sender As Object, e As EventArgs) Handles txtExtensaoAT.GotFocus
         txtExtensaoAT.SelectAll()
     End Sub
 
-    Private Sub txtExtensaoAT_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtExtensaoAT_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtExtensaoAT.KeyPress
         somenteDouble(e.KeyChar, txtExtensaoAT, False)
     End Sub
 
-    Private Sub txtExtensaoBT_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtExtensaoBT_GotFocus(sender As Object, e As EventArgs) Handles txtExtensaoBT.GotFocus
         txtExtensaoBT.SelectAll()
     End Sub
 
-    Private Sub txtExtensaoBT_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtExtensaoBT_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtExtensaoBT.KeyPress
         somenteDouble(e.KeyChar, txtExtensaoBT, False)
     End Sub
 
-    Private Sub txtInicioObra_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtInicioObra_GotFocus(sender As Object, e As EventArgs) Handles txtInicioObra.GotFocus
         txtInicioObra.SelectAll()
     End Sub
 
-    Private Sub txtInicioObra_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtInicioObra_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtInicioObra.KeyPress
         somenteDouble(e.KeyChar, txtInicioObra, False)
     End Sub
 
@@ -461,11 +461,11 @@ Partial Public Class frmOrcamento
         somenteDouble(e.KeyChar, txtPartFinancMUSD, False)
     End Sub
 
-    Private Sub txtQuantidadeEstruAplicada_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtQuantidadeEstruAplicada_GotFocus(sender As Object, e As EventArgs) Handles txtQuantidadeEstruAplicada.GotFocus
         txtQuantidadeEstruAplicada.SelectAll()
     End Sub
 
-    Private Sub txtQuantidadeEstruAplicada_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtQuantidadeEstruAplicada_KeyDown(sender As Object, e As KeyEventArgs) Handles txtQuantidadeEstruAplicada.KeyDown
         ' Enter only moves focus to the add button. A second Enter on the focused button adds the
         ' row, so the quantity can be checked first.
         If e.KeyCode = Keys.Enter Then
@@ -474,7 +474,7 @@ Partial Public Class frmOrcamento
         End If
     End Sub
 
-    Private Sub txtQuantidadeEstruAplicada_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtQuantidadeEstruAplicada_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQuantidadeEstruAplicada.KeyPress
         somenteDouble(e.KeyChar, txtQuantidadeEstruAplicada, False)
     End Sub
 
@@ -493,41 +493,41 @@ Partial Public Class frmOrcamento
         somenteDouble(e.KeyChar, txtQuantidadeEstruRetirada, False)
     End Sub
 
-    Private Sub txtQuantidadeMaterialAplicado_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtQuantidadeMaterialAplicado_GotFocus(sender As Object, e As EventArgs) Handles txtQuantidadeMaterialAplicado.GotFocus
         txtQuantidadeMaterialAplicado.SelectAll()
     End Sub
 
-    Private Sub txtQuantidadeMaterialAplicado_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtQuantidadeMaterialAplicado_KeyDown(sender As Object, e As KeyEventArgs) Handles txtQuantidadeMaterialAplicado.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             btAddMaterialAplicado.Select()
         End If
     End Sub
 
-    Private Sub txtQuantidadeMaterialAplicado_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtQuantidadeMaterialAplicado_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQuantidadeMaterialAplicado.KeyPress
         somenteDouble(e.KeyChar, txtQuantidadeMaterialAplicado, False)
     End Sub
 
-    Private Sub txtQuantidadeMaterialRetirado_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtQuantidadeMaterialRetirado_GotFocus(sender As Object, e As EventArgs) Handles txtQuantidadeMaterialRetirado.GotFocus
         txtQuantidadeMaterialRetirado.SelectAll()
     End Sub
 
-    Private Sub txtQuantidadeMaterialRetirado_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtQuantidadeMaterialRetirado_KeyDown(sender As Object, e As KeyEventArgs) Handles txtQuantidadeMaterialRetirado.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             btAddMaterialRetirado.Select()
         End If
     End Sub
 
-    Private Sub txtQuantidadeMaterialRetirado_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtQuantidadeMaterialRetirado_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQuantidadeMaterialRetirado.KeyPress
         somenteDouble(e.KeyChar, txtQuantidadeMaterialRetirado, False)
     End Sub
 
-    Private Sub txtQuantidadeServAplicado_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtQuantidadeServAplicado_GotFocus(sender As Object, e As EventArgs) Handles txtQuantidadeServAplicado.GotFocus
         txtQuantidadeServAplicado.SelectAll()
     End Sub
 
-    Private Sub txtQuantidadeServAplicado_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtQuantidadeServAplicado_KeyDown(sender As Object, e As KeyEventArgs) Handles txtQuantidadeServAplicado.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             btAddServAplicado.Select()

@@ -6,124 +6,124 @@ Imports Newtonsoft.Json
 Partial Public Class frmOrcamento
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtQuantidadeServAplicado_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtQuantidadeServAplicado_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtQuantidadeServAplicado.KeyPress
         somenteDouble(e.KeyChar, txtQuantidadeServAplicado, False)
     End Sub
 
-    Private Sub txtQuantidadeServRetirado_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtQuantidadeServRetirado_GotFocus(sender As Object, e As EventArgs) Handles txtQuantidadeServRetirado.GotFocus
         txtQuantidadeServRetirado.SelectAll()
     End Sub
 
-    Private Sub txtQuantidadeServRetirado_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtQuantidadeServRetirado_KeyDown(sender As Object, e As KeyEventArgs) Handles txtQuantidadeServRetirado.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             btAddServRetirado.Select()
         End If
     End Sub
 
-    Private Sub txtQuantidadeServRetirado_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtQuantidadeServRetirado_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtQuantidadeServRetirado.KeyPress
         somenteDouble(e.KeyChar, txtQuantidadeServRetirado, False)
     End Sub
 
-    Private Sub txtQuantServTerceiros_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtQuantServTerceiros_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtQuantServTerceiros.GotFocus
         txtQuantServTerceiros.SelectAll()
     End Sub
 
-    Private Sub txtQuantServTerceiros_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtQuantServTerceiros_KeyDown(sender As Object, e As KeyEventArgs) Handles txtQuantServTerceiros.KeyDown
         If e.KeyCode = Keys.Enter Then
             btAddServTerceiros.Focus()
         End If
     End Sub
 
-    Private Sub txtQuantServTerceiros_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtQuantServTerceiros_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtQuantServTerceiros.KeyPress
         somenteDouble(e.KeyChar, txtQuantServTerceiros, False)
     End Sub
 
-    Private Sub txtReformaAT_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtReformaAT_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtReformaAT.GotFocus
         txtReformaAT.SelectAll()
     End Sub
 
-    Private Sub txtReformaAT_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtReformaAT_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtReformaAT.KeyPress
         somenteDouble(e.KeyChar, txtReformaAT, False)
     End Sub
 
-    Private Sub txtReformaBT_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtReformaBT_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtReformaBT.GotFocus
         txtReformaBT.SelectAll()
     End Sub
 
-    Private Sub txtReformaBT_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtReformaBT_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtReformaBT.KeyPress
         somenteDouble(e.KeyChar, txtReformaBT, False)
     End Sub
 
-    Private Sub txtTerminoObra_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtTerminoObra_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtTerminoObra.GotFocus
         txtTerminoObra.SelectAll()
     End Sub
 
-    Private Sub txtTerminoObra_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtTerminoObra_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtTerminoObra.KeyPress
         somenteDouble(e.KeyChar, txtTerminoObra, False)
     End Sub
 
-    Private Sub txtTransporteKM_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtTransporteKM_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtTransporteKMAplicacao.GotFocus
         txtTransporteKMAplicacao.SelectAll()
     End Sub
 
-    Private Sub txtTransporteKM_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtTransporteKM_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtTransporteKMAplicacao.KeyPress
         somenteDouble(e.KeyChar, txtTransporteKMAplicacao, False)
     End Sub
 
-    Private Sub txtValidadeORC_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtValidadeORC_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtValidadeORC.GotFocus
         txtValidadeORC.SelectAll()
     End Sub
 
-    Private Sub txtValidadeORC_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtValidadeORC_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtValidadeORC.KeyPress
         somenteInteger(e.KeyChar, txtValidadeORC, False)
     End Sub
 
-    Private Sub txtValorAdministrativo_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtValorAdministrativo_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtValorAdministrativo.GotFocus
         txtValorAdministrativo.SelectAll()
     End Sub
 
-    Private Sub txtValorAdministrativo_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtValorAdministrativo_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtValorAdministrativo.KeyPress
         somenteDouble(e.KeyChar, txtValorAdministrativo, False)
     End Sub
 
-    Private Sub txtValorOutrosCustos_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtValorOutrosCustos_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtValorOutrosCustos.GotFocus
         txtValorOutrosCustos.SelectAll()
     End Sub
 
-    Private Sub txtValorOutrosCustos_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtValorOutrosCustos_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtValorOutrosCustos.KeyPress
         somenteDouble(e.KeyChar, txtValorOutrosCustos, False)
     End Sub
 
-    Private Sub txtValorTotalServTerceirosAplicado_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtValorTotalServTerceirosAplicado_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtValorTotalServTerceirosAplicado.KeyPress
         somenteDouble(e.KeyChar, txtValorTotalServTerceirosAplicado, False)
     End Sub
 
-    Private Sub txtValorTotalServTerceirosRetirado_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtValorTotalServTerceirosRetirado_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtValorTotalServTerceirosRetirado.KeyPress
         somenteDouble(e.KeyChar, txtValorTotalServTerceirosRetirado, False)
     End Sub
 
-    Private Sub txtValorTotalTransporte_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtValorTotalTransporte_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtValorTotalTransporteAplicacao.GotFocus
         txtValorTotalTransporteAplicacao.SelectAll()
     End Sub
 
-    Private Sub txtValorTotalTransporte_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtValorTotalTransporte_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtValorTotalTransporteAplicacao.KeyPress
         somenteDouble(e.KeyChar, txtValorTotalTransporteAplicacao, False)
     End Sub
 
-    Private Sub txtValorTransUnit_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtValorTransUnit_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtValorTransUnitAplicacao.GotFocus
         txtValorTransUnitAplicacao.SelectAll()
     End Sub
 
-    Private Sub txtValorTransUnit_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtValorTransUnit_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtValorTransUnitAplicacao.KeyPress
         somenteDouble(e.KeyChar, txtValorTransUnitAplicacao, False)
     End Sub
 
-    Private Sub txtValorUnitarioHomemHora_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtValorUnitarioHomemHora_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtValorUnitarioHomemHora.GotFocus
         txtValorUnitarioHomemHora.SelectAll()
     End Sub
 
-    Private Sub txtValorUnitarioHomemHora_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtValorUnitarioHomemHora_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtValorUnitarioHomemHora.KeyPress
         somenteDouble(e.KeyChar, txtValorUnitarioHomemHora, False)
     End Sub
 

@@ -5,7 +5,7 @@ Partial Public Class frmOrcamento
     Inherits System.Windows.Forms.Form
 
     'Inclui serviço terceiro no list
-    Private Sub btAddServTerceiros_Click(sender As Object, e As EventArgs)
+    Private Sub btAddServTerceiros_Click(sender As Object, e As EventArgs) Handles btAddServTerceiros.Click
 
         If cmbLinha.SelectedIndex = -1 Then
             MsgBox("Selecione o tipo do serviço!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
@@ -27,7 +27,7 @@ Partial Public Class frmOrcamento
     End Sub
 
     'Exclui o serviço do list e do banco
-    Private Sub btDelServTerceiros_Click(sender As Object, e As EventArgs)
+    Private Sub btDelServTerceiros_Click(sender As Object, e As EventArgs) Handles btDelServTerceiros.Click
 
         Dim iAffectedRows As Integer
 
@@ -111,7 +111,7 @@ Partial Public Class frmOrcamento
 
     End Sub
 
-    Private Sub txtPontoST_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub txtPontoST_ValueChanged(sender As Object, e As EventArgs) Handles txtPontoST.ValueChanged
         getPrestadoresPorPonto(txtPontoST.Value)
     End Sub
 
@@ -314,7 +314,7 @@ Partial Public Class frmOrcamento
 
     End Sub
 
-    Private Sub btLimparPesquisarServTerceiros_Click(sender As Object, e As EventArgs)
+    Private Sub btLimparPesquisarServTerceiros_Click(sender As Object, e As EventArgs) Handles btLimparPesquisarServTerceiros.Click
 
         txtCodigoServTerceiro.Clear()
         txtDescrServTerceiros.Clear()
@@ -336,7 +336,7 @@ Partial Public Class frmOrcamento
         PesquisaPrestadorServico(Me, "LocalizarPrestadorServico", "")
     End Sub
 
-    Private Sub btPesquisarServTerceiro_Click(sender As Object, e As EventArgs)
+    Private Sub btPesquisarServTerceiro_Click(sender As Object, e As EventArgs) Handles btPesquisarServTerceiro.Click
         If cmbLinha.SelectedItem Is Nothing Then
             PesquisaServico(Me, "LocalizarServicoTerceiro", "")
         Else
@@ -344,55 +344,55 @@ Partial Public Class frmOrcamento
         End If
     End Sub
 
-    Private Sub txtNomeBeneficiado_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtNomeBeneficiado_GotFocus(sender As Object, e As EventArgs) Handles txtNomeBeneficiado.GotFocus
         txtNomeBeneficiado.SelectAll()
     End Sub
 
-    Private Sub txtDescricaoORC_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtDescricaoORC_GotFocus(sender As Object, e As EventArgs) Handles txtDescricaoORC.GotFocus
         txtDescricaoORC.SelectAll()
     End Sub
 
-    Private Sub txtCircuito_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtCircuito_GotFocus(sender As Object, e As EventArgs) Handles txtCircuito.GotFocus
         txtCircuito.SelectAll()
     End Sub
 
-    Private Sub txtChave_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtChave_GotFocus(sender As Object, e As EventArgs) Handles txtChave.GotFocus
         txtChave.SelectAll()
     End Sub
 
-    Private Sub txtPosto_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtPosto_GotFocus(sender As Object, e As EventArgs) Handles txtPosto.GotFocus
         txtPosto.SelectAll()
     End Sub
 
-    Private Sub txtLigação_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtLigação_GotFocus(sender As Object, e As EventArgs) Handles txtLigação.GotFocus
         txtLigação.SelectAll()
     End Sub
 
-    Private Sub txtExtensaoAT_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtExtensaoAT_LostFocus(sender As Object, e As EventArgs) Handles txtExtensaoAT.LostFocus
         If txtExtensaoAT.Text = "" Then
             txtExtensaoAT.Text = "0,00"
         End If
     End Sub
 
-    Private Sub txtReformaAT_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtReformaAT_LostFocus(sender As Object, e As EventArgs) Handles txtReformaAT.LostFocus
         If txtReformaAT.Text = "" Then
             txtReformaAT.Text = "0,00"
         End If
     End Sub
 
-    Private Sub txtExtensaoBT_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtExtensaoBT_LostFocus(sender As Object, e As EventArgs) Handles txtExtensaoBT.LostFocus
         If txtExtensaoBT.Text = "" Then
             txtExtensaoBT.Text = "0,00"
         End If
     End Sub
 
-    Private Sub txtReformaBT_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtReformaBT_LostFocus(sender As Object, e As EventArgs) Handles txtReformaBT.LostFocus
         If txtReformaBT.Text = "" Then
             txtReformaBT.Text = "0,00"
         End If
     End Sub
 
-    Private Sub txtValorUnitarioHomemHora_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtValorUnitarioHomemHora_LostFocus(sender As Object, e As EventArgs) Handles txtValorUnitarioHomemHora.LostFocus
         If txtValorUnitarioHomemHora.Text = "" Then
             txtValorUnitarioHomemHora.Text = "0,00"
         End If

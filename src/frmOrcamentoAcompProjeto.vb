@@ -3,7 +3,10 @@ Public Class frmOrcamentoAcompProjeto
         Me.Close()
     End Sub
 
-    Private Sub ListarObservacoes(pIdProjeto As Integer)
+    ''' <summary>
+    ''' Fills the notes list of a project; shared with frmCadastroOrcProjeto, whose list has the same columns.
+    ''' </summary>
+    Friend Shared Sub ListarObservacoes(pIdProjeto As Integer, lvObs As ListView)
         Dim mSql As String = ""
         Dim mRs As New ADODB.Recordset
 
@@ -179,7 +182,7 @@ Public Class frmOrcamentoAcompProjeto
         If dgProjeto.RowCount > 0 Then
             ' Código is a zero-padded string such as "00042". It converts implicitly to the
             ' integer 42 for the id lookup.
-            ListarObservacoes(dgProjeto(dgProjeto.CurrentRow.Cells("Código").ColumnIndex, dgProjeto.CurrentCellAddress.Y).Value)
+            ListarObservacoes(dgProjeto(dgProjeto.CurrentRow.Cells("Código").ColumnIndex, dgProjeto.CurrentCellAddress.Y).Value, lvObs)
         End If
 
     End Sub
@@ -202,7 +205,7 @@ Public Class frmOrcamentoAcompProjeto
         ' the new row.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             If dgProjeto.RowCount > 0 Then
-                ListarObservacoes(dgProjeto(dgProjeto.CurrentRow.Cells("Código").ColumnIndex, dgProjeto.CurrentCellAddress.Y).Value)
+                ListarObservacoes(dgProjeto(dgProjeto.CurrentRow.Cells("Código").ColumnIndex, dgProjeto.CurrentCellAddress.Y).Value, lvObs)
             End If
         End If
 

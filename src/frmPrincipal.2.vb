@@ -9,8 +9,43 @@ Partial Public Class frmPrincipal
     ''' this form as owner. Clicking the same item twice opens two independent copies. Owned forms
     ''' stay above this window and are minimized and closed with it.
     ''' </summary>
-    Private Sub SaídaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaídaToolStripMenuItem.Click
+    Private Sub SaídaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaídaToolStripMenuItem.Click, btSaida.Click
         Dim frm As New frmSaida
+        frm.Show(Me)
+    End Sub
+
+    Private Sub RequisiçãoSaídaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RequisiçãoSaídaToolStripMenuItem.Click, brRequisicao.Click
+        Dim frm As New frmSaidaRequisicao
+        frm.Show(Me)
+    End Sub
+
+    Private Sub MateriaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MateriaisToolStripMenuItem.Click, btCadastroMaterial.Click
+        Dim frm As New frmCadastroMaterial
+        frm.Show(Me)
+    End Sub
+
+    Private Sub FornecedorTransportadorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FornecedorTransportadorToolStripMenuItem.Click, btCadastroFornecedor.Click
+        Dim frm As New frmCadastroFornecedor
+        frm.Show(Me)
+    End Sub
+
+    Private Sub LogradourosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LogradourosToolStripMenuItem.Click
+        Dim frm As New frmCadastroLogradouro
+        frm.Show(Me)
+    End Sub
+
+    Private Sub EstruturasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EstruturasToolStripMenuItem.Click
+        Dim frm As New frmCadastroEstrutura
+        frm.Show(Me)
+    End Sub
+
+    Private Sub ServiçosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ServiçosToolStripMenuItem.Click
+        Dim frm As New frmCadastroServico
+        frm.Show(Me)
+    End Sub
+
+    Private Sub PrestadorDeServiçosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrestadorDeServiçosToolStripMenuItem.Click
+        Dim frm As New frmCadastroPrestadorServico
         frm.Show(Me)
     End Sub
 
@@ -139,7 +174,7 @@ Partial Public Class frmPrincipal
         frm.Show(Me)
     End Sub
 
-    Private Sub MateriaisFísicoFinanceiroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MateriaisFísicoFinanceiroToolStripMenuItem.Click
+    Private Sub MateriaisFísicoFinanceiroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MateriaisFísicoFinanceiroToolStripMenuItem.Click, btFisicoFinanceiro.Click
         Dim frm As New frmRelatorioFisicoFinanceiro
         frm.Show(Me)
     End Sub
@@ -624,11 +659,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    ''' <summary>
-    ''' There is no Handles clause, so this runs only while it is attached to the Paint event with
-    ''' AddHandler.
-    ''' </summary>
-    Private Sub frmPrincipal_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs)
+    Private Sub frmPrincipal_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' With this statement, any drawing call that fails is skipped and painting goes on with
         ' the next step. For example, if logo_almox or logo_dds is Nothing, that image is left out
         ' and the rest is still drawn. Exceptions raised in this handler therefore never reach the
@@ -644,7 +675,7 @@ Partial Public Class frmPrincipal
         ' Centred in the client area. For example, a 1000x700 client with a 300x200 logo places
         ' the logo at (350, 250). The "/" operator yields Double, so odd sizes produce half-pixel
         ' positions.
-        e.Graphics.DrawImage(logo_almox, (Me.ClientSize.Width / 2) - (logo_almox.Width / 2), ((Me.ClientSize.Height / 2) - (logo_almox.Height / 2)), logo_almox.Width, logo_almox.Height)
+        e.Graphics.DrawImage(logo_almox, CSng((Me.ClientSize.Width / 2) - (logo_almox.Width / 2)), CSng((Me.ClientSize.Height / 2) - (logo_almox.Height / 2)), logo_almox.Width, logo_almox.Height)
 
         ' Placed bottom-right, with a 10-pixel margin on the right and 10 + 22 pixels above the
         ' bottom edge. For example, a 1000x700 client with a 120x60 logo places it at (870, 608).

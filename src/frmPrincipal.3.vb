@@ -10,7 +10,34 @@ Partial Public Class frmPrincipal
 #End Region
 
 #Region "Formulário"
-    Private Sub frmPrincipal_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmPrincipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' frmLogin põe o modo (/m:) no título; sem ele o sistema abre como almoxarifado.
+        almox_compras_projeto = IIf(Me.Text = "COMPRAS" Or Me.Text = "PROJETOS", LCase(Me.Text), "almox")
+        logo_almox = My.Resources.logo_almox
+        logo_dds = My.Resources.drarorix_logo
+        icon_linkcenter = My.Resources.icone_linkcenter
+        intIdSistema = getIdSistema(strPrefixoTabelas)
+        labelHostname.Text = mySqlHostName
+        labelUsername.Text = usuario.nome
+        labelNumeroVersao.Text = Application.ProductVersion
+        frmLogin.Close()
+    End Sub
+
+    Private Sub frmPrincipal_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+        Dim frm As New frmSelecionarRegional
+        frm.ShowDialog(Me)
+    End Sub
+
+    Private Sub TimerCheckUpdate_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerCheckUpdate.Tick
+        TimerCheckUpdate.Enabled = False
+        If AutoUpdate.modUpdate.strAtualizacaoDisponivel <> "" Then
+            MsgBox("Existe uma nova versão do sistema disponível: " & AutoUpdate.modUpdate.strAtualizacaoDisponivel & ".", MsgBoxStyle.Information)
+        ElseIf Not AutoUpdate.modUpdate.bolVerificacaoInicial Then
+            MsgBox("O sistema está atualizado.", MsgBoxStyle.Information)
+        End If
+    End Sub
+
+    Private Sub frmPrincipal_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         Me.Refresh()
     End Sub
 
@@ -114,18 +141,18 @@ Partial Public Class frmPrincipal
         Dim frmX As New frmPCMSolicitacaoCompra
         frmX.Show(Me)
     End Sub
-    Private Sub DocumentoDeEntregaDeMateriaisDRMToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DocumentoDeEntregaDeMateriaisDRMToolStripMenuItem.Click
+    Private Sub DocumentoDeEntregaDeMateriaisDRMToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DocumentoDeEntregaDeMateriaisDRMToolStripMenuItem.Click, DRMToolStripMenuItem.Click, btDRM.Click
         Dim frmX As New frmEntradaDRM
         frmX.Show(Me)
     End Sub
 
-    Private Sub frmPrincipal_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmPrincipal_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' In ADODB a State of 1 means the connection is open. Close is called only in that state,
         ' so a connection that was never opened or is already closed is left alone.
         If classMySQL.dbConnection.State = 1 Then classMySQL.dbConnection.Close()
     End Sub
 
-    Private Sub EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem.Click
+    Private Sub EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem.Click, EntradaToolStripMenuItem.Click, btEntrada.Click
         Dim frmX As New frmEntrada
         frmX.Show(Me)
     End Sub
@@ -207,7 +234,7 @@ Partial Public Class frmPrincipal
         frmX.Show(Me)
     End Sub
 
-    Private Sub SairToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SairToolStripMenuItem.Click
+    Private Sub SairToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SairToolStripMenuItem.Click, MenuSair.Click
         ' The exit is logged first because End stops the process at once. Nothing after it runs,
         ' including Application.Exit and any FormClosing handler, so any cleanup or logging on
         ' exit has to come before End.

@@ -315,6 +315,16 @@ Partial Public Class frmSaidaRequisicao
         Me.cmbTipo.Items.Add("Reparo em ODS")
         Me.txtRequisitante.Text = usuario.nome
     End Sub
+    Private Sub listRequisicao_ColumnClick(sender As Object, e As System.Windows.Forms.ColumnClickEventArgs) Handles listRequisicao.ColumnClick
+        ' The same column again reverses the order; another column is sorted ascending.
+        If e.Column = lvwColumnSorter.SortColumn AndAlso lvwColumnSorter.Order = SortOrder.Ascending Then
+            lvwColumnSorter.Order = SortOrder.Descending
+        Else
+            lvwColumnSorter.Order = SortOrder.Ascending
+        End If
+        lvwColumnSorter.SortColumn = e.Column
+        listRequisicao.Sort()
+    End Sub
     Private Sub PesquisaContas()
         Dim rsNatureza As New ADODB.Recordset
         almox = ""

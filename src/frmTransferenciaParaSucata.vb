@@ -35,7 +35,7 @@ Public Class frmTransferenciaParaSucata
                     Return
                 End Try
 
-                cryrpt.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("DTS - Documento de Transferência para Sucata", getRegional(intRegional)))
+                cryrpt.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("DTS - Documento de Transferência para Sucata", getRegional(intRegional, False, False)))
                 cryrpt.SetDataSource(oRs)
 
                 Dim ViewReport As New frmRelatorio

@@ -296,6 +296,33 @@ GravaNovaLinha:
 
     End Function
 
+    ''' <summary>
+    ''' Check-or-create of the batches given as yyyyMM (frmExportacaoContabilSELTEZA): each batch is
+    ''' kept in ctb_lote of the accounting database under the MMyyyy code used above; a missing one is
+    ''' created open, and a closed one stops the export with the same message as VerificaLote above.
+    ''' </summary>
+    Public Function VerificaLote(ByVal pLotes() As Integer, ByVal pIsLancamento As Boolean) As Boolean
+        Dim dbname As String = modPrincipal.getConfig("integracao.bd.contab", "")
+        Dim mensagem_lote_fechado As String = ""
+
+        For Each lote As Integer In pLotes
+            Dim cod_lote As String = Format(lote Mod 100, "00") & Format(lote \ 100, "0000")
+            If Not LoteExiste(cod_lote, dbname) Then
+                If Not modMySQL.Executar("INSERT INTO `" & dbname & "`.`ctb_lote` SET `cod_lote` = '" & SqlTexto(cod_lote) & "', `ABERTO_FECHADO` = 'A'", True, True, 0) Then Return False
+            End If
+            If Not LoteAberto(cod_lote, dbname) Then
+                mensagem_lote_fechado &= " - " & cod_lote & " (Período: " & Format(lote Mod 100, "00") & "/" & (lote \ 100) & ")" & vbNewLine
+            End If
+        Next
+
+        If mensagem_lote_fechado <> "" Then
+            MsgBox("Existem problemas com os lotes que você está tentando " & IIf(pIsLancamento, "exportar", "estornar") & "!" & vbNewLine & vbNewLine & "O(s) lote(s) abaixo está(ão) fechado(s) no sistema contábil:" & vbNewLine & vbNewLine & mensagem_lote_fechado & vbNewLine & vbNewLine & "Verifique os problemas encontrados e tente novamente.", MsgBoxStyle.Critical)
+            Return False
+        End If
+
+        Return True
+    End Function
+
     Public Function LoteAberto(ByVal pLote As String, ByVal pDatabaseContabil As String) As Boolean
 
         Dim sSQL As String = ""

@@ -770,9 +770,4 @@ Partial Module modPrincipal
 
     End Function
 
-    Private Function EscaparTextoSQL(ByVal valor As Object) As String
-        If valor Is Nothing OrElse IsDBNull(valor) Then Return ""
-        Return CStr(valor).Replace("\", "\\").Replace("'", "''")
-    End Function
-
 End Module

@@ -20,6 +20,7 @@ Partial Module modPrincipal
     Public strRazaoSocial As String = ""
     Public nomeBase As String
     Public strBancoDados As String = ""
+    Public strBD_Financeiro As String = ""
     Public mySqlHostName As String = ""
     Public mySqlDataBase As String = ""
     Public mySqlUserName As String = ""
@@ -275,6 +276,13 @@ Partial Module modPrincipal
 
         Executar(f_sSql, True, True, 0)
     End Sub
+    ''' <summary>
+    ''' Kind of error given to GravaErro in place of the SQL when the error is not a statement's.
+    ''' </summary>
+    Public Enum TipoErro
+        Sistema
+    End Enum
+
     Public Sub GravaErro(descricao As String, Optional ByVal str_sql As String = "")
         Dim f_sSql As String
         Dim cnSuporte As ADODB.Connection
@@ -365,7 +373,7 @@ Partial Module modPrincipal
     End Function
     Public Function getUltimoDiaMes(mes As Integer, ano As Integer) As Integer
         Dim data_temp As Date = DateSerial(ano, mes + 1, 1)
-        Return Day(DateSerial(Year(data_temp), Month(data_temp), Day(data_temp) - 1))
+        Return DateAndTime.Day(DateSerial(Year(data_temp), Month(data_temp), DateAndTime.Day(data_temp) - 1))
     End Function
     Public Sub releaseObjetoCOM(obj As Object)
         Try

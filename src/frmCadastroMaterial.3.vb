@@ -1,0 +1,51 @@
+Imports ADODB
+
+Partial Public Class frmCadastroMaterial
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Description of a code in one of the vida classification tables (empty when not found).
+    ''' </summary>
+    Private Function DescricaoClassificacao(ByVal sql As String) As String
+        Dim rs As New Recordset
+        DescricaoClassificacao = ""
+        If Consultar(sql, rs, True, False) Then
+            If rs.RecordCount > 0 Then DescricaoClassificacao = rs.Fields("descricao").Value & ""
+            rs.Close()
+        End If
+    End Function
+
+    Public Sub LocalizarTipoUC(ByVal codigo As String)
+        If Not IsNumeric(codigo) Then Exit Sub
+        txtCodigoTipoUC.Text = codigo
+        txtDescrTipoUC.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_tipo_uc` WHERE `cod_tipo_uc` = " & CLng(codigo))
+    End Sub
+
+    Public Sub LocalizarTipoUC2(ByVal codigo As String)
+        If Not IsNumeric(codigo) Then Exit Sub
+        txtCodigoTipoUC2.Text = codigo
+        txtDescrTipoUC2.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_tipo_uc` WHERE `cod_tipo_uc` = " & CLng(codigo))
+    End Sub
+
+    Public Sub LocalizarTipoUC3(ByVal codigo As String)
+        If Not IsNumeric(codigo) Then Exit Sub
+        txtCodigoTipoUC3.Text = codigo
+        txtDescrTipoUC3.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_tipo_uc` WHERE `cod_tipo_uc` = " & CLng(codigo))
+    End Sub
+
+    ''' <summary>
+    ''' The asset type is described per UC type (cad_tipo_bem is keyed by both codes).
+    ''' </summary>
+    Public Sub LocalizarTipoBem(ByVal codigo As String)
+        If Not IsNumeric(codigo) Or Not IsNumeric(txtCodigoTipoUC.Text) Then Exit Sub
+        txtCodigoTipoBem.Text = codigo
+        txtDescrTipoBem.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_tipo_bem` WHERE `cod_tipo_bem` = " & CLng(codigo) & " AND `cod_tipo_uc` = " & CLng(txtCodigoTipoUC.Text))
+    End Sub
+
+    Public Sub LocalizarUAR(ByVal codigo As String)
+        If Not IsNumeric(codigo) Or Not IsNumeric(txtCodigoTipoUC.Text) Then Exit Sub
+        txtCodigoUAR.Text = codigo
+        txtDescrUAR.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_uar` WHERE `cod_uar` = " & CLng(codigo) & " AND `cod_tipo_uc` = " & CLng(txtCodigoTipoUC.Text))
+    End Sub
+
+End Class

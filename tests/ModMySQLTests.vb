@@ -1,0 +1,44 @@
+Imports ADODB
+
+''' The MariaDB server that .ci/run starts, as the program reaches it: modMySQL's one connection.
+Public Module BancoTeste
+    Public Const Servidor As String = "localhost"
+    Public Const Usuario As String = "almox"
+    Public Const Senha As String = "almox"
+
+    ''' Connects modMySQL to almox_matriz unless it is already connected.
+    Public Sub Conectar()
+        If modMySQL.dbConnection.State <> ObjectStateEnum.adStateOpen Then
+            Assert.True(modMySQL.Conectar(Servidor, 3306, "almox_matriz", Usuario, Senha), "Conectar falhou")
+        End If
+    End Sub
+End Module
+
+Public Class ModMySQLTests
+
+    <Fact>
+    Public Sub ExecutarEConsultarDevolvemOQueFoiGravado()
+        BancoTeste.Conectar()
+        Dim parametro As String = "teste.modmysql." & Guid.NewGuid().ToString("N")
+        Dim afetados As Integer = 0
+
+        Assert.True(modMySQL.Executar("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('" & parametro & "', NULL, 'Configuração de ação — teste')", False, False, afetados))
+        Try
+            Assert.Equal(1, afetados)
+
+            Dim rs As New Recordset
+            Assert.True(modMySQL.Consultar("SELECT id, parametro, valor, descricao FROM configuracao WHERE parametro = '" & parametro & "'", rs, False))
+            Assert.Equal(1, rs.RecordCount)
+            Assert.False(rs.EOF)
+            Assert.True(IsDBNull(rs.Fields("valor").Value))
+            Assert.Equal("Configuração de ação — teste", rs("descricao").Value)
+            Assert.IsType(Of Integer)(rs.Fields(0).Value)
+            rs.MoveNext()
+            Assert.True(rs.EOF)
+            rs.Close()
+        Finally
+            modMySQL.Executar("DELETE FROM configuracao WHERE parametro = '" & parametro & "'", False, False, 0)
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,147 @@
+Imports ADODB
+Imports System.Globalization
+Imports System.Threading
+
+''' Jobs of the forms outside the entries (PCM, quotes, accounting export), driven as a user drives
+''' them, against almox_matriz and the accounting database contab.
+Public Class OtherFormsTests
+    Implements IDisposable
+
+    Private ReadOnly sufixo As Integer = New Random().Next(100000, 999999)
+    Private ReadOnly limpeza As New List(Of String)
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        BancoTeste.Conectar()
+        modPrincipal.intRegional = 1
+        modPrincipal.DataAtiva = New Date(2026, 12, 5)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each sql As String In limpeza
+            modMySQL.Executar(sql, False, False, 0)
+        Next
+    End Sub
+
+    Private Shared Function Valor(sql As String) As Object
+        Dim rs As New Recordset
+        Assert.True(modMySQL.Consultar(sql, rs, False))
+        Assert.False(rs.EOF, sql)
+        Valor = rs.Fields(0).Value
+        rs.Close()
+    End Function
+
+    Private Function Inserir(sql As String, tabela As String) As Integer
+        Assert.True(modMySQL.Executar(sql, False, False, 0), sql)
+        Inserir = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        limpeza.Add("DELETE FROM " & tabela & " WHERE id = " & Inserir)
+    End Function
+
+    Private Sub Configurar(parametro As String, valor As String)
+        modMySQL.Executar("DELETE FROM configuracao WHERE parametro = '" & parametro & "'", False, False, 0)
+        modMySQL.Executar("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('" & parametro & "', '" & valor & "', 'teste')", False, False, 0)
+        limpeza.Add("DELETE FROM configuracao WHERE parametro = '" & parametro & "'")
+    End Sub
+
+    ''' Closes the message boxes that open while acao runs (they are modal) and returns their texts.
+    Private Shared Function FecharMensagens(acao As Action) As List(Of String)
+        Dim textos As New List(Of String)
+        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If f.GetType().Name = "MessageBoxForm" Then
+                            textos.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                            f.Close()
+                        End If
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+        Return textos
+    End Function
+
+    Private Function NovoPcm() As Integer
+        Dim idPcm As Integer = Inserir("INSERT INTO pcm (data, data_requisicao, descricao, almox, id_setor, id_centro_custo, prazo_cotacao) VALUES ('2026-12-01', '2026-12-01', 'PCM teste " & sufixo & "', 'OB', 0, 0, '10 dias')", "pcm")
+        limpeza.Add("DELETE FROM pcm_det WHERE id_pcm = " & idPcm)
+        modMySQL.Executar("INSERT INTO pcm_det (id_pcm, item, id_material, descricao, unidade, quantidade_requisitada, quantidade_pedida) VALUES (" & idPcm & ", 1, 4711, 'Cabo', 'M', 12, 12), (" & idPcm & ", 2, 4712, 'Poste', 'UN', 3, 2)", False, False, 0)
+        Return idPcm
+    End Function
+
+    <Fact>
+    Public Sub CadastroPCM_LocalizarPCM_CarregaOsItens()
+        Dim idPcm As Integer = NovoPcm()
+        Using f As New frmCadastroPCM
+            f.LocalizarPCM(idPcm.ToString)
+            Assert.Equal("PCM teste " & sufixo, f.txtAplicacao.Text)
+            Assert.Equal(2, f.listMaterial.Items.Count)
+            Assert.Equal("04712", f.listMaterial.Items(1).SubItems(1).Text)
+            Assert.Equal(14.0, CDbl(f.txtQuantidadeTotal.Text))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CadastroPCMCotacao_AdicionarFornecedor_GravaCotacaoEItens()
+        Dim idPcm As Integer = NovoPcm()
+        Dim idFornecedor As Integer = 800000 + sufixo Mod 99999
+        modMySQL.Executar("INSERT INTO fornecedor (id, nome, fornecedor) VALUES (" & idFornecedor & ", 'Fornecedor teste', 1)", False, False, 0)
+        limpeza.Add("DELETE FROM fornecedor WHERE id = " & idFornecedor)
+        Inserir("INSERT INTO enderecos_entrega_almox (nome, endereco_completo) VALUES ('Almox', 'Rua A, 1')", "enderecos_entrega_almox")
+        limpeza.Add("DELETE FROM pcm_cotacao WHERE id_pcm = " & idPcm)
+        limpeza.Add("DELETE FROM pcm_cotacao_det WHERE id_pcm = " & idPcm)
+        limpeza.Add("DELETE FROM pcm_rastreamento WHERE id_pcm = " & idPcm)
+
+        Using f As New frmCadastroPCMCotacao
+            f.Show()
+            f.LocalizarPCM(idPcm)
+            f.LocalizarFornecedor(idFornecedor)
+            f.LocalizarTransportador(idFornecedor)
+            f.cmbLocal_Entrega.SelectedIndex = f.cmbLocal_Entrega.Items.Count - 1
+            f.btAddFornecedor.PerformClick()
+
+            Assert.Equal(1, f.listFornec.Items.Count)
+            Assert.Equal("Fornecedor teste", CStr(Valor("SELECT nome_fornecedor FROM pcm_cotacao WHERE id_pcm = " & idPcm)))
+            Assert.EndsWith("Rua A, 1", CStr(Valor("SELECT local_entrega FROM pcm_cotacao WHERE id_pcm = " & idPcm)))
+            Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM pcm_cotacao_det WHERE id_pcm = " & idPcm & " AND id_fornecedor = " & idFornecedor)))
+            Assert.Equal(2.0, CDbl(Valor("SELECT quantidade FROM pcm_cotacao_det WHERE id_pcm = " & idPcm & " AND id_material = 4712")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportacaoContabil_ListarEProcessar_ExportaOsLancamentosDoPeriodo()
+        Dim data As New Date(2031, 1, 10)
+        modPrincipal.intIdEmpresa = 1
+        Configurar("integracao.bd.contab", "contab")
+        Configurar("integracao.bd.contab.planocontas", "contab")
+        Configurar("tamanho_campo_conta", "20")
+        For Each conta As String In {"1.1.01", "2.1.01"}
+            Inserir("INSERT INTO contab.plano_contas (conta_impressao, descricao, id_empresa) VALUES ('" & conta & "', 'Conta " & conta & "', 1)", "contab.plano_contas")
+        Next
+        Dim idDocto As Integer = 700000 + sufixo Mod 99999
+        Inserir("INSERT INTO diario_compras (id_docto, tipo, data, id_natureza, historico, id_ordem, conta_debito_fornecedor, conta_credito_fornecedor, valor_fornecedor) " &
+                "VALUES (" & idDocto & ", 'E', '2031-01-10', 0, 'Compra teste', 0, '1.1.01', '2.1.01', 150.25)", "diario_compras")
+        limpeza.Add("DELETE FROM contab.diario WHERE data = '2031-01-10'")
+        limpeza.Add("DELETE FROM contab.ctb_lote WHERE cod_lote = '012031'")
+
+        Using f As New frmExportacaoContabilSELTEZA
+            f.Show()
+            f.dt1.Value = data
+            f.dt2.Value = data
+            f.btListar.PerformClick()
+
+            Assert.Equal(2, f.ltNaoExportado.Items.Count)
+            Assert.Equal(idDocto.ToString, f.ltNaoExportado.Items(0).Text)
+            Assert.Equal(150.25, CDbl(f.txtTotalDebito.Text))
+            Assert.Equal(150.25, CDbl(f.txtTotalCredito.Text))
+            Assert.True(f.btProcessar.Enabled)
+
+            Assert.NotEmpty(FecharMensagens(Sub() f.btProcessar.PerformClick()))
+        End Using
+
+        Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM contab.diario WHERE data = '2031-01-10' AND id_origem = 7")))
+        Assert.Equal(150.25, CDbl(Valor("SELECT valor FROM contab.diario WHERE data = '2031-01-10' AND tipo = 'C'")))
+        Assert.Equal(New Date(2026, 12, 5), CDate(Valor("SELECT data_exportacao FROM diario_compras WHERE id_docto = " & idDocto)))
+    End Sub
+
+End Class
