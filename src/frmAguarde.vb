@@ -1,12 +1,13 @@
 ''' <summary>
 ''' Aviso "Aguarde" mostrado (Show / Show(owner)) enquanto um processo demorado roda na mesma
-''' thread, e fechado (Close) ao fim. Como a thread fica ocupada, a janela se desenha ao aparecer
-''' (DoEvents deixa a janela ser mostrada antes do desenho, como o programa faz em outros laços).
+''' thread, e fechado (Close) ao fim. Como a thread fica ocupada, a janela se desenha logo que
+''' é mostrada (DoEvents deixa a janela aparecer antes do desenho).
 ''' </summary>
 Public Class frmAguarde
 
-    Private Sub frmAguarde_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        If Me.Visible Then
+    Protected Overrides Sub SetVisibleCore(value As Boolean)
+        MyBase.SetVisibleCore(value)
+        If value Then
             Application.DoEvents()
             Me.Refresh()
         End If

@@ -14,6 +14,8 @@ Public Class frmSaida
         ' A code set before the form loads opens that requisition at once.
         If txtCodigo.Text <> "" Then
             LocalizarRequisicao(txtCodigo.Text)
+        Else
+            Limpar()
         End If
         txtCodigo.Select()
     End Sub

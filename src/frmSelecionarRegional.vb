@@ -97,7 +97,6 @@ Public Class frmSelecionarRegional
                 If CBool(rs.Fields("id_permissao").Value) = True Then
                     frmPrincipal.Show()
                     frmPrincipal.BringToFront()
-                    Me.Dispose()
                 Else
                     MsgBox("Você não tem permissão para acessar a empresa selecionada!", vbExclamation)
                     Me.btSelecionar.Enabled = False

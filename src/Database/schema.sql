@@ -271,3 +271,6 @@ ALTER TABLE almox_matriz.estrutura_det ADD COLUMN IF NOT EXISTS descricao VARCHA
   ADD COLUMN IF NOT EXISTS almox VARCHAR(5), ADD COLUMN IF NOT EXISTS uc INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS quantidade DOUBLE NOT NULL DEFAULT 0;
 -- frmFabricacao and frmReparoRetorno insert entries without an id and read it back with LAST_INSERT_ID (explicit ids still fit)
 ALTER TABLE almox_matriz.entrada MODIFY id INT NOT NULL AUTO_INCREMENT;
+ALTER TABLE almox_matriz.entrada_det ADD COLUMN IF NOT EXISTS valor_fabricacao DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS uc INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS id_transito INT NOT NULL DEFAULT 0;
+ALTER TABLE almox_matriz.empresa ADD COLUMN IF NOT EXISTS uf CHAR(2) NULL;

@@ -66,7 +66,8 @@ Namespace CrystalDecisions
         End Function
 
         Friend Function Texto(valor As Object) As String
-            If valor Is Nothing OrElse TypeOf valor Is DBNull Then Return ""
+            ' Binary columns (a logo, say) are pictures in a report, not text: the listing leaves them blank.
+            If valor Is Nothing OrElse TypeOf valor Is DBNull OrElse TypeOf valor Is Byte() Then Return ""
             If TypeOf valor Is Date Then
                 Dim d As Date = DirectCast(valor, Date)
                 Return If(d.TimeOfDay = TimeSpan.Zero, d.ToString("dd/MM/yyyy"), d.ToString("dd/MM/yyyy HH:mm:ss"))
