@@ -18,8 +18,10 @@ Partial Class frmOrcamento
     End Sub
 
     Private Sub Colocar(ByVal painel As FlowLayoutPanel, ByVal legenda As String, ByVal controle As Control)
-        If legenda <> "" Then painel.Controls.Add(New Label With {.Text = legenda, .AutoSize = True, .Margin = New Padding(3, 6, 0, 0)})
-        painel.Controls.Add(controle)
+        Dim par As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False, .Margin = New Padding(0)}
+        If legenda <> "" Then par.Controls.Add(New Label With {.Text = legenda, .AutoSize = True, .Margin = New Padding(3, 6, 0, 0)})
+        par.Controls.Add(controle)
+        painel.Controls.Add(par)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
@@ -827,7 +829,7 @@ Partial Class frmOrcamento
         Colocar(painel_tabOutrosCustos, "Valor Unitario Homem Hora", Me.txtValorUnitarioHomemHora)
         Colocar(painel_tabOutrosCustos, "Percentual Administracao", Me.txtPercentualAdministracao)
         Colocar(painel_tabDados, "Tipo Orcamento", Me.cmbTipoOrcamento)
-        Colocar(painel_tabDados, "", Me.ToolStrip2)
+        Colocar(painel_tabCroqui, "", Me.ToolStrip2)
         Colocar(painel_tabEstruturas, "Ponto EA", Me.txtPontoEA)
         Colocar(painel_tabEstruturas, "Ponto ER", Me.txtPontoER)
         Colocar(painel_tabMateriaisAvulsos, "Ponto MA", Me.txtPontoMA)
@@ -867,7 +869,7 @@ Partial Class frmOrcamento
         Colocar(painel_tabEstruturas, "", Me.btExcluirEstruRetirada)
         Colocar(painel_tabEstruturas, "", Me.btAddEstruRetirada)
         Colocar(painel_tabEstruturas, "Descr Estru Retirada", Me.txtDescrEstruRetirada)
-        Colocar(painel_tabDados, "", Me.btLimparPesqRetirada)
+        Colocar(painel_tabEstruturas, "", Me.btLimparPesqRetirada)
         Colocar(painel_tabEstruturas, "", Me.btPesqEstruRetirada)
         Colocar(painel_tabEstruturas, "Codigo Estru Retirada", Me.txtCodigoEstruRetirada)
         Colocar(painel_tabMateriaisAvulsos, "", Me.listMaterialRetirado)

@@ -5,6 +5,13 @@ Imports System.Threading
 ''' frmSaida, frmMySqlConfig, frmRazao, frmReparoEnvio and frmReparoEnvioDet, driven as their callers
 ''' drive them, against the almox_matriz database.
 Public Class FormsSaidaTests
+    Implements IDisposable
+
+    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Thread.CurrentThread.CurrentCulture = culturaAnterior
+    End Sub
 
     Private Const ChaveRegistro As String = "HKEY_CURRENT_USER\Software\New Service System\AlmoxWin.NET"
 

@@ -52,7 +52,7 @@ Public Class MenuAndReportFormsTests
             "ClassificaçãoDeProjetosToolStripMenuItem", "MotivosDeProjetosToolStripMenuItem", "EmpresaToolStripMenuItem",
             "EstoqueMínimoEMáximoToolStripMenuItem", "PlanoDeContasToolStripMenuItem", "MarcaToolStripMenuItem",
             "MenuCadastroSubOrdensPorFamilia", "MenuCadastros_TipoCustoReparo", "LocalizacaoToolStripMenuItem",
-            "MenuCadastrosAlterarIdentificacaoMateriaisEPR"}
+            "MenuCadastrosAlterarIdentificacaoMateriaisEPR", "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem"}
         ' The items joined here to a screen that stands under another name.
         Dim esperado As New Dictionary(Of String, Type) From {
             {"MateriaisToolStripMenuItem", GetType(frmCadastroMaterial)}, {"btCadastroMaterial", GetType(frmCadastroMaterial)},
@@ -71,6 +71,7 @@ Public Class MenuAndReportFormsTests
             For Each item As ToolStripItem In itens
                 Dim antes = Application.OpenForms.Cast(Of Form).ToList()
                 Dim modais As New List(Of Form)
+                IO.File.AppendAllText("/tmp/gen/progress.txt", Now.ToString("HH:mm:ss") & " " & item.Name & vbLf) 'DEBUG
                 Try
                     modais = FecharModais(Sub() item.PerformClick())
                 Catch ex As Exception

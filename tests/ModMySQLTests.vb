@@ -41,4 +41,14 @@ Public Class ModMySQLTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub FillDataGridPoeAsLinhasDaConsultaNaGrade()
+        BancoTeste.Conectar()
+        Dim grade As New DataGridView
+        modMySQL.FillDataGrid("SELECT id, descricao FROM regional WHERE id = 1", grade)
+        Dim tabela As DataTable = DirectCast(grade.DataSource, DataSet).Tables(grade.DataMember)
+        Assert.Equal(1, tabela.Rows.Count)
+        Assert.Equal("Regional Sede", tabela.Rows(0)("descricao"))
+    End Sub
+
 End Class

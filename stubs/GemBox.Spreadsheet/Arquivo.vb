@@ -14,8 +14,8 @@ Namespace GemBox.Spreadsheet
 
         Public ReadOnly Property Worksheets As New ExcelWorksheetCollection
         Public Property DefaultFontName As String = "Arial"
-        ''' <summary>In twentieths of a point, like ExcelFont.Size.</summary>
-        Public Property DefaultFontSize As Integer = 200
+        ''' <summary>In points (the program sets 11 beside Calibri), unlike ExcelFont.Size.</summary>
+        Public Property DefaultFontSize As Integer = 10
 
         Public Sub LoadXls(fileName As String)
             LoadXls(fileName, XlsOptions.None)
@@ -47,7 +47,7 @@ Namespace GemBox.Spreadsheet
             Worksheets.Folhas.Clear()
             Dim fonte As IFont = livro.GetFontAt(0)
             DefaultFontName = fonte.FontName
-            DefaultFontSize = CInt(fonte.FontHeight)
+            DefaultFontSize = CInt(fonte.FontHeightInPoints)
             For i As Integer = 0 To livro.NumberOfSheets - 1
                 Dim origem As ISheet = livro.GetSheetAt(i)
                 Dim folha As ExcelWorksheet = Worksheets.Add(origem.SheetName)
@@ -91,7 +91,7 @@ Namespace GemBox.Spreadsheet
         Private Sub Escrever(livro As IWorkbook)
             Dim padrao As IFont = livro.GetFontAt(0)
             padrao.FontName = DefaultFontName
-            padrao.FontHeight = DefaultFontSize
+            padrao.FontHeightInPoints = DefaultFontSize
             Dim estilos As New Dictionary(Of String, ICellStyle)
             Dim fontes As New Dictionary(Of String, IFont)
             Dim formatos As IDataFormat = livro.CreateDataFormat()
@@ -155,7 +155,7 @@ Namespace GemBox.Spreadsheet
                 If Not fontes.TryGetValue(chaveFonte, fonte) Then
                     fonte = livro.CreateFont()
                     fonte.FontName = If(st.Font._nome, DefaultFontName)
-                    fonte.FontHeight = If(st.Font._tamanho, DefaultFontSize)
+                    fonte.FontHeight = If(st.Font._tamanho, DefaultFontSize * 20)
                     fonte.Boldweight = CShort(st.Font.Weight)
                     fonte.IsItalic = st.Font.Italic
                     fontes(chaveFonte) = fonte

@@ -11,7 +11,7 @@ Public Class WshShell
     ''' <summary>Opens the address with the machine's opener; waits for it and returns its exit code when asked.</summary>
     Public Function Run(Command As String, Optional WindowStyle As Object = Nothing, Optional WaitOnReturn As Boolean = False) As Integer
         Dim inicio As New ProcessStartInfo("xdg-open") With {.UseShellExecute = False}
-        inicio.Arguments = """" & Command.Replace("\", "\\").Replace("""", "\""") & """"
+        inicio.Arguments = """" & Command.Replace("""", "\""") & """"
         Using processo As Process = Process.Start(inicio)
             If Not WaitOnReturn Then Return 0
             processo.WaitForExit()
