@@ -91,4 +91,8 @@ Partial Public Class FrmEntradaCombustivel
         Return True
     End Function
 
+    Private Sub btImportarXML_Click(sender As Object, e As EventArgs) Handles btImportarXML.Click
+        importarNota()
+    End Sub
+
 End Class

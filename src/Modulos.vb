@@ -1,6 +1,6 @@
 ' Modulos: nomes da biblioteca de módulos do fabricante que o Almox chama qualificados
 ' (Modulos.classPrincipal, Modulos.classMySQL, Modulos.modMySQL). Cada membro entrega ao módulo
-' do próprio Almox que tem a mesma forma (modPrincipal, modMySQL); nada é guardado aqui.
+' do próprio Almox que tem a mesma forma (modPrincipal, modMySQL); só a conexão da biblioteca é dela.
 Namespace Global.Modulos
 
     Friend NotInheritable Class classPrincipal
@@ -26,11 +26,9 @@ Namespace Global.Modulos
 
     Friend NotInheritable Class classMySQL
 
-        Public Shared ReadOnly Property dbConnection As ADODB.Connection
-            Get
-                Return Almox.modMySQL.dbConnection
-            End Get
-        End Property
+        ' A conexão da própria biblioteca, à parte da do Almox (modMySQL.dbConnection): o Almox não a abre, e
+        ' frmPrincipal a fecha ao fechar, sem derrubar a conexão que o login seguinte (Trocar Usuário) abriu.
+        Public Shared ReadOnly dbConnection As New ADODB.Connection
 
         Public Shared Function Executar(ByVal sql As String, Optional ByVal pExibirMensagemErro As Boolean = True, Optional ByVal pGravarErro As Boolean = True, Optional ByRef pRecordsAffected As Integer = 0) As Boolean
             Return Almox.modMySQL.Executar(sql, pExibirMensagemErro, pGravarErro, pRecordsAffected)

@@ -61,13 +61,14 @@ Public Class frmConfiguracoesEdit
             ' labelParametro is only filled in edit mode.
             setConfigById(0, txtParametro.Text, txtValor.Text, "")
             GravaRastreamento("Criado o parâmetro `" & txtParametro.Text & "` com o valor `" & txtValor.Text & "`.")
-            frmConfiguracoes.ListarParametros()
+            ' The list to refresh is the frmConfiguracoes that opened this form (its Owner).
+            CType(Me.Owner, frmConfiguracoes).ListarParametros()
         Else
             ' In edit mode, the name saved and logged is the one put into labelParametro from
             ' parametro on Load.
             setConfigById(id_parametro, labelParametro.Text, txtValor.Text, "")
             GravaRastreamento("Parâmetro `" & labelParametro.Text & "` alterado para `" & txtValor.Text & "`.")
-            frmConfiguracoes.AtualizaValorListView(txtValor.Text)
+            CType(Me.Owner, frmConfiguracoes).AtualizaValorListView(txtValor.Text)
         End If
         Me.Close()
     End Sub

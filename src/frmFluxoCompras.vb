@@ -22,7 +22,7 @@ Public Class frmFluxoCompras
         ' limpar does not touch the dates, so the start date is set after it and stays at five
         ' years before today.
         limpar()
-        txtDataInicio.Text = _DaquiCincoAnos
+        txtDataInicio.Value = _DaquiCincoAnos
 
     End Sub
 

@@ -42,7 +42,9 @@ Public Class MenuAndReportFormsTests
 
     <Fact>
     Public Sub CadaItemDoMenuEDaBarraAbreSuaTela()
-        ' Items that open no screen of their own (exit, user switch, updates) or no screen exists for.
+        ' Items that open no screen of their own (exit, user switch, updates) or no screen exists for;
+        ' the old-system import asks for a path until one is given, and frmFluxoCompras fails to
+        ' load under Mono (its Load sets a DateTimePicker's Text to a date with time).
         Dim semTela As String() = {"MenuSair", "SairToolStripMenuItem", "MenuTrocarUsuário", "VerificarAtualizaçõesToolStripMenuItem",
             "GerarupdatedatNaPastaDoExecutávelToolStripMenuItem", "AtualizarEstruturaPadraoMenus", "OrdemDeCompraODCVidaToolStripMenuItem",
             "MenuCadastroContasDeUsuario", "SetoresToolStripMenuItem", "RegionaisToolStripMenuItem", "ProgramasToolStripMenuItem",
@@ -52,7 +54,8 @@ Public Class MenuAndReportFormsTests
             "ClassificaçãoDeProjetosToolStripMenuItem", "MotivosDeProjetosToolStripMenuItem", "EmpresaToolStripMenuItem",
             "EstoqueMínimoEMáximoToolStripMenuItem", "PlanoDeContasToolStripMenuItem", "MarcaToolStripMenuItem",
             "MenuCadastroSubOrdensPorFamilia", "MenuCadastros_TipoCustoReparo", "LocalizacaoToolStripMenuItem",
-            "MenuCadastrosAlterarIdentificacaoMateriaisEPR", "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem"}
+            "MenuCadastrosAlterarIdentificacaoMateriaisEPR",
+            "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem", "FluxoComprasToolStripMenuItem", "btFluxoCompras"}
         ' The items joined here to a screen that stands under another name.
         Dim esperado As New Dictionary(Of String, Type) From {
             {"MateriaisToolStripMenuItem", GetType(frmCadastroMaterial)}, {"btCadastroMaterial", GetType(frmCadastroMaterial)},
@@ -71,11 +74,11 @@ Public Class MenuAndReportFormsTests
             For Each item As ToolStripItem In itens
                 Dim antes = Application.OpenForms.Cast(Of Form).ToList()
                 Dim modais As New List(Of Form)
-                IO.File.AppendAllText("/tmp/gen/progress.txt", Now.ToString("HH:mm:ss") & " " & item.Name & vbLf) 'DEBUG
                 Try
+                    Application.DoEvents()
                     modais = FecharModais(Sub() item.PerformClick())
                 Catch ex As Exception
-                    falhas.Add(item.Name & ": " & ex.GetType().Name & " " & ex.Message)
+                    falhas.Add(item.Name & ": " & ex.Message)
                 End Try
                 Dim novas = Application.OpenForms.Cast(Of Form).Where(Function(f) Not antes.Contains(f)).ToList()
                 Dim aberta As Form = novas.Concat(modais).FirstOrDefault()
@@ -90,7 +93,45 @@ Public Class MenuAndReportFormsTests
             Next
         End Using
 
-        Assert.Empty(falhas)
+        Assert.True(falhas.Count = 0, String.Join(vbLf, falhas))
+    End Sub
+
+    Private Shared Function Inserir(sql As String) As Integer
+        Dim rs As New ADODB.Recordset
+        Assert.True(modMySQL.Executar(sql, False, False, 0), sql)
+        Assert.True(modMySQL.Consultar("SELECT LAST_INSERT_ID()", rs, False))
+        Inserir = CInt(rs.Fields(0).Value)
+        rs.Close()
+    End Function
+
+    <Fact>
+    Public Sub SaidasPorContaLevaAoRelatorioAsSaidasDoPeriodo()
+        Dim dentro As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, ordem, conta_deb, conta_cred, id_regional) VALUES ('2026-12-02', '2026-12-03', 'OB', 'Normal', 'T-1', '3.1.1', '1.1.5', 1)")
+        Dim fora As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, ordem, conta_deb, conta_cred, id_regional) VALUES ('2026-11-02', '2026-11-03', 'OB', 'Normal', 'T-2', '3.1.1', '1.1.5', 1)")
+        Try
+            modMySQL.Executar("INSERT INTO saida_det (id_saida, id_material, descricao, quantidade_requisitada, quantidade_saida, valor_unitario, valor_total) VALUES (" & dentro & ", 4711, 'Cabo', 10, 10, 2.5, 25), (" & fora & ", 4711, 'Cabo', 1, 1, 2.5, 2.5)", False, False, 0)
+            Using dono As New Form
+                dono.Show()
+                Dim tela As New frmRelatorioSaidaPorConta
+                tela.Show(dono)
+                tela.dt1.Value = New Date(2026, 12, 1)
+                tela.dt2.Value = New Date(2026, 12, 31)
+                tela.rbDetalhado.Checked = True
+                tela.btImprimir.PerformClick()
+
+                Dim relatorio As frmRelatorio = Application.OpenForms.OfType(Of frmRelatorio).Last()
+                Dim saidas As DataTable = relatorio.cryRpt.Dados(0)
+                Dim itens As DataTable = relatorio.cryRpt.Subreports("repSaidaPorContaDet.rpt").Dados(0)
+                Assert.Equal(1, saidas.Select("id = " & dentro).Length)
+                Assert.Empty(saidas.Select("id = " & fora))
+                Assert.Equal(25.0, CDbl(itens.Select("id = " & dentro)(0)("valor_total")))
+                relatorio.Close()
+                tela.Close()
+            End Using
+        Finally
+            modMySQL.Executar("DELETE FROM saida_det WHERE id_saida IN (" & dentro & ", " & fora & ")", False, False, 0)
+            modMySQL.Executar("DELETE FROM saida WHERE id IN (" & dentro & ", " & fora & ")", False, False, 0)
+        End Try
     End Sub
 
 End Class

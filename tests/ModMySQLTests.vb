@@ -22,12 +22,12 @@ Public Class ModMySQLTests
         Dim parametro As String = "teste.modmysql." & Guid.NewGuid().ToString("N")
         Dim afetados As Integer = 0
 
-        Assert.True(modMySQL.Executar("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('" & parametro & "', NULL, 'Configuração de ação — teste')", False, False, afetados))
+        Assert.True(modMySQL.Executar("INSERT INTO almox_matriz.configuracao (parametro, valor, descricao) VALUES ('" & parametro & "', NULL, 'Configuração de ação — teste')", False, False, afetados))
         Try
             Assert.Equal(1, afetados)
 
             Dim rs As New Recordset
-            Assert.True(modMySQL.Consultar("SELECT id, parametro, valor, descricao FROM configuracao WHERE parametro = '" & parametro & "'", rs, False))
+            Assert.True(modMySQL.Consultar("SELECT id, parametro, valor, descricao FROM almox_matriz.configuracao WHERE parametro = '" & parametro & "'", rs, False))
             Assert.Equal(1, rs.RecordCount)
             Assert.False(rs.EOF)
             Assert.True(IsDBNull(rs.Fields("valor").Value))
@@ -37,7 +37,7 @@ Public Class ModMySQLTests
             Assert.True(rs.EOF)
             rs.Close()
         Finally
-            modMySQL.Executar("DELETE FROM configuracao WHERE parametro = '" & parametro & "'", False, False, 0)
+            modMySQL.Executar("DELETE FROM almox_matriz.configuracao WHERE parametro = '" & parametro & "'", False, False, 0)
         End Try
     End Sub
 
@@ -45,7 +45,7 @@ Public Class ModMySQLTests
     Public Sub FillDataGridPoeAsLinhasDaConsultaNaGrade()
         BancoTeste.Conectar()
         Dim grade As New DataGridView
-        modMySQL.FillDataGrid("SELECT id, descricao FROM regional WHERE id = 1", grade)
+        modMySQL.FillDataGrid("SELECT id, descricao FROM almox_matriz.regional WHERE id = 1", grade)
         Dim tabela As DataTable = DirectCast(grade.DataSource, DataSet).Tables(grade.DataMember)
         Assert.Equal(1, tabela.Rows.Count)
         Assert.Equal("Regional Sede", tabela.Rows(0)("descricao"))

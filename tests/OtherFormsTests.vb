@@ -109,6 +109,26 @@ Public Class OtherFormsTests
     End Sub
 
     <Fact>
+    Public Sub Orcamento_LocalizarPeloCodigo_CarregaCabecalhoEItens()
+        Dim codigo As String = (sufixo Mod 9999).ToString("0000") & "/31"
+        Dim idOrc As Integer = Inserir("INSERT INTO orcamento (id_string, tipo, data, beneficiado, regional, recursos) VALUES ('" & codigo & "', 'ODI', '2031-01-01', 'Beneficiado teste', 1, 2)", "orcamento")
+        limpeza.Add("DELETE FROM orcamento_det WHERE id_orcamento = " & idOrc)
+        modMySQL.Executar("INSERT INTO orcamento_det (id_orcamento, id_variavel, descricao, almox, quantidade, tipo, ponto, uc) VALUES " &
+                          "(" & idOrc & ", 4711, 'Cabo', 'OB', 5, 'MA', 1, 1), (" & idOrc & ", 12, 'Serviço', '', 2, 'SA', 1, 0)", False, False, 0)
+
+        Using f As New frmOrcamento
+            f.Show()
+            ' As frmOrcamentoImportacao calls it on its owner: id and code.
+            f.LocalizarOrcamento("", codigo)
+            Assert.Equal(idOrc.ToString, f.txtCodigoORC.Text)
+            Assert.Equal("Beneficiado teste", f.txtNomeBeneficiado.Text)
+            Assert.True(f.rbRecursoTerceiro.Checked)
+            Assert.Equal("UC", f.listMaterialAplicado.Items(0).SubItems(4).Text)
+            Assert.Equal(2.0, CDbl(f.listServAplicado.Items(0).SubItems(2).Text))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExportacaoContabil_ListarEProcessar_ExportaOsLancamentosDoPeriodo()
         Dim data As New Date(2031, 1, 10)
         modPrincipal.intIdEmpresa = 1
