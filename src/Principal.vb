@@ -285,6 +285,45 @@ Module modMySQL
         End Try
     End Function
 
+    ''' <summary>
+    ''' Consultar com os valores da consulta passados à parte, um por marcador ? do texto, na ordem.
+    ''' </summary>
+    Public Function Consultar(ByVal sql As String, ByVal pParametros() As Object, ByRef rs As Recordset, Optional ByVal pExibirMsgErro As Boolean = True, Optional ByVal pIgnorarErro As Boolean = False) As Boolean
+        For Each valor As Object In pParametros
+            dbCommand.Parameters.Append(dbCommand.CreateParameter(Value:=valor))
+        Next
+        Try
+            Return Consultar(sql, rs, pExibirMsgErro, pIgnorarErro)
+        Finally
+            Do While dbCommand.Parameters.Count > 0
+                dbCommand.Parameters.Delete(0)
+            Loop
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Executar com os valores da instrução passados à parte, um por marcador ? do texto, na ordem.
+    ''' </summary>
+    Public Function Executar(ByVal sql As String, ByVal pParametros() As Object, Optional ByVal pExibirMensagemErro As Boolean = True, Optional ByVal pGravarErro As Boolean = True, Optional ByRef pRecordsAffected As Integer = 0) As Boolean
+        Dim cmd As New Command
+        cmd.ActiveConnection = dbConnection
+        cmd.CommandType = CommandTypeEnum.adCmdText
+        cmd.CommandText = sql
+        For Each valor As Object In pParametros
+            cmd.Parameters.Append(cmd.CreateParameter(Value:=valor))
+        Next
+        Try
+            cmd.Execute(pRecordsAffected)
+            Return True
+        Catch ex As Exception
+            If pExibirMensagemErro Then
+                MsgBox("Erro ao executar a expressão SQL, mensagem do banco de dados: " & ex.Message, MsgBoxStyle.Critical)
+                If pGravarErro Then GravaErro("Erro na função Executar(" & strBancoDados & "): " & ex.Message, sql)
+            End If
+            Return False
+        End Try
+    End Function
+
     Public Function ConectarBancoUpdate(ByVal dbHostname As String, ByVal dbPort As Integer, ByVal dbDatabase As String, ByVal dbUsername As String, ByVal dbPassword As String) As Boolean
         Try
             dbConnectionUpdate.Mode = ConnectModeEnum.adModeReadWrite

@@ -117,10 +117,65 @@ Namespace ADODB
         End Function
     End Class
 
+    Public Enum ParameterDirectionEnum
+        adParamUnknown = 0
+        adParamInput = 1
+    End Enum
+
     Public Class Command
         Public Property ActiveConnection As Connection
         Public Property CommandType As CommandTypeEnum = CommandTypeEnum.adCmdUnspecified
         Public Property CommandText As String = ""
+        ''' Values for the ? markers of CommandText, in order.
+        Public ReadOnly Property Parameters As New Parameters
+
+        Public Function CreateParameter(Optional ByVal Name As String = "", Optional ByVal Type As DataTypeEnum = DataTypeEnum.adEmpty, Optional ByVal Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput, Optional ByVal Size As Integer = 0, Optional ByVal Value As Object = Nothing) As Parameter
+            Return New Parameter With {.Name = Name, .Type = Type, .Direction = Direction, .Size = Size, .Value = Value}
+        End Function
+
+        ''' Runs the command; a row-returning statement gives an open Recordset, any other a closed one.
+        Public Function Execute(Optional ByRef RecordsAffected As Object = Nothing) As Recordset
+            Dim rs As New Recordset
+            RecordsAffected = rs.Carregar(ActiveConnection, CommandText, Parameters)
+            Return rs
+        End Function
+    End Class
+
+    Public Class Parameter
+        Public Property Name As String = ""
+        Public Property Type As DataTypeEnum = DataTypeEnum.adEmpty
+        Public Property Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput
+        Public Property Size As Integer
+        Public Property Value As Object
+    End Class
+
+    Public Class Parameters
+        Implements IEnumerable
+        Private ReadOnly lista As New List(Of Parameter)
+
+        Public Sub Append(ByVal p As Parameter)
+            lista.Add(p)
+        End Sub
+
+        Public Sub Delete(ByVal Index As Integer)
+            lista.RemoveAt(Index)
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return lista.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As Parameter
+            Get
+                Return lista(Index)
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return lista.GetEnumerator()
+        End Function
     End Class
 
     Public Class Field
@@ -192,6 +247,7 @@ Namespace ADODB
         Friend Dados As DataTable
         Private conexao As Connection
         Private sql As String
+        Private valoresSql As Parameters
         Private posicao As Integer
         Private aberto As Boolean
         Private _fields As Fields
@@ -214,15 +270,22 @@ Namespace ADODB
             If CursorType <> CursorTypeEnum.adOpenUnspecified Then Me.CursorType = CursorType
             If LockType <> LockTypeEnum.adLockUnspecified Then Me.LockType = LockType
             If TypeOf Source Is Command Then
-                Carregar(DirectCast(Source, Command).ActiveConnection, DirectCast(Source, Command).CommandText)
+                Carregar(DirectCast(Source, Command).ActiveConnection, DirectCast(Source, Command).CommandText, DirectCast(Source, Command).Parameters)
             Else
                 Carregar(DirectCast(ActiveConnection, Connection), CStr(Source))
             End If
         End Sub
 
         ''' Runs the query and keeps its rows; returns the rows affected.
-        Friend Function Carregar(ByVal cn As Connection, ByVal texto As String) As Integer
+        Friend Function Carregar(ByVal cn As Connection, ByVal texto As String, Optional ByVal parametros As Parameters = Nothing) As Integer
             Using cmd As OdbcCommand = cn.NovoComando(texto)
+                Dim copia As New Parameters
+                If parametros IsNot Nothing Then
+                    For Each p As Parameter In parametros
+                        cmd.Parameters.AddWithValue("p" & cmd.Parameters.Count, If(p.Value, DBNull.Value))
+                        copia.Append(p)
+                    Next
+                End If
                 Using leitor As OdbcDataReader = cmd.ExecuteReader()
                     If leitor.FieldCount = 0 Then Return leitor.RecordsAffected
                     Dim tabela As New DataTable()
@@ -253,6 +316,7 @@ Namespace ADODB
                     Dados = tabela
                     conexao = cn
                     sql = texto
+                    valoresSql = copia
                     _fields = New Fields(Me)
                     For i As Integer = 0 To tipos.Count - 1
                         _fields.Lista.Add(New Field(Me, i, tipos(i)))
@@ -384,7 +448,7 @@ Namespace ADODB
         Public Sub Requery(Optional ByVal Options As Integer = -1)
             ExigirAberto()
             aberto = False
-            Carregar(conexao, sql)
+            Carregar(conexao, sql, valoresSql)
         End Sub
 
         ''' A new, empty row becomes the current one; Update writes it to the query's table.
