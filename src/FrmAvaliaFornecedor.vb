@@ -133,7 +133,7 @@ Partial Public Class FrmAvaliaFornecedor
 
         txtIdPCM.Text = ""
         txtPCM.Text = ""
-        If Consultar("SELECT `id`, `descricao` FROM `pcm` WHERE `id` = " & codigo, rst, True, False) Then
+        If Consultar("SELECT `id`, `descricao` FROM `pcm` WHERE `id` = ?", New Object() {codigo}, rst, True, False) Then
             If rst.RecordCount > 0 Then
                 txtIdPCM.Text = Format(codigo, "00000")
                 txtPCM.Text = rst.Fields("descricao").Value.ToString

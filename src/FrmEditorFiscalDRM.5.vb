@@ -10,7 +10,7 @@ Partial Public Class FrmEditorFiscalDRM
         Dim item As ListViewItem
 
         listMaterial.Items.Clear()
-        If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = " & codigo_DRM & " ORDER BY `id`", rst, True, False) Then
+        If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = ? ORDER BY `id`", New Object() {codigo_DRM}, rst, True, False) Then
             Do While Not rst.EOF
                 item = listMaterial.Items.Add(Format(rst.Fields("id_material").Value, "00000"))
                 item.SubItems.Add(rst.Fields("descricao").Value & "")
@@ -44,7 +44,7 @@ Partial Public Class FrmEditorFiscalDRM
 
         txtCodigoCidade.Text = ""
         txtDescricaoCidade.Text = ""
-        If Consultar("SELECT a.id, concat(a.descricao,'-', b.sigla) AS cidade FROM " & strServidorCEP & ".cidade a, " & strServidorCEP & ".uf b WHERE a.id_uf = b.id AND a.id = " & codigo, rst, True, False) Then
+        If Consultar("SELECT a.id, concat(a.descricao,'-', b.sigla) AS cidade FROM " & strServidorCEP & ".cidade a, " & strServidorCEP & ".uf b WHERE a.id_uf = b.id AND a.id = ?", New Object() {codigo}, rst, True, False) Then
             If rst.RecordCount > 0 Then
                 txtCodigoCidade.Text = rst.Fields("id").Value
                 txtDescricaoCidade.Text = rst.Fields("cidade").Value & ""

@@ -8,7 +8,7 @@ Partial Public Class FrmEntradaCombustivel
         Dim rs As New ADODB.Recordset
         Dim cnpj As String = ""
 
-        If Consultar("SELECT * FROM `fornecedor` WHERE `id` = " & codigo & " AND fornecedor=1", rs, True, False) Then
+        If Consultar("SELECT * FROM `fornecedor` WHERE `id` = ? AND fornecedor=1", New Object() {codigo}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 If Not IsDBNull(rs.Fields("cnpj").Value) Then
                     cnpj = FrmEditorFiscalDRM.DesFormatar(rs.Fields("cnpj").Value)

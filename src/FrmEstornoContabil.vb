@@ -32,13 +32,10 @@ Public Class FrmEstornoContabil
         dtpDataEstorno.Value = DataAtiva
     End Sub
 
-    Private Shared Function TextoSQL(ByVal valor As String) As String
-        Return Replace(Replace(valor, "\", "\\"), "'", "''")
-    End Function
-
     ''' <summary>
     ''' INSERT ... SELECT que copia as linhas da entrada em tabela, trocando cada par de contas e
-    ''' gravando a data e o histórico do estorno.
+    ''' gravando a data e o histórico do estorno. Seus marcadores, na ordem: data, histórico e
+    ''' código da entrada (ParametrosEstorno).
     ''' </summary>
     Private Function SqlEstorno(ByVal tabela As String, ByVal pares As String(,), ByVal outras As String()) As String
         Dim destino As New List(Of String)
@@ -55,13 +52,17 @@ Public Class FrmEstornoContabil
             origem.Add("`" & pares(i, 0) & "`")
         Next
         destino.Add("`data`")
-        origem.Add("'" & Format(dtpDataEstorno.Value, "yyyy-MM-dd") & "'")
+        origem.Add("?")
         destino.Add("`historico`")
-        origem.Add("'" & TextoSQL(HistoricoEstorno()) & "'")
+        origem.Add("?")
 
         Return "INSERT INTO `" & tabela & "` (" & String.Join(", ", destino) & ") " &
                "SELECT " & String.Join(", ", origem) & " FROM `" & tabela & "` " &
-               "WHERE `id_docto` = " & idEntrada & " AND `tipo` = 'E' AND IFNULL(`historico`, '') NOT LIKE 'ESTORNO%'"
+               "WHERE `id_docto` = ? AND `tipo` = 'E' AND IFNULL(`historico`, '') NOT LIKE 'ESTORNO%'"
+    End Function
+
+    Private Function ParametrosEstorno() As Object()
+        Return New Object() {dtpDataEstorno.Value.Date, HistoricoEstorno(), idEntrada}
     End Function
 
     Private Function HistoricoEstorno() As String
@@ -80,7 +81,7 @@ Public Class FrmEstornoContabil
             outrasComValor.Add("valor_" & partesCompras(i))
         Next
 
-        If Consultar("SELECT (SELECT COUNT(*) FROM `diario` WHERE `id_docto` = " & idEntrada & " AND `tipo` = 'E') + (SELECT COUNT(*) FROM `diario_compras` WHERE `id_docto` = " & idEntrada & " AND `tipo` = 'E') AS `qtde`", rs, True, False) Then
+        If Consultar("SELECT (SELECT COUNT(*) FROM `diario` WHERE `id_docto` = ? AND `tipo` = 'E') + (SELECT COUNT(*) FROM `diario_compras` WHERE `id_docto` = ? AND `tipo` = 'E') AS `qtde`", New Object() {idEntrada, idEntrada}, rs, True, False) Then
             qtde = CInt(rs.Fields("qtde").Value)
             rs.Close()
         End If
@@ -90,8 +91,8 @@ Public Class FrmEstornoContabil
         End If
 
         Executar("START TRANSACTION;", True, True, 0)
-        If Not Executar(SqlEstorno("diario", paresDiario, outrasDiario.ToArray), True, True, 0) OrElse
-           Not Executar(SqlEstorno("diario_compras", paresCompras, outrasComValor.ToArray), True, True, 0) Then
+        If Not Executar(SqlEstorno("diario", paresDiario, outrasDiario.ToArray), ParametrosEstorno(), True, True, 0) OrElse
+           Not Executar(SqlEstorno("diario_compras", paresCompras, outrasComValor.ToArray), ParametrosEstorno(), True, True, 0) Then
             Executar("ROLLBACK;", True, True, 0)
             MsgBox("Problema ao gravar o estorno contábil.", MsgBoxStyle.Critical)
             Return False
@@ -114,7 +115,7 @@ Public Class FrmEstornoContabil
         Dim rs As New ADODB.Recordset
         Dim codigo_lcto As Double
 
-        If Not Consultar("SELECT `conta_deb`, `conta_cred`, `valor` FROM `diario` WHERE `id_docto` = " & idEntrada & " AND `tipo` = 'E' AND IFNULL(`historico`, '') NOT LIKE 'ESTORNO%'", rs, True, False) Then Exit Sub
+        If Not Consultar("SELECT `conta_deb`, `conta_cred`, `valor` FROM `diario` WHERE `id_docto` = ? AND `tipo` = 'E' AND IFNULL(`historico`, '') NOT LIKE 'ESTORNO%'", New Object() {idEntrada}, rs, True, False) Then Exit Sub
         If rs.RecordCount > 0 Then
             codigo_lcto = Carrega_Ultimo_CodLcto()
             insereCTBCabecalho(nome_bd_contab, CLng(codigo_lcto), Format(dtpDataEstorno.Value, "MMyyyy"), dtpDataEstorno.Value, CStr(6), "EST_" & Format(idEntrada, "00000"))

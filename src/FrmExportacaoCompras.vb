@@ -28,11 +28,11 @@ Public Class FrmExportacaoCompras
     End Sub
 
     ''' <summary>
-    ''' Consulta e cabeçalhos das colunas do modo; as colunas da consulta saem na ordem dos
-    ''' cabeçalhos.
+    ''' Consulta, seus valores (um por marcador ?) e cabeçalhos das colunas do modo; as colunas da
+    ''' consulta saem na ordem dos cabeçalhos.
     ''' </summary>
-    Private Function MontarConsulta(ByRef cabecalhos As String()) As String
-        Dim periodo As String = "BETWEEN '" & Format(dtInicial.Value, "yyyy-MM-dd") & "' AND '" & Format(dtFinal.Value, "yyyy-MM-dd") & "' "
+    Private Function MontarConsulta(ByRef cabecalhos As String(), ByRef parametros As Object()) As String
+        Dim periodo As String = "BETWEEN ? AND ? "
         Dim sql As String
 
         Select Case tipoExportacao
@@ -41,20 +41,23 @@ Public Class FrmExportacaoCompras
                 sql = "SELECT `e`.`id`, `e`.`data_entrada`, `e`.`data_nf`, `e`.`numero_nf`, `e`.`nome_fornecedor`, `e`.`almox`, `d`.`id_material`, `d`.`descricao`, `d`.`unidade`, `d`.`quantidade`, `d`.`valor_unitario`, `d`.`valor_total`, `d`.`icms`, `d`.`ipi` "
                 sql &= "FROM `entrada` `e`, `entrada_det` `d` "
                 sql &= "WHERE `d`.`id_entrada` = `e`.`id` AND `e`.`natureza` = 'Compras' AND `e`.`data_entrada` " & periodo
-                sql &= "AND `e`.`regional` = " & intRegional & " "
+                sql &= "AND `e`.`regional` = ? "
+                parametros = New Object() {dtInicial.Value.Date, dtFinal.Value.Date, intRegional}
                 sql &= "ORDER BY `e`.`data_entrada`, `e`.`id` "
             Case "SERVICO"
                 cabecalhos = {"Documento", "Data Lançamento", "Data Emissão - NF", "N.º NF", "Fornecedor", "Tipo de Nota", "Histórico", "Valor Total NF R$"}
                 sql = "SELECT `s`.`id`, `s`.`data_lancamento`, `s`.`data_nf`, `s`.`numero_nf`, (SELECT `nome` FROM `fornecedor` `f` WHERE `f`.`id` = `s`.`id_fornecedor`) AS `nome_fornecedor`, `s`.`descr_nota`, `s`.`descricao_historico`, `s`.`valor_nf` "
                 sql &= "FROM `entrada_servicos` `s` "
                 sql &= "WHERE `s`.`data_lancamento` " & periodo
+                parametros = New Object() {dtInicial.Value.Date, dtFinal.Value.Date}
                 sql &= "ORDER BY `s`.`data_lancamento`, `s`.`id` "
             Case Else
                 cabecalhos = {"DRM", "Data Entrada", "Data Emissão - NF", "N.º NF", "Série", "Fornecedor", "Almox", "Valor Total NF R$", "ICMS R$", "Frete R$"}
                 sql = "SELECT `e`.`id`, `e`.`data_entrada`, `e`.`data_nf`, `e`.`numero_nf`, `e`.`serie_nf`, `e`.`nome_fornecedor`, `e`.`almox`, `e`.`valor_nf`, `e`.`valor_icms`, `e`.`valor_frete` "
                 sql &= "FROM `entrada` `e` "
                 sql &= "WHERE `e`.`natureza` = 'Compras' AND `e`.`data_entrada` " & periodo
-                sql &= "AND `e`.`regional` = " & intRegional & " "
+                sql &= "AND `e`.`regional` = ? "
+                parametros = New Object() {dtInicial.Value.Date, dtFinal.Value.Date, intRegional}
                 sql &= "ORDER BY `e`.`data_entrada`, `e`.`id` "
         End Select
 
@@ -66,7 +69,8 @@ Public Class FrmExportacaoCompras
     ''' </summary>
     Public Function Exportar(ByVal strDest As String) As Integer
         Dim cabecalhos As String() = Nothing
-        Dim strSQL As String = MontarConsulta(cabecalhos)
+        Dim parametros As Object() = Nothing
+        Dim strSQL As String = MontarConsulta(cabecalhos, parametros)
         Dim rsExporta As New Recordset
         Dim iLinha As Integer = 1
 
@@ -77,7 +81,7 @@ Public Class FrmExportacaoCompras
             ef.Worksheets("Plan1").Cells(0, i).Value = cabecalhos(i)
         Next
 
-        If Consultar(strSQL, rsExporta, True, False) Then
+        If Consultar(strSQL, parametros, rsExporta, True, False) Then
             Do While Not rsExporta.EOF
                 For i As Integer = 0 To cabecalhos.Length - 1
                     If IsDBNull(rsExporta.Fields(i).Value) Then

@@ -13,7 +13,7 @@ Partial Public Class frmCadOrdem_vida
         Dim rs As New Recordset
         BuscaDadosCentroModular = ""
         If Not IsNumeric(id) Then Exit Function
-        If Consultar("SELECT `descricao` FROM " & banco_vida & ".cad_cm" & nivel & " WHERE `id` = " & CLng(id), rs, True, False) Then
+        If Consultar("SELECT `descricao` FROM " & banco_vida & ".cad_cm" & nivel & " WHERE `id` = ?", New Object() {CLng(id)}, rs, True, False) Then
             If rs.RecordCount > 0 Then BuscaDadosCentroModular = rs.Fields("descricao").Value.ToString
             rs.Close()
         End If

@@ -31,7 +31,7 @@ Partial Public Class frmCadastroLaudo
         Dim id_entrada As Double
 
         If Not IsNumeric(codigo) Then Exit Sub
-        If Not Consultar("SELECT * FROM `laudo` WHERE `id` = " & CLng(codigo), rs, True, False) Then Exit Sub
+        If Not Consultar("SELECT * FROM `laudo` WHERE `id` = ?", New Object() {CLng(codigo)}, rs, True, False) Then Exit Sub
         If rs.RecordCount = 0 Then
             rs.Close()
             MsgBox("Laudo não encontrado!", MsgBoxStyle.Exclamation, "Atenção")
@@ -69,7 +69,7 @@ Partial Public Class frmCadastroLaudo
         rs.Close()
 
         ltMaterial.Items.Clear()
-        If Consultar("SELECT * FROM `laudo_det` WHERE `id` = " & CLng(codigo), rsDet, True, False) Then
+        If Consultar("SELECT * FROM `laudo_det` WHERE `id` = ?", New Object() {CLng(codigo)}, rsDet, True, False) Then
             Do While Not rsDet.EOF
                 addMatList(rsDet.Fields("id_material_origem").Value, rsDet.Fields("descr_material_origem").Value,
                            rsDet.Fields("almox_origem").Value, rsDet.Fields("quantidade_origem").Value,
@@ -85,7 +85,7 @@ Partial Public Class frmCadastroLaudo
         txtCodigoReparo.Text = ""
         btEfetivarReparo.Enabled = False
         btCancelarEfetivacao.Enabled = False
-        If Consultar("SELECT `id`, `data_envio` FROM `reparo` WHERE `id_laudo` = " & CLng(codigo), rs, True, False) Then
+        If Consultar("SELECT `id`, `data_envio` FROM `reparo` WHERE `id_laudo` = ?", New Object() {CLng(codigo)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigoReparo.Text = Format(rs.Fields("id").Value, "00000")
                 btEfetivarReparo.Enabled = IsDBNull(rs.Fields("data_envio").Value)

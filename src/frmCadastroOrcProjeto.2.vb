@@ -11,8 +11,8 @@ Partial Class frmCadastroOrcProjeto
         Dim sql As String
 
         sql = "SELECT `p`.*, (SELECT `id_string` FROM `orcamento` `o` WHERE `o`.`id` = `p`.`id_orcamento`) AS `orcamento_string` "
-        sql &= "FROM `orcamento_projeto` `p` WHERE `p`.`id` = " & codigo
-        If Not Consultar(sql, rs, True, False) Then Exit Sub
+        sql &= "FROM `orcamento_projeto` `p` WHERE `p`.`id` = ?"
+        If Not Consultar(sql, New Object() {codigo}, rs, True, False) Then Exit Sub
         If rs.RecordCount = 0 Then
             rs.Close()
             MsgBox("Projeto não encontrado!", MsgBoxStyle.Exclamation, "Atenção")

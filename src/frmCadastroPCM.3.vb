@@ -74,7 +74,7 @@ Partial Public Class frmCadastroPCM
     Private Function SaldoFisico(ByVal id_material As Double) As Double
         Dim rs As New Recordset
         SaldoFisico = 0
-        If Consultar("SELECT `saldo_fisico` FROM `material_detalhe` WHERE `id` = " & id_material & " AND `almox` = '" & SetStringMySql(txtAlmox.Text) & "' AND `regional` = " & intRegional, rs, True, False) Then
+        If Consultar("SELECT `saldo_fisico` FROM `material_detalhe` WHERE `id` = ? AND `almox` = ? AND `regional` = ?", New Object() {id_material, txtAlmox.Text, intRegional}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 If Not IsDBNull(rs.Fields("saldo_fisico").Value) Then SaldoFisico = rs.Fields("saldo_fisico").Value
             End If
@@ -85,7 +85,7 @@ Partial Public Class frmCadastroPCM
     Public Sub LocalizarMaterial(ByVal codigo As Integer)
         Dim rs As New Recordset
 
-        If Consultar("SELECT `descricao`, `unidade` FROM `material` WHERE `id` = " & codigo, rs, True, False) Then
+        If Consultar("SELECT `descricao`, `unidade` FROM `material` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigoMat.Text = Format(codigo, "00000")
                 txtDescrMaterial.Text = rs.Fields("descricao").Value.ToString
@@ -107,7 +107,7 @@ Partial Public Class frmCadastroPCM
         Dim rs As New Recordset
 
         If Not IsNumeric(codigo) Then Exit Sub
-        If Consultar("SELECT `descricao` FROM `setor` WHERE `id` = " & CInt(codigo), rs, True, False) Then
+        If Consultar("SELECT `descricao` FROM `setor` WHERE `id` = ?", New Object() {CInt(codigo)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigoSetor.Text = CInt(codigo)
                 txtDescrSetor.Text = rs.Fields("descricao").Value.ToString
@@ -130,7 +130,7 @@ Partial Public Class frmCadastroPCM
         txtOrdem.Text = ""
         txtSubordem.Text = ""
         If id_ordem <= 0 Then Exit Sub
-        If Consultar("SELECT `ordem`, `subordem` FROM `ordem` WHERE `id` = " & id_ordem, rs, True, False) Then
+        If Consultar("SELECT `ordem`, `subordem` FROM `ordem` WHERE `id` = ?", New Object() {id_ordem}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigoOrdem.Text = id_ordem
                 txtOrdem.Text = rs.Fields("ordem").Value.ToString
@@ -145,7 +145,7 @@ Partial Public Class frmCadastroPCM
         Dim rsDet As New Recordset
 
         If Not IsNumeric(codigo) Then Exit Sub
-        If Not Consultar("SELECT * FROM `pcm` WHERE `id` = " & CInt(codigo), rs, True, False) Then Exit Sub
+        If Not Consultar("SELECT * FROM `pcm` WHERE `id` = ?", New Object() {CInt(codigo)}, rs, True, False) Then Exit Sub
         If rs.RecordCount = 0 Then
             rs.Close()
             MsgBox("PCM não encontrado!", MsgBoxStyle.Exclamation, "Atenção")
@@ -173,7 +173,7 @@ Partial Public Class frmCadastroPCM
         LocalizarSetor(rs.Fields("id_setor").Value & "", Val(rs.Fields("id_centro_custo").Value & ""))
         rs.Close()
 
-        If Consultar("SELECT `item`, `id_material`, `descricao`, `unidade`, `quantidade_requisitada`, `quantidade_pedida` FROM `pcm_det` WHERE `id_pcm` = " & CInt(codigo) & " ORDER BY `item`", rsDet, True, False) Then
+        If Consultar("SELECT `item`, `id_material`, `descricao`, `unidade`, `quantidade_requisitada`, `quantidade_pedida` FROM `pcm_det` WHERE `id_pcm` = ? ORDER BY `item`", New Object() {CInt(codigo)}, rsDet, True, False) Then
             Do While Not rsDet.EOF
                 Dim lst As ListViewItem = listMaterial.Items.Add(rsDet.Fields("item").Value.ToString)
                 lst.SubItems.Add(Format(rsDet.Fields("id_material").Value, "00000"))
@@ -206,11 +206,11 @@ Partial Public Class frmCadastroPCM
         listMaterial.Items.Clear()
 
         If rbOptRequisicao.Checked Then
-            If Not Consultar("SELECT * FROM `saida` WHERE `id` = " & CInt(codigo), rs, True, False) Then Exit Sub
-            sqlDet = "SELECT `id_material`, `descricao`, `unidade`, `quantidade_requisitada` AS `quantidade` FROM `saida_det` WHERE `id_saida` = " & CInt(codigo)
+            If Not Consultar("SELECT * FROM `saida` WHERE `id` = ?", New Object() {CInt(codigo)}, rs, True, False) Then Exit Sub
+            sqlDet = "SELECT `id_material`, `descricao`, `unidade`, `quantidade_requisitada` AS `quantidade` FROM `saida_det` WHERE `id_saida` = ?"
         Else
-            If Not Consultar("SELECT * FROM `solicitacao` WHERE `id` = " & CInt(codigo), rs, True, False) Then Exit Sub
-            sqlDet = "SELECT `id_material`, `descricao_material` AS `descricao`, `unidade`, `quantidade_solicitada` AS `quantidade` FROM `solicitacao_det` WHERE `id` = " & CInt(codigo) & " ORDER BY `item`"
+            If Not Consultar("SELECT * FROM `solicitacao` WHERE `id` = ?", New Object() {CInt(codigo)}, rs, True, False) Then Exit Sub
+            sqlDet = "SELECT `id_material`, `descricao_material` AS `descricao`, `unidade`, `quantidade_solicitada` AS `quantidade` FROM `solicitacao_det` WHERE `id` = ? ORDER BY `item`"
         End If
 
         If rs.RecordCount = 0 Then
@@ -234,7 +234,7 @@ Partial Public Class frmCadastroPCM
         LocalizarSetor(rs.Fields("id_setor").Value & "", Val(rs.Fields("id_centro_custo").Value & ""))
         rs.Close()
 
-        If Consultar(sqlDet, rsDet, True, False) Then
+        If Consultar(sqlDet, New Object() {CInt(codigo)}, rsDet, True, False) Then
             Do While Not rsDet.EOF
                 Dim qtd As Double = Val(rsDet.Fields("quantidade").Value & "")
                 Dim saldo As Double = SaldoFisico(rsDet.Fields("id_material").Value)

@@ -9,7 +9,7 @@ Public Class frmCadastroPCMAutorizacaoCompra
         Dim rs As New ADODB.Recordset
 
         ltCotacao.Items.Clear()
-        If Consultar("SELECT `id`, `nome_fornecedor`, `valor_total`, `data_adc` FROM `pcm_cotacao` WHERE `id_pcm` = " & codigo & " ORDER BY `id`", rs, True, False) Then
+        If Consultar("SELECT `id`, `nome_fornecedor`, `valor_total`, `data_adc` FROM `pcm_cotacao` WHERE `id_pcm` = ? ORDER BY `id`", New Object() {codigo}, rs, True, False) Then
             While Not rs.EOF
                 With ltCotacao.Items.Add(Format(rs.Fields("id").Value, "00000"))
                     .SubItems.Add(rs.Fields("nome_fornecedor").Value & "")
@@ -36,8 +36,9 @@ Public Class frmCadastroPCMAutorizacaoCompra
         End If
         idCotacao = CInt(ltCotacao.SelectedItems(0).Text)
 
-        If Executar("UPDATE `pcm_cotacao` SET `data_adc` = '" & Format(Now, "yyyy-MM-dd") & "' WHERE `id` = " & idCotacao & " AND `id_pcm` = " & codigoPCM, True, True, 0) Then
-            Executar("INSERT INTO `pcm_rastreamento` (`id_pcm`, `data`, `descricao`, `id_usuario`, `nome_usuario`) VALUES ('" & codigoPCM & "', CURRENT_TIMESTAMP, 'Autorizada compra da cotação " & idCotacao & "', '" & usuario.id & "', '" & SetStringMySql(usuario.nome, False) & "')", True, True, 0)
+        ' data_adc is a text column (frmPCMSolicitacaoCompra tests it against ''), so the date goes as text.
+        If Executar("UPDATE `pcm_cotacao` SET `data_adc` = ? WHERE `id` = ? AND `id_pcm` = ?", New Object() {Format(Now, "yyyy-MM-dd"), idCotacao, codigoPCM}, True, True, 0) Then
+            Executar("INSERT INTO `pcm_rastreamento` (`id_pcm`, `data`, `descricao`, `id_usuario`, `nome_usuario`) VALUES (?, CURRENT_TIMESTAMP, ?, ?, ?)", New Object() {codigoPCM, "Autorizada compra da cotação " & idCotacao, usuario.id, usuario.nome}, True, True, 0)
             LocalizarPCM(codigoPCM)
             MsgBox("Compra autorizada!", MsgBoxStyle.Information, "Autorização de Compra")
         End If

@@ -64,23 +64,14 @@ Partial Public Class frmCadastroPCMCotacao
                                ByVal valor_unitario As Double, ByVal quantidade As Double, ByVal valor_total As Double, ByVal base_icms As Double,
                                ByVal valor_icms As Double, ByVal valor_ipi As Double, ByVal unidade As String)
         Dim sql As String = "INSERT INTO `pcm_cotacao_det` SET "
-        sql &= "`id_cotacao` = " & id_cotacao & ", "
-        sql &= "`id_pcm` = " & Val(txtCodigoPCM.Text) & ", "
-        sql &= "`id_fornecedor` = " & id_fornecedor & ", "
-        sql &= "`item` = " & item & ", "
-        sql &= "`id_material` = " & id_material & ", "
-        sql &= "`descricao_material` = '" & EscaparSQL(descricao) & "', "
-        sql &= "`marca` = '" & EscaparSQL(marca) & "', "
-        sql &= "`aliquota_icms` = " & SetDoubleMySql(aliquota_icms) & ", "
-        sql &= "`aliquota_ipi` = " & SetDoubleMySql(aliquota_ipi) & ", "
-        sql &= "`valor_unitario` = " & SetDoubleMySql(valor_unitario) & ", "
-        sql &= "`quantidade` = " & SetDoubleMySql(quantidade) & ", "
-        sql &= "`valor_total` = " & SetDoubleMySql(valor_total) & ", "
-        sql &= "`base_icms` = " & SetDoubleMySql(base_icms) & ", "
-        sql &= "`valor_icms` = " & SetDoubleMySql(valor_icms) & ", "
-        sql &= "`valor_ipi` = " & SetDoubleMySql(valor_ipi) & ", "
-        sql &= "`unidade` = '" & EscaparSQL(unidade) & "'"
-        Executar(sql, True, True, 0)
+        sql &= "`id_cotacao` = ?, `id_pcm` = ?, `id_fornecedor` = ?, `item` = ?, `id_material` = ?, "
+        sql &= "`descricao_material` = ?, `marca` = ?, `aliquota_icms` = ?, `aliquota_ipi` = ?, "
+        sql &= "`valor_unitario` = ?, `quantidade` = ?, `valor_total` = ?, `base_icms` = ?, "
+        sql &= "`valor_icms` = ?, `valor_ipi` = ?, `unidade` = ?"
+        Executar(sql, New Object() {id_cotacao, Val(txtCodigoPCM.Text), id_fornecedor, item, id_material,
+                                    descricao & "", marca & "", aliquota_icms, aliquota_ipi,
+                                    valor_unitario, quantidade, valor_total, base_icms,
+                                    valor_icms, valor_ipi, unidade & ""}, True, True, 0)
     End Sub
 
     ''' <summary>
@@ -102,34 +93,31 @@ Partial Public Class frmCadastroPCMCotacao
             Return False
         End If
 
+        Dim valores As New List(Of Object)
         sql = IIf(novo, "INSERT INTO `pcm_cotacao` SET ", "UPDATE `pcm_cotacao` SET ")
-        sql &= "`id_pcm` = " & CLng(txtCodigoPCM.Text) & ", "
-        sql &= "`data_cotacao` = '" & Format(txtDataCotacao.Value, "yyyy-MM-dd") & "', "
-        sql &= "`id_fornecedor` = " & CLng(txtCodigoFornecedor.Text) & ", "
-        sql &= "`nome_fornecedor` = '" & EscaparSQL(txtNomeFornecedor.Text) & "', "
-        sql &= "`id_transportador` = " & Val(txtCodigoTransportador.Text) & ", "
-        sql &= "`nome_transportador` = '" & EscaparSQL(txtNomeTransportador.Text) & "', "
-        sql &= "`modalidade_frete` = '" & EscaparSQL(Mid(cmbModalidadeFrete.Text, 1, 3)) & "', "
-        sql &= "`valor_frete` = " & SetDoubleMySql(NumeroOuZero(txtValorFrete.Text)) & ", "
-        sql &= "`condicoes` = '" & EscaparSQL(txtCondicoes.Text) & "', "
-        sql &= "`observacoes` = '" & EscaparSQL(txtObs.Text) & "', "
-        sql &= "`garantia` = '" & EscaparSQL(txtGarantia.Text) & "', "
+        sql &= "`id_pcm` = ?, `data_cotacao` = ?, `id_fornecedor` = ?, `nome_fornecedor` = ?, "
+        sql &= "`id_transportador` = ?, `nome_transportador` = ?, `modalidade_frete` = ?, `valor_frete` = ?, "
+        sql &= "`condicoes` = ?, `observacoes` = ?, `garantia` = ?, "
+        valores.AddRange(New Object() {CLng(txtCodigoPCM.Text), txtDataCotacao.Value.Date, CLng(txtCodigoFornecedor.Text), txtNomeFornecedor.Text,
+                                       Val(txtCodigoTransportador.Text), txtNomeTransportador.Text, Mid(cmbModalidadeFrete.Text, 1, 3), NumeroOuZero(txtValorFrete.Text),
+                                       txtCondicoes.Text, txtObs.Text, txtGarantia.Text})
         If cmbLocal_Entrega.SelectedItem IsNot Nothing Then
-            sql &= "`id_local_entrega` = " & cmbLocal_Entrega.SelectedItem.ItemData & ", "
-            sql &= "`local_entrega` = '" & EscaparSQL(cmbLocal_Entrega.SelectedItem.Text) & "', "
+            sql &= "`id_local_entrega` = ?, `local_entrega` = ?, "
+            valores.Add(cmbLocal_Entrega.SelectedItem.ItemData)
+            valores.Add(cmbLocal_Entrega.SelectedItem.Text & "")
         End If
-        sql &= "`validade` = '" & EscaparSQL(txtValidade.Text) & "', "
-        sql &= "`prazo_entrega` = '" & EscaparSQL(txtPrazoEntrega.Text) & "', "
-        sql &= "`dif_aliq_icms_aliq` = " & SetDoubleMySql(NumeroOuZero(txtAliqDif.Text)) & ", "
-        sql &= "`substituicao_tributaria` = " & SetDoubleMySql(NumeroOuZero(txtSubTrib.Text)) & ", "
-        sql &= "`fecp` = " & SetDoubleMySql(NumeroOuZero(txtFECP.Text)) & " "
-        If Not novo Then sql &= "WHERE `id` = " & CLng(txtCodigoCotacao.Text)
+        sql &= "`validade` = ?, `prazo_entrega` = ?, `dif_aliq_icms_aliq` = ?, `substituicao_tributaria` = ?, `fecp` = ? "
+        valores.AddRange(New Object() {txtValidade.Text, txtPrazoEntrega.Text, NumeroOuZero(txtAliqDif.Text), NumeroOuZero(txtSubTrib.Text), NumeroOuZero(txtFECP.Text)})
+        If Not novo Then
+            sql &= "WHERE `id` = ?"
+            valores.Add(CLng(txtCodigoCotacao.Text))
+        End If
 
-        If Not Executar(sql, True, True, 0) Then Return False
+        If Not Executar(sql, valores.ToArray(), True, True, 0) Then Return False
 
         If novo Then
             txtCodigoCotacao.Text = getLastInsertID("pcm_cotacao")
-            Executar("INSERT INTO `pcm_rastreamento` (`id_pcm`, `data`, `descricao`, `id_usuario`, `nome_usuario`) VALUES ('" & CLng(txtCodigoPCM.Text) & "', CURRENT_TIMESTAMP, 'Nova Cotação " & txtCodigoCotacao.Text & "', '" & usuario.id & "', '" & EscaparSQL(usuario.nome) & "')", True, True, 0)
+            Executar("INSERT INTO `pcm_rastreamento` (`id_pcm`, `data`, `descricao`, `id_usuario`, `nome_usuario`) VALUES (?, CURRENT_TIMESTAMP, ?, ?, ?)", New Object() {CLng(txtCodigoPCM.Text), "Nova Cotação " & txtCodigoCotacao.Text, usuario.id, usuario.nome & ""}, True, True, 0)
         End If
         Return True
     End Function
@@ -142,7 +130,7 @@ Partial Public Class frmCadastroPCMCotacao
         Dim txtCodigo As TextBox = IIf(tipo = "T", txtCodigoTransportador, txtCodigoFornecedor)
         Dim txtNome As TextBox = IIf(tipo = "T", txtNomeTransportador, txtNomeFornecedor)
 
-        If Consultar("SELECT `nome` FROM `fornecedor` WHERE `id` = " & codigo, rs, True, False) Then
+        If Consultar("SELECT `nome` FROM `fornecedor` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigo.Text = Format(codigo, "00000")
                 txtNome.Text = rs.Fields("nome").Value.ToString
@@ -169,7 +157,7 @@ Partial Public Class frmCadastroPCMCotacao
     Private Function getDadosContato(ByVal id_fornecedor As Double) As String
         Dim rs As New Recordset
         getDadosContato = ""
-        If Consultar("SELECT `fc`.`nome` FROM `fornecedor` AS `f`, `fornecedor_contato` AS `fc` WHERE `fc`.`id` = `f`.`id_contato` AND `f`.`id` = " & id_fornecedor, rs, True, False) Then
+        If Consultar("SELECT `fc`.`nome` FROM `fornecedor` AS `f`, `fornecedor_contato` AS `fc` WHERE `fc`.`id` = `f`.`id_contato` AND `f`.`id` = ?", New Object() {id_fornecedor}, rs, True, False) Then
             If rs.RecordCount > 0 Then getDadosContato = rs.Fields("nome").Value.ToString
             rs.Close()
         End If
@@ -182,7 +170,7 @@ Partial Public Class frmCadastroPCMCotacao
         Dim rs As New Recordset
 
         Limpar()
-        If Not Consultar("SELECT `data`, `prazo_cotacao`, `descricao`, `destino` FROM `pcm` WHERE `id` = " & codigo, rs, True, False) Then Exit Sub
+        If Not Consultar("SELECT `data`, `prazo_cotacao`, `descricao`, `destino` FROM `pcm` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then Exit Sub
         If rs.RecordCount = 0 Then
             rs.Close()
             MsgBox("PCM não encontrado!", MsgBoxStyle.Exclamation)
@@ -194,7 +182,7 @@ Partial Public Class frmCadastroPCMCotacao
         txtAplicacao.Text = rs.Fields("descricao").Value & ""
         rs.Close()
 
-        If Consultar("SELECT * FROM `pcm_cotacao` WHERE `id_pcm` = " & codigo & " ORDER BY `id`", rs, True, False) Then
+        If Consultar("SELECT * FROM `pcm_cotacao` WHERE `id_pcm` = ? ORDER BY `id`", New Object() {codigo}, rs, True, False) Then
             Do While Not rs.EOF
                 lsFornec = listFornec.Items.Add(Format(Val(rs.Fields("id_fornecedor").Value & ""), "00000"))
                 lsFornec.SubItems.Add(rs.Fields("nome_fornecedor").Value & "")
@@ -233,10 +221,10 @@ Partial Public Class frmCadastroPCMCotacao
         sql &= " (SELECT `nome` FROM fornecedor_contato AS fc WHERE fc.id=f.id_contato) AS nome_contato,"
         sql &= " (SELECT `email` FROM fornecedor_contato AS fc WHERE fc.id=f.id_contato) AS email,"
         sql &= " pcmc.prazo_entrega, pcmc.validade, pcmc.modalidade_frete, pcmc.condicoes, pcmc.valor_extenso, pcmc.valor_total, pcmc.dif_aliq_icms_valor, pcmc.dif_aliq_icms_aliq"
-        sql &= " FROM pcm_cotacao AS pcmc, fornecedor AS f WHERE pcmc.id_fornecedor = f.id AND pcmc.id = " & id_cotacao
+        sql &= " FROM pcm_cotacao AS pcmc, fornecedor AS f WHERE pcmc.id_fornecedor = f.id AND pcmc.id = ?"
 
-        If Not Consultar(sql, rsCotacao, True, False) Then Exit Sub
-        If Not Consultar("SELECT `marca`, `id_cotacao`, `id_material`, `descricao_material`, `unidade`, `quantidade`, `aliquota_icms`, `aliquota_ipi`, `valor_unitario`, `valor_total`, `item` AS `item_seq` FROM `pcm_cotacao_det` WHERE `id_cotacao` = " & id_cotacao & " ORDER BY `item`", rsItens, True, False) Then Exit Sub
+        If Not Consultar(sql, New Object() {id_cotacao}, rsCotacao, True, False) Then Exit Sub
+        If Not Consultar("SELECT `marca`, `id_cotacao`, `id_material`, `descricao_material`, `unidade`, `quantidade`, `aliquota_icms`, `aliquota_ipi`, `valor_unitario`, `valor_total`, `item` AS `item_seq` FROM `pcm_cotacao_det` WHERE `id_cotacao` = ? ORDER BY `item`", New Object() {id_cotacao}, rsItens, True, False) Then Exit Sub
         If rsCotacao.RecordCount = 0 Or rsItens.RecordCount = 0 Then Exit Sub
 
         Try
@@ -270,9 +258,9 @@ Partial Public Class frmCadastroPCMCotacao
         sql &= "`c`.`condicoes`, `c`.`prazo_entrega`, `c`.`valor_total` AS `valor_total_cotacao`, `d`.`item` AS `item_seq`, `d`.`id_material`, "
         sql &= "`d`.`descricao_material`, `d`.`unidade`, `d`.`quantidade`, `d`.`marca`, `d`.`valor_unitario`, `d`.`valor_total` "
         sql &= "FROM `pcm_cotacao` AS `c` INNER JOIN `pcm_cotacao_det` AS `d` ON `d`.`id_cotacao` = `c`.`id` "
-        sql &= "WHERE `c`.`id_pcm` = " & id_pcm & " ORDER BY `d`.`item`, `d`.`valor_unitario`"
+        sql &= "WHERE `c`.`id_pcm` = ? ORDER BY `d`.`item`, `d`.`valor_unitario`"
 
-        If Not Consultar(sql, rs, True, False) Then Exit Sub
+        If Not Consultar(sql, New Object() {id_pcm}, rs, True, False) Then Exit Sub
         If rs.RecordCount = 0 Then
             MsgBox("Não há cotações para este PCM.", MsgBoxStyle.Exclamation)
             Exit Sub

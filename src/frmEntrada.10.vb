@@ -14,7 +14,7 @@ Partial Public Class frmEntrada
         LimparCampos()
         somente_leitura = pSomenteLeitura
 
-        If Not Consultar("SELECT * FROM `entrada` WHERE `id` = " & pIdEntrada, rs, True, False) Then Exit Sub
+        If Not Consultar("SELECT * FROM `entrada` WHERE `id` = ?", New Object() {pIdEntrada}, rs, True, False) Then Exit Sub
         If rs.RecordCount = 0 Then
             rs.Close()
             MsgBox("Entrada " & Format(pIdEntrada, "00000") & " não encontrada!", MsgBoxStyle.Exclamation)
@@ -68,7 +68,7 @@ Partial Public Class frmEntrada
         rs.Close()
 
         'Frete e impostos do transporte
-        If Consultar("SELECT SUM(IFNULL(`valor_frete`,0)) AS `frete`, SUM(IFNULL(`valoricms`,0)) AS `icms`, SUM(IFNULL(`icmsSubst`,0)) AS `icms_st`, SUM(IFNULL(`valorDif`,0)) AS `difal`, SUM(IFNULL(`fecp`,0)) AS `fecp` FROM `entrada_det_transp` WHERE `id_entrada` = " & pIdEntrada, rs, True, False) Then
+        If Consultar("SELECT SUM(IFNULL(`valor_frete`,0)) AS `frete`, SUM(IFNULL(`valoricms`,0)) AS `icms`, SUM(IFNULL(`icmsSubst`,0)) AS `icms_st`, SUM(IFNULL(`valorDif`,0)) AS `difal`, SUM(IFNULL(`fecp`,0)) AS `fecp` FROM `entrada_det_transp` WHERE `id_entrada` = ?", New Object() {pIdEntrada}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 If Not IsDBNull(rs.Fields("frete").Value) Then
                     valorTransporte = rs.Fields("frete").Value

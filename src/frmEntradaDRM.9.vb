@@ -21,7 +21,7 @@ Partial Public Class frmEntradaDRM
         txtNumeroContrato.Text = ""
         txtDescricaoContrato.Text = ""
 
-        If Consultar("SELECT `id`, `contrato`, `contratada` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`contrato` WHERE `id` = " & codigo, rs, True, False) Then
+        If Consultar("SELECT `id`, `contrato`, `contratada` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`contrato` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtIdContrato.Text = rs.Fields("id").Value
                 txtNumeroContrato.Text = rs.Fields("contrato").Value & ""
@@ -38,7 +38,7 @@ Partial Public Class frmEntradaDRM
 
         If Not Integer.TryParse(codigo, id_entrada) Then Exit Sub
 
-        If Consultar("SELECT * FROM `entrada` WHERE `id` = " & id_entrada, rs, True, False) Then
+        If Consultar("SELECT * FROM `entrada` WHERE `id` = ?", New Object() {id_entrada}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigo.Text = Format(id_entrada, "00000")
                 txtCodigoAux.Text = id_entrada
@@ -121,7 +121,7 @@ Partial Public Class frmEntradaDRM
         Dim rs As New ADODB.Recordset
 
         listMaterial.Items.Clear()
-        If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = " & id_entrada & " ORDER BY `id`", rs, True, False) Then
+        If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = ? ORDER BY `id`", New Object() {id_entrada}, rs, True, False) Then
             Do While Not rs.EOF
                 Dim item As ListViewItem = listMaterial.Items.Add(Format(rs.Fields("id_material").Value, "00000"))
                 item.SubItems.Add(rs.Fields("descricao").Value & "")
@@ -156,7 +156,7 @@ Partial Public Class frmEntradaDRM
         Dim total As Double = 0
 
         lvVencimentoNF.Items.Clear()
-        If Consultar("SELECT * FROM `entrada_det_nf` WHERE `id_entrada` = " & id_entrada & " ORDER BY `data_vencimento`", rs, True, False) Then
+        If Consultar("SELECT * FROM `entrada_det_nf` WHERE `id_entrada` = ? ORDER BY `data_vencimento`", New Object() {id_entrada}, rs, True, False) Then
             chkVencimentoNF.Checked = rs.RecordCount > 0
             Do While Not rs.EOF
                 lsVencimentoNF = lvVencimentoNF.Items.Add(Format(rs.Fields("id").Value, "00000"))
@@ -175,7 +175,7 @@ Partial Public Class frmEntradaDRM
         Dim rs As New ADODB.Recordset
 
         listTransp.Items.Clear()
-        If Consultar("SELECT * FROM `entrada_det_transp` WHERE `id_entrada` = " & id_entrada, rs, True, False) Then
+        If Consultar("SELECT * FROM `entrada_det_transp` WHERE `id_entrada` = ?", New Object() {id_entrada}, rs, True, False) Then
             Do While Not rs.EOF
                 lsTransp = listTransp.Items.Add(Format(rs.Fields("id_transportador").Value, "00000"))
                 lsTransp.SubItems.Add(rs.Fields("nome").Value & "")
@@ -189,7 +189,7 @@ Partial Public Class frmEntradaDRM
         SomaFreteModalidade()
 
         lvVencimentoTransp.Items.Clear()
-        If Consultar("SELECT * FROM `entrada_det_transp_venc` WHERE `id_entrada` = " & id_entrada & " ORDER BY `data_vencimento`", rs, True, False) Then
+        If Consultar("SELECT * FROM `entrada_det_transp_venc` WHERE `id_entrada` = ? ORDER BY `data_vencimento`", New Object() {id_entrada}, rs, True, False) Then
             Do While Not rs.EOF
                 lsVencimentoTransp = lvVencimentoTransp.Items.Add(Format(rs.Fields("id").Value, "00000"))
                 lsVencimentoTransp.SubItems.Add(Format(rs.Fields("data_vencimento").Value, "dd/MM/yyyy"))
@@ -214,7 +214,7 @@ Partial Public Class frmEntradaDRM
 
         If Not IsNumeric(codigo) Or Not IsNumeric(txtCodigoAux.Text) Then Exit Sub
 
-        If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = " & CInt(txtCodigoAux.Text) & " AND `id_material` = " & CInt(codigo), rs, True, False) Then
+        If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = ? AND `id_material` = ?", New Object() {CInt(txtCodigoAux.Text), CInt(codigo)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigoMaterial.Text = Format(rs.Fields("id_material").Value, "00000")
                 txtDescrMaterial.Text = rs.Fields("descricao").Value & ""
@@ -356,15 +356,15 @@ Partial Public Class frmEntradaDRM
 
         If Not IsNumeric(id_entrada) Then Exit Sub
 
-        sSQL = "SELECT IFNULL((SELECT SUM(`valor_total` + IFNULL(`ipi`,0) + IFNULL(`ValorICMSSubst`,0)) FROM `entrada_det` WHERE `id_entrada` = " & CInt(id_entrada) & "), 0) + "
-        sSQL &= "IFNULL((SELECT SUM(`valor_frete`) FROM `entrada_det_transp` WHERE `id_entrada` = " & CInt(id_entrada) & " AND `modalidade` = 'FOB'), 0) AS `total`"
-        If Consultar(sSQL, rs, True, False) Then
+        sSQL = "SELECT IFNULL((SELECT SUM(`valor_total` + IFNULL(`ipi`,0) + IFNULL(`ValorICMSSubst`,0)) FROM `entrada_det` WHERE `id_entrada` = ?), 0) + "
+        sSQL &= "IFNULL((SELECT SUM(`valor_frete`) FROM `entrada_det_transp` WHERE `id_entrada` = ? AND `modalidade` = 'FOB'), 0) AS `total`"
+        If Consultar(sSQL, New Object() {CInt(id_entrada), CInt(id_entrada)}, rs, True, False) Then
             If rs.RecordCount > 0 Then total = rs.Fields("total").Value
             rs.Close()
         End If
         total -= CDbl(IIf(IsNumeric(txtValorDesconto.Text), txtValorDesconto.Text, 0))
 
-        Executar("UPDATE `entrada` SET `valor_nf` = " & Replace(CStr(total), ",", ".") & " WHERE `id` = " & CInt(id_entrada), True, True, 0)
+        Executar("UPDATE `entrada` SET `valor_nf` = ? WHERE `id` = ?", New Object() {total, CInt(id_entrada)}, True, True, 0)
         txtValorTotalNF.Text = Format(total, "Standard")
     End Sub
 
@@ -428,29 +428,33 @@ Partial Public Class frmEntradaDRM
 
         'DRM já gravada: grava o transporte
         If IsNumeric(txtCodigoAux.Text) Then
-            sSQL = "DELETE FROM `entrada_det_transp` WHERE `id_entrada` = " & CInt(txtCodigoAux.Text) & " AND `id_transportador` = " & CInt(txtCodigoTransportador.Text)
-            Executar(sSQL, True, True, 0)
+            sSQL = "DELETE FROM `entrada_det_transp` WHERE `id_entrada` = ? AND `id_transportador` = ?"
+            Executar(sSQL, New Object() {CInt(txtCodigoAux.Text), CInt(txtCodigoTransportador.Text)}, True, True, 0)
 
             sSQL = "INSERT INTO `entrada_det_transp` SET " & vbNewLine
-            sSQL &= "`id_entrada` = " & CInt(txtCodigoAux.Text) & ", " & vbNewLine
-            sSQL &= "`id_transportador` = " & CInt(txtCodigoTransportador.Text) & ", " & vbNewLine
-            sSQL &= "`nome` = '" & SetStringMySql(txtDescrTransportador.Text, False) & "', " & vbNewLine
-            sSQL &= "`nr_conhecimento` = '" & SetStringMySql(txtNrConhecimentoFrete.Text, False) & "', " & vbNewLine
-            sSQL &= "`serie_transp` = '" & SetStringMySql(txtSerieTransp.Text, False) & "', " & vbNewLine
-            sSQL &= "`chave_eletronica_transp` = '" & SetStringMySql(txtChaveEletronicaTransp.Text, False) & "', " & vbNewLine
-            sSQL &= "`cfop` = '" & SetStringMySql(txtcfoptranp.Text, False) & "', " & vbNewLine
-            sSQL &= "`cst` = '" & SetStringMySql(txt_cst_transporte.Text, False) & "', " & vbNewLine
-            sSQL &= "`modalidade` = '" & SetStringMySql(Strings.Left(cmbModalidade.Text, 3), False) & "', " & vbNewLine
-            sSQL &= "`data_nf` = '" & Format(dtpDataEmissaoFrete.Value, "yyyy-MM-dd") & "', " & vbNewLine
-            sSQL &= "`simples_nacional` = " & IIf(ChkSimplesNacionalTransp.Checked, 1, 0) & ", " & vbNewLine
-            sSQL &= "`valor_frete` = " & NumeroSQL(txtValorFrete.Text) & ", " & vbNewLine
-            sSQL &= "`valorDif` = " & NumeroSQL(txtValorDifTransp.Text) & ", " & vbNewLine
-            sSQL &= "`fecp` = " & NumeroSQL(txtFECPTransp.Text) & ", " & vbNewLine
-            sSQL &= "`valoricms` = " & NumeroSQL(txtValorICMS_transp.Text) & ", " & vbNewLine
-            sSQL &= "`icmsSubst` = " & NumeroSQL(txtValorICMSSubstTransp.Text) & ", " & vbNewLine
-            sSQL &= "`valor_isentas` = " & NumeroSQL(txtIsentasTransporte.Text) & ", " & vbNewLine
-            sSQL &= "`valor_outras` = " & NumeroSQL(txtOutrasTransportes.Text)
-            If Not Executar(sSQL, True, True, 0) Then
+            sSQL &= "`id_entrada` = ?, " & vbNewLine
+            sSQL &= "`id_transportador` = ?, " & vbNewLine
+            sSQL &= "`nome` = ?, " & vbNewLine
+            sSQL &= "`nr_conhecimento` = ?, " & vbNewLine
+            sSQL &= "`serie_transp` = ?, " & vbNewLine
+            sSQL &= "`chave_eletronica_transp` = ?, " & vbNewLine
+            sSQL &= "`cfop` = ?, " & vbNewLine
+            sSQL &= "`cst` = ?, " & vbNewLine
+            sSQL &= "`modalidade` = ?, " & vbNewLine
+            sSQL &= "`data_nf` = ?, " & vbNewLine
+            sSQL &= "`simples_nacional` = ?, " & vbNewLine
+            sSQL &= "`valor_frete` = ?, " & vbNewLine
+            sSQL &= "`valorDif` = ?, " & vbNewLine
+            sSQL &= "`fecp` = ?, " & vbNewLine
+            sSQL &= "`valoricms` = ?, " & vbNewLine
+            sSQL &= "`icmsSubst` = ?, " & vbNewLine
+            sSQL &= "`valor_isentas` = ?, " & vbNewLine
+            sSQL &= "`valor_outras` = ?"
+            If Not Executar(sSQL, New Object() {CInt(txtCodigoAux.Text), CInt(txtCodigoTransportador.Text), txtDescrTransportador.Text, txtNrConhecimentoFrete.Text,
+                                                txtSerieTransp.Text, txtChaveEletronicaTransp.Text, txtcfoptranp.Text, txt_cst_transporte.Text,
+                                                Strings.Left(cmbModalidade.Text, 3), dtpDataEmissaoFrete.Value.Date, IIf(ChkSimplesNacionalTransp.Checked, 1, 0),
+                                                Numero(txtValorFrete.Text), Numero(txtValorDifTransp.Text), Numero(txtFECPTransp.Text), Numero(txtValorICMS_transp.Text),
+                                                Numero(txtValorICMSSubstTransp.Text), Numero(txtIsentasTransporte.Text), Numero(txtOutrasTransportes.Text)}, True, True, 0) Then
                 MsgBox("Houve um problema ao adicionar este transporte!", MsgBoxStyle.Critical)
             End If
         End If
@@ -471,10 +475,10 @@ Partial Public Class frmEntradaDRM
         txtTotalFreteCIF.Text = Format(cif, "Standard")
     End Sub
 
-    'Texto com vírgula decimal para o formato numérico do SQL; vazio vale zero
-    Private Shared Function NumeroSQL(ByVal texto As String) As String
-        If Not IsNumeric(texto) Then Return "0"
-        Return Replace(Replace(CStr(CDbl(texto)), ".", ""), ",", ".")
+    'Valor numérico do texto (vírgula decimal); vazio vale zero
+    Private Shared Function Numero(ByVal texto As String) As Double
+        If Not IsNumeric(texto) Then Return 0
+        Return CDbl(texto)
     End Function
 
     Private Sub addVencimentoTransp(ByVal tipo As String)
@@ -516,6 +520,7 @@ Partial Public Class frmEntradaDRM
         Dim novo As Boolean = Not IsNumeric(txtCodigoAux.Text)
         Dim almox As String = cmbAlmox.Text.Split("-"c)(0).Trim
         Dim tipo_nota As String = "", descr_nota As String = ""
+        Dim valores As New List(Of Object)
 
         If cmbTipoNotaFiscal.Text.IndexOf("-") > 0 Then
             tipo_nota = cmbTipoNotaFiscal.Text.Substring(0, cmbTipoNotaFiscal.Text.IndexOf("-")).Trim
@@ -528,71 +533,82 @@ Partial Public Class frmEntradaDRM
             If Not Consultar(sSQL, rs, True, False) Then Return False
             id_entrada = rs.Fields("novo_id").Value
             rs.Close()
-            sSQL = "INSERT INTO `entrada` SET `id` = " & id_entrada & ", "
+            sSQL = "INSERT INTO `entrada` SET `id` = ?, "
+            valores.Add(id_entrada)
         Else
             id_entrada = CInt(txtCodigoAux.Text)
             sSQL = "UPDATE `entrada` SET "
         End If
 
-        sSQL &= "`data_drm` = '" & Format(dtpDataRecebimento.Value, "yyyy-MM-dd") & "', " & vbNewLine
-        sSQL &= "`id_usuario_drm` = " & usuario.id & ", " & vbNewLine
-        sSQL &= "`almox` = '" & SetStringMySql(almox, False) & "', " & vbNewLine
-        sSQL &= "`natureza` = '" & SetStringMySql(cmbNatureza.Text, False) & "', " & vbNewLine
-        sSQL &= "`id_natureza` = " & Val(Strings.Left(cmbConta.Text, 5)) & ", " & vbNewLine
-        sSQL &= "`conta_deb` = '" & SetStringMySql(txtContaDebito.Text, False) & "', " & vbNewLine
-        sSQL &= "`conta_cred` = '" & SetStringMySql(txtContaCredito.Text, False) & "', " & vbNewLine
-        sSQL &= "`conta_cred_fornec` = '" & SetStringMySql(txtContaCredFornec.Text, False) & "', " & vbNewLine
-        sSQL &= "`id_fornecedor` = " & Val(txtCodigoFornecedor.Text) & ", " & vbNewLine
-        sSQL &= "`nome_fornecedor` = '" & SetStringMySql(txtDescrFornecedor.Text, False) & "', " & vbNewLine
-        sSQL &= "`numero_nf` = '" & SetStringMySql(txtNumeroNF.Text.Trim, False) & "', " & vbNewLine
-        sSQL &= "`serie_nf` = '" & SetStringMySql(txtSerieNf.Text, False) & "', " & vbNewLine
-        sSQL &= "`chave_eletronica_nf` = '" & SetStringMySql(txtChaveEletronica.Text, False) & "', " & vbNewLine
-        sSQL &= "`data_nf` = '" & Format(dtpDataEmissao.Value, "yyyy-MM-dd") & "', " & vbNewLine
-        sSQL &= "`cfop` = " & Val(txtCFOP.Text) & ", " & vbNewLine
-        sSQL &= "`valor_nf` = " & NumeroSQL(txtValorTotalNF.Text) & ", " & vbNewLine
-        sSQL &= "`valor_total_financeiro` = " & NumeroSQL(txtTotalVencimentoNF.Text) & ", " & vbNewLine
-        sSQL &= "`desconto` = " & NumeroSQL(txtValorDesconto.Text) & ", " & vbNewLine
-        sSQL &= "`valor_isentas` = " & NumeroSQL(txtIsentas.Text) & ", " & vbNewLine
-        sSQL &= "`valor_outras` = " & NumeroSQL(txtOutras.Text) & ", " & vbNewLine
-        sSQL &= "`historico_nf` = '" & SetStringMySql(txtHistoricoNF.Text.Trim, False) & "', " & vbNewLine
-        sSQL &= "`id_tipo_nota` = '" & SetStringMySql(tipo_nota, False) & "', " & vbNewLine
-        sSQL &= "`descr_nota` = '" & SetStringMySql(descr_nota, False) & "', " & vbNewLine
-        sSQL &= "`codigo_centro_custo` = " & Val(TxtCodigoCentroCusto.Text) & ", " & vbNewLine
-        sSQL &= "`id_ordem` = " & Val(txtCodigoOrdem.Text) & ", " & vbNewLine
-        sSQL &= "`ordem` = '" & SetStringMySql(txtOrdem.Text, False) & "', " & vbNewLine
-        sSQL &= "`subordem` = '" & SetStringMySql(txtSubOrdem.Text, False) & "', " & vbNewLine
-        sSQL &= "`tipo_ordem` = '" & SetStringMySql(txtTipoOrdem.Text, False) & "', " & vbNewLine
-        sSQL &= "`ciap` = " & IIf(chkCIAP.Checked, 1, 0) & ", " & vbNewLine
-        sSQL &= "`simples_nacional` = " & IIf(chkSimplesNacionalNota.Checked, 1, 0) & ", " & vbNewLine
-        sSQL &= "`apenas_transporte` = " & IIf(ChkApenasTransp.Checked, 1, 0) & ", " & vbNewLine
-        sSQL &= "`flag_cancelar_nf` = " & IIf(chkCancelarNF.Checked, 1, 0) & ", " & vbNewLine
-        sSQL &= "`obs` = '" & SetStringMySql(txtMotivoCancelar.Text, False) & "', " & vbNewLine
-        sSQL &= "`regional` = " & intRegional & " " & vbNewLine
-        If Not novo Then sSQL &= "WHERE `id` = " & id_entrada
+        sSQL &= "`data_drm` = ?, " & vbNewLine
+        sSQL &= "`id_usuario_drm` = ?, " & vbNewLine
+        sSQL &= "`almox` = ?, " & vbNewLine
+        sSQL &= "`natureza` = ?, " & vbNewLine
+        sSQL &= "`id_natureza` = ?, " & vbNewLine
+        sSQL &= "`conta_deb` = ?, " & vbNewLine
+        sSQL &= "`conta_cred` = ?, " & vbNewLine
+        sSQL &= "`conta_cred_fornec` = ?, " & vbNewLine
+        sSQL &= "`id_fornecedor` = ?, " & vbNewLine
+        sSQL &= "`nome_fornecedor` = ?, " & vbNewLine
+        sSQL &= "`numero_nf` = ?, " & vbNewLine
+        sSQL &= "`serie_nf` = ?, " & vbNewLine
+        sSQL &= "`chave_eletronica_nf` = ?, " & vbNewLine
+        sSQL &= "`data_nf` = ?, " & vbNewLine
+        sSQL &= "`cfop` = ?, " & vbNewLine
+        sSQL &= "`valor_nf` = ?, " & vbNewLine
+        sSQL &= "`valor_total_financeiro` = ?, " & vbNewLine
+        sSQL &= "`desconto` = ?, " & vbNewLine
+        sSQL &= "`valor_isentas` = ?, " & vbNewLine
+        sSQL &= "`valor_outras` = ?, " & vbNewLine
+        sSQL &= "`historico_nf` = ?, " & vbNewLine
+        sSQL &= "`id_tipo_nota` = ?, " & vbNewLine
+        sSQL &= "`descr_nota` = ?, " & vbNewLine
+        sSQL &= "`codigo_centro_custo` = ?, " & vbNewLine
+        sSQL &= "`id_ordem` = ?, " & vbNewLine
+        sSQL &= "`ordem` = ?, " & vbNewLine
+        sSQL &= "`subordem` = ?, " & vbNewLine
+        sSQL &= "`tipo_ordem` = ?, " & vbNewLine
+        sSQL &= "`ciap` = ?, " & vbNewLine
+        sSQL &= "`simples_nacional` = ?, " & vbNewLine
+        sSQL &= "`apenas_transporte` = ?, " & vbNewLine
+        sSQL &= "`flag_cancelar_nf` = ?, " & vbNewLine
+        sSQL &= "`obs` = ?, " & vbNewLine
+        sSQL &= "`regional` = ? " & vbNewLine
+        valores.AddRange(New Object() {dtpDataRecebimento.Value.Date, usuario.id, almox, cmbNatureza.Text, Val(Strings.Left(cmbConta.Text, 5)),
+                                       txtContaDebito.Text, txtContaCredito.Text, txtContaCredFornec.Text, Val(txtCodigoFornecedor.Text), txtDescrFornecedor.Text,
+                                       txtNumeroNF.Text.Trim, txtSerieNf.Text, txtChaveEletronica.Text, dtpDataEmissao.Value.Date, Val(txtCFOP.Text),
+                                       Numero(txtValorTotalNF.Text), Numero(txtTotalVencimentoNF.Text), Numero(txtValorDesconto.Text), Numero(txtIsentas.Text), Numero(txtOutras.Text),
+                                       txtHistoricoNF.Text.Trim, tipo_nota, descr_nota, Val(TxtCodigoCentroCusto.Text), Val(txtCodigoOrdem.Text),
+                                       txtOrdem.Text, txtSubOrdem.Text, txtTipoOrdem.Text, IIf(chkCIAP.Checked, 1, 0), IIf(chkSimplesNacionalNota.Checked, 1, 0),
+                                       IIf(ChkApenasTransp.Checked, 1, 0), IIf(chkCancelarNF.Checked, 1, 0), txtMotivoCancelar.Text, intRegional})
+        If Not novo Then
+            sSQL &= "WHERE `id` = ?"
+            valores.Add(id_entrada)
+        End If
 
-        If Not Executar(sSQL, True, True, 0) Then
+        If Not Executar(sSQL, valores.ToArray(), True, True, 0) Then
             MsgBox("Ocorreu um erro na gravação dos dados da DRM!", MsgBoxStyle.Critical)
             Return False
         End If
 
         'Vencimentos da nota
-        Executar("DELETE FROM `entrada_det_nf` WHERE `id_entrada` = " & id_entrada, True, True, 0)
+        Executar("DELETE FROM `entrada_det_nf` WHERE `id_entrada` = ?", New Object() {id_entrada}, True, True, 0)
         For Each item As ListViewItem In lvVencimentoNF.Items
-            sSQL = "INSERT INTO `entrada_det_nf` SET `id_entrada` = " & id_entrada & ", "
-            sSQL &= "`numero_nf` = '" & SetStringMySql(item.SubItems(2).Text, False) & "', "
-            sSQL &= "`data_vencimento` = '" & Format(CDate(item.SubItems(1).Text), "yyyy-MM-dd") & "', "
-            sSQL &= "`valor` = " & NumeroSQL(item.SubItems(3).Text)
-            If Not Executar(sSQL, True, True, 0) Then Return False
+            sSQL = "INSERT INTO `entrada_det_nf` SET `id_entrada` = ?, "
+            sSQL &= "`numero_nf` = ?, "
+            sSQL &= "`data_vencimento` = ?, "
+            sSQL &= "`valor` = ?"
+            If Not Executar(sSQL, New Object() {id_entrada, item.SubItems(2).Text, CDate(item.SubItems(1).Text).Date, Numero(item.SubItems(3).Text)}, True, True, 0) Then Return False
         Next
 
         'Vencimentos do transporte
-        Executar("DELETE FROM `entrada_det_transp_venc` WHERE `id_entrada` = " & id_entrada, True, True, 0)
+        Executar("DELETE FROM `entrada_det_transp_venc` WHERE `id_entrada` = ?", New Object() {id_entrada}, True, True, 0)
         For Each item As ListViewItem In lvVencimentoTransp.Items
-            sSQL = "INSERT INTO `entrada_det_transp_venc` SET `id_entrada` = " & id_entrada & ", "
-            sSQL &= "`numero_nf` = '" & SetStringMySql(item.SubItems(2).Text, False) & "', "
-            sSQL &= "`data_vencimento` = '" & Format(CDate(item.SubItems(1).Text), "yyyy-MM-dd") & "', "
-            sSQL &= "`valor` = " & NumeroSQL(item.SubItems(3).Text)
-            If Not Executar(sSQL, True, True, 0) Then Return False
+            sSQL = "INSERT INTO `entrada_det_transp_venc` SET `id_entrada` = ?, "
+            sSQL &= "`numero_nf` = ?, "
+            sSQL &= "`data_vencimento` = ?, "
+            sSQL &= "`valor` = ?"
+            If Not Executar(sSQL, New Object() {id_entrada, item.SubItems(2).Text, CDate(item.SubItems(1).Text).Date, Numero(item.SubItems(3).Text)}, True, True, 0) Then Return False
         Next
 
         If novo Then
@@ -607,7 +623,7 @@ Partial Public Class frmEntradaDRM
                 MsgBox(mensagem, MsgBoxStyle.Exclamation, "Informação requerida")
                 Return False
             End If
-            Executar("UPDATE `entrada` SET `data_entrada` = '" & Format(dtpDataRecebimento.Value, "yyyy-MM-dd") & "', `id_usuario_entrada` = " & usuario.id & " WHERE `id` = " & id_entrada, True, True, 0)
+            Executar("UPDATE `entrada` SET `data_entrada` = ?, `id_usuario_entrada` = ? WHERE `id` = ?", New Object() {dtpDataRecebimento.Value.Date, usuario.id, id_entrada}, True, True, 0)
             lblStatus.Image = imgList.Images(1)
             lblStatusDescr.Text = "Entrada efetivada"
             BloqueiaCampos(True)
@@ -664,12 +680,17 @@ Partial Public Class frmEntradaDRM
 
     'Lançamentos do Vida já gravados na DRM (id_odc_vida), que o estorno apaga
     Private Function RetornoVida(ByVal id_entrada As String) As String
-        Return GetValorCampoTabela("id_odc_vida", "entrada", "id = " & Val(id_entrada), "")
+        Dim rs As New ADODB.Recordset
+        RetornoVida = ""
+        If Consultar("SELECT `id_odc_vida` FROM `entrada` WHERE `id` = ?", New Object() {Val(id_entrada)}, rs, True, False) Then
+            If rs.RecordCount > 0 Then RetornoVida = rs.Fields(0).Value & ""
+            rs.Close()
+        End If
     End Function
 
     Private Function GravarRetornoVida(ByVal id_entrada As String, ByVal retorno As String) As Boolean
         retorno = retorno.Trim(","c)
-        Return Executar("UPDATE `entrada` SET `id_odc_vida` = '" & SetStringMySql(retorno, False) & "' WHERE `id` = " & Val(id_entrada), True, True, 0)
+        Return Executar("UPDATE `entrada` SET `id_odc_vida` = ? WHERE `id` = ?", New Object() {retorno, Val(id_entrada)}, True, True, 0)
     End Function
 
     'Falso quando a DRM já tem lançamento de estorno no diário ou no diário de compras
@@ -677,9 +698,9 @@ Partial Public Class frmEntradaDRM
         Dim rs As New ADODB.Recordset
         Dim sSQL As String
         VerificarEstorno = True
-        sSQL = "SELECT (SELECT COUNT(*) FROM `diario` WHERE `id_docto` = " & Val(txtCodigoAux.Text) & " AND `historico` LIKE 'ESTORNO%') + "
-        sSQL &= "(SELECT COUNT(*) FROM `diario_compras` WHERE `id_docto` = " & Val(txtCodigoAux.Text) & " AND `historico` LIKE 'ESTORNO%') AS `qtde`"
-        If Consultar(sSQL, rs, True, False) Then
+        sSQL = "SELECT (SELECT COUNT(*) FROM `diario` WHERE `id_docto` = ? AND `historico` LIKE 'ESTORNO%') + "
+        sSQL &= "(SELECT COUNT(*) FROM `diario_compras` WHERE `id_docto` = ? AND `historico` LIKE 'ESTORNO%') AS `qtde`"
+        If Consultar(sSQL, New Object() {Val(txtCodigoAux.Text), Val(txtCodigoAux.Text)}, rs, True, False) Then
             If rs.Fields("qtde").Value > 0 Then VerificarEstorno = False
             rs.Close()
         End If

@@ -137,7 +137,7 @@ Partial Public Class frmEntradaNFServicos
         txtIdCodigoServico.Text = ""
         txtCodigoServico.Text = ""
         txtDescricaoCodigoServico.Text = ""
-        If Consultar("SELECT `id`, `codigo_servico`, `descricao` FROM `codigo_servico` WHERE `id` = " & codigo, rs, True, False) Then
+        If Consultar("SELECT `id`, `codigo_servico`, `descricao` FROM `codigo_servico` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtIdCodigoServico.Text = rs.Fields("id").Value
                 txtCodigoServico.Text = rs.Fields("codigo_servico").Value & ""
@@ -152,7 +152,7 @@ Partial Public Class frmEntradaNFServicos
         txtIdContrato.Text = ""
         txtNumeroContrato.Text = ""
         txtDescricaoContrato.Text = ""
-        If Consultar("SELECT `id`, `contrato`, `contratada` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`contrato` WHERE `id` = " & codigo, rs, True, False) Then
+        If Consultar("SELECT `id`, `contrato`, `contratada` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`contrato` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtIdContrato.Text = rs.Fields("id").Value
                 txtNumeroContrato.Text = rs.Fields("contrato").Value & ""
@@ -187,12 +187,12 @@ Partial Public Class frmEntradaNFServicos
         Dim ordem() As String = {"", "", "", "", "0,00"}
 
         If Not IsNumeric(codigo) Then Return ordem
-        If Consultar("SELECT `cod_ordem`, `sub_ordem`, `modelo_ordem`, `descricao` FROM `" & bd_vida & "`.`cad_ordem` WHERE `id_ordem` = " & CLng(codigo), rs, True, False) Then
+        If Consultar("SELECT `cod_ordem`, `sub_ordem`, `modelo_ordem`, `descricao` FROM `" & bd_vida & "`.`cad_ordem` WHERE `id_ordem` = ?", New Object() {CLng(codigo)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 ordem = New String() {rs.Fields("cod_ordem").Value & "", rs.Fields("sub_ordem").Value & "", rs.Fields("modelo_ordem").Value & "", rs.Fields("descricao").Value & "", "0,00"}
                 rs.Close()
                 If IsNumeric(id_servico) Then
-                    If Consultar("SELECT IFNULL(SUM(`valor`), 0) AS `total` FROM `" & bd_vida & "`.`lan_custo` WHERE `cod_ordem` = '" & SetStringMySql(ordem(0), False) & "' AND `sub_ordem` = '" & SetStringMySql(ordem(1), False) & "' AND `num_doc` = '" & CLng(id_servico) & "'", rs, True, False) Then
+                    If Consultar("SELECT IFNULL(SUM(`valor`), 0) AS `total` FROM `" & bd_vida & "`.`lan_custo` WHERE `cod_ordem` = ? AND `sub_ordem` = ? AND `num_doc` = ?", New Object() {ordem(0), ordem(1), CStr(CLng(id_servico))}, rs, True, False) Then
                         ordem(4) = Format(rs.Fields("total").Value, "Standard")
                         rs.Close()
                     End If
@@ -209,7 +209,7 @@ Partial Public Class frmEntradaNFServicos
         Dim rs As New ADODB.Recordset
         txtCodigoNatureza.Text = ""
         If Not IsNumeric(id) Then Exit Sub
-        If Consultar("SELECT `codigo` FROM `" & base_fiscal & "`.`natureza_rendimento` WHERE `id` = " & CLng(id), rs, True, False) Then
+        If Consultar("SELECT `codigo` FROM `" & base_fiscal & "`.`natureza_rendimento` WHERE `id` = ?", New Object() {CLng(id)}, rs, True, False) Then
             If rs.RecordCount > 0 Then txtCodigoNatureza.Text = rs.Fields("codigo").Value & ""
             rs.Close()
         End If
@@ -225,7 +225,7 @@ Partial Public Class frmEntradaNFServicos
 
     Private Function CodigoTipoCusto(ByVal imposto As String) As Integer
         Dim rs As New ADODB.Recordset
-        If Consultar("SELECT `id` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`tipo_custo` WHERE `descricao` LIKE '" & imposto & "%' ORDER BY `id` LIMIT 1", rs, True, False) Then
+        If Consultar("SELECT `id` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`tipo_custo` WHERE `descricao` LIKE ? ORDER BY `id` LIMIT 1", New Object() {imposto & "%"}, rs, True, False) Then
             If rs.RecordCount > 0 Then CodigoTipoCusto = rs.Fields("id").Value
             rs.Close()
         End If
@@ -238,7 +238,7 @@ Partial Public Class frmEntradaNFServicos
     Private Sub carregarMateriais(ByVal codigo As Integer)
         Dim rs As New ADODB.Recordset
         listMaterial.Items.Clear()
-        If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = " & codigo & " ORDER BY `id`", rs, True, False) Then
+        If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = ? ORDER BY `id`", New Object() {codigo}, rs, True, False) Then
             Do While Not rs.EOF
                 Dim item As ListViewItem = listMaterial.Items.Add(Format(rs.Fields("id_material").Value, "00000"))
                 item.SubItems.Add(rs.Fields("descricao").Value & "")
@@ -261,44 +261,48 @@ Partial Public Class frmEntradaNFServicos
     'Materiais da DRS em entrada_det, na ordem das colunas de listMaterial
     Private Sub sSalva_GridMateriais()
         Dim sSQL As String
-        Executar("DELETE FROM `entrada_det` WHERE `id_entrada` = " & Val(txtCodigoAux.Text), True, True, 0)
+        Executar("DELETE FROM `entrada_det` WHERE `id_entrada` = ?", New Object() {Val(txtCodigoAux.Text)}, True, True, 0)
         For Each item As ListViewItem In listMaterial.Items
-            sSQL = "INSERT INTO `entrada_det` SET `id_entrada` = " & Val(txtCodigoAux.Text) & ", "
-            sSQL &= "`id_material` = " & Val(item.SubItems(0).Text) & ", "
-            sSQL &= "`descricao` = '" & SetStringMySql(item.SubItems(1).Text, False) & "', "
-            sSQL &= "`quantidade` = " & NumeroSQL(item.SubItems(2).Text) & ", "
-            sSQL &= "`valor_unitario` = " & NumeroSQL(item.SubItems(3).Text) & ", "
-            sSQL &= "`valor_total` = " & NumeroSQL(item.SubItems(4).Text) & ", "
-            sSQL &= "`icms` = " & NumeroSQL(item.SubItems(5).Text) & ", "
-            sSQL &= "`ValorICMSSubst` = " & NumeroSQL(item.SubItems(6).Text) & ", "
-            sSQL &= "`desconto_item` = " & NumeroSQL(item.SubItems(7).Text) & ", "
-            sSQL &= "`unidade` = '" & SetStringMySql(item.SubItems(8).Text, False) & "', "
-            sSQL &= "`ncm_material` = '" & SetStringMySql(item.SubItems(9).Text, False) & "', "
-            sSQL &= "`cst_icms` = '" & SetStringMySql(item.SubItems(10).Text, False) & "', "
-            sSQL &= "`cfop` = " & Val(item.SubItems(11).Text) & ", "
-            sSQL &= "`aliquota_icms` = " & NumeroSQL(item.SubItems(12).Text) & ", "
-            sSQL &= "`aliqICMS_ST` = " & NumeroSQL(item.SubItems(13).Text) & ", "
-            sSQL &= "`parcela_icms` = " & Val(item.SubItems(14).Text)
-            Executar(sSQL, True, True, 0)
+            sSQL = "INSERT INTO `entrada_det` SET `id_entrada` = ?, "
+            sSQL &= "`id_material` = ?, "
+            sSQL &= "`descricao` = ?, "
+            sSQL &= "`quantidade` = ?, "
+            sSQL &= "`valor_unitario` = ?, "
+            sSQL &= "`valor_total` = ?, "
+            sSQL &= "`icms` = ?, "
+            sSQL &= "`ValorICMSSubst` = ?, "
+            sSQL &= "`desconto_item` = ?, "
+            sSQL &= "`unidade` = ?, "
+            sSQL &= "`ncm_material` = ?, "
+            sSQL &= "`cst_icms` = ?, "
+            sSQL &= "`cfop` = ?, "
+            sSQL &= "`aliquota_icms` = ?, "
+            sSQL &= "`aliqICMS_ST` = ?, "
+            sSQL &= "`parcela_icms` = ?"
+            Executar(sSQL, New Object() {Val(txtCodigoAux.Text), Val(item.SubItems(0).Text), item.SubItems(1).Text, Numero(item.SubItems(2).Text),
+                                         Numero(item.SubItems(3).Text), Numero(item.SubItems(4).Text), Numero(item.SubItems(5).Text), Numero(item.SubItems(6).Text),
+                                         Numero(item.SubItems(7).Text), item.SubItems(8).Text, item.SubItems(9).Text, item.SubItems(10).Text,
+                                         Val(item.SubItems(11).Text), Numero(item.SubItems(12).Text), Numero(item.SubItems(13).Text), Val(item.SubItems(14).Text)}, True, True, 0)
         Next
     End Sub
 
     'Vencimentos da DRS (tipo 'S') em entrada_det_nf
     Private Sub sSalva_GridVencimentos()
         Dim sSQL As String
-        Executar("DELETE FROM `entrada_det_nf` WHERE `tipo` = 'S' AND `id_entrada` = " & Val(txtCodigoAux.Text), True, True, 0)
+        Executar("DELETE FROM `entrada_det_nf` WHERE `tipo` = 'S' AND `id_entrada` = ?", New Object() {Val(txtCodigoAux.Text)}, True, True, 0)
         For Each item As ListViewItem In lvVencimentoNF.Items
-            sSQL = "INSERT INTO `entrada_det_nf` SET `tipo` = 'S', `id_entrada` = " & Val(txtCodigoAux.Text) & ", "
-            sSQL &= "`data_vencimento` = '" & Format(CDate(item.SubItems(1).Text), "yyyy-MM-dd") & "', "
-            sSQL &= "`numero_nf` = '" & SetStringMySql(item.SubItems(2).Text, False) & "', "
-            sSQL &= "`valor` = " & NumeroSQL(item.SubItems(3).Text)
-            Executar(sSQL, True, True, 0)
+            sSQL = "INSERT INTO `entrada_det_nf` SET `tipo` = 'S', `id_entrada` = ?, "
+            sSQL &= "`data_vencimento` = ?, "
+            sSQL &= "`numero_nf` = ?, "
+            sSQL &= "`valor` = ?"
+            Executar(sSQL, New Object() {Val(txtCodigoAux.Text), CDate(item.SubItems(1).Text).Date, item.SubItems(2).Text, Numero(item.SubItems(3).Text)}, True, True, 0)
         Next
     End Sub
 
-    Private Shared Function NumeroSQL(ByVal texto As String) As String
-        If Not IsNumeric(texto) Then Return "0"
-        Return Replace(Replace(CStr(CDbl(texto)), ".", ""), ",", ".")
+    'Valor numérico do texto (vírgula decimal); vazio vale zero
+    Private Shared Function Numero(ByVal texto As String) As Double
+        If Not IsNumeric(texto) Then Return 0
+        Return CDbl(texto)
     End Function
 
     'Retenções: as linhas de custo que não são a nota (1) nem o líquido (16)
@@ -323,14 +327,15 @@ Partial Public Class frmEntradaNFServicos
 
         If chkContabilManual.Checked Or ChkApenasFiscal.Checked Then Exit Sub
 
-        Executar("DELETE FROM `" & tabela & "` WHERE `id_docto` = " & Val(txtCodigoAux.Text) & " AND `tipo` = 'E'", True, True, 0)
+        Executar("DELETE FROM `" & tabela & "` WHERE `id_docto` = ? AND `tipo` = 'E'", New Object() {Val(txtCodigoAux.Text)}, True, True, 0)
         For Each item As ListViewItem In lsvitem.Items
             If tabela = "diario_compras" Then
-                Executar("INSERT INTO `diario_compras` SET `id_docto` = " & Val(txtCodigoAux.Text) & ", `tipo` = 'E', `data` = '" & Format(dtLancamento.Value, "yyyy-MM-dd") & "', " &
-                         "`id_natureza` = " & id_natureza & ", `natureza` = 'Serviços', `almox` = '" & SetStringMySql(almox, False) & "', " &
-                         "`historico` = '" & SetStringMySql(txtHistoricoNF.Text, False) & "', `id_ordem` = 0, " &
-                         "`conta_debito_fornecedor` = '" & SetStringMySql(item.SubItems(2).Text, False) & "', `conta_credito_fornecedor` = '" & SetStringMySql(item.SubItems(3).Text, False) & "', " &
-                         "`valor_fornecedor` = " & NumeroSQL(item.SubItems(5).Text), True, True, 0)
+                Executar("INSERT INTO `diario_compras` SET `id_docto` = ?, `tipo` = 'E', `data` = ?, " &
+                         "`id_natureza` = ?, `natureza` = 'Serviços', `almox` = ?, " &
+                         "`historico` = ?, `id_ordem` = 0, " &
+                         "`conta_debito_fornecedor` = ?, `conta_credito_fornecedor` = ?, " &
+                         "`valor_fornecedor` = ?", New Object() {Val(txtCodigoAux.Text), dtLancamento.Value.Date, id_natureza, almox, txtHistoricoNF.Text,
+                                                                 item.SubItems(2).Text, item.SubItems(3).Text, Numero(item.SubItems(5).Text)}, True, True, 0)
             Else
                 LanctoDiario("", "", 0, "", "", 0, "", "", 0, item.SubItems(3).Text, item.SubItems(2).Text, id_natureza, CDbl(txtCodigoAux.Text),
                              CDbl(item.SubItems(5).Text), dtLancamento.Value, "E", almox)

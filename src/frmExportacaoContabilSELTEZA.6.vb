@@ -39,7 +39,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
         Dim rs As New Recordset
         getDescrTipoNatureza = ""
         If IsDBNull(id_natureza) OrElse Not IsNumeric(id_natureza) Then Exit Function
-        If Consultar("SELECT `tipo` FROM `natureza` WHERE `id` = " & CLng(id_natureza), rs, True, False) Then
+        If Consultar("SELECT `tipo` FROM `natureza` WHERE `id` = ?", New Object() {CLng(id_natureza)}, rs, True, False) Then
             If rs.RecordCount > 0 Then getDescrTipoNatureza = rs.Fields("tipo").Value.ToString
             rs.Close()
         End If
@@ -103,7 +103,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
         getLote = 0
         numero_lote = ""
         descricao_lote = ""
-        If Consultar("SELECT `cod_lote` FROM `" & dbname.Replace("`", "``") & "`.`ctb_lote` WHERE `cod_lote` = '" & cod_lote & "'", rs, True, False) Then
+        If Consultar("SELECT `cod_lote` FROM `" & dbname.Replace("`", "``") & "`.`ctb_lote` WHERE `cod_lote` = ?", New Object() {cod_lote}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 numero_lote = rs.Fields("cod_lote").Value.ToString
                 descricao_lote = "Lote " & Format(lote Mod 100, "00") & "/" & Format(lote \ 100, "0000")
@@ -137,19 +137,10 @@ Partial Public Class frmExportacaoContabilSELTEZA
 
         qtd_itens += 1
         sql = "INSERT INTO `" & dbname.Replace("`", "``") & "`.`diario` SET "
-        sql &= "`id_lote` = " & cab_cod_lote & ", "
-        sql &= "`numero_lote` = '" & SetStringMySql(cab_numero_lote) & "', "
-        sql &= "`descricao_lote` = '" & SetStringMySql(cab_descricao_lote) & "', "
-        sql &= "`data` = '" & Format(cab_data, "yyyy-MM-dd") & "', "
-        sql &= "`id_origem` = " & cab_tipo & ", "
-        sql &= "`documento` = '" & SetStringMySql(cab_nr_documento) & "', "
-        sql &= "`item` = " & qtd_itens & ", "
-        sql &= "`conta` = '" & SetStringMySql(conta) & "', "
-        sql &= "`historico` = '" & SetStringMySql(historico) & "', "
-        sql &= "`valor` = " & SetDoubleMySql(Math.Round(CDbl(valor), 2)) & ", "
-        sql &= "`tipo` = '" & SetStringMySql(deb_cred) & "', "
-        sql &= "`id_empresa` = " & intIdEmpresa
-        Executar(sql, True, True, 0)
+        sql &= "`id_lote` = ?, `numero_lote` = ?, `descricao_lote` = ?, `data` = ?, `id_origem` = ?, `documento` = ?, "
+        sql &= "`item` = ?, `conta` = ?, `historico` = ?, `valor` = ?, `tipo` = ?, `id_empresa` = ?"
+        Executar(sql, New Object() {cab_cod_lote, cab_numero_lote, cab_descricao_lote, cab_data.Date, cab_tipo, cab_nr_documento,
+                                    qtd_itens, conta, historico, Math.Round(CDbl(valor), 2), deb_cred, intIdEmpresa}, True, True, 0)
     End Sub
 
     ''' <summary>
@@ -157,8 +148,8 @@ Partial Public Class frmExportacaoContabilSELTEZA
     ''' </summary>
     Private Sub MarcaDoctoComoExportado(ByVal id_docto As Object, ByVal tipo As Object)
         For Each tabela As String In {"diario", "diario_compras"}
-            Executar("UPDATE `" & tabela & "` SET `data_exportacao` = '" & Format(DataAtiva, "yyyy-MM-dd") & "' " &
-                     "WHERE `id_docto` = " & CLng(id_docto) & " AND `tipo` = '" & SetStringMySql(tipo.ToString) & "'", True, True, 0)
+            Executar("UPDATE `" & tabela & "` SET `data_exportacao` = ? WHERE `id_docto` = ? AND `tipo` = ?",
+                     New Object() {CDate(DataAtiva).Date, CLng(id_docto), tipo.ToString}, True, True, 0)
         Next
     End Sub
 

@@ -12,16 +12,19 @@ Public Class frmImportarEstrutura
         Dim strSql As String
         Dim rs As New ADODB.Recordset
         Dim texto As String
+        Dim parametros As New List(Of Object)
 
         strSql = "SELECT `id`, `id_descricao`, `descricao`, `almox` FROM `estrutura` "
         If txtPesquisa.Text.Trim <> "" Then
-            texto = SetStringMySql(txtPesquisa.Text.Trim, False)
-            strSql &= "WHERE `id_descricao` LIKE '%" & texto & "%' OR `descricao` LIKE '%" & texto & "%' "
+            texto = "%" & txtPesquisa.Text.Trim & "%"
+            strSql &= "WHERE `id_descricao` LIKE ? OR `descricao` LIKE ? "
+            parametros.Add(texto)
+            parametros.Add(texto)
         End If
         strSql &= "ORDER BY `id_descricao` "
 
         ltEstrutura.Items.Clear()
-        If Consultar(strSql, rs, True, False) Then
+        If Consultar(strSql, parametros.ToArray(), rs, True, False) Then
             While Not rs.EOF
                 With ltEstrutura.Items.Add(Format(rs.Fields("id").Value, "00000"))
                     .SubItems.Add(rs.Fields("id_descricao").Value.ToString)

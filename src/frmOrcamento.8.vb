@@ -75,8 +75,8 @@ Partial Public Class frmOrcamento
 
         If banco_vida = "" Or txtCodigoOrcamentoString.Text = "" Then Exit Sub
         If IsNumeric(txtValorPartFinanceira.Text) Then valor = CDbl(txtValorPartFinanceira.Text)
-        Executar("UPDATE " & banco_vida & ".cad_ordem SET `part_fin_cons` = " & SetDoubleMySql(valor) & " " &
-                 "WHERE `id_orcamento_string` = '" & SetStringMySql(txtCodigoOrcamentoString.Text) & "'", True, True, 0)
+        Executar("UPDATE " & banco_vida & ".cad_ordem SET `part_fin_cons` = ? WHERE `id_orcamento_string` = ?",
+                 New Object() {valor, txtCodigoOrcamentoString.Text}, True, True, 0)
     End Sub
 
     Private Function TextoNumero(ByVal valor As Object) As String
@@ -92,15 +92,18 @@ Partial Public Class frmOrcamento
     Public Sub LocalizarOrcamento(ByVal codigo As String, Optional ByVal id_string As String = "")
         Dim rs As New Recordset
         Dim sql As String = "SELECT * FROM `orcamento` WHERE "
+        Dim valor As Object
 
         If IsNumeric(codigo) Then
-            sql &= "`id` = " & CLng(codigo)
+            sql &= "`id` = ?"
+            valor = CLng(codigo)
         ElseIf id_string <> "" Then
-            sql &= "`id_string` = '" & SetStringMySql(id_string) & "'"
+            sql &= "`id_string` = ?"
+            valor = id_string
         Else
             Exit Sub
         End If
-        If Not Consultar(sql, rs, True, False) Then Exit Sub
+        If Not Consultar(sql, New Object() {valor}, rs, True, False) Then Exit Sub
         If rs.RecordCount = 0 Then
             rs.Close()
             MsgBox("Orçamento não encontrado!", vbExclamation)
@@ -170,8 +173,8 @@ Partial Public Class frmOrcamento
         listServAplicado.Items.Clear()
         listServRetirado.Items.Clear()
         sql = "SELECT `id_variavel`, `id_string`, `descricao`, `almox`, `quantidade`, `valor_unitario`, `tipo`, `uc` FROM `orcamento_det` "
-        sql &= "WHERE `id_orcamento` = " & id & " AND `tipo` IN ('EA', 'ER', 'MA', 'MR', 'SA', 'SR') ORDER BY `tipo`, `ponto`, `id`"
-        If Consultar(sql, rs, True, False) Then
+        sql &= "WHERE `id_orcamento` = ? AND `tipo` IN ('EA', 'ER', 'MA', 'MR', 'SA', 'SR') ORDER BY `tipo`, `ponto`, `id`"
+        If Consultar(sql, New Object() {id}, rs, True, False) Then
             Do While Not rs.EOF
                 Dim item As ListViewItem
                 Select Case rs.Fields("tipo").Value.ToString
@@ -205,7 +208,7 @@ Partial Public Class frmOrcamento
     Public Sub LocalizarRua(ByVal codigo As String)
         Dim rs As New Recordset
         If Not IsNumeric(codigo) Then Exit Sub
-        If Consultar("SELECT `descricao`, `descricao_completa` FROM `logra_rua` WHERE `id` = " & CLng(codigo), rs, True, False) Then
+        If Consultar("SELECT `descricao`, `descricao_completa` FROM `logra_rua` WHERE `id` = ?", New Object() {CLng(codigo)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigoLogradouro.Text = CLng(codigo)
                 txtDescrLogradouro.Text = IIf(rs.Fields("descricao_completa").Value & "" <> "", rs.Fields("descricao_completa").Value & "", rs.Fields("descricao").Value & "")
@@ -223,7 +226,7 @@ Partial Public Class frmOrcamento
     Public Sub LocalizarRuaLC(ByVal codigo As String)
         Dim rs As New Recordset
         If Not IsNumeric(codigo) Then Exit Sub
-        If Consultar("SELECT `descricao`, `descricao_bairro`, `descricao_municipio` FROM " & strBD_LinkCenter & ".`logra_rua` WHERE `id` = " & CLng(codigo), rs, True, False) Then
+        If Consultar("SELECT `descricao`, `descricao_bairro`, `descricao_municipio` FROM " & strBD_LinkCenter & ".`logra_rua` WHERE `id` = ?", New Object() {CLng(codigo)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigoLogradouro.Text = CLng(codigo)
                 txtDescrLogradouro.Text = rs.Fields("descricao").Value & " - " & rs.Fields("descricao_bairro").Value & " - " & rs.Fields("descricao_municipio").Value
@@ -241,7 +244,7 @@ Partial Public Class frmOrcamento
     Private Sub LocalizarServico(ByVal codigo As String, ByVal txtCodigo As TextBox, ByVal txtDescr As TextBox, ByVal txtQuantidade As TextBox, ByVal lista As ListView)
         Dim rs As New Recordset
         If Not IsNumeric(codigo) Then Exit Sub
-        If Consultar("SELECT `descricao` FROM `servico` WHERE `id` = " & CLng(codigo), rs, True, False) Then
+        If Consultar("SELECT `descricao` FROM `servico` WHERE `id` = ?", New Object() {CLng(codigo)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigo.Text = Format(CLng(codigo), "00000")
                 txtDescr.Text = rs.Fields("descricao").Value & ""
@@ -274,7 +277,7 @@ Partial Public Class frmOrcamento
     Public Sub LocalizarPrestadorServico(ByVal codigo As String)
         Dim rs As New Recordset
         If Not IsNumeric(codigo) Then Exit Sub
-        If Consultar("SELECT `nome`, `valor_homem_hora`, `valor_homem_hora_linha_viva` FROM `prestador_servico` WHERE `id` = " & CLng(codigo), rs, True, False) Then
+        If Consultar("SELECT `nome`, `valor_homem_hora`, `valor_homem_hora_linha_viva` FROM `prestador_servico` WHERE `id` = ?", New Object() {CLng(codigo)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigoPrestador.Text = Format(CLng(codigo), "00000")
                 txtDescrPrestador.Text = rs.Fields("nome").Value & ""
@@ -302,10 +305,10 @@ Partial Public Class frmOrcamento
         Dim rpt As New ReportDocument
         Dim id As Integer = CInt(txtCodigoORC.Text)
 
-        If Not Consultar("SELECT * FROM `orcamento` WHERE `id` = " & id, rs, True, False) Then Exit Sub
+        If Not Consultar("SELECT * FROM `orcamento` WHERE `id` = ?", New Object() {id}, rs, True, False) Then Exit Sub
         If rs.RecordCount = 0 Then Exit Sub
-        If Not Consultar("SELECT `tipo`, `ponto`, `id_variavel`, `descricao`, `almox`, `unidade`, `quantidade`, `valor_unitario`, `valor_total_monetario` FROM `orcamento_det` WHERE `id_orcamento` = " & id & " ORDER BY `tipo`, `ponto`, `id`", rsDet, True, False) Then Exit Sub
-        If Not Consultar("SELECT `descricao`, `valor`, `tipo` FROM `orcamento_proc` WHERE `id_orcamento` = " & id & " ORDER BY `id`", rsProc, True, False) Then Exit Sub
+        If Not Consultar("SELECT `tipo`, `ponto`, `id_variavel`, `descricao`, `almox`, `unidade`, `quantidade`, `valor_unitario`, `valor_total_monetario` FROM `orcamento_det` WHERE `id_orcamento` = ? ORDER BY `tipo`, `ponto`, `id`", New Object() {id}, rsDet, True, False) Then Exit Sub
+        If Not Consultar("SELECT `descricao`, `valor`, `tipo` FROM `orcamento_proc` WHERE `id_orcamento` = ? ORDER BY `id`", New Object() {id}, rsProc, True, False) Then Exit Sub
 
         Try
             rpt.Load(My.Application.Info.DirectoryPath & "\Report\repOrcamento.rpt")

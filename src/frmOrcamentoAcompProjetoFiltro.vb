@@ -15,7 +15,7 @@ Public Class frmOrcamentoAcompProjetoFiltro
         ' A primeira opção (id 0) é "Todos", que não filtra.
         idColaboradores.Add(0)
         cmbColaborador.Items.Add("Todos")
-        If Consultar("SELECT DISTINCT `id_colaborador`, `nome_colaborador` FROM `orcamento_projeto` WHERE `status` = '" & SetStringMySql(status, False) & "' AND `id_colaborador` <> 0 ORDER BY `nome_colaborador`", rs, True, False) Then
+        If Consultar("SELECT DISTINCT `id_colaborador`, `nome_colaborador` FROM `orcamento_projeto` WHERE `status` = ? AND `id_colaborador` <> 0 ORDER BY `nome_colaborador`", New Object() {status}, rs, True, False) Then
             While Not rs.EOF
                 idColaboradores.Add(CInt(rs.Fields("id_colaborador").Value))
                 cmbColaborador.Items.Add(Format(rs.Fields("id_colaborador").Value, "00000") & " - " & rs.Fields("nome_colaborador").Value & "")

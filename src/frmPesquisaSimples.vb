@@ -33,21 +33,23 @@ Public Class frmPesquisaSimples
     End Sub
 
     ''' <summary>
-    ''' Monta a consulta com o filtro digitado (escapado com SetStringMySql, e com % e _ tomados
+    ''' Monta a consulta com o filtro digitado (passado como valor de LIKE ?, com % e _ tomados
     ''' como texto) e preenche a lista. As colunas da lista são criadas na primeira vez.
     ''' </summary>
     Public Sub Listar()
         Dim strSQL As String
         Dim criterio As String = ""
         Dim rs As New ADODB.Recordset
+        Dim parametros As New List(Of Object)
 
         If (p4CriterioOpcional & "").Trim <> "" Then criterio = "(" & p4CriterioOpcional & ")"
 
         If txtPesquisa.Text.Trim <> "" AndAlso colunasFiltro.Count > 0 Then
-            Dim texto As String = Replace(Replace(SetStringMySql(txtPesquisa.Text.Trim), "%", "\%"), "_", "\_")
+            Dim texto As String = Replace(Replace(txtPesquisa.Text.Trim, "%", "\%"), "_", "\_")
             Dim partes As New List(Of String)
             For Each coluna As String In colunasFiltro
-                partes.Add(coluna & " LIKE '%" & texto & "%'")
+                partes.Add(coluna & " LIKE ?")
+                parametros.Add("%" & texto & "%")
             Next
             If criterio <> "" Then criterio &= " AND "
             criterio &= "(" & String.Join(" OR ", partes) & ")"
@@ -58,7 +60,7 @@ Public Class frmPesquisaSimples
         If (p10GroupBy & "").Trim <> "" Then strSQL &= " GROUP BY " & p10GroupBy
         If (p5OrdemListagem & "").Trim <> "" Then strSQL &= " ORDER BY " & p5OrdemListagem
 
-        If Not Consultar(strSQL, rs, True, False) Then Exit Sub
+        If Not Consultar(strSQL, parametros.ToArray(), rs, True, False) Then Exit Sub
 
         If ltResultado.Columns.Count = 0 Then CriarColunas(rs)
 

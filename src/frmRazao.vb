@@ -13,24 +13,24 @@ Public Class frmRazao
         Dim sSQL As String = ""
         Dim rs As New Recordset
         Dim dblSaldo As Double = 0
-        Dim strDataFechada As String = ""
-        Dim strAlmox As String = Replace(Replace(almox, "\", "\\"), "'", "''")
+        Dim dtDataFechada As Date? = Nothing
+        Dim parametros As New List(Of Object)
 
         ' An almox can have two closing rows on the same day (stock and transit), so both are
         ' summed.
         sSQL = "SELECT `data_fechada`, SUM(`saldo`) AS `saldo` "
         sSQL &= "FROM `fechamento_diario` "
-        sSQL &= "WHERE `almox` = '" & strAlmox & "' "
-        sSQL &= "AND `regional` = " & regional & " "
+        sSQL &= "WHERE `almox` = ? "
+        sSQL &= "AND `regional` = ? "
         sSQL &= "AND `data_fechada` = (SELECT MAX(`data_fechada`) FROM `fechamento_diario` "
-        sSQL &= "WHERE `almox` = '" & strAlmox & "' AND `regional` = " & regional & " "
-        sSQL &= "AND `data_fechada` <= '" & Format(data, "yyyy-MM-dd") & "') "
+        sSQL &= "WHERE `almox` = ? AND `regional` = ? "
+        sSQL &= "AND `data_fechada` <= ?) "
         sSQL &= "GROUP BY `data_fechada` "
 
-        If Consultar(sSQL, rs, True, False) Then
+        If Consultar(sSQL, New Object() {almox, regional, almox, regional, data.Date}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 dblSaldo = CDbl(rs.Fields("saldo").Value)
-                strDataFechada = Format(rs.Fields("data_fechada").Value, "yyyy-MM-dd")
+                dtDataFechada = CDate(rs.Fields("data_fechada").Value).Date
             End If
             rs.Close()
         End If
@@ -39,14 +39,18 @@ Public Class frmRazao
         sSQL &= "COALESCE(SUM(IF(`tipo` IN ('E', 'TE'), `valor`, 0)), 0) AS `entradas`, "
         sSQL &= "COALESCE(SUM(IF(`tipo` IN ('S', 'TS') OR (MID(`tipo`, 1, 1) = 'R' AND NOT ISNULL(`conta_deb`)), `valor`, 0)), 0) AS `saidas` "
         sSQL &= "FROM `diario` "
-        sSQL &= "WHERE `almox` = '" & strAlmox & "' "
-        sSQL &= "AND `regional` = " & regional & " "
-        If strDataFechada <> "" Then
-            sSQL &= "AND `data` > '" & strDataFechada & "' "
+        sSQL &= "WHERE `almox` = ? "
+        sSQL &= "AND `regional` = ? "
+        parametros.Add(almox)
+        parametros.Add(regional)
+        If dtDataFechada.HasValue Then
+            sSQL &= "AND `data` > ? "
+            parametros.Add(dtDataFechada.Value)
         End If
-        sSQL &= "AND `data` <= '" & Format(data, "yyyy-MM-dd") & "' "
+        sSQL &= "AND `data` <= ? "
+        parametros.Add(data.Date)
 
-        If Consultar(sSQL, rs, True, False) Then
+        If Consultar(sSQL, parametros.ToArray(), rs, True, False) Then
             If rs.RecordCount > 0 Then
                 dblSaldo = dblSaldo + CDbl(rs.Fields("entradas").Value) - CDbl(rs.Fields("saidas").Value)
             End If

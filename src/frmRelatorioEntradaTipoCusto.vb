@@ -14,14 +14,16 @@ Public Class frmRelatorioEntradaTipoCusto
         strSql = "SELECT `tipo_ordem`, `id`, `almox`, `data_entrada`, `natureza`, `ordem`, `subordem`, `conta_deb`, `conta_cred`, `nome_fornecedor`, "
         strSql += "(SELECT ROUND(SUM(`valor_efetivo`), 2) FROM `entrada_det` WHERE `entrada_det`.`id_entrada` = `entrada`.`id`) AS `valor` "
         strSql += "FROM `entrada` "
-        strSql += "WHERE `data_entrada` BETWEEN '" & Format(data1, "yyyy-MM-dd") & "' AND '" & Format(data2, "yyyy-MM-dd") & "' "
-        strSql += "AND `regional` = " & intRegional & " "
+        strSql += "WHERE `data_entrada` BETWEEN ? AND ? "
+        strSql += "AND `regional` = ? "
+        Dim parametros As New List(Of Object) From {data1.Date, data2.Date, intRegional}
         If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
-            strSql += "AND `almox` = '" & Mid(cmbAlmox.Text, 1, 2) & "' "
+            strSql += "AND `almox` = ? "
+            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
         End If
         strSql += "ORDER BY `tipo_ordem`, `ordem`, `subordem`, `id` "
 
-        If Consultar(strSql, rcdEntrada, True, False) Then
+        If Consultar(strSql, parametros.ToArray(), rcdEntrada, True, False) Then
             If rcdEntrada.RecordCount > 0 Then
                 Try
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\repEntradaTipoCusto.rpt")

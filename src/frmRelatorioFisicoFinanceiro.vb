@@ -24,14 +24,16 @@ Public Class frmRelatorioFisicoFinanceiro
         strSql = "SELECT `d`.`almox`, `m`.`id`, `m`.`descricao`, `m`.`unidade`, `d`.`saldo_fisico`, `d`.`preco_medio`, `d`.`saldo_financeiro` "
         strSql += "FROM `material` `m`, `material_detalhe` `d` "
         strSql += "WHERE `m`.`id` = `d`.`id` "
-        strSql += "AND `d`.`regional` = " & intRegional & " "
+        strSql += "AND `d`.`regional` = ? "
+        Dim parametros As New List(Of Object) From {intRegional}
         If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
-            strSql += "AND `d`.`almox` = '" & Mid(cmbAlmox.Text, 1, 2) & "' "
+            strSql += "AND `d`.`almox` = ? "
+            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
         End If
         strSql += "AND (`d`.`saldo_fisico` <> 0 OR `d`.`saldo_financeiro` <> 0) "
         strSql += "ORDER BY `d`.`almox`, `m`.`descricao` "
 
-        If Consultar(strSql, rcdMaterial, True, False) Then
+        If Consultar(strSql, parametros.ToArray(), rcdMaterial, True, False) Then
             If rcdMaterial.RecordCount > 0 Then
                 Try
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\repFisicoFinanceiro.rpt")

@@ -2,47 +2,46 @@ Imports ADODB
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Public Class frmRelatorioSaidaPorConta
-    ''' <summary>
-    ''' Backslashes are doubled as well as single quotes, because the database treats a backslash
-    ''' inside a quoted literal as an escape. For example, O'Neil\ becomes O''Neil\\.
-    ''' </summary>
-    Private Function EscaparSql(ByVal valor As String) As String
-        Return Replace(Replace(valor, "\", "\\"), "'", "''")
-    End Function
     Public Sub ProcessarSimples(data1 As Date, data2 As Date, Optional ByVal diretoParaImp As Boolean = False)
         Dim strSql As String = ""
         Dim rcdSaida As New Recordset
         Dim rcdItem As New Recordset
         Dim objReport As New ReportDocument
+        Dim parametros As New List(Of Object)
 
         ' The exit's counterpart is the debited account (the stock account is credited), so the
         ' totals go by conta_deb, as the entry report's go by conta_cred.
         strSql = "SELECT `almox`, `conta_deb` AS `conta`, SUM(`valor`) AS `valor` "
         strSql += "FROM `diario` "
         strSql += "WHERE NOT ISNULL(`conta_deb`) "
-        ' BETWEEN includes both ends, and the dates are sent as yyyy-MM-dd text.
-        strSql += "AND `data` BETWEEN '" & Format(data1, "yyyy-MM-dd") & "' AND '" & Format(data2, "yyyy-MM-dd") & "' "
+        ' BETWEEN includes both ends, and the dates are sent without the time of day.
+        strSql += "AND `data` BETWEEN ? AND ? "
         strSql += "AND `tipo` = 'S' "
-        strSql += "AND `regional` = " & intRegional & " "
+        strSql += "AND `regional` = ? "
+        parametros.AddRange(New Object() {data1.Date, data2.Date, intRegional})
         ' The first two characters of the combo text are the warehouse code. An empty code or "XX"
         ' means no warehouse filter.
         If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
-            strSql += " and almox='" & Mid(cmbAlmox.Text, 1, 2) & "'"
+            strSql += " and almox=? "
+            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
         End If
         If cmbTipo.SelectedIndex > 0 Then
-            strSql += " and id_natureza IN (SELECT id FROM natureza WHERE tipo='" & cmbTipo.Text & "')"
+            strSql += " and id_natureza IN (SELECT id FROM natureza WHERE tipo=?)"
+            parametros.Add(cmbTipo.Text)
         End If
         If txtOrdem.Text.Length > 0 Then
-            strSql += " and ordem='" & EscaparSql(txtOrdem.Text) & "'"
+            strSql += " and ordem=? "
+            parametros.Add(txtOrdem.Text)
         End If
         If txtSubordem.Text.Length > 0 Then
-            strSql += " and subordem='" & EscaparSql(txtSubordem.Text) & "'"
+            strSql += " and subordem=? "
+            parametros.Add(txtSubordem.Text)
         End If
         strSql += "GROUP BY `conta_deb`, `almox` "
         strSql += "ORDER BY `conta_deb` "
 
         ' When the query returns no rows, nothing is shown or printed and no message appears.
-        If Consultar(strSql, rcdSaida, True, False) Then
+        If Consultar(strSql, parametros.ToArray(), rcdSaida, True, False) Then
             If rcdSaida.RecordCount > 0 Then
                 Try
                     ' The report file is looked up beside the executable. If loading fails, the
@@ -76,28 +75,34 @@ Public Class frmRelatorioSaidaPorConta
         Dim rcdSaida As New Recordset
         Dim rcdItem As New Recordset
         Dim objReport As New ReportDocument
+        Dim parametros As New List(Of Object)
 
         ' valor_total is the sum of the exit's detail values, rounded to 2 decimals.
         strSql = "select id, almox, data_saida, natureza, ordem, subordem, conta_deb, conta_cred, requisitante, (select descricao from setor where setor.id=saida.id_setor) as nome_setor, (select round(sum(valor_total),2) from saida_det where saida_det.id_saida=saida.id) as valor_total "
         strSql += "from saida "
-        strSql += "where data_saida between '" & Format(data1, "yyyy-MM-dd") & "' and '" & Format(data2, "yyyy-MM-dd") & "' "
-        strSql += "and id_regional = " & intRegional
+        strSql += "where data_saida between ? and ? "
+        strSql += "and id_regional = ?"
+        parametros.AddRange(New Object() {data1.Date, data2.Date, intRegional})
         If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
-            strSql += " and almox='" & Mid(cmbAlmox.Text, 1, 2) & "'"
+            strSql += " and almox=?"
+            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
         End If
         If cmbTipo.SelectedIndex > 0 Then
-            strSql += " and natureza='" & cmbTipo.Text & "'"
+            strSql += " and natureza=?"
+            parametros.Add(cmbTipo.Text)
         End If
         If txtOrdem.Text.Length > 0 Then
-            strSql += " and ordem='" & EscaparSql(txtOrdem.Text) & "'"
+            strSql += " and ordem=?"
+            parametros.Add(txtOrdem.Text)
         End If
         If txtSubordem.Text.Length > 0 Then
-            strSql += " and subordem='" & EscaparSql(txtSubordem.Text) & "'"
+            strSql += " and subordem=?"
+            parametros.Add(txtSubordem.Text)
         End If
 
         strSql += " order by id, conta_deb"
 
-        If Consultar(strSql, rcdSaida, True, False) Then
+        If Consultar(strSql, parametros.ToArray(), rcdSaida, True, False) Then
             If rcdSaida.RecordCount > 0 Then
                 ' The item query applies only the date, regional and almox filters, and keeps only
                 ' rows with a positive quantity.
@@ -105,14 +110,16 @@ Public Class frmRelatorioSaidaPorConta
                 strSql += "quantidade_saida AS quantidade, saida_det.valor_unitario, saida_det.valor_total, conta_deb, conta_cred "
                 strSql += "FROM saida, saida_det "
                 strSql += "WHERE saida.id = saida_det.id_saida And quantidade_saida > 0 "
-                strSql += "and data_saida between '" & Format(data1, "yyyy-MM-dd") & "' and '" & Format(data2, "yyyy-MM-dd") & "' "
-                strSql += "and id_regional = " & intRegional
+                strSql += "and data_saida between ? and ? "
+                strSql += "and id_regional = ?"
+                parametros = New List(Of Object) From {data1.Date, data2.Date, intRegional}
                 If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
-                    strSql += " and saida.almox='" & Mid(cmbAlmox.Text, 1, 2) & "'"
+                    strSql += " and saida.almox=?"
+                    parametros.Add(Mid(cmbAlmox.Text, 1, 2))
                 End If
                 strSql += " order by saida.id, conta_deb "
 
-                Consultar(strSql, rcdItem, True, False)
+                Consultar(strSql, parametros.ToArray(), rcdItem, True, False)
 
                 Try
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\repSaidaPorConta.rpt")

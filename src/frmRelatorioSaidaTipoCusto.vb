@@ -14,14 +14,16 @@ Public Class frmRelatorioSaidaTipoCusto
         strSql = "SELECT `tipo_ordem`, `id`, `almox`, `data_saida`, `natureza`, `ordem`, `subordem`, `conta_deb`, `conta_cred`, `requisitante`, "
         strSql += "(SELECT ROUND(SUM(`valor_total`), 2) FROM `saida_det` WHERE `saida_det`.`id_saida` = `saida`.`id`) AS `valor` "
         strSql += "FROM `saida` "
-        strSql += "WHERE `data_saida` BETWEEN '" & Format(data1, "yyyy-MM-dd") & "' AND '" & Format(data2, "yyyy-MM-dd") & "' "
-        strSql += "AND `id_regional` = " & intRegional & " "
+        strSql += "WHERE `data_saida` BETWEEN ? AND ? "
+        strSql += "AND `id_regional` = ? "
+        Dim parametros As New List(Of Object) From {data1.Date, data2.Date, intRegional}
         If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
-            strSql += "AND `almox` = '" & Mid(cmbAlmox.Text, 1, 2) & "' "
+            strSql += "AND `almox` = ? "
+            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
         End If
         strSql += "ORDER BY `tipo_ordem`, `ordem`, `subordem`, `id` "
 
-        If Consultar(strSql, rcdSaida, True, False) Then
+        If Consultar(strSql, parametros.ToArray(), rcdSaida, True, False) Then
             If rcdSaida.RecordCount > 0 Then
                 Try
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\repSaidaTipoCusto.rpt")

@@ -17,14 +17,14 @@ Public Class frmReparoEnvio
         sel1 = "SELECT `reparo`.*, "
         sel1 &= "(SELECT `data_saida` FROM `saida` WHERE `saida`.`id` = `reparo`.`id_saida`) AS `data_saida` "
         sel1 &= "FROM `reparo` "
-        sel1 &= "WHERE `id` = " & id & " "
+        sel1 &= "WHERE `id` = ? "
 
         sel2 = "SELECT `id_reparo`, `id_material`, `id_sub`, `descricao_material`, `unidade`, `num_patrimonial`, `identificacao`, `valor_unitario`, ROUND(`valor_total`, 2) AS `valor_total` "
         sel2 &= "FROM `reparo_det` "
-        sel2 &= "WHERE `id_reparo` = " & id & " "
+        sel2 &= "WHERE `id_reparo` = ? "
         sel2 &= "ORDER BY `id_material`, `id_sub` "
 
-        If Consultar(sel1, rst1, True, False) And Consultar(sel2, rst2, True, False) Then
+        If Consultar(sel1, New Object() {id}, rst1, True, False) And Consultar(sel2, New Object() {id}, rst2, True, False) Then
             If rst1.RecordCount > 0 Then
                 Dim intRegionalReparo As Integer = IIf(IsDBNull(rst1.Fields("regional").Value), intRegional, rst1.Fields("regional").Value)
                 Try

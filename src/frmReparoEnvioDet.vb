@@ -37,9 +37,9 @@ Public Class frmReparoEnvioDet
 
         sql = "SELECT * "
         sql &= "FROM `reparo_det` "
-        sql &= "WHERE `id` = " & id & " "
+        sql &= "WHERE `id` = ? "
 
-        If Consultar(sql, rs, True, False) Then
+        If Consultar(sql, New Object() {id}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigoMaterial.Text = Format(rs.Fields("id_material").Value, "00000")
                 txtSequencia.Text = rs.Fields("id_sub").Value.ToString

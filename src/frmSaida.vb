@@ -117,16 +117,16 @@ Public Class frmSaida
         strSql &= "(SELECT `descricao` FROM `almox` WHERE `almox`.`id` = `s`.`almox`) AS `descr_almox`, "
         strSql &= "(SELECT `descricao` FROM `natureza` WHERE `natureza`.`id` = `s`.`id_natureza`) AS `descr_natureza`, "
         strSql &= "`d`.`id_material`, `d`.`descricao` AS `ddescricao`, `d`.`unidade`, `d`.`quantidade_requisitada`, `d`.`quantidade_saida`, `d`.`valor_unitario`, `d`.`valor_total`, "
-        strSql &= "(SELECT `saldo_fisico` FROM `material_detalhe` `md` WHERE `md`.`id` = `d`.`id_material` AND `md`.`almox` = `s`.`almox` AND `md`.`regional` = " & intRegional & ") AS `saldo_fisico`, "
-        strSql &= "(SELECT `preco_medio` FROM `material_detalhe` `md` WHERE `md`.`id` = `d`.`id_material` AND `md`.`almox` = `s`.`almox` AND `md`.`regional` = " & intRegional & ") AS `preco_medio` "
+        strSql &= "(SELECT `saldo_fisico` FROM `material_detalhe` `md` WHERE `md`.`id` = `d`.`id_material` AND `md`.`almox` = `s`.`almox` AND `md`.`regional` = ?) AS `saldo_fisico`, "
+        strSql &= "(SELECT `preco_medio` FROM `material_detalhe` `md` WHERE `md`.`id` = `d`.`id_material` AND `md`.`almox` = `s`.`almox` AND `md`.`regional` = ?) AS `preco_medio` "
         strSql &= "FROM `saida` `s` LEFT JOIN `saida_det` `d` ON `d`.`id_saida` = `s`.`id` "
-        strSql &= "WHERE `s`.`id` = " & Val(pIdSaida) & " "
+        strSql &= "WHERE `s`.`id` = ? "
         If Not pPermitirFabricacao Then
             strSql &= "AND `s`.`natureza` <> 'Fabricação' "
         End If
         strSql &= "ORDER BY `d`.`id` "
 
-        If Consultar(strSql, rs, True, False) Then
+        If Consultar(strSql, New Object() {intRegional, intRegional, Val(pIdSaida)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigo.Text = Format(Val(pIdSaida), "00000")
                 txtCodigoAux.Text = Val(pIdSaida)
@@ -227,8 +227,8 @@ Public Class frmSaida
         'Recupera o cabeçalho da saída
         strSql = "SELECT `almox`, `natureza`, `id_natureza`, `id_ordem`, `id_regional`, `data_saida`, `data_cancelamento` "
         strSql &= "FROM `saida` "
-        strSql &= "WHERE `id` = " & intIdSaida & " "
-        If Not Consultar(strSql, rs, True, False) Then
+        strSql &= "WHERE `id` = ? "
+        If Not Consultar(strSql, New Object() {intIdSaida}, rs, True, False) Then
             Return False
         End If
         If rs.RecordCount <= 0 Then
@@ -266,10 +266,10 @@ Public Class frmSaida
         strSql = "SELECT `d`.`id`, `d`.`id_material`, `d`.`descricao`, `d`.`quantidade_requisitada`, "
         strSql &= "`md`.`saldo_fisico`, `md`.`saldo_financeiro`, `md`.`preco_medio` "
         strSql &= "FROM `saida_det` `d` LEFT JOIN `material_detalhe` `md` ON `md`.`id` = `d`.`id_material` "
-        strSql &= "AND `md`.`almox` = '" & SetStringMySql(strAlmox, False) & "' AND `md`.`regional` = " & intRegional & " "
-        strSql &= "WHERE `d`.`id_saida` = " & intIdSaida & " "
+        strSql &= "AND `md`.`almox` = ? AND `md`.`regional` = ? "
+        strSql &= "WHERE `d`.`id_saida` = ? "
         strSql &= "ORDER BY `d`.`id` "
-        If Not Consultar(strSql, rsItens, True, False) Then
+        If Not Consultar(strSql, New Object() {strAlmox, intRegional, intIdSaida}, rsItens, True, False) Then
             Return False
         End If
         If rsItens.RecordCount <= 0 Then
@@ -308,39 +308,39 @@ Public Class frmSaida
             End If
 
             strSql = "UPDATE `material_detalhe` SET "
-            strSql &= "`saldo_fisico` = `saldo_fisico` - " & SetDoubleMySql(dblQuantidade) & ", "
-            strSql &= "`saldo_financeiro` = `saldo_financeiro` - " & SetDoubleMySql(dblValorTotal) & " "
-            strSql &= "WHERE `id` = " & rsItens("id_material").Value & " "
-            strSql &= "AND `almox` = '" & SetStringMySql(strAlmox, False) & "' "
-            strSql &= "AND `regional` = " & intRegional & " "
-            If Not Executar(strSql, True, True, 0) Then blnOk = False
+            strSql &= "`saldo_fisico` = `saldo_fisico` - ?, "
+            strSql &= "`saldo_financeiro` = `saldo_financeiro` - ? "
+            strSql &= "WHERE `id` = ? "
+            strSql &= "AND `almox` = ? "
+            strSql &= "AND `regional` = ? "
+            If Not Executar(strSql, New Object() {dblQuantidade, dblValorTotal, rsItens("id_material").Value, strAlmox, intRegional}, True, True, 0) Then blnOk = False
 
             strSql = "UPDATE `saida_det` SET "
-            strSql &= "`quantidade_saida` = " & SetDoubleMySql(dblQuantidade) & ", "
-            strSql &= "`valor_unitario` = " & SetDoubleMySql(dblPrecoMedio) & ", "
-            strSql &= "`valor_total` = " & SetDoubleMySql(dblValorTotal) & " "
-            strSql &= "WHERE `id` = " & rsItens("id").Value & " "
-            If Not Executar(strSql, True, True, 0) Then blnOk = False
+            strSql &= "`quantidade_saida` = ?, "
+            strSql &= "`valor_unitario` = ?, "
+            strSql &= "`valor_total` = ? "
+            strSql &= "WHERE `id` = ? "
+            If Not Executar(strSql, New Object() {dblQuantidade, dblPrecoMedio, dblValorTotal, rsItens("id").Value}, True, True, 0) Then blnOk = False
 
             'Material emprestado fica em trânsito até a entrada de devolução (EfetivarEntrada), e
             'CancelarSaida o apaga pelo documento de saída.
             If strNatureza = "Empréstimo" Then
                 strSql = "INSERT INTO `material_transito` SET "
-                strSql &= "`id` = " & rsItens("id_material").Value & ", "
+                strSql &= "`id` = ?, "
                 strSql &= "`id_sub` = 0, "
-                strSql &= "`almox` = '" & SetStringMySql(strAlmox, False) & "', "
-                strSql &= "`preco_medio` = " & SetDoubleMySql(dblPrecoMedio) & ", "
-                strSql &= "`saldo_fisico` = " & SetDoubleMySql(dblQuantidade) & ", "
-                strSql &= "`saldo_financeiro` = " & SetDoubleMySql(dblValorTotal) & ", "
-                strSql &= "`id_docto_saida` = " & intIdSaida & ", "
+                strSql &= "`almox` = ?, "
+                strSql &= "`preco_medio` = ?, "
+                strSql &= "`saldo_fisico` = ?, "
+                strSql &= "`saldo_financeiro` = ?, "
+                strSql &= "`id_docto_saida` = ?, "
                 strSql &= "`id_docto_entrada` = 0, "
                 strSql &= "`id_docto_reparo` = 0, "
                 strSql &= "`id_laudo` = 0, "
-                strSql &= "`regional` = " & intRegional & ", "
-                strSql &= "`data_saida` = '" & Format(dtSaida, "yyyy-MM-dd") & "', "
+                strSql &= "`regional` = ?, "
+                strSql &= "`data_saida` = ?, "
                 strSql &= "`data_retorno` = NULL, "
                 strSql &= "`data_reparo` = NULL"
-                If Not Executar(strSql, True, True, 0) Then blnOk = False
+                If Not Executar(strSql, New Object() {rsItens("id_material").Value, strAlmox, dblPrecoMedio, dblQuantidade, dblValorTotal, intIdSaida, intRegional, dtSaida.Date}, True, True, 0) Then blnOk = False
             End If
 
             dblValorSaida += dblValorTotal
@@ -350,26 +350,26 @@ Public Class frmSaida
 
         'Atualiza o cabeçalho
         strSql = "UPDATE `saida` SET "
-        strSql &= "`data_saida` = '" & Format(dtSaida, "yyyy-MM-dd") & "' "
-        strSql &= "WHERE `id` = " & intIdSaida & " "
-        If Not Executar(strSql, True, True, 0) Then blnOk = False
+        strSql &= "`data_saida` = ? "
+        strSql &= "WHERE `id` = ? "
+        If Not Executar(strSql, New Object() {dtSaida.Date, intIdSaida}, True, True, 0) Then blnOk = False
 
         If ReProcessamento = False Then
             ' Fabricação records its own ordem_proc row (type F) in frmFabricacao.
             If strNatureza <> "Fabricação" Then
                 strSql = "DELETE FROM `ordem_proc` "
-                strSql &= "WHERE `id_docto` = " & intIdSaida & " "
-                strSql &= "AND `data_docto` = '" & Format(DataAtiva, "yyyy-MM-dd") & "' "
+                strSql &= "WHERE `id_docto` = ? "
+                strSql &= "AND `data_docto` = ? "
                 strSql &= "AND `tipo` = 'S' "
-                strSql &= "AND `regional` = " & intRegional & " "
-                If Not Executar(strSql, True, True, 0) Then blnOk = False
+                strSql &= "AND `regional` = ? "
+                If Not Executar(strSql, New Object() {intIdSaida, DataAtiva.Date, intRegional}, True, True, 0) Then blnOk = False
 
                 strSql = "INSERT INTO `ordem_proc` SET "
-                strSql &= "`id_docto` = " & intIdSaida & ", "
-                strSql &= "`data_docto` = '" & Format(DataAtiva, "yyyy-MM-dd") & "', "
+                strSql &= "`id_docto` = ?, "
+                strSql &= "`data_docto` = ?, "
                 strSql &= "`tipo` = 'S', "
-                strSql &= "`regional` = " & intRegional & " "
-                If Not Executar(strSql, True, True, 0) Then blnOk = False
+                strSql &= "`regional` = ? "
+                If Not Executar(strSql, New Object() {intIdSaida, DataAtiva.Date, intRegional}, True, True, 0) Then blnOk = False
             End If
         End If
 
@@ -407,13 +407,13 @@ Public Class frmSaida
         sel1 &= "`beneficiado`, `descricao`, `endereco`, `requisitante`, `recebedor`, "
         sel1 &= "(SELECT COALESCE(SUM(`valor_total`), 0) FROM `saida_det` WHERE `saida_det`.`id_saida` = `saida`.`id`) AS `valor_total` "
         sel1 &= "FROM `saida` "
-        sel1 &= "WHERE `id` = " & id & " "
+        sel1 &= "WHERE `id` = ? "
 
         sel2 = "SELECT `id_saida`, `id_material`, `descricao`, `unidade`, `quantidade_requisitada`, `quantidade_saida`, `valor_unitario`, ROUND(`valor_total`, 2) AS `valor_total` "
         sel2 &= "FROM `saida_det` "
-        sel2 &= "WHERE `id_saida` = " & id & " "
+        sel2 &= "WHERE `id_saida` = ? "
 
-        If Consultar(sel1, rst1, True, False) And Consultar(sel2, rst2, True, False) Then
+        If Consultar(sel1, New Object() {id}, rst1, True, False) And Consultar(sel2, New Object() {id}, rst2, True, False) Then
             If rst1.RecordCount > 0 Then
                 Dim intRegionalSaida As Integer = rst1.Fields("regional").Value
                 Try

@@ -49,7 +49,7 @@ Partial Public Class frmSaidaRequisicao
         Dim rs As New Recordset
         lvPonto.Items.Clear()
         If Not IsNumeric(id_orcamento) Then Exit Sub
-        If Consultar("SELECT DISTINCT `ponto` FROM `orcamento_det` WHERE `id_orcamento` = " & CLng(id_orcamento) & " ORDER BY `ponto`", rs, True, False) Then
+        If Consultar("SELECT DISTINCT `ponto` FROM `orcamento_det` WHERE `id_orcamento` = ? ORDER BY `ponto`", New Object() {CLng(id_orcamento)}, rs, True, False) Then
             Do While Not rs.EOF
                 lvPonto.Items.Add(rs.Fields("ponto").Value.ToString)
                 rs.MoveNext()
@@ -70,10 +70,10 @@ Partial Public Class frmSaidaRequisicao
         If Not IsNumeric(id_saida) Then Exit Sub
         sql = "SELECT `s`.*, (SELECT `descricao` FROM `setor` WHERE `setor`.`id` = `s`.`id_setor`) AS `descricao_setor`, "
         sql &= "(SELECT `descricao` FROM `centro_custo` WHERE `centro_custo`.`id` = `s`.`id_centro_custo`) AS `descricao_centro_custo` "
-        sql &= "FROM `saida` AS `s` WHERE `s`.`id` = " & CLng(id_saida)
-        If Not Consultar(sql, rs, True, False) Then Exit Sub
+        sql &= "FROM `saida` AS `s` WHERE `s`.`id` = ?"
+        If Not Consultar(sql, New Object() {CLng(id_saida)}, rs, True, False) Then Exit Sub
         If rs.RecordCount = 0 Then Exit Sub
-        If Not Consultar("SELECT `id_material`, `descricao`, `unidade`, `quantidade_requisitada`, `uc` FROM `saida_det` WHERE `id_saida` = " & CLng(id_saida), rsDet, True, False) Then Exit Sub
+        If Not Consultar("SELECT `id_material`, `descricao`, `unidade`, `quantidade_requisitada`, `uc` FROM `saida_det` WHERE `id_saida` = ?", New Object() {CLng(id_saida)}, rsDet, True, False) Then Exit Sub
 
         Try
             rpt.Load(My.Application.Info.DirectoryPath & "\Report\repRequisicao.rpt")

@@ -308,7 +308,7 @@ GravaNovaLinha:
         For Each lote As Integer In pLotes
             Dim cod_lote As String = Format(lote Mod 100, "00") & Format(lote \ 100, "0000")
             If Not LoteExiste(cod_lote, dbname) Then
-                If Not modMySQL.Executar("INSERT INTO `" & dbname & "`.`ctb_lote` SET `cod_lote` = '" & SqlTexto(cod_lote) & "', `ABERTO_FECHADO` = 'A'", True, True, 0) Then Return False
+                If Not modMySQL.Executar("INSERT INTO `" & dbname & "`.`ctb_lote` SET `cod_lote` = ?, `ABERTO_FECHADO` = 'A'", New Object() {cod_lote}, True, True, 0) Then Return False
             End If
             If Not LoteAberto(cod_lote, dbname) Then
                 mensagem_lote_fechado &= " - " & cod_lote & " (Período: " & Format(lote Mod 100, "00") & "/" & (lote \ 100) & ")" & vbNewLine

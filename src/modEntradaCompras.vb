@@ -15,7 +15,7 @@ Module modEntradaCompras
     Public Function LanctoDiarioCompras(ByVal id_entrada As Integer, ByVal dataLancamento As String) As Boolean
         Dim sSQL As String
 
-        If Not Executar("DELETE FROM `diario_compras` WHERE `id_docto` = " & id_entrada & " AND `tipo` = 'E'", True, True, 0) Then
+        If Not Executar("DELETE FROM `diario_compras` WHERE `id_docto` = ? AND `tipo` = 'E'", New Object() {id_entrada}, True, True, 0) Then
             Return False
         End If
 
@@ -33,7 +33,7 @@ Module modEntradaCompras
         sSQL &= "`conta_debito_transporte_difal`, `conta_credito_transporte_difal`, `valor_transporte_difal`, " & vbNewLine
         sSQL &= "`conta_debito_transporte_fecp`, `conta_credito_transporte_fecp`, `valor_transporte_fecp`, " & vbNewLine
         sSQL &= "`conta_debito_transporte_destino`, `conta_credito_transporte_destino`, `valor_transporte_destino`) " & vbNewLine
-        sSQL &= "SELECT `a`.`id`, 'E', '" & Format(CDate(dataLancamento), "yyyy-MM-dd") & "', `a`.`id_natureza`, `a`.`natureza`, `a`.`almox`, " & vbNewLine
+        sSQL &= "SELECT `a`.`id`, 'E', ?, `a`.`id_natureza`, `a`.`natureza`, `a`.`almox`, " & vbNewLine
         sSQL &= "CONCAT('ENTRADA CONF. DRM ', `a`.`id`, ' - NFe ', IFNULL(`a`.`numero_nf`, ''), ' - ', IFNULL(`a`.`nome_fornecedor`, '')), IFNULL(`a`.`id_ordem`, 0), `a`.`tipo_ordem`, " & vbNewLine
         sSQL &= "`a`.`conta_deb_fornec`, `a`.`conta_cred_fornec`, IFNULL(`a`.`valor_nf`, 0), " & vbNewLine
         sSQL &= "`a`.`conta_deb_icms`, `a`.`conta_cred_icms`, IFNULL(`b`.`icms`, 0), " & vbNewLine
@@ -55,9 +55,9 @@ Module modEntradaCompras
         sSQL &= "LEFT JOIN (SELECT `id_entrada`, SUM(IFNULL(`valor_frete`, 0)) AS `frete`, SUM(IFNULL(`valoricms`, 0)) AS `icms`, " & vbNewLine
         sSQL &= "           SUM(IFNULL(`icmsSubst`, 0)) AS `icms_st`, SUM(IFNULL(`valorDif`, 0)) AS `difal`, SUM(IFNULL(`fecp`, 0)) AS `fecp` " & vbNewLine
         sSQL &= "           FROM `entrada_det_transp` GROUP BY `id_entrada`) `c` ON `c`.`id_entrada` = `a`.`id` " & vbNewLine
-        sSQL &= "WHERE `a`.`id` = " & id_entrada
+        sSQL &= "WHERE `a`.`id` = ?"
 
-        Return Executar(sSQL, True, True, 0)
+        Return Executar(sSQL, New Object() {CDate(dataLancamento).Date, id_entrada}, True, True, 0)
     End Function
 
     ''' <summary>
@@ -85,7 +85,7 @@ Module modEntradaCompras
 
         txtCodigo.Text = ""
         txtDescricao.Text = ""
-        If Consultar("SELECT `id`, `id_string`, `descricao` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`centro_custo` WHERE `id` = " & codigo, rs, True, False) Then
+        If Consultar("SELECT `id`, `id_string`, `descricao` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`centro_custo` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtCodigo.Text = rs.Fields("id").Value
                 txtDescricao.Text = rs.Fields("id_string").Value & " - " & rs.Fields("descricao").Value
