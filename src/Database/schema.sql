@@ -274,3 +274,13 @@ ALTER TABLE almox_matriz.entrada MODIFY id INT NOT NULL AUTO_INCREMENT;
 ALTER TABLE almox_matriz.entrada_det ADD COLUMN IF NOT EXISTS valor_fabricacao DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS uc INT NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS id_transito INT NOT NULL DEFAULT 0;
 ALTER TABLE almox_matriz.empresa ADD COLUMN IF NOT EXISTS uf CHAR(2) NULL;
+-- menu sweep (Programação to Ajuda): the company's account map read by frmPesquisaContabilidade, the families read by CarregaFamilia
+CREATE TABLE IF NOT EXISTS almox_matriz.plano_contas (almox VARCHAR(30), conta VARCHAR(30));
+CREATE TABLE IF NOT EXISTS almox_matriz.familia (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100));
+-- menu sweep (Cadastros, Movimentações, Compras, toolbar): the taxes of frmCadastroMaterialImposto and its log, the warehouse module flags read by CarregaAlmox_v2 and frmFechamentoDiario
+CREATE TABLE IF NOT EXISTS almox_matriz.material_imposto (id INT AUTO_INCREMENT PRIMARY KEY, imposto VARCHAR(50),
+  obra CHAR(1), manutencao CHAR(1), epi CHAR(1), imobilizado CHAR(1), despesa CHAR(1));
+CREATE TABLE IF NOT EXISTS almox_matriz.material_imposto_log (id INT AUTO_INCREMENT PRIMARY KEY, id_material_imposto INT,
+  usuario_atualizacao VARCHAR(50), data_atualizacao DATETIME);
+ALTER TABLE almox_matriz.almox ADD COLUMN IF NOT EXISTS mod_almox TINYINT NOT NULL DEFAULT 1, ADD COLUMN IF NOT EXISTS mod_comp TINYINT NOT NULL DEFAULT 1,
+  ADD COLUMN IF NOT EXISTS mod_serv TINYINT NOT NULL DEFAULT 1;
