@@ -708,4 +708,9 @@ Partial Public Class frmEntradaDRM
 
 #End Region
 
+    Private Sub frmEntradaDRM_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Os destinos (almoxarifados), como na entrada de NF-e.
+        frmEntradaNFServicos.CarregaAlmox(cmbAlmox, 1, 1)
+    End Sub
+
 End Class
