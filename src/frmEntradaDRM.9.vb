@@ -15,20 +15,7 @@ Partial Public Class frmEntradaDRM
     End Sub
 
     Public Sub LocalizarContrato(ByVal codigo As Integer)
-        Dim rs As New ADODB.Recordset
-
-        txtIdContrato.Text = ""
-        txtNumeroContrato.Text = ""
-        txtDescricaoContrato.Text = ""
-
-        If Consultar("SELECT `id`, `contrato`, `contratada` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`contrato` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
-            If rs.RecordCount > 0 Then
-                txtIdContrato.Text = rs.Fields("id").Value
-                txtNumeroContrato.Text = rs.Fields("contrato").Value & ""
-                txtDescricaoContrato.Text = rs.Fields("contratada").Value & ""
-            End If
-            rs.Close()
-        End If
+        modEntradaCompras.LocalizarContrato(codigo, txtIdContrato, txtNumeroContrato, txtDescricaoContrato)
     End Sub
 
     'Carrega a DRM com seus materiais, vencimentos e transportes
@@ -475,12 +462,6 @@ Partial Public Class frmEntradaDRM
         txtTotalFreteCIF.Text = Format(cif, "Standard")
     End Sub
 
-    'Valor numérico do texto (vírgula decimal); vazio vale zero
-    Private Shared Function Numero(ByVal texto As String) As Double
-        If Not IsNumeric(texto) Then Return 0
-        Return CDbl(texto)
-    End Function
-
     Private Sub addVencimentoTransp(ByVal tipo As String)
         If Not IsNumeric(txtValorVencimentoTransp.Text) Then
             MsgBox("Informe o valor do vencimento!", MsgBoxStyle.Exclamation)
@@ -591,25 +572,9 @@ Partial Public Class frmEntradaDRM
             Return False
         End If
 
-        'Vencimentos da nota
-        Executar("DELETE FROM `entrada_det_nf` WHERE `id_entrada` = ?", New Object() {id_entrada}, True, True, 0)
-        For Each item As ListViewItem In lvVencimentoNF.Items
-            sSQL = "INSERT INTO `entrada_det_nf` SET `id_entrada` = ?, "
-            sSQL &= "`numero_nf` = ?, "
-            sSQL &= "`data_vencimento` = ?, "
-            sSQL &= "`valor` = ?"
-            If Not Executar(sSQL, New Object() {id_entrada, item.SubItems(2).Text, CDate(item.SubItems(1).Text).Date, Numero(item.SubItems(3).Text)}, True, True, 0) Then Return False
-        Next
-
-        'Vencimentos do transporte
-        Executar("DELETE FROM `entrada_det_transp_venc` WHERE `id_entrada` = ?", New Object() {id_entrada}, True, True, 0)
-        For Each item As ListViewItem In lvVencimentoTransp.Items
-            sSQL = "INSERT INTO `entrada_det_transp_venc` SET `id_entrada` = ?, "
-            sSQL &= "`numero_nf` = ?, "
-            sSQL &= "`data_vencimento` = ?, "
-            sSQL &= "`valor` = ?"
-            If Not Executar(sSQL, New Object() {id_entrada, item.SubItems(2).Text, CDate(item.SubItems(1).Text).Date, Numero(item.SubItems(3).Text)}, True, True, 0) Then Return False
-        Next
+        'Vencimentos da nota e do transporte
+        If Not GravarVencimentos("entrada_det_nf", lvVencimentoNF, id_entrada) Then Return False
+        If Not GravarVencimentos("entrada_det_transp_venc", lvVencimentoTransp, id_entrada) Then Return False
 
         If novo Then
             txtCodigo.Text = Format(id_entrada, "00000")
@@ -629,6 +594,20 @@ Partial Public Class frmEntradaDRM
             BloqueiaCampos(True)
         End If
 
+        Return True
+    End Function
+
+    'Vencimentos da lista (número, data, valor) na tabela, no lugar dos gravados antes
+    Private Function GravarVencimentos(ByVal tabela As String, ByVal lv As ListView, ByVal id_entrada As Integer) As Boolean
+        Dim sSQL As String
+        Executar("DELETE FROM `" & tabela & "` WHERE `id_entrada` = ?", New Object() {id_entrada}, True, True, 0)
+        For Each item As ListViewItem In lv.Items
+            sSQL = "INSERT INTO `" & tabela & "` SET `id_entrada` = ?, "
+            sSQL &= "`numero_nf` = ?, "
+            sSQL &= "`data_vencimento` = ?, "
+            sSQL &= "`valor` = ?"
+            If Not Executar(sSQL, New Object() {id_entrada, item.SubItems(2).Text, CDate(item.SubItems(1).Text).Date, Numero(item.SubItems(3).Text)}, True, True, 0) Then Return False
+        Next
         Return True
     End Function
 

@@ -23,32 +23,27 @@ Partial Public Class frmEntradaNFServicos
     End Sub
 
     Private Sub verificarItemImobilizado()
-        txtCodEspelhoODI.Enabled = chkItemImobilizado.Checked
-        btPesqCustoODI.Enabled = chkItemImobilizado.Checked
-        btLimpaCamposODI.Enabled = chkItemImobilizado.Checked
-        txtValorTotODI.Enabled = chkItemImobilizado.Checked
-        If Not chkItemImobilizado.Checked Then
-            txtCodEspelhoODI.Text = ""
-            txtOrdemODI.Text = ""
-            txtSubOrdemODI.Text = ""
-            txtTipoOrdemODI.Text = ""
-            txtDescricaoODI.Text = ""
-            txtValorTotODI.Text = "0,00"
-        End If
+        verificarCamposOrdem(chkItemImobilizado, txtCodEspelhoODI, btPesqCustoODI, btLimpaCamposODI, txtValorTotODI, txtOrdemODI, txtSubOrdemODI, txtTipoOrdemODI, txtDescricaoODI)
     End Sub
 
     Private Sub verificarItemImobilizadoODD()
-        txtCodEspelhoODD.Enabled = chkItemImobilizadoODD.Checked
-        btPesqCustoODD.Enabled = chkItemImobilizadoODD.Checked
-        btLimpaCamposODD.Enabled = chkItemImobilizadoODD.Checked
-        txtValorTotODD.Enabled = chkItemImobilizadoODD.Checked
-        If Not chkItemImobilizadoODD.Checked Then
-            txtCodEspelhoODD.Text = ""
-            txtOrdemODD.Text = ""
-            txtSubOrdemODD.Text = ""
-            txtTipoOrdemODD.Text = ""
-            txtDescricaoODD.Text = ""
-            txtValorTotODD.Text = "0,00"
+        verificarCamposOrdem(chkItemImobilizadoODD, txtCodEspelhoODD, btPesqCustoODD, btLimpaCamposODD, txtValorTotODD, txtOrdemODD, txtSubOrdemODD, txtTipoOrdemODD, txtDescricaoODD)
+    End Sub
+
+    'Campos da ODI ou da ODD: abertos com o item imobilizado marcado, limpos sem ele
+    Private Sub verificarCamposOrdem(ByVal chk As CheckBox, ByVal txtCodEspelho As TextBox, ByVal btPesqCusto As Button, ByVal btLimpaCampos As Button, ByVal txtValorTot As TextBox,
+                               ByVal txtOrdem As TextBox, ByVal txtSubOrdem As TextBox, ByVal txtTipoOrdem As TextBox, ByVal txtDescricao As TextBox)
+        txtCodEspelho.Enabled = chk.Checked
+        btPesqCusto.Enabled = chk.Checked
+        btLimpaCampos.Enabled = chk.Checked
+        txtValorTot.Enabled = chk.Checked
+        If Not chk.Checked Then
+            txtCodEspelho.Text = ""
+            txtOrdem.Text = ""
+            txtSubOrdem.Text = ""
+            txtTipoOrdem.Text = ""
+            txtDescricao.Text = ""
+            txtValorTot.Text = "0,00"
         End If
     End Sub
 
@@ -148,18 +143,7 @@ Partial Public Class frmEntradaNFServicos
     End Sub
 
     Public Sub LocalizarContrato(ByVal codigo As Integer)
-        Dim rs As New ADODB.Recordset
-        txtIdContrato.Text = ""
-        txtNumeroContrato.Text = ""
-        txtDescricaoContrato.Text = ""
-        If Consultar("SELECT `id`, `contrato`, `contratada` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`contrato` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
-            If rs.RecordCount > 0 Then
-                txtIdContrato.Text = rs.Fields("id").Value
-                txtNumeroContrato.Text = rs.Fields("contrato").Value & ""
-                txtDescricaoContrato.Text = rs.Fields("contratada").Value & ""
-            End If
-            rs.Close()
-        End If
+        modEntradaCompras.LocalizarContrato(codigo, txtIdContrato, txtNumeroContrato, txtDescricaoContrato)
     End Sub
 
     'Ordem do Vida e o valor já lançado nela por esta DRS (num_doc = código da DRS)
@@ -298,12 +282,6 @@ Partial Public Class frmEntradaNFServicos
             Executar(sSQL, New Object() {Val(txtCodigoAux.Text), CDate(item.SubItems(1).Text).Date, item.SubItems(2).Text, Numero(item.SubItems(3).Text)}, True, True, 0)
         Next
     End Sub
-
-    'Valor numérico do texto (vírgula decimal); vazio vale zero
-    Private Shared Function Numero(ByVal texto As String) As Double
-        If Not IsNumeric(texto) Then Return 0
-        Return CDbl(texto)
-    End Function
 
     'Retenções: as linhas de custo que não são a nota (1) nem o líquido (16)
     Private Sub carregarRetencao()

@@ -8,32 +8,40 @@ Imports CrystalDecisions.Shared
 Public Class frmRelatorioEntradaTipoCusto
     Public Sub ProcessarDetalhado(data1 As Date, data2 As Date, Optional ByVal diretoParaImp As Boolean = False)
         Dim strSql As String = ""
-        Dim rcdEntrada As New Recordset
-        Dim objReport As New ReportDocument
 
         strSql = "SELECT `tipo_ordem`, `id`, `almox`, `data_entrada`, `natureza`, `ordem`, `subordem`, `conta_deb`, `conta_cred`, `nome_fornecedor`, "
         strSql += "(SELECT ROUND(SUM(`valor_efetivo`), 2) FROM `entrada_det` WHERE `entrada_det`.`id_entrada` = `entrada`.`id`) AS `valor` "
         strSql += "FROM `entrada` "
         strSql += "WHERE `data_entrada` BETWEEN ? AND ? "
         strSql += "AND `regional` = ? "
+        ProcessarTipoCusto(Me, cmbAlmox.Text, lblTela.Text, strSql, "repEntradaTipoCusto", "Entradas", data1, data2, diretoParaImp)
+    End Sub
+    ''' <summary>
+    ''' Parte comum com frmRelatorioSaidaTipoCusto: strSql traz o período e a regional como ?, nessa
+    ''' ordem; aqui entram o filtro de almoxarifado, a ordenação e o relatório.
+    ''' </summary>
+    Friend Shared Sub ProcessarTipoCusto(tela As Form, almox As String, nomeTela As String, strSql As String, arquivoRpt As String, movimento As String, data1 As Date, data2 As Date, diretoParaImp As Boolean)
+        Dim rcdMovimento As New Recordset
+        Dim objReport As New ReportDocument
+
         Dim parametros As New List(Of Object) From {data1.Date, data2.Date, intRegional}
-        If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
+        If Mid(almox, 1, 2) <> "" And Mid(almox, 1, 2) <> "XX" Then
             strSql += "AND `almox` = ? "
-            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
+            parametros.Add(Mid(almox, 1, 2))
         End If
         strSql += "ORDER BY `tipo_ordem`, `ordem`, `subordem`, `id` "
 
-        If Consultar(strSql, parametros.ToArray(), rcdEntrada, True, False) Then
-            If rcdEntrada.RecordCount > 0 Then
+        If Consultar(strSql, parametros.ToArray(), rcdMovimento, True, False) Then
+            If rcdMovimento.RecordCount > 0 Then
                 Try
-                    objReport.Load(My.Application.Info.DirectoryPath & "\Report\repEntradaTipoCusto.rpt")
+                    objReport.Load(My.Application.Info.DirectoryPath & "\Report\" & arquivoRpt & ".rpt")
                 Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repEntradaTipoCusto.rpt`!", 16)
+                    MsgBox("Não foi possível localizar o arquivo `" & arquivoRpt & ".rpt`!", 16)
                     Exit Sub
                 End Try
 
-                objReport.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("Rel. Entradas por Tipo de Custo - " & Format(data1, "dd/MM/yyyy") & " a " & Format(data2, "dd/MM/yyyy"), getRegional(intRegional, False, False), lblTela.Text))
-                objReport.SetDataSource(rcdEntrada)
+                objReport.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("Rel. " & movimento & " por Tipo de Custo - " & Format(data1, "dd/MM/yyyy") & " a " & Format(data2, "dd/MM/yyyy"), getRegional(intRegional, False, False), nomeTela))
+                objReport.SetDataSource(rcdMovimento)
 
                 Dim Relatorio As New frmRelatorio
                 Relatorio.cryRpt = objReport
@@ -43,7 +51,7 @@ Public Class frmRelatorioEntradaTipoCusto
                     Relatorio.cryRpt.PrintOptions.PaperSize = PaperSize.PaperA4
                     Relatorio.cryRpt.PrintToPrinter(1, False, 0, 0)
                 Else
-                    Relatorio.Show(Me)
+                    Relatorio.Show(tela)
                 End If
             End If
         End If

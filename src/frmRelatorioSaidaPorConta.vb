@@ -19,24 +19,7 @@ Public Class frmRelatorioSaidaPorConta
         strSql += "AND `tipo` = 'S' "
         strSql += "AND `regional` = ? "
         parametros.AddRange(New Object() {data1.Date, data2.Date, intRegional})
-        ' The first two characters of the combo text are the warehouse code. An empty code or "XX"
-        ' means no warehouse filter.
-        If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
-            strSql += " and almox=? "
-            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
-        End If
-        If cmbTipo.SelectedIndex > 0 Then
-            strSql += " and id_natureza IN (SELECT id FROM natureza WHERE tipo=?)"
-            parametros.Add(cmbTipo.Text)
-        End If
-        If txtOrdem.Text.Length > 0 Then
-            strSql += " and ordem=? "
-            parametros.Add(txtOrdem.Text)
-        End If
-        If txtSubordem.Text.Length > 0 Then
-            strSql += " and subordem=? "
-            parametros.Add(txtSubordem.Text)
-        End If
+        strSql += FiltrosTela(parametros, " and id_natureza IN (SELECT id FROM natureza WHERE tipo=?)")
         strSql += "GROUP BY `conta_deb`, `almox` "
         strSql += "ORDER BY `conta_deb` "
 
@@ -83,22 +66,7 @@ Public Class frmRelatorioSaidaPorConta
         strSql += "where data_saida between ? and ? "
         strSql += "and id_regional = ?"
         parametros.AddRange(New Object() {data1.Date, data2.Date, intRegional})
-        If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
-            strSql += " and almox=?"
-            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
-        End If
-        If cmbTipo.SelectedIndex > 0 Then
-            strSql += " and natureza=?"
-            parametros.Add(cmbTipo.Text)
-        End If
-        If txtOrdem.Text.Length > 0 Then
-            strSql += " and ordem=?"
-            parametros.Add(txtOrdem.Text)
-        End If
-        If txtSubordem.Text.Length > 0 Then
-            strSql += " and subordem=?"
-            parametros.Add(txtSubordem.Text)
-        End If
+        strSql += FiltrosTela(parametros, " and natureza=?")
 
         strSql += " order by id, conta_deb"
 
@@ -145,6 +113,31 @@ Public Class frmRelatorioSaidaPorConta
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' The screen's filters, as SQL to append, with their values added to parametros. The first two
+    ''' characters of the combo text are the warehouse code; an empty code or "XX" means no warehouse
+    ''' filter. filtroTipo is the condition for the chosen type.
+    ''' </summary>
+    Private Function FiltrosTela(ByVal parametros As List(Of Object), ByVal filtroTipo As String) As String
+        Dim strSql As String = ""
+        If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
+            strSql += " and almox=? "
+            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
+        End If
+        If cmbTipo.SelectedIndex > 0 Then
+            strSql += filtroTipo & " "
+            parametros.Add(cmbTipo.Text)
+        End If
+        If txtOrdem.Text.Length > 0 Then
+            strSql += " and ordem=? "
+            parametros.Add(txtOrdem.Text)
+        End If
+        If txtSubordem.Text.Length > 0 Then
+            strSql += " and subordem=? "
+            parametros.Add(txtSubordem.Text)
+        End If
+        Return strSql
+    End Function
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
         Me.Close()
     End Sub

@@ -8,45 +8,13 @@ Imports CrystalDecisions.Shared
 Public Class frmRelatorioSaidaTipoCusto
     Public Sub ProcessarDetalhado(data1 As Date, data2 As Date, Optional ByVal diretoParaImp As Boolean = False)
         Dim strSql As String = ""
-        Dim rcdSaida As New Recordset
-        Dim objReport As New ReportDocument
 
         strSql = "SELECT `tipo_ordem`, `id`, `almox`, `data_saida`, `natureza`, `ordem`, `subordem`, `conta_deb`, `conta_cred`, `requisitante`, "
         strSql += "(SELECT ROUND(SUM(`valor_total`), 2) FROM `saida_det` WHERE `saida_det`.`id_saida` = `saida`.`id`) AS `valor` "
         strSql += "FROM `saida` "
         strSql += "WHERE `data_saida` BETWEEN ? AND ? "
         strSql += "AND `id_regional` = ? "
-        Dim parametros As New List(Of Object) From {data1.Date, data2.Date, intRegional}
-        If Mid(cmbAlmox.Text, 1, 2) <> "" And Mid(cmbAlmox.Text, 1, 2) <> "XX" Then
-            strSql += "AND `almox` = ? "
-            parametros.Add(Mid(cmbAlmox.Text, 1, 2))
-        End If
-        strSql += "ORDER BY `tipo_ordem`, `ordem`, `subordem`, `id` "
-
-        If Consultar(strSql, parametros.ToArray(), rcdSaida, True, False) Then
-            If rcdSaida.RecordCount > 0 Then
-                Try
-                    objReport.Load(My.Application.Info.DirectoryPath & "\Report\repSaidaTipoCusto.rpt")
-                Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repSaidaTipoCusto.rpt`!", 16)
-                    Exit Sub
-                End Try
-
-                objReport.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("Rel. Saídas por Tipo de Custo - " & Format(data1, "dd/MM/yyyy") & " a " & Format(data2, "dd/MM/yyyy"), getRegional(intRegional, False, False), lblTela.Text))
-                objReport.SetDataSource(rcdSaida)
-
-                Dim Relatorio As New frmRelatorio
-                Relatorio.cryRpt = objReport
-
-                If diretoParaImp Then
-                    Relatorio.cryRpt.PrintOptions.PaperOrientation = PaperOrientation.Portrait
-                    Relatorio.cryRpt.PrintOptions.PaperSize = PaperSize.PaperA4
-                    Relatorio.cryRpt.PrintToPrinter(1, False, 0, 0)
-                Else
-                    Relatorio.Show(Me)
-                End If
-            End If
-        End If
+        frmRelatorioEntradaTipoCusto.ProcessarTipoCusto(Me, cmbAlmox.Text, lblTela.Text, strSql, "repSaidaTipoCusto", "Saídas", data1, data2, diretoParaImp)
     End Sub
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
         Me.Close()

@@ -12,7 +12,6 @@ Public Class frmReparoEnvio
         Dim sel2 As String = ""
         Dim rst1 As New ADODB.Recordset
         Dim rst2 As New ADODB.Recordset
-        Dim rpt As New ReportDocument
 
         sel1 = "SELECT `reparo`.*, "
         sel1 &= "(SELECT `data_saida` FROM `saida` WHERE `saida`.`id` = `reparo`.`id_saida`) AS `data_saida` "
@@ -27,22 +26,7 @@ Public Class frmReparoEnvio
         If Consultar(sel1, New Object() {id}, rst1, True, False) And Consultar(sel2, New Object() {id}, rst2, True, False) Then
             If rst1.RecordCount > 0 Then
                 Dim intRegionalReparo As Integer = IIf(IsDBNull(rst1.Fields("regional").Value), intRegional, rst1.Fields("regional").Value)
-                Try
-                    rpt.Load(My.Application.Info.DirectoryPath & "\Report\repReparoEnvio.rpt")
-                Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repReparoEnvio.rpt`!", MsgBoxStyle.Critical)
-                    Exit Sub
-                End Try
-
-                rpt.SetDataSource(rst1)
-                If rst2.RecordCount > 0 Then
-                    rpt.Subreports("repReparoEnvioDet.rpt").SetDataSource(rst2)
-                End If
-                rpt.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("Espelho de Envio para Reparo", getRegional(intRegionalReparo, False, False), ""))
-
-                Dim frm As New frmRelatorio
-                frm.cryRpt = rpt
-                frm.Show(Me)
+                frmSaida.MostrarEspelho(Me, rst1, rst2, "repReparoEnvio.rpt", "repReparoEnvioDet.rpt", "Espelho de Envio para Reparo", intRegionalReparo)
             End If
         End If
     End Sub

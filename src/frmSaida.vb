@@ -397,7 +397,6 @@ Public Class frmSaida
         Dim sel2 As String = ""
         Dim rst1 As New ADODB.Recordset
         Dim rst2 As New ADODB.Recordset
-        Dim rpt As New ReportDocument
 
         sel1 = "SELECT `id`, `data_requisicao`, `data_saida`, `id_regional` AS `regional`, `almox`, `natureza`, "
         sel1 &= "(SELECT `descricao` FROM `natureza` WHERE `natureza`.`id` = `saida`.`id_natureza`) AS `nome_natureza`, "
@@ -416,24 +415,34 @@ Public Class frmSaida
         If Consultar(sel1, New Object() {id}, rst1, True, False) And Consultar(sel2, New Object() {id}, rst2, True, False) Then
             If rst1.RecordCount > 0 Then
                 Dim intRegionalSaida As Integer = rst1.Fields("regional").Value
-                Try
-                    rpt.Load(My.Application.Info.DirectoryPath & "\Report\repSaida.rpt")
-                Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repSaida.rpt`!", MsgBoxStyle.Critical)
-                    Exit Sub
-                End Try
-
-                rpt.SetDataSource(rst1)
-                If rst2.RecordCount > 0 Then
-                    rpt.Subreports("repSaidaDet.rpt").SetDataSource(rst2)
-                End If
-                rpt.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("Espelho de Saída", getRegional(intRegionalSaida, False, False), ""))
-
-                Dim frm As New frmRelatorio
-                frm.cryRpt = rpt
-                frm.Show(Me)
+                MostrarEspelho(Me, rst1, rst2, "repSaida.rpt", "repSaidaDet.rpt", "Espelho de Saída", intRegionalSaida)
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows a mirror report (also frmReparoEnvio's): rst1 is the header, rst2 the items for the
+    ''' subreport, over the company header of the given regional.
+    ''' </summary>
+    Friend Shared Sub MostrarEspelho(ByVal tela As Form, ByVal rst1 As ADODB.Recordset, ByVal rst2 As ADODB.Recordset, ByVal arquivoRpt As String, ByVal subRpt As String, ByVal titulo As String, ByVal regional As Integer)
+        Dim rpt As New ReportDocument
+
+        Try
+            rpt.Load(My.Application.Info.DirectoryPath & "\Report\" & arquivoRpt)
+        Catch ex As Exception
+            MsgBox("Não foi possível localizar o arquivo `" & arquivoRpt & "`!", MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
+
+        rpt.SetDataSource(rst1)
+        If rst2.RecordCount > 0 Then
+            rpt.Subreports(subRpt).SetDataSource(rst2)
+        End If
+        rpt.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio(titulo, getRegional(regional, False, False), ""))
+
+        Dim frm As New frmRelatorio
+        frm.cryRpt = rpt
+        frm.Show(tela)
     End Sub
 
 End Class

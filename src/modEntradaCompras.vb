@@ -95,6 +95,31 @@ Module modEntradaCompras
     End Sub
 
     ''' <summary>
+    ''' Contrato do financeiro nos três campos da tela (id, número, contratada); vazios quando não há.
+    ''' </summary>
+    Public Sub LocalizarContrato(ByVal codigo As Integer, ByVal txtId As TextBox, ByVal txtNumero As TextBox, ByVal txtDescricao As TextBox)
+        Dim rs As New ADODB.Recordset
+
+        txtId.Text = ""
+        txtNumero.Text = ""
+        txtDescricao.Text = ""
+        If Consultar("SELECT `id`, `contrato`, `contratada` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`contrato` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
+            If rs.RecordCount > 0 Then
+                txtId.Text = rs.Fields("id").Value
+                txtNumero.Text = rs.Fields("contrato").Value & ""
+                txtDescricao.Text = rs.Fields("contratada").Value & ""
+            End If
+            rs.Close()
+        End If
+    End Sub
+
+    'Valor numérico do texto (vírgula decimal); vazio vale zero
+    Public Function Numero(ByVal texto As String) As Double
+        If Not IsNumeric(texto) Then Return 0
+        Return CDbl(texto)
+    End Function
+
+    ''' <summary>
     ''' Histórico da nota na entrada, no mesmo texto do lançamento no diário.
     ''' </summary>
     Public Function historicoEntrada(ByVal codigo As String, ByVal numeroNF As String, ByVal fornecedor As String) As String
