@@ -106,6 +106,9 @@ Public Class MenuAndReportFormsTests
 
     <Fact>
     Public Sub SaidasPorContaLevaAoRelatorioAsSaidasDoPeriodo()
+        ' The screen's Load selects the first almox of the list, so the list must hold one.
+        Dim almoxNovo As Integer = 0
+        modMySQL.Executar("INSERT IGNORE INTO almox (id, descricao, estocado) VALUES ('OB', 'Obras', 1)", False, False, almoxNovo)
         Dim dentro As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, ordem, conta_deb, conta_cred, id_regional) VALUES ('2026-12-02', '2026-12-03', 'OB', 'Normal', 'T-1', '3.1.1', '1.1.5', 1)")
         Dim fora As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, ordem, conta_deb, conta_cred, id_regional) VALUES ('2026-11-02', '2026-11-03', 'OB', 'Normal', 'T-2', '3.1.1', '1.1.5', 1)")
         Try
@@ -131,6 +134,7 @@ Public Class MenuAndReportFormsTests
         Finally
             modMySQL.Executar("DELETE FROM saida_det WHERE id_saida IN (" & dentro & ", " & fora & ")", False, False, 0)
             modMySQL.Executar("DELETE FROM saida WHERE id IN (" & dentro & ", " & fora & ")", False, False, 0)
+            If almoxNovo > 0 Then modMySQL.Executar("DELETE FROM almox WHERE id = 'OB'", False, False, 0)
         End Try
     End Sub
 
