@@ -140,6 +140,8 @@ Public Class frmPesquisaContabilidade
                     lview.SubItems.Add(tipo_docto)
                     lview.SubItems.Add(Format$(data_docto, "dd/MM/yyyy"))
                 End If
+                ' Filtrar keeps in the list the reconciled rows, the others, or both, as its items are checked.
+                If Not If(id_docto > 0, ConciliadosToolStripMenuItem.Checked, NãoConciliadosToolStripMenuItem.Checked) Then lview.Remove()
                 rst.MoveNext()
             Loop
 
@@ -204,6 +206,10 @@ Public Class frmPesquisaContabilidade
     End Sub
 
     Private Sub btPesquisar_Click(sender As Object, e As EventArgs) Handles btPesquisar.Click
+        Pesquisar()
+    End Sub
+
+    Private Sub Filtrar_Click(sender As Object, e As EventArgs) Handles ConciliadosToolStripMenuItem.Click, NãoConciliadosToolStripMenuItem.Click
         Pesquisar()
     End Sub
 

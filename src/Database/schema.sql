@@ -245,6 +245,11 @@ CREATE TABLE IF NOT EXISTS contab.`ctb_lote` (cod_lote VARCHAR(6) NOT NULL PRIMA
 CREATE TABLE IF NOT EXISTS contab.`diario` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_lote INT, numero_lote VARCHAR(10), descricao_lote VARCHAR(100), data DATE,
   id_origem INT, documento VARCHAR(20), item INT, conta VARCHAR(30), historico VARCHAR(255), valor DOUBLE NOT NULL DEFAULT 0, tipo CHAR(1), id_empresa INT);
 CREATE TABLE IF NOT EXISTS contab.`plano_contas` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, conta_impressao VARCHAR(30), descricao VARCHAR(150), id_empresa INT);
+CREATE TABLE IF NOT EXISTS contab.`ctb_diario_header` (id_header INT NOT NULL PRIMARY KEY, forma_lcto CHAR(1), nr_lote VARCHAR(10), data_lcto DATE,
+  centro_custo VARCHAR(30), program_ident VARCHAR(30), cod_ident VARCHAR(10), cod_lcto_ident VARCHAR(30));
+CREATE TABLE IF NOT EXISTS contab.`ctb_diario_details` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_header INT NOT NULL, nr_conta VARCHAR(30),
+  desc_hp VARCHAR(255), valor DOUBLE NOT NULL DEFAULT 0, tipo_lcto CHAR(1), conciliado VARCHAR(5));
+CREATE TABLE IF NOT EXISTS contab.`ctb_saldos` (PERIODO DATE NOT NULL, conta VARCHAR(30) NOT NULL, SALDOANTERIOR DOUBLE);
 -- classification database (vida): types of UC and asset, UAR, modular centres, orders
 CREATE DATABASE IF NOT EXISTS vida CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS vida.`cad_tipo_uc` (cod_tipo_uc INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));

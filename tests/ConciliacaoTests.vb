@@ -1,0 +1,65 @@
+Imports System.Globalization
+Imports System.Threading
+
+''' Relatórios > Conciliação Almox x Vida x Contábil: the ledger's entries of an account, each marked
+''' as reconciled when the almox journal (diario) holds its value, and Filtrar's two items.
+Public Class ConciliacaoTests
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        BancoTeste.Conectar()
+        modPrincipal.intRegional = 1
+        modPrincipal.DataAtiva = New Date(2026, 12, 5)
+    End Sub
+
+    Private Shared Sub Sql(texto As String)
+        Assert.True(modMySQL.Executar(texto, False, False, 0), texto)
+    End Sub
+
+    <Fact>
+    Public Sub FiltrarMostraOsConciliadosOuOsNaoConciliados()
+        Dim limpeza As String() = {
+            "DELETE FROM contab.ctb_diario_details WHERE id_header IN (91901, 91902)",
+            "DELETE FROM contab.ctb_diario_header WHERE id_header IN (91901, 91902)",
+            "DELETE FROM diario WHERE id_docto = 91901 AND tipo = 'ZC'",
+            "DELETE FROM plano_contas WHERE almox = 'ZC'",
+            "DELETE FROM configuracao WHERE parametro = 'integracao.bd.contab'"}
+        For Each comando In limpeza
+            modMySQL.Executar(comando, False, False, 0)
+        Next
+        Try
+            Sql("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('integracao.bd.contab', 'contab', 'teste')")
+            Sql("INSERT INTO plano_contas (almox, conta) VALUES ('ZC', '9.9.9.01')")
+            Sql("INSERT INTO contab.ctb_diario_header (id_header, nr_lote, data_lcto, cod_ident) VALUES (91901, 'L1', '2026-12-03', '6'), (91902, 'L1', '2026-12-04', '4')")
+            Sql("INSERT INTO contab.ctb_diario_details (id_header, nr_conta, desc_hp, valor, tipo_lcto) VALUES (91901, '9.9.9.01', 'Saída conciliada', 111.11, 'D'), (91902, '9.9.9.01', 'Entrada sem par', 222.22, 'C')")
+            Sql("INSERT INTO diario (id_docto, tipo, data, valor, valor_integracao, almox, regional) VALUES (91901, 'ZC', '2026-12-03', 111.11, 111.11, 'ZC', 1)")
+
+            Using principal As New frmPrincipal
+                principal.Show()
+                principal.ConciliaçãoAlmoxXVidaXContábilToolStripMenuItem.PerformClick()
+                Dim tela As frmPesquisaContabilidade = principal.OwnedForms.OfType(Of frmPesquisaContabilidade)().Single()
+                tela.cmbConta.SelectedItem = "ZC - 9.9.9.01"
+                tela.btPesquisar.PerformClick()
+                Assert.Equal({"Saída conciliada", "Entrada sem par"}, Historicos(tela))
+
+                tela.ConciliadosToolStripMenuItem.PerformClick()
+                Assert.Equal({"Entrada sem par"}, Historicos(tela))
+
+                tela.ConciliadosToolStripMenuItem.PerformClick()
+                tela.NãoConciliadosToolStripMenuItem.PerformClick()
+                Assert.Equal({"Saída conciliada"}, Historicos(tela))
+                Assert.Equal(1, tela.lvContab.Items(0).ImageIndex)
+                tela.Close()
+            End Using
+        Finally
+            For Each comando In limpeza
+                modMySQL.Executar(comando, False, False, 0)
+            Next
+        End Try
+    End Sub
+
+    Private Shared Function Historicos(tela As frmPesquisaContabilidade) As String()
+        Return tela.lvContab.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text).ToArray()
+    End Function
+
+End Class
