@@ -13,6 +13,15 @@ Partial Public Class frmPrincipal
     Private Sub frmPrincipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' frmLogin põe o modo (/m:) no título; sem ele o sistema abre como almoxarifado.
         almox_compras_projeto = IIf(Me.Text = "COMPRAS" Or Me.Text = "PROJETOS", LCase(Me.Text), "almox")
+        ' The layout keeps hidden the toolbar's purchasing and projects buttons; each mode shows its own.
+        If almox_compras_projeto = "compras" Then
+            For Each bt As ToolStripItem In New ToolStripItem() {btFluxoCompras, btSolicitacaoMaterial, btCotacaoPreco, btAutCompras, btSolicitacaoCompra, btODC, ToolStripSeparator31, btNFServicos, btNotasEnergia, btCombustivel, btAvaliacao}
+                bt.Visible = True
+            Next
+        ElseIf almox_compras_projeto = "projetos" Then
+            btProjetos.Visible = True
+            btOrcamento.Visible = True
+        End If
         logo_almox = My.Resources.logo_almox
         logo_dds = My.Resources.drarorix_logo
         icon_linkcenter = My.Resources.icone_linkcenter
@@ -301,6 +310,19 @@ Partial Public Class frmPrincipal
         frm.Show(Me)
 
 
+    End Sub
+
+    Private Sub MenuCadastrosAlterarIdentificacaoMateriaisEPR_Click(sender As Object, e As EventArgs) Handles MenuCadastrosAlterarIdentificacaoMateriaisEPR.Click
+        Dim frm As New frmReparoEnvioAlterarIndividualizacao
+        frm.Show(Me)
+    End Sub
+
+    Private Sub AtualizaçãoPreçoMédioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AtualizaçãoPreçoMédioToolStripMenuItem.Click
+        ' Each material's average price from its balances in the active regional, as a transfer sets it for one material.
+        If MsgBox("Deseja atualizar o preço médio de todos os materiais da regional ativa pelos seus saldos?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+        If Executar("UPDATE `material_detalhe` SET `preco_medio` = `saldo_financeiro` / `saldo_fisico` WHERE `regional` = ? AND `saldo_fisico` <> 0", New Object() {intRegional}, True, True, 0) Then
+            MsgBox("Preço médio atualizado!", MsgBoxStyle.Information)
+        End If
     End Sub
 
     'Descartar substituições de formulário para limpar a lista de componentes.

@@ -54,7 +54,6 @@ Public Class MenuAndReportFormsTests
             "ClassificaçãoDeProjetosToolStripMenuItem", "MotivosDeProjetosToolStripMenuItem", "EmpresaToolStripMenuItem",
             "EstoqueMínimoEMáximoToolStripMenuItem", "PlanoDeContasToolStripMenuItem", "MarcaToolStripMenuItem",
             "MenuCadastroSubOrdensPorFamilia", "MenuCadastros_TipoCustoReparo", "LocalizacaoToolStripMenuItem",
-            "MenuCadastrosAlterarIdentificacaoMateriaisEPR",
             "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem", "FluxoComprasToolStripMenuItem", "btFluxoCompras"}
         ' The items joined here to a screen that stands under another name.
         Dim esperado As New Dictionary(Of String, Type) From {
@@ -65,7 +64,8 @@ Public Class MenuAndReportFormsTests
             {"RequisiçãoSaídaToolStripMenuItem", GetType(frmSaidaRequisicao)}, {"brRequisicao", GetType(frmSaidaRequisicao)},
             {"btSaida", GetType(frmSaida)}, {"DRMToolStripMenuItem", GetType(frmEntradaDRM)}, {"btDRM", GetType(frmEntradaDRM)},
             {"EntradaToolStripMenuItem", GetType(frmEntrada)}, {"btEntrada", GetType(frmEntrada)},
-            {"btFisicoFinanceiro", GetType(frmRelatorioFisicoFinanceiro)}}
+            {"btFisicoFinanceiro", GetType(frmRelatorioFisicoFinanceiro)},
+            {"MenuCadastrosAlterarIdentificacaoMateriaisEPR", GetType(frmReparoEnvioAlterarIndividualizacao)}}
         Dim falhas As New List(Of String)
 
         Using principal As New frmPrincipal
