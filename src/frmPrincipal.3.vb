@@ -325,6 +325,105 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
+#Region "Cadastros: listas"
+    ' Each list of Cadastros in the register of a table, given its table and columns (the code first).
+    Private Sub RegionaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RegionaisToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Regionais", "`regional`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub SetoresToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetoresToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Setores", "`setor`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub CentroDeCustoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CentroDeCustoToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Centro de Custo x Setor", "`centro_custo`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}, {"id_setor", "Setor"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub UnidadesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UnidadesToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Unidades", "`unidade`", New String(,) {{"id", "Unidade"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub FamíliasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FamíliasToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Famílias", "`familia`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub MenuCadastroSubOrdensPorFamilia_Click(sender As Object, e As EventArgs) Handles MenuCadastroSubOrdensPorFamilia.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Sub-Ordens por Família", "`familia_subordem`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}, {"id_familia", "Família"}, {"subordem", "Sub-ordem"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub MarcaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MarcaToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Marca", "`marca`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub LocalizacaoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LocalizacaoToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Localização", "`localizacao`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub ContatoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContatoToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Contato", "`fornecedor_contato`", New String(,) {{"id", "Código"}, {"nome", "Nome"}, {"email", "E-mail"}, {"email_alternativo", "E-mail alternativo"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub CustosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CustosToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Custos", "`" & getConfig("integracao.bd.financeiro", "") & "`.`tipo_custo`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub PlanoDeContasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PlanoDeContasToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Plano de Contas", "`plano_contas`", New String(,) {{"conta", "Conta"}, {"almox", "Almox"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub NaturezaDeMovimentaçãoPlanoDeContasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NaturezaDeMovimentaçãoPlanoDeContasToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Contabilização de Materiais", "`natureza`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}, {"tipo", "Tipo"}, {"almox", "Almox"}, {"movimento", "Movimento (E/S)"}, {"regional", "Regional"}, {"conta_deb", "Conta débito"}, {"conta_cred", "Conta crédito"}, {"historico", "Histórico"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub OrdensODIODDODCODAODSODRToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OrdensODIODDODCODAODSODRToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Ordens", "`ordem`", New String(,) {{"id", "Código"}, {"ordem", "Ordem"}, {"subordem", "Sub-ordem"}, {"tipo", "Tipo"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub MotivosDeProjetosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MotivosDeProjetosToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Motivos de Projetos", "`orcamento_projeto_motivo`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub ClassificaçãoDeProjetosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClassificaçãoDeProjetosToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Tipos (Obra/Rede/Módulo/Sistema)", "`orcamento_projeto_tipo`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}, {"tipo", "Tipo"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub AlmoxarifadosEProgramasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlmoxarifadosEProgramasToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Almoxarifados e Tipos de Entradas", "`almox`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}, {"estocado", "Estocado (1/0)"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub MenuCadastros_TipoCustoReparo_Click(sender As Object, e As EventArgs) Handles MenuCadastros_TipoCustoReparo.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Tipo de Custo de Reparo", "`tipo_custo_reparo`", New String(,) {{"id", "Código"}, {"descricao", "Descrição"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub EmpresaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmpresaToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Empresa", "`empresa`", New String(,) {{"id_empresa", "Código"}, {"nome", "Nome"}, {"uf", "UF"}})
+        frm.Show(Me)
+    End Sub
+
+    Private Sub ProgramasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProgramasToolStripMenuItem.Click
+        Dim frm As New frmCadastroTabela("Cadastro de Programas", "`selteza`.`sistemas`", New String(,) {{"id", "Código"}, {"nome", "Nome"}, {"prefixo_tabelas", "Prefixo das tabelas"}})
+        frm.Show(Me)
+    End Sub
+
+#End Region
+
     'Descartar substituições de formulário para limpar a lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

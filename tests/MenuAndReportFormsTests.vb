@@ -46,15 +46,11 @@ Public Class MenuAndReportFormsTests
         ' the old-system import asks for a path until one is given, and frmFluxoCompras fails to
         ' load under Mono (its Load sets a DateTimePicker's Text to a date with time).
         Dim semTela As String() = {"MenuSair", "SairToolStripMenuItem", "MenuTrocarUsuário", "VerificarAtualizaçõesToolStripMenuItem",
-            "GerarupdatedatNaPastaDoExecutávelToolStripMenuItem", "AtualizarEstruturaPadraoMenus", "OrdemDeCompraODCVidaToolStripMenuItem",
-            "MenuCadastroContasDeUsuario", "SetoresToolStripMenuItem", "RegionaisToolStripMenuItem", "ProgramasToolStripMenuItem",
-            "CentroDeCustoToolStripMenuItem", "AtualizaçãoPreçoMédioToolStripMenuItem", "NaturezaDeMovimentaçãoPlanoDeContasToolStripMenuItem",
-            "FamíliasToolStripMenuItem", "UnidadesToolStripMenuItem", "AlmoxarifadosEProgramasToolStripMenuItem", "CustosToolStripMenuItem",
-            "OrdensODIODDODCODAODSODRToolStripMenuItem", "ContatoToolStripMenuItem", "CancelamentoToolStripMenuItem1", "MenuCadastroPemissaoesMenu",
-            "ClassificaçãoDeProjetosToolStripMenuItem", "MotivosDeProjetosToolStripMenuItem", "EmpresaToolStripMenuItem",
-            "EstoqueMínimoEMáximoToolStripMenuItem", "PlanoDeContasToolStripMenuItem", "MarcaToolStripMenuItem",
-            "MenuCadastroSubOrdensPorFamilia", "MenuCadastros_TipoCustoReparo", "LocalizacaoToolStripMenuItem",
-            "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem", "FluxoComprasToolStripMenuItem", "btFluxoCompras"}
+            "GerarupdatedatNaPastaDoExecutávelToolStripMenuItem", "AtualizarEstruturaPadraoMenus",
+            "OrdemDeCompraODCVidaToolStripMenuItem", "MenuCadastroContasDeUsuario",
+            "AtualizaçãoPreçoMédioToolStripMenuItem", "CancelamentoToolStripMenuItem1", "MenuCadastroPemissaoesMenu",
+            "EstoqueMínimoEMáximoToolStripMenuItem", "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem",
+            "FluxoComprasToolStripMenuItem", "btFluxoCompras"}
         ' The items joined here to a screen that stands under another name.
         Dim esperado As New Dictionary(Of String, Type) From {
             {"MateriaisToolStripMenuItem", GetType(frmCadastroMaterial)}, {"btCadastroMaterial", GetType(frmCadastroMaterial)},

@@ -73,4 +73,74 @@ Public Class MenuPrincipalTests
         Return precos.ToArray()
     End Function
 
+    ''' Each list of Cadastros: a row saved from the menu item's screen, found again by its code,
+    ''' changed, and deleted; with no description, a message and nothing written.
+    <Theory>
+    <InlineData("RegionaisToolStripMenuItem", "regional", "97")>
+    <InlineData("SetoresToolStripMenuItem", "setor", "")>
+    <InlineData("CentroDeCustoToolStripMenuItem", "centro_custo", "")>
+    <InlineData("UnidadesToolStripMenuItem", "unidade", "ZTU")>
+    <InlineData("FamíliasToolStripMenuItem", "familia", "9797")>
+    <InlineData("MenuCadastroSubOrdensPorFamilia", "familia_subordem", "")>
+    <InlineData("MarcaToolStripMenuItem", "marca", "")>
+    <InlineData("LocalizacaoToolStripMenuItem", "localizacao", "")>
+    <InlineData("ContatoToolStripMenuItem", "fornecedor_contato", "")>
+    <InlineData("PlanoDeContasToolStripMenuItem", "plano_contas", "9.7.9.7")>
+    <InlineData("NaturezaDeMovimentaçãoPlanoDeContasToolStripMenuItem", "natureza", "")>
+    <InlineData("OrdensODIODDODCODAODSODRToolStripMenuItem", "ordem", "")>
+    <InlineData("MotivosDeProjetosToolStripMenuItem", "orcamento_projeto_motivo", "")>
+    <InlineData("ClassificaçãoDeProjetosToolStripMenuItem", "orcamento_projeto_tipo", "")>
+    <InlineData("AlmoxarifadosEProgramasToolStripMenuItem", "almox", "ZT")>
+    <InlineData("MenuCadastros_TipoCustoReparo", "tipo_custo_reparo", "")>
+    <InlineData("EmpresaToolStripMenuItem", "empresa", "97")>
+    <InlineData("ProgramasToolStripMenuItem", "selteza.sistemas", "97")>
+    Public Sub CadaListaDeCadastrosGravaLocalizaAlteraEExclui(item As String, tabela As String, codigo As String)
+        Using principal As New frmPrincipal
+            principal.Show()
+            Folhas(principal.MenuPrincipal.Items).Single(Function(i) i.Name = item).PerformClick()
+            Dim tela As frmCadastroTabela = principal.OwnedForms.OfType(Of frmCadastroTabela)().Single()
+            Dim campos = tela.GroupBox1.Controls.OfType(Of TextBox).ToList()
+            Dim chave As String = campos(0).Name.Substring(4)
+
+            campos(0).Text = codigo
+            Responder(Sub() tela.btSalvar.PerformClick(), "OK")
+            Assert.Equal(0, Contar(tabela, chave, codigo))
+
+            campos(1).Text = "Teste de cadastro"
+            Responder(Sub() tela.btSalvar.PerformClick(), "OK")
+            codigo = campos(0).Text
+            Try
+                Assert.Equal(1, Contar(tabela, chave, codigo))
+                tela.btNovo.PerformClick()
+                campos(0).Text = codigo
+                tela.Localizar(codigo)
+                Assert.Equal("Teste de cadastro", campos(1).Text)
+                campos(1).Text = "Teste alterado"
+                Responder(Sub() tela.btSalvar.PerformClick(), "OK")
+                Assert.Equal("Teste alterado", CStr(Valor("SELECT `" & campos(1).Name.Substring(4) & "` FROM " & tabela & " WHERE `" & chave & "` = '" & codigo & "'")))
+                Responder(Sub() tela.btExcluir.PerformClick(), "Yes")
+                Assert.Equal(0, Contar(tabela, chave, codigo))
+            Finally
+                modMySQL.Executar("DELETE FROM " & tabela & " WHERE `" & chave & "` = '" & codigo & "'", False, False, 0)
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Function Folhas(itens As ToolStripItemCollection) As IEnumerable(Of ToolStripItem)
+        Return itens.Cast(Of ToolStripItem).SelectMany(
+            Function(i) If(TypeOf i Is ToolStripMenuItem AndAlso CType(i, ToolStripMenuItem).HasDropDownItems,
+                           Folhas(CType(i, ToolStripMenuItem).DropDownItems), {i}))
+    End Function
+
+    Private Shared Function Valor(sql As String) As Object
+        Dim rs As New ADODB.Recordset
+        Assert.True(modMySQL.Consultar(sql, rs, False), sql)
+        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+    End Function
+
+    Private Shared Function Contar(tabela As String, chave As String, codigo As String) As Integer
+        Return CInt(Valor("SELECT COUNT(*) FROM " & tabela & " WHERE `" & chave & "` = '" & codigo & "'"))
+    End Function
+
 End Class

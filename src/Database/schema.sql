@@ -282,6 +282,14 @@ ALTER TABLE almox_matriz.empresa ADD COLUMN IF NOT EXISTS uf CHAR(2) NULL;
 -- menu sweep (Programação to Ajuda): the company's account map read by frmPesquisaContabilidade, the families read by CarregaFamilia
 CREATE TABLE IF NOT EXISTS almox_matriz.plano_contas (almox VARCHAR(30), conta VARCHAR(30));
 CREATE TABLE IF NOT EXISTS almox_matriz.familia (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100));
+-- lists kept by Cadastros (frmCadastroTabela) that no other code reads: code and description
+CREATE TABLE IF NOT EXISTS almox_matriz.`familia_subordem` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), id_familia INT, subordem VARCHAR(30));
+CREATE TABLE IF NOT EXISTS almox_matriz.`marca` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.`tipo_custo_reparo` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto_motivo` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto_tipo` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), tipo VARCHAR(10));
+CREATE TABLE IF NOT EXISTS almox_matriz.`unidade` (id VARCHAR(10) NOT NULL PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.`localizacao` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 -- menu sweep (Cadastros, Movimentações, Compras, toolbar): the taxes of frmCadastroMaterialImposto and its log, the warehouse module flags read by CarregaAlmox_v2 and frmFechamentoDiario
 CREATE TABLE IF NOT EXISTS almox_matriz.material_imposto (id INT AUTO_INCREMENT PRIMARY KEY, imposto VARCHAR(50),
   obra CHAR(1), manutencao CHAR(1), epi CHAR(1), imobilizado CHAR(1), despesa CHAR(1));
