@@ -325,6 +325,11 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
+    Private Sub EstoqueMínimoEMáximoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EstoqueMínimoEMáximoToolStripMenuItem.Click
+        Dim frm As New frmCadastroEstoqueMinMax
+        frm.Show(Me)
+    End Sub
+
 #Region "Cadastros: listas"
     ' Each list of Cadastros in the register of a table, given its table and columns (the code first).
     Private Sub RegionaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RegionaisToolStripMenuItem.Click

@@ -35,7 +35,6 @@ Public Class ConciliacaoTests
             Sql("INSERT INTO diario (id_docto, tipo, data, valor, valor_integracao, almox, regional) VALUES (91901, 'ZC', '2026-12-03', 111.11, 111.11, 'ZC', 1)")
 
             Using principal As New frmPrincipal
-                principal.Show()
                 principal.ConciliaçãoAlmoxXVidaXContábilToolStripMenuItem.PerformClick()
                 Dim tela As frmPesquisaContabilidade = principal.OwnedForms.OfType(Of frmPesquisaContabilidade)().Single()
                 tela.cmbConta.SelectedItem = "ZC - 9.9.9.01"

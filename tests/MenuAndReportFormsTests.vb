@@ -49,7 +49,7 @@ Public Class MenuAndReportFormsTests
             "GerarupdatedatNaPastaDoExecutávelToolStripMenuItem", "AtualizarEstruturaPadraoMenus",
             "OrdemDeCompraODCVidaToolStripMenuItem", "MenuCadastroContasDeUsuario",
             "AtualizaçãoPreçoMédioToolStripMenuItem", "CancelamentoToolStripMenuItem1", "MenuCadastroPemissaoesMenu",
-            "EstoqueMínimoEMáximoToolStripMenuItem", "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem",
+            "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem",
             "FluxoComprasToolStripMenuItem", "btFluxoCompras"}
         ' The items joined here to a screen that stands under another name.
         Dim esperado As New Dictionary(Of String, Type) From {

@@ -49,7 +49,6 @@ Public Class MenuPrincipalTests
         Try
             Assert.True(modMySQL.Executar("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (93001, 'ZP', 1, 4, 10, 1), (93001, 'ZP', 9, 4, 10, 1)", False, False, 0))
             Using principal As New frmPrincipal
-                principal.Show()
                 ' Answered No, nothing changes.
                 Responder(Sub() principal.AtualizaçãoPreçoMédioToolStripMenuItem.PerformClick(), "No")
                 Assert.Equal({1.0, 1.0}, PrecosMedios())
@@ -96,7 +95,6 @@ Public Class MenuPrincipalTests
     <InlineData("ProgramasToolStripMenuItem", "selteza.sistemas", "97")>
     Public Sub CadaListaDeCadastrosGravaLocalizaAlteraEExclui(item As String, tabela As String, codigo As String)
         Using principal As New frmPrincipal
-            principal.Show()
             Folhas(principal.MenuPrincipal.Items).Single(Function(i) i.Name = item).PerformClick()
             Dim tela As frmCadastroTabela = principal.OwnedForms.OfType(Of frmCadastroTabela)().Single()
             Dim campos = tela.GroupBox1.Controls.OfType(Of TextBox).ToList()
@@ -142,5 +140,42 @@ Public Class MenuPrincipalTests
     Private Shared Function Contar(tabela As String, chave As String, codigo As String) As Integer
         Return CInt(Valor("SELECT COUNT(*) FROM " & tabela & " WHERE `" & chave & "` = '" & codigo & "'"))
     End Function
+
+    <Fact>
+    Public Sub EstoqueMinimoEMaximoGravaPorMaterialEAlmox()
+        Dim limpeza As String() = {"DELETE FROM material_minmax WHERE id = 93002", "DELETE FROM material WHERE id = 93002", "DELETE FROM almox WHERE id = 'ZM'"}
+        For Each comando In limpeza
+            modMySQL.Executar(comando, False, False, 0)
+        Next
+        Try
+            modMySQL.Executar("INSERT INTO material (id, descricao, unidade) VALUES (93002, 'Cabo mínimo e máximo', 'M')", False, False, 0)
+            modMySQL.Executar("INSERT INTO almox (id, descricao, estocado) VALUES ('ZM', 'Almox mínimo', 1)", False, False, 0)
+            Using principal As New frmPrincipal
+                principal.EstoqueMínimoEMáximoToolStripMenuItem.PerformClick()
+                Dim tela As frmCadastroEstoqueMinMax = principal.OwnedForms.OfType(Of frmCadastroEstoqueMinMax)().Single()
+                tela.LocalizarMaterial("93002")
+                Assert.Equal("Cabo mínimo e máximo", tela.txtDescricaoMaterial.Text)
+                tela.txtMinimo.Text = "5"
+                tela.txtMaximo.Text = "20,5"
+                ' No almox chosen: a message, nothing written.
+                Responder(Sub() tela.btSalvar.PerformClick(), "OK")
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM material_minmax WHERE id = 93002")))
+
+                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.FindString("ZM - ")
+                Responder(Sub() tela.btSalvar.PerformClick(), "OK")
+                Assert.Equal(20.5, CDbl(Valor("SELECT maximo FROM material_minmax WHERE id = 93002 AND almox = 'ZM' AND regional = 1")))
+
+                tela.btNovo.PerformClick()
+                tela.LocalizarMinMax("93002", "", "", "ZM")
+                Assert.Equal("5,00", tela.txtMinimo.Text)
+                Responder(Sub() tela.btExcluir.PerformClick(), "Yes")
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM material_minmax WHERE id = 93002")))
+            End Using
+        Finally
+            For Each comando In limpeza
+                modMySQL.Executar(comando, False, False, 0)
+            Next
+        End Try
+    End Sub
 
 End Class

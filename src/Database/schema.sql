@@ -54,6 +54,8 @@ CREATE TABLE IF NOT EXISTS almox_matriz.material_detalhe (id INT NOT NULL, almox
   PRIMARY KEY (id, almox, regional));
 ALTER TABLE almox_matriz.material_detalhe ADD COLUMN IF NOT EXISTS saldo_fisico DOUBLE NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS saldo_financeiro DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS preco_medio DOUBLE NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS almox_matriz.material_minmax (id INT NOT NULL, almox VARCHAR(5) NOT NULL, regional INT NOT NULL, minimo DOUBLE NOT NULL DEFAULT 0,
+  maximo DOUBLE NOT NULL DEFAULT 0, tolerancia_min DOUBLE NOT NULL DEFAULT 0, tolerancia_max DOUBLE NOT NULL DEFAULT 0, PRIMARY KEY (id, almox, regional));
 CREATE TABLE IF NOT EXISTS almox_matriz.setor (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.centro_custo (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), id_setor INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.ordem (id INT AUTO_INCREMENT PRIMARY KEY);
