@@ -151,7 +151,7 @@ Public Class frmImportarMateriaisExcel
 
     Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
         Executar("delete from material", True, True, 0)
-        Executar("delete from material_det", True, True, 0)
+        Executar("delete from material_detalhe", True, True, 0)
         Executar("delete from material_transito", True, True, 0)
     End Sub
 End Class

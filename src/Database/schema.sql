@@ -27,7 +27,8 @@ CREATE TABLE IF NOT EXISTS almox_matriz.rastreamento (
   mac_address BLOB, descricao BLOB, data DATETIME, versao VARCHAR(20));
 CREATE TABLE IF NOT EXISTS almox_matriz.erro (
   id INT AUTO_INCREMENT PRIMARY KEY, cod_usuario INT, login_usuario VARCHAR(50), descricao TEXT, form VARCHAR(100),
-  `sql` TEXT, data DATETIME, nome_computador VARCHAR(100), mac_address VARCHAR(50), versao VARCHAR(20));
+  `sql` TEXT, data DATETIME, nome_computador VARCHAR(100), mac_address VARCHAR(50), versao VARCHAR(20),
+  codigo_empresa VARCHAR(20), nome_empresa VARCHAR(150), sistema VARCHAR(50), versao_odbc VARCHAR(50));
 -- seed: one user (login almox, password almox, stored as Crypt gives it), one company, one regional, an active date
 INSERT IGNORE INTO selteza.sistemas (id, nome, prefixo_tabelas) VALUES (1, 'AlmoxWin.NET', 'almox');
 INSERT IGNORE INTO selteza.usuarios (id, login, nome, senha, administrador) VALUES (1, 'almox', 'Usuário Almox', 'áìíïø', 1);
@@ -46,6 +47,7 @@ CREATE TABLE IF NOT EXISTS almox_matriz.almox (id VARCHAR(5) PRIMARY KEY);
 ALTER TABLE almox_matriz.almox ADD COLUMN IF NOT EXISTS descricao VARCHAR(100), ADD COLUMN IF NOT EXISTS estocado TINYINT NOT NULL DEFAULT 1,
   ADD COLUMN IF NOT EXISTS arredonda TINYINT NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.natureza (id INT AUTO_INCREMENT PRIMARY KEY);
+CREATE TABLE IF NOT EXISTS almox_matriz.natureza_modelo_ordem (id INT NOT NULL PRIMARY KEY, modelo_ordem VARCHAR(50));
 ALTER TABLE almox_matriz.natureza ADD COLUMN IF NOT EXISTS descricao VARCHAR(100), ADD COLUMN IF NOT EXISTS tipo VARCHAR(50),
   ADD COLUMN IF NOT EXISTS almox VARCHAR(5), ADD COLUMN IF NOT EXISTS movimento CHAR(1), ADD COLUMN IF NOT EXISTS regional INT,
   ADD COLUMN IF NOT EXISTS conta_deb VARCHAR(30) NOT NULL DEFAULT '', ADD COLUMN IF NOT EXISTS conta_cred VARCHAR(30) NOT NULL DEFAULT '',
@@ -67,8 +69,12 @@ ALTER TABLE almox_matriz.saida ADD COLUMN IF NOT EXISTS data_requisicao DATE, AD
   ADD COLUMN IF NOT EXISTS conta_deb VARCHAR(30), ADD COLUMN IF NOT EXISTS conta_cred VARCHAR(30), ADD COLUMN IF NOT EXISTS beneficiado VARCHAR(150),
   ADD COLUMN IF NOT EXISTS descricao VARCHAR(255), ADD COLUMN IF NOT EXISTS endereco VARCHAR(255), ADD COLUMN IF NOT EXISTS requisitante VARCHAR(100),
   ADD COLUMN IF NOT EXISTS recebedor VARCHAR(100), ADD COLUMN IF NOT EXISTS id_setor INT, ADD COLUMN IF NOT EXISTS id_centro_custo INT,
-  ADD COLUMN IF NOT EXISTS id_regional INT;
+  ADD COLUMN IF NOT EXISTS id_regional INT,
+  ADD COLUMN IF NOT EXISTS id_entrada INT NULL, ADD COLUMN IF NOT EXISTS id_reparo INT NULL, ADD COLUMN IF NOT EXISTS data_orcamento DATE NULL, ADD COLUMN IF NOT EXISTS tipo_orcamento VARCHAR(5),
+  ADD COLUMN IF NOT EXISTS numero_circuito VARCHAR(50), ADD COLUMN IF NOT EXISTS chave VARCHAR(50), ADD COLUMN IF NOT EXISTS posto_transformador VARCHAR(50),
+  ADD COLUMN IF NOT EXISTS numero_ligacao VARCHAR(50);
 CREATE TABLE IF NOT EXISTS almox_matriz.saida_det (id INT AUTO_INCREMENT PRIMARY KEY, id_saida INT NOT NULL, id_material INT NOT NULL);
+CREATE TABLE IF NOT EXISTS almox_matriz.saida_ponto (id_saida INT NOT NULL, ponto INT NOT NULL);
 ALTER TABLE almox_matriz.saida_det ADD COLUMN IF NOT EXISTS descricao VARCHAR(255), ADD COLUMN IF NOT EXISTS unidade VARCHAR(10),
   ADD COLUMN IF NOT EXISTS quantidade_requisitada DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS quantidade_saida DOUBLE NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS quantidade_devolvida DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS valor_unitario DOUBLE NOT NULL DEFAULT 0,
@@ -80,6 +86,32 @@ ALTER TABLE almox_matriz.material_transito ADD COLUMN IF NOT EXISTS id_sub INT N
   ADD COLUMN IF NOT EXISTS id_docto_entrada INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS id_docto_reparo INT NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS id_laudo INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS regional INT, ADD COLUMN IF NOT EXISTS data_saida DATE NULL,
   ADD COLUMN IF NOT EXISTS data_retorno DATE NULL, ADD COLUMN IF NOT EXISTS data_reparo DATE NULL;
+-- the three transfers (frmTransferenciaEntreAlmox, frmTransferenciaEntreSaldos, frmTransferenciaParaSucata) and their reports
+CREATE TABLE IF NOT EXISTS almox_matriz.transf_almox (id INT AUTO_INCREMENT PRIMARY KEY, data DATE, data_transferencia DATE NULL, id_origem INT,
+  descr_origem VARCHAR(255), almox_origem VARCHAR(5), quantidade_origem DOUBLE NOT NULL DEFAULT 0, preco_medio_origem DOUBLE NOT NULL DEFAULT 0,
+  nova_quantidade_origem DOUBLE NOT NULL DEFAULT 0, quantidade_transferida DOUBLE NOT NULL DEFAULT 0, id_destino INT, descr_destino VARCHAR(255),
+  almox_destino VARCHAR(5), quantidade_destino DOUBLE NOT NULL DEFAULT 0, preco_medio_destino DOUBLE NOT NULL DEFAULT 0,
+  novo_preco_medio DOUBLE NOT NULL DEFAULT 0, preco_medio_agregado DOUBLE NOT NULL DEFAULT 0, nova_quantidade_destino DOUBLE NOT NULL DEFAULT 0,
+  saldo_financeiro_origem DOUBLE NOT NULL DEFAULT 0, novo_saldo_financeiro_origem DOUBLE NOT NULL DEFAULT 0,
+  saldo_financeiro_destino DOUBLE NOT NULL DEFAULT 0, novo_saldo_financeiro_destino DOUBLE NOT NULL DEFAULT 0, id_natureza INT,
+  conta_deb VARCHAR(30), conta_cred VARCHAR(30), regional INT, autorizado VARCHAR(100), motivo VARCHAR(255));
+CREATE TABLE IF NOT EXISTS almox_matriz.transf_saldo (id INT AUTO_INCREMENT PRIMARY KEY, data DATE, data_transferencia DATE NULL, id_origem INT,
+  descr_origem VARCHAR(255), almox_origem VARCHAR(5), quantidade_origem DOUBLE NOT NULL DEFAULT 0, preco_medio_origem DOUBLE NOT NULL DEFAULT 0,
+  nova_quantidade_origem DOUBLE NOT NULL DEFAULT 0, quantidade_transferida DOUBLE NOT NULL DEFAULT 0, id_destino INT, descr_destino VARCHAR(255),
+  almox_destino VARCHAR(5), quantidade_destino DOUBLE NOT NULL DEFAULT 0, preco_medio_destino DOUBLE NOT NULL DEFAULT 0,
+  novo_preco_medio DOUBLE NOT NULL DEFAULT 0, preco_medio_agregado DOUBLE NOT NULL DEFAULT 0, nova_quantidade_destino DOUBLE NOT NULL DEFAULT 0,
+  regional INT, autorizado VARCHAR(100), motivo VARCHAR(255));
+CREATE TABLE IF NOT EXISTS almox_matriz.transf_sucata (id INT AUTO_INCREMENT PRIMARY KEY, data DATE, data_transferencia DATE NULL, id_origem INT,
+  descr_origem VARCHAR(255), almox_origem VARCHAR(5), unidade_origem VARCHAR(10), quantidade_origem DOUBLE NOT NULL DEFAULT 0,
+  preco_medio_origem DOUBLE NOT NULL DEFAULT 0, nova_quantidade_origem DOUBLE NOT NULL DEFAULT 0, quantidade_transferida DOUBLE NOT NULL DEFAULT 0,
+  id_destino INT, descr_destino VARCHAR(255), almox_destino VARCHAR(5), unidade_destino VARCHAR(10), quantidade_destino DOUBLE NOT NULL DEFAULT 0,
+  preco_medio_destino DOUBLE NOT NULL DEFAULT 0, novo_preco_medio DOUBLE NOT NULL DEFAULT 0, preco_medio_agregado DOUBLE NOT NULL DEFAULT 0,
+  nova_quantidade_destino DOUBLE NOT NULL DEFAULT 0, valor_transferido DOUBLE NOT NULL DEFAULT 0, valor_diferenca DOUBLE NOT NULL DEFAULT 0,
+  id_natureza_transf INT, id_natureza_diferenca INT, regional INT, autorizado VARCHAR(100), motivo VARCHAR(255));
+-- individual control of materials (frmEntradaControleIndividual)
+CREATE TABLE IF NOT EXISTS almox_matriz.material_indiv (id INT AUTO_INCREMENT PRIMARY KEY, id_material INT, sequencia INT, id_docto INT, tipo_docto CHAR(1),
+  id_medicao INT NULL, numero_serie VARCHAR(50), numero_patrimonial VARCHAR(50), id_fabricante INT NULL, descricao_fabricante VARCHAR(150),
+  modelo VARCHAR(100), ultima_leitura DOUBLE NOT NULL DEFAULT 0, digitos INT NULL, id_usuario INT, data_hora_usuario DATETIME);
 CREATE TABLE IF NOT EXISTS almox_matriz.ordem_proc (id_docto INT NOT NULL, data_docto DATE NOT NULL, tipo VARCHAR(2) NOT NULL, regional INT NOT NULL);
 CREATE TABLE IF NOT EXISTS almox_matriz.diario (id INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.diario ADD COLUMN IF NOT EXISTS id_natureza INT, ADD COLUMN IF NOT EXISTS natureza VARCHAR(50),
@@ -95,9 +127,23 @@ ALTER TABLE almox_matriz.diario ADD COLUMN IF NOT EXISTS id_natureza INT, ADD CO
   ADD COLUMN IF NOT EXISTS conta_deb_ipi VARCHAR(30), ADD COLUMN IF NOT EXISTS conta_cred_ipi VARCHAR(30), ADD COLUMN IF NOT EXISTS valor_ipi DOUBLE NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS id_ordem INT, ADD COLUMN IF NOT EXISTS ordem VARCHAR(30), ADD COLUMN IF NOT EXISTS subordem VARCHAR(30),
   ADD COLUMN IF NOT EXISTS tipo_ordem VARCHAR(10), ADD COLUMN IF NOT EXISTS regional INT;
+-- apportionments of the ODD (undone by frmFechamentoDiarioVoltarDia)
+CREATE TABLE IF NOT EXISTS almox_matriz.rateio_odd (id INT AUTO_INCREMENT PRIMARY KEY, data_inicial DATE, conta_deb VARCHAR(30), conta_cred VARCHAR(30));
+CREATE TABLE IF NOT EXISTS almox_matriz.rateio_odd_det (id INT NOT NULL);
 ALTER TABLE almox_matriz.fechamento_diario ADD COLUMN IF NOT EXISTS data_fechada DATE NULL, ADD COLUMN IF NOT EXISTS almox VARCHAR(5) NOT NULL DEFAULT '',
   ADD COLUMN IF NOT EXISTS saldo DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS conta VARCHAR(30), ADD COLUMN IF NOT EXISTS saldo_anterior DOUBLE NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS debito DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS credito DOUBLE NOT NULL DEFAULT 0;
+-- report work tables (Relatórios > Consumo de Materiais, > Somatório por Período)
+CREATE TABLE IF NOT EXISTS almox_matriz.tmp_rel_matconsumido (id_usuario INT NOT NULL, id_material_origem INT, descr_material_origem VARCHAR(255),
+  total_origem DOUBLE NOT NULL DEFAULT 0, id_material_destino INT, descr_material_destino VARCHAR(255), total_destino DOUBLE NOT NULL DEFAULT 0,
+  ordem VARCHAR(30), subordem VARCHAR(30), tipo CHAR(1), anomes INT);
+CREATE TABLE IF NOT EXISTS almox_matriz.tmp_rel_matconsumido_det (id INT NOT NULL, id_usuario INT NOT NULL, id_material INT, descricao VARCHAR(255),
+  quantidade_desativacao DOUBLE NOT NULL DEFAULT 0, quantidade_sucata DOUBLE NOT NULL DEFAULT 0, quantidade_saida DOUBLE NOT NULL DEFAULT 0,
+  subordem VARCHAR(30), anomes INT);
+CREATE TABLE IF NOT EXISTS almox_matriz.relatorio_somatorio_periodo (id INT AUTO_INCREMENT PRIMARY KEY, computador VARCHAR(100), almox VARCHAR(5),
+  regional INT, saldo_anterior DOUBLE NOT NULL DEFAULT 0, entradas DOUBLE NOT NULL DEFAULT 0, entradas_transf DOUBLE NOT NULL DEFAULT 0,
+  rateio DOUBLE NOT NULL DEFAULT 0, saidas DOUBLE NOT NULL DEFAULT 0, saidas_transf DOUBLE NOT NULL DEFAULT 0, saldo_atual DOUBLE NOT NULL DEFAULT 0,
+  diferenca DOUBLE NOT NULL DEFAULT 0);
 CREATE TABLE IF NOT EXISTS almox_matriz.reparo (id INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.reparo ADD COLUMN IF NOT EXISTS id_saida INT, ADD COLUMN IF NOT EXISTS observacao VARCHAR(255),
   ADD COLUMN IF NOT EXISTS id_empresa INT NULL, ADD COLUMN IF NOT EXISTS descricao_empresa VARCHAR(150), ADD COLUMN IF NOT EXISTS responsavel VARCHAR(100),
@@ -121,7 +167,14 @@ ALTER TABLE almox_matriz.reparo_det ADD COLUMN IF NOT EXISTS id_sub INT NOT NULL
   ADD COLUMN IF NOT EXISTS id_a2 INT NULL, ADD COLUMN IF NOT EXISTS descricao_a2 VARCHAR(150), ADD COLUMN IF NOT EXISTS id_a3 INT NULL,
   ADD COLUMN IF NOT EXISTS descricao_a3 VARCHAR(150), ADD COLUMN IF NOT EXISTS id_a4 INT NULL, ADD COLUMN IF NOT EXISTS descricao_a4 VARCHAR(150),
   ADD COLUMN IF NOT EXISTS id_a5 INT NULL, ADD COLUMN IF NOT EXISTS descricao_a5 VARCHAR(150), ADD COLUMN IF NOT EXISTS id_a6 INT NULL,
-  ADD COLUMN IF NOT EXISTS descricao_a6 VARCHAR(150);
+  ADD COLUMN IF NOT EXISTS descricao_a6 VARCHAR(150),
+  ADD COLUMN IF NOT EXISTS id_material_sucata INT NULL, ADD COLUMN IF NOT EXISTS descricao_material_sucata VARCHAR(255), ADD COLUMN IF NOT EXISTS unidade_sucata VARCHAR(10),
+  ADD COLUMN IF NOT EXISTS quantidade_sucata DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS valor_unitario_sucata DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS valor_total_sucata DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS almox_destino VARCHAR(5), ADD COLUMN IF NOT EXISTS data_entrada DATE NULL,
+  ADD COLUMN IF NOT EXISTS numero_nf VARCHAR(20), ADD COLUMN IF NOT EXISTS serie_nf VARCHAR(10), ADD COLUMN IF NOT EXISTS data_nf DATE NULL, ADD COLUMN IF NOT EXISTS cfop INT NULL,
+  ADD COLUMN IF NOT EXISTS id_usuario_entrada INT NULL, ADD COLUMN IF NOT EXISTS data_hora_entrada DATETIME NULL;
+CREATE TABLE IF NOT EXISTS almox_matriz.custo_reparo (id INT AUTO_INCREMENT PRIMARY KEY, id_reparo INT, id_material INT,
+  id_material_sub INT NOT NULL DEFAULT 0, custo_reparo DOUBLE NOT NULL DEFAULT 0, conta_debito VARCHAR(30), conta_credito VARCHAR(30), data_nf DATE NULL);
 
 -- entry forms (frmEntrada, frmEntradaDRM, FrmEntradaCombustivel, FrmEntradaNFe, frmEntradaNFServicos, FrmEditorFiscalDRM)
 -- Each table is created with its key, then the columns these screens read and write are added if missing.
@@ -134,35 +187,61 @@ ALTER TABLE almox_matriz.`entrada_det_nf` ADD COLUMN IF NOT EXISTS `id_entrada` 
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada_det_transp` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.`entrada_det_transp` ADD COLUMN IF NOT EXISTS `id_entrada` INT NOT NULL, ADD COLUMN IF NOT EXISTS `id_transportador` INT, ADD COLUMN IF NOT EXISTS `nome` VARCHAR(150), ADD COLUMN IF NOT EXISTS `nr_conhecimento` VARCHAR(20), ADD COLUMN IF NOT EXISTS `serie_transp` VARCHAR(10), ADD COLUMN IF NOT EXISTS `chave_eletronica_transp` VARCHAR(44), ADD COLUMN IF NOT EXISTS `cfop` VARCHAR(10), ADD COLUMN IF NOT EXISTS `cst` VARCHAR(5), ADD COLUMN IF NOT EXISTS `modalidade` VARCHAR(3), ADD COLUMN IF NOT EXISTS `id_tipo_nota` VARCHAR(5), ADD COLUMN IF NOT EXISTS `descr_nota` VARCHAR(100), ADD COLUMN IF NOT EXISTS `data_nf` DATE, ADD COLUMN IF NOT EXISTS `simples_nacional` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_frete` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valorDif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `fecp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valoricms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `icmsSubst` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_isentas` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_outras` DECIMAL(15,4) NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada_det_transp_venc` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
-ALTER TABLE almox_matriz.`entrada_det_transp_venc` ADD COLUMN IF NOT EXISTS `id_entrada` INT NOT NULL, ADD COLUMN IF NOT EXISTS `numero_nf` VARCHAR(30), ADD COLUMN IF NOT EXISTS `data_vencimento` DATE, ADD COLUMN IF NOT EXISTS `valor` DECIMAL(15,4) NOT NULL DEFAULT 0;
+ALTER TABLE almox_matriz.`entrada_det_transp_venc` ADD COLUMN IF NOT EXISTS `id_entrada` INT NOT NULL, ADD COLUMN IF NOT EXISTS `numero_nf` VARCHAR(30), ADD COLUMN IF NOT EXISTS `data_vencimento` DATE, ADD COLUMN IF NOT EXISTS `valor` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `fornecedor` INT NULL;
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada_det_custo` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.`entrada_det_custo` ADD COLUMN IF NOT EXISTS `id_entrada` INT NOT NULL, ADD COLUMN IF NOT EXISTS `id_custo` INT, ADD COLUMN IF NOT EXISTS `descricao_custo` VARCHAR(100), ADD COLUMN IF NOT EXISTS `sinal` VARCHAR(1), ADD COLUMN IF NOT EXISTS `tipo_custo` VARCHAR(20), ADD COLUMN IF NOT EXISTS `data` DATE, ADD COLUMN IF NOT EXISTS `Conta_Debito` VARCHAR(30), ADD COLUMN IF NOT EXISTS `Conta_Credito` VARCHAR(30), ADD COLUMN IF NOT EXISTS `operacao_isento` VARCHAR(5), ADD COLUMN IF NOT EXISTS `valor` DECIMAL(15,4) NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada_servicos` (id INT NOT NULL PRIMARY KEY);
-ALTER TABLE almox_matriz.`entrada_servicos` ADD COLUMN IF NOT EXISTS `documento` VARCHAR(30), ADD COLUMN IF NOT EXISTS `id_historico` INT, ADD COLUMN IF NOT EXISTS `descricao_historico` VARCHAR(255), ADD COLUMN IF NOT EXISTS `complemento_historico` VARCHAR(255), ADD COLUMN IF NOT EXISTS `data_lancamento` DATE, ADD COLUMN IF NOT EXISTS `id_fornecedor` INT, ADD COLUMN IF NOT EXISTS `ciap` VARCHAR(1), ADD COLUMN IF NOT EXISTS `codigo_servico` INT, ADD COLUMN IF NOT EXISTS `somente_fiscal` VARCHAR(1), ADD COLUMN IF NOT EXISTS `somente_darf` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `contas_manual` VARCHAR(1), ADD COLUMN IF NOT EXISTS `numero_nf` VARCHAR(20), ADD COLUMN IF NOT EXISTS `serie_nf` VARCHAR(10), ADD COLUMN IF NOT EXISTS `chave_eletronica_nf` VARCHAR(44), ADD COLUMN IF NOT EXISTS `data_nf` DATE, ADD COLUMN IF NOT EXISTS `id_origem` INT, ADD COLUMN IF NOT EXISTS `descr_origem` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_destino` INT, ADD COLUMN IF NOT EXISTS `descr_destino` VARCHAR(100), ADD COLUMN IF NOT EXISTS `cst` VARCHAR(5), ADD COLUMN IF NOT EXISTS `codigo_centro_custo` INT, ADD COLUMN IF NOT EXISTS `flag_cancelar_nf` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `observacao` TEXT, ADD COLUMN IF NOT EXISTS `cfop` INT, ADD COLUMN IF NOT EXISTS `valor_icms_substituicao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `desconto` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_contrato` INT, ADD COLUMN IF NOT EXISTS `item_imobilizado` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `espelhoODI` VARCHAR(20), ADD COLUMN IF NOT EXISTS `espelhoODD` VARCHAR(20), ADD COLUMN IF NOT EXISTS `retorno_odi_vida` VARCHAR(255), ADD COLUMN IF NOT EXISTS `retorno_odd_vida` VARCHAR(255), ADD COLUMN IF NOT EXISTS `aliquota_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `base_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `historico_nf` TEXT, ADD COLUMN IF NOT EXISTS `conta_fornec` VARCHAR(30), ADD COLUMN IF NOT EXISTS `base_pis_cofins` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliquota_pis` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_pis` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliquota_cofins` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_cofins` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `qtde_forn_energia` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `vlr_forn_comunicacao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_grupo_tensao` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_grupo_tensao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_classe_consumo` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_classe_consumo` VARCHAR(100), ADD COLUMN IF NOT EXISTS `descr_tipo_ligacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_classe_comunicacao` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_classe_comunicacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_tipo_assinante` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_tipo_assinante` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_tipo_nota` VARCHAR(5), ADD COLUMN IF NOT EXISTS `descr_nota` VARCHAR(100), ADD COLUMN IF NOT EXISTS `valor_nf` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_outras` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_isentas` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `data_exportacao` DATETIME, ADD COLUMN IF NOT EXISTS `conta_credito` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito` VARCHAR(30);
+ALTER TABLE almox_matriz.`entrada_servicos` ADD COLUMN IF NOT EXISTS `documento` VARCHAR(30), ADD COLUMN IF NOT EXISTS `id_historico` INT, ADD COLUMN IF NOT EXISTS `descricao_historico` VARCHAR(255), ADD COLUMN IF NOT EXISTS `complemento_historico` VARCHAR(255), ADD COLUMN IF NOT EXISTS `data_lancamento` DATE, ADD COLUMN IF NOT EXISTS `id_fornecedor` INT, ADD COLUMN IF NOT EXISTS `ciap` VARCHAR(1), ADD COLUMN IF NOT EXISTS `codigo_servico` INT, ADD COLUMN IF NOT EXISTS `somente_fiscal` VARCHAR(1), ADD COLUMN IF NOT EXISTS `somente_darf` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `contas_manual` VARCHAR(1), ADD COLUMN IF NOT EXISTS `numero_nf` VARCHAR(20), ADD COLUMN IF NOT EXISTS `serie_nf` VARCHAR(10), ADD COLUMN IF NOT EXISTS `chave_eletronica_nf` VARCHAR(44), ADD COLUMN IF NOT EXISTS `data_nf` DATE, ADD COLUMN IF NOT EXISTS `id_origem` INT, ADD COLUMN IF NOT EXISTS `descr_origem` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_destino` INT, ADD COLUMN IF NOT EXISTS `descr_destino` VARCHAR(100), ADD COLUMN IF NOT EXISTS `cst` VARCHAR(5), ADD COLUMN IF NOT EXISTS `codigo_centro_custo` INT, ADD COLUMN IF NOT EXISTS `flag_cancelar_nf` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `observacao` TEXT, ADD COLUMN IF NOT EXISTS `cfop` INT, ADD COLUMN IF NOT EXISTS `valor_icms_substituicao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `desconto` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_contrato` INT, ADD COLUMN IF NOT EXISTS `item_imobilizado` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `espelhoODI` VARCHAR(20), ADD COLUMN IF NOT EXISTS `espelhoODD` VARCHAR(20), ADD COLUMN IF NOT EXISTS `retorno_odi_vida` VARCHAR(255), ADD COLUMN IF NOT EXISTS `retorno_odd_vida` VARCHAR(255), ADD COLUMN IF NOT EXISTS `aliquota_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `base_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `historico_nf` TEXT, ADD COLUMN IF NOT EXISTS `conta_fornec` VARCHAR(30), ADD COLUMN IF NOT EXISTS `base_pis_cofins` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliquota_pis` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_pis` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliquota_cofins` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_cofins` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `qtde_forn_energia` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `vlr_forn_comunicacao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_grupo_tensao` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_grupo_tensao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_classe_consumo` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_classe_consumo` VARCHAR(100), ADD COLUMN IF NOT EXISTS `descr_tipo_ligacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_classe_comunicacao` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_classe_comunicacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_tipo_assinante` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_tipo_assinante` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_tipo_nota` VARCHAR(5), ADD COLUMN IF NOT EXISTS `descr_nota` VARCHAR(100), ADD COLUMN IF NOT EXISTS `valor_nf` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_outras` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_isentas` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `data_exportacao` DATETIME, ADD COLUMN IF NOT EXISTS `conta_credito` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito` VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS `contrato` VARCHAR(30), ADD COLUMN IF NOT EXISTS `nome_fornecedor` VARCHAR(150), ADD COLUMN IF NOT EXISTS `id_usuario` INT, ADD COLUMN IF NOT EXISTS `nome_usuario` VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS `data_hora_usuario` DATETIME, ADD COLUMN IF NOT EXISTS `id_tipo_ligacao` INT NULL, ADD COLUMN IF NOT EXISTS `regional` INT;
+-- accounting rules (Cadastros > Contabilização de Serviços) and the accounts of the entries (frmEntrada, frmEntradaNFServicos, FrmContabilManual)
+CREATE TABLE IF NOT EXISTS almox_matriz.contabilizacao (id INT AUTO_INCREMENT PRIMARY KEY, almox VARCHAR(5), id_natureza INT, natureza VARCHAR(50),
+  debito VARCHAR(30), credito VARCHAR(30), historico VARCHAR(255), id_custo INT, desc_custo VARCHAR(100), fornecedor_conta CHAR(1),
+  id_usuario INT, data_hora_usuario DATETIME);
+CREATE TABLE IF NOT EXISTS almox_matriz.contabilizacao_item (id INT AUTO_INCREMENT PRIMARY KEY, id_contabilizacao INT NOT NULL, conta VARCHAR(30), tipo CHAR(1));
+CREATE TABLE IF NOT EXISTS almox_matriz.contabilizacao_manual_debito (id INT AUTO_INCREMENT PRIMARY KEY, id_entrada INT NOT NULL, destino CHAR(1),
+  conta VARCHAR(30), conta_credito VARCHAR(30), valor_debito DOUBLE NOT NULL DEFAULT 0);
+CREATE TABLE IF NOT EXISTS almox_matriz.entrada_servico_contas (id INT AUTO_INCREMENT PRIMARY KEY, id_entrada INT NOT NULL, tipo_conta CHAR(1),
+  valor DOUBLE NOT NULL DEFAULT 0);
+-- XML import settings (FrmEntradaNFe) and the states' IBGE codes (FrmEntradaNFe, FrmEntradaCombustivel)
+CREATE TABLE IF NOT EXISTS almox_matriz.config_xml_drml (id INT AUTO_INCREMENT PRIMARY KEY, aliq_cofins DOUBLE NOT NULL DEFAULT 0,
+  aliq_pis DOUBLE NOT NULL DEFAULT 0, id_material INT, cst_icms VARCHAR(5), descricao_cfop_dentro VARCHAR(10), descricao_cfop_fora VARCHAR(10),
+  descricao_material VARCHAR(255), codigo_centro_custo INT);
+CREATE TABLE IF NOT EXISTS almox_matriz.cod_uf_municipio (cod_uf INT NOT NULL, uf CHAR(2) NOT NULL);
 CREATE TABLE IF NOT EXISTS almox_matriz.`diario` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.`diario` ADD COLUMN IF NOT EXISTS `id_natureza` INT, ADD COLUMN IF NOT EXISTS `natureza` VARCHAR(50), ADD COLUMN IF NOT EXISTS `id_docto` INT, ADD COLUMN IF NOT EXISTS `data` DATE, ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(5), ADD COLUMN IF NOT EXISTS `historico` VARCHAR(255), ADD COLUMN IF NOT EXISTS `valor` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_integracao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `almox` VARCHAR(10), ADD COLUMN IF NOT EXISTS `conta_cred` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb` VARCHAR(30), ADD COLUMN IF NOT EXISTS `id_ordem` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `tipo_ordem` VARCHAR(10), ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `subordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `conta_cred1` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb1` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_imp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_imp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_imp_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_imp_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_ipi` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_ipi` VARCHAR(30), ADD COLUMN IF NOT EXISTS `valor_ipi` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_imp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_transp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_imp_transp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `conta_cred_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `regional` INT;
 CREATE TABLE IF NOT EXISTS almox_matriz.`diario_compras` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.`diario_compras` ADD COLUMN IF NOT EXISTS `id_docto` INT, ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(5), ADD COLUMN IF NOT EXISTS `data` DATE, ADD COLUMN IF NOT EXISTS `id_natureza` INT, ADD COLUMN IF NOT EXISTS `natureza` VARCHAR(50), ADD COLUMN IF NOT EXISTS `almox` VARCHAR(10), ADD COLUMN IF NOT EXISTS `historico` VARCHAR(255), ADD COLUMN IF NOT EXISTS `id_ordem` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `tipo_ordem` VARCHAR(10), ADD COLUMN IF NOT EXISTS `conta_debito_fornecedor` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_fornecedor` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_ipi` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_ipi` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_icms_st` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_icms_st` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_difal` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_difal` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_fecp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_fecp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_destino` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_destino` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_transporte` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_transporte` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_transporte_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_transporte_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_transporte_icms_st` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_transporte_icms_st` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_transporte_difal` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_transporte_difal` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_transporte_fecp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_transporte_fecp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito_transporte_destino` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_credito_transporte_destino` VARCHAR(30), ADD COLUMN IF NOT EXISTS `valor_fornecedor` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_ipi` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms_st` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_difal` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_fecp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_destino` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_transporte` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_transporte_icms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_transporte_icms_st` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_transporte_difal` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_transporte_fecp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_transporte_destino` DECIMAL(15,4) NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.`fornecedor` (id INT NOT NULL PRIMARY KEY);
-ALTER TABLE almox_matriz.`fornecedor` ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(5), ADD COLUMN IF NOT EXISTS `fornecedor` TINYINT NOT NULL DEFAULT 1, ADD COLUMN IF NOT EXISTS `cliente` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `nome` VARCHAR(150), ADD COLUMN IF NOT EXISTS `cnpj` VARCHAR(20), ADD COLUMN IF NOT EXISTS `ie` VARCHAR(20), ADD COLUMN IF NOT EXISTS `endereco` VARCHAR(150), ADD COLUMN IF NOT EXISTS `numero` VARCHAR(10), ADD COLUMN IF NOT EXISTS `cep` VARCHAR(10), ADD COLUMN IF NOT EXISTS `complemento` VARCHAR(100), ADD COLUMN IF NOT EXISTS `bairro` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_municipio` VARCHAR(10), ADD COLUMN IF NOT EXISTS `municipio` VARCHAR(100), ADD COLUMN IF NOT EXISTS `uf` VARCHAR(2), ADD COLUMN IF NOT EXISTS `id_uf` INT, ADD COLUMN IF NOT EXISTS `data_cadastro` DATE, ADD COLUMN IF NOT EXISTS `sistema` VARCHAR(20), ADD COLUMN IF NOT EXISTS `ativo` TINYINT NOT NULL DEFAULT 1, ADD COLUMN IF NOT EXISTS `conta_ctb` VARCHAR(30), ADD COLUMN IF NOT EXISTS `cod_almox` VARCHAR(10), ADD COLUMN IF NOT EXISTS `nat_operacao_reinf4020` INT;
+ALTER TABLE almox_matriz.`fornecedor` ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(5), ADD COLUMN IF NOT EXISTS `fornecedor` TINYINT NOT NULL DEFAULT 1, ADD COLUMN IF NOT EXISTS `cliente` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `nome` VARCHAR(150), ADD COLUMN IF NOT EXISTS `cnpj` VARCHAR(20), ADD COLUMN IF NOT EXISTS `ie` VARCHAR(20), ADD COLUMN IF NOT EXISTS `endereco` VARCHAR(150), ADD COLUMN IF NOT EXISTS `numero` VARCHAR(10), ADD COLUMN IF NOT EXISTS `cep` VARCHAR(10), ADD COLUMN IF NOT EXISTS `complemento` VARCHAR(100), ADD COLUMN IF NOT EXISTS `bairro` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_municipio` VARCHAR(10), ADD COLUMN IF NOT EXISTS `municipio` VARCHAR(100), ADD COLUMN IF NOT EXISTS `uf` VARCHAR(2), ADD COLUMN IF NOT EXISTS `id_uf` INT, ADD COLUMN IF NOT EXISTS `data_cadastro` DATE, ADD COLUMN IF NOT EXISTS `sistema` VARCHAR(20), ADD COLUMN IF NOT EXISTS `ativo` TINYINT NOT NULL DEFAULT 1, ADD COLUMN IF NOT EXISTS `conta_ctb` VARCHAR(30), ADD COLUMN IF NOT EXISTS `cod_almox` VARCHAR(10), ADD COLUMN IF NOT EXISTS `nat_operacao_reinf4020` INT,
+  ADD COLUMN IF NOT EXISTS `agencia` VARCHAR(20), ADD COLUMN IF NOT EXISTS `banco` VARCHAR(50), ADD COLUMN IF NOT EXISTS `conta` VARCHAR(30), ADD COLUMN IF NOT EXISTS `obs` TEXT;
+CREATE TABLE IF NOT EXISTS almox_matriz.avaliacao_fornecedor (id INT AUTO_INCREMENT PRIMARY KEY, id_pcm INT, descricao_pcm VARCHAR(255),
+  id_fornecedor INT, descricao_fornecedor VARCHAR(150), mes_ano VARCHAR(7), numero_nf VARCHAR(20), data_entrada DATE NULL, tipo_avaliacao CHAR(1),
+  questao01 INT, questao02 INT, questao03 INT, questao04 INT, questao05 INT, questao06 INT, questao07 INT, questao08 INT, questao09 INT, questao10 INT,
+  justificativa01 VARCHAR(255), justificativa02 VARCHAR(255), justificativa03 VARCHAR(255), justificativa04 VARCHAR(255), justificativa05 VARCHAR(255),
+  justificativa06 VARCHAR(255), justificativa07 VARCHAR(255), justificativa08 VARCHAR(255), justificativa09 VARCHAR(255), justificativa10 VARCHAR(255),
+  data_avaliacao DATE, assinatura VARCHAR(100), resultado VARCHAR(30), pontuacao DOUBLE NOT NULL DEFAULT 0, media DOUBLE NOT NULL DEFAULT 0,
+  quantidadeValidas INT NOT NULL DEFAULT 0);
+CREATE TABLE IF NOT EXISTS almox_matriz.avaliacao_fornecedor_ponto (id INT NOT NULL PRIMARY KEY, ruim INT, regular INT, bom INT, otimo INT,
+  media_ruim DOUBLE NOT NULL DEFAULT 0, media_regular DOUBLE NOT NULL DEFAULT 0, media_bom DOUBLE NOT NULL DEFAULT 0);
 CREATE TABLE IF NOT EXISTS almox_matriz.`tipo_nota` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`tipo_nota` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(100);
 CREATE TABLE IF NOT EXISTS almox_matriz.`almox` (id VARCHAR(10) NOT NULL PRIMARY KEY);
-ALTER TABLE almox_matriz.`almox` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `estocado` TINYINT NOT NULL DEFAULT 1;
+ALTER TABLE almox_matriz.`almox` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `estocado` TINYINT NOT NULL DEFAULT 1, ADD COLUMN IF NOT EXISTS `suntra` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_centro_custo` INT NULL;
 CREATE TABLE IF NOT EXISTS almox_matriz.`natureza` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.`natureza` ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(50), ADD COLUMN IF NOT EXISTS `almox` VARCHAR(10), ADD COLUMN IF NOT EXISTS `movimento` VARCHAR(2), ADD COLUMN IF NOT EXISTS `regional` INT, ADD COLUMN IF NOT EXISTS `conta_deb` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred` VARCHAR(30), ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(150), ADD COLUMN IF NOT EXISTS `preco_medio` INT NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.`fechamento_competencia` (ano_mes INT NOT NULL PRIMARY KEY);
-ALTER TABLE almox_matriz.`fechamento_competencia` ADD COLUMN IF NOT EXISTS `mes_ano` VARCHAR(7);
+ALTER TABLE almox_matriz.`fechamento_competencia` ADD COLUMN IF NOT EXISTS `mes_ano` VARCHAR(7), ADD COLUMN IF NOT EXISTS `id_usuario` INT, ADD COLUMN IF NOT EXISTS `data_fechamento` DATE, ADD COLUMN IF NOT EXISTS `responsavel` VARCHAR(100);
 CREATE TABLE IF NOT EXISTS almox_matriz.`codigo_servico` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`codigo_servico` ADD COLUMN IF NOT EXISTS `codigo_servico` VARCHAR(20), ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255);
 CREATE TABLE IF NOT EXISTS almox_matriz.`ordem` (id INT NOT NULL PRIMARY KEY);
-ALTER TABLE almox_matriz.`ordem` ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `subordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `id_vida` INT NOT NULL DEFAULT 0;
+ALTER TABLE almox_matriz.`ordem` ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `subordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `id_vida` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `conta` VARCHAR(30), ADD COLUMN IF NOT EXISTS `tipo_instalacao` INT NULL;
 CREATE TABLE IF NOT EXISTS almox_matriz.`imposto` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
-ALTER TABLE almox_matriz.`imposto` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(50), ADD COLUMN IF NOT EXISTS `conta` VARCHAR(30);
+ALTER TABLE almox_matriz.`imposto` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(50), ADD COLUMN IF NOT EXISTS `conta` VARCHAR(30), ADD COLUMN IF NOT EXISTS `tipo` CHAR(1);
 
 -- shared code (search dialog frmPesquisaSimples: the material search p6/p7/p8MatSimples)
 CREATE TABLE IF NOT EXISTS almox_matriz.`material` (id INT NOT NULL PRIMARY KEY);
-ALTER TABLE almox_matriz.`material` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255), ADD COLUMN IF NOT EXISTS `unidade` VARCHAR(10), ADD COLUMN IF NOT EXISTS `descricao_localizacao` VARCHAR(100);
+ALTER TABLE almox_matriz.`material` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255), ADD COLUMN IF NOT EXISTS `unidade` VARCHAR(10), ADD COLUMN IF NOT EXISTS `descricao_localizacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `codigo_ncm` VARCHAR(10), ADD COLUMN IF NOT EXISTS `descricao_det` VARCHAR(255), ADD COLUMN IF NOT EXISTS `negocio` INT NULL;
 
 -- other forms (accounting export, PCM and quotes, laudo, budget, requisition, projects, classification)
 ALTER TABLE almox_matriz.`diario_compras` ADD COLUMN IF NOT EXISTS `data_exportacao` DATE NULL;
@@ -174,7 +253,7 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`enderecos_entrega_almox` (id INT NOT NU
 CREATE TABLE IF NOT EXISTS almox_matriz.`pcm` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_ordem INT NOT NULL DEFAULT 0, ordem VARCHAR(30), subordem VARCHAR(30),
   conta_deb VARCHAR(30), conta_cred VARCHAR(30), id_setor INT, id_centro_custo INT, origem_recursos VARCHAR(20), destino VARCHAR(255), almox VARCHAR(5),
   prazo_cotacao VARCHAR(100), id_usuario INT, descricao VARCHAR(255), id_saida INT NULL, descricao_saida VARCHAR(150), data DATE, data_requisicao DATE,
-  valor_total DOUBLE NOT NULL DEFAULT 0, valor_extenso VARCHAR(255), valor_custo_odc DOUBLE NOT NULL DEFAULT 0, regional INT);
+  valor_total DOUBLE NOT NULL DEFAULT 0, valor_extenso VARCHAR(255), valor_custo_odc DOUBLE NOT NULL DEFAULT 0, regional INT, status VARCHAR(20));
 CREATE TABLE IF NOT EXISTS almox_matriz.`pcm_det` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_pcm INT NOT NULL, item INT, id_material INT, descricao VARCHAR(255),
   unidade VARCHAR(10), quantidade_requisitada DOUBLE NOT NULL DEFAULT 0, quantidade_pedida DOUBLE NOT NULL DEFAULT 0, valor_unitario DOUBLE NOT NULL DEFAULT 0,
   valor_total DOUBLE NOT NULL DEFAULT 0);
@@ -216,14 +295,17 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento` (id INT NOT NULL AUTO_INCREM
   transp_valor_km DOUBLE NOT NULL DEFAULT 0, transp_km DOUBLE NOT NULL DEFAULT 0, transp_valor DOUBLE NOT NULL DEFAULT 0, transp_valor_km_ret DOUBLE NOT NULL DEFAULT 0,
   transp_km_ret DOUBLE NOT NULL DEFAULT 0, transp_valor_ret DOUBLE NOT NULL DEFAULT 0, custo_adm_percentual DOUBLE NOT NULL DEFAULT 0,
   custo_administrativo DOUBLE NOT NULL DEFAULT 0, custo_outro DOUBLE NOT NULL DEFAULT 0, pf_classe_consumo VARCHAR(10), pf_kw DOUBLE NOT NULL DEFAULT 0,
-  pf_periodo INT NOT NULL DEFAULT 0, observacao TEXT, valor_unitario_homem_hora DOUBLE NOT NULL DEFAULT 0, id_projeto INT NULL, regional INT);
+  pf_periodo INT NOT NULL DEFAULT 0, observacao TEXT, valor_unitario_homem_hora DOUBLE NOT NULL DEFAULT 0, id_projeto INT NULL, regional INT,
+  id_string_importacao VARCHAR(30), ref_local VARCHAR(255), arquivo_importacao VARCHAR(255));
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_det` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento INT NOT NULL, id_variavel INT, id_variavel_det INT NULL,
   id_string VARCHAR(30), descricao VARCHAR(255), almox VARCHAR(5), unidade VARCHAR(10), quantidade DOUBLE NOT NULL DEFAULT 0, quantidade_saida DOUBLE NOT NULL DEFAULT 0,
   valor_unitario DOUBLE NOT NULL DEFAULT 0, valor_total DOUBLE NOT NULL DEFAULT 0, valor_unitario_homem_hora DOUBLE NOT NULL DEFAULT 0,
   valor_total_monetario DOUBLE NOT NULL DEFAULT 0, homem_hora DOUBLE NOT NULL DEFAULT 0, tipo VARCHAR(5), sub_tipo VARCHAR(20) NULL, ponto INT NOT NULL DEFAULT 0,
-  uc TINYINT NOT NULL DEFAULT 0);
+  uc TINYINT NOT NULL DEFAULT 0, importacao TINYINT NOT NULL DEFAULT 0);
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_proc` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento INT NOT NULL, descricao VARCHAR(255),
   valor DOUBLE NOT NULL DEFAULT 0, tipo VARCHAR(10));
+CREATE TABLE IF NOT EXISTS almox_matriz.orcamento_historico (id INT AUTO_INCREMENT PRIMARY KEY, id_orcamento INT NOT NULL, historico VARCHAR(255),
+  id_usuario INT, nome_usuario VARCHAR(100), data_hora_usuario DATETIME);
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, img_prazo BLOB NULL, id_orcamento INT NULL, protocolo VARCHAR(30),
   beneficiado VARCHAR(150), descricao VARCHAR(255), referencia VARCHAR(255), id_logradouro INT NULL, descricao_logradouro VARCHAR(255), id_bairro INT NULL,
   descricao_bairro VARCHAR(150), tipo_obra VARCHAR(50), tipo_sistema VARCHAR(50), tipo_modulo VARCHAR(50), tipo_rede VARCHAR(50), tipo_motivo VARCHAR(50),
@@ -231,6 +313,8 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto` (id INT NOT NULL AUT
   descricao_cancelamento VARCHAR(255), status VARCHAR(2), id_colaborador INT NULL, nome_colaborador VARCHAR(150));
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_proj_obs` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_projeto INT NOT NULL, tipo_obs CHAR(1), data DATETIME,
   observacao TEXT, id_usuario INT, descricao_usuario VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.logra_cidade (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(150), estado CHAR(2));
+CREATE TABLE IF NOT EXISTS almox_matriz.logra_bairro (id INT AUTO_INCREMENT PRIMARY KEY, id_cidade INT, descricao VARCHAR(150), descricao_cidade VARCHAR(150));
 CREATE TABLE IF NOT EXISTS almox_matriz.`logra_rua` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_cidade INT, id_bairro INT, descricao VARCHAR(150), cep VARCHAR(10),
   descricao_completa VARCHAR(255), descricao_bairro VARCHAR(150), descricao_cidade VARCHAR(150));
 CREATE TABLE IF NOT EXISTS almox_matriz.`servico` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(255), homem_hora_aplicacao DOUBLE NOT NULL DEFAULT 0,
@@ -238,13 +322,36 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`servico` (id INT NOT NULL AUTO_INCREMEN
 CREATE TABLE IF NOT EXISTS almox_matriz.`prestador_servico` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nome VARCHAR(150), valor_homem_hora DOUBLE NOT NULL DEFAULT 0,
   valor_homem_hora_linha_viva DOUBLE NOT NULL DEFAULT 0);
 CREATE TABLE IF NOT EXISTS almox_matriz.`estrutura` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_descricao VARCHAR(30), descricao VARCHAR(255), almox VARCHAR(5),
-  homem_hora_aplicacao DOUBLE NOT NULL DEFAULT 0, homem_hora_retirada DOUBLE NOT NULL DEFAULT 0);
+  homem_hora_aplicacao DOUBLE NOT NULL DEFAULT 0, homem_hora_retirada DOUBLE NOT NULL DEFAULT 0, regional INT);
 -- accounting database (named by configuration integracao.bd.contab): batches and the exported journal
 CREATE DATABASE IF NOT EXISTS contab CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS contab.`ctb_lote` (cod_lote VARCHAR(6) NOT NULL PRIMARY KEY, ABERTO_FECHADO CHAR(1) NOT NULL DEFAULT 'A');
 CREATE TABLE IF NOT EXISTS contab.`diario` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_lote INT, numero_lote VARCHAR(10), descricao_lote VARCHAR(100), data DATE,
   id_origem INT, documento VARCHAR(20), item INT, conta VARCHAR(30), historico VARCHAR(255), valor DOUBLE NOT NULL DEFAULT 0, tipo CHAR(1), id_empresa INT);
-CREATE TABLE IF NOT EXISTS contab.`plano_contas` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, conta_impressao VARCHAR(30), descricao VARCHAR(150), id_empresa INT);
+CREATE TABLE IF NOT EXISTS contab.`plano_contas` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, conta_impressao VARCHAR(30), descricao VARCHAR(150), id_empresa INT, tipo CHAR(1), grau INT);
+CREATE TABLE IF NOT EXISTS contab.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, `descrição` VARCHAR(150));
+-- the company's own chart when no accounting database is named (frmCadastroContabilizacao)
+CREATE TABLE IF NOT EXISTS almox_matriz.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, conta_impressao VARCHAR(30), tipo CHAR(1), grau INT);
+-- financial database (named by configuration integracao.bd.financeiro): payables written from the entries (modPrincipal)
+CREATE DATABASE IF NOT EXISTS financeiro_melvodex CHARACTER SET utf8;
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagar (IdLancamento INT AUTO_INCREMENT PRIMARY KEY, NumeroDocumento VARCHAR(30), DataLancamento DATE,
+  Contrato VARCHAR(30), id_contrato INT NULL, Fornecedor INT, Descricao VARCHAR(255), DataEmissao DATE, Tipo VARCHAR(5), ValorDocumento DOUBLE NOT NULL DEFAULT 0,
+  Simples CHAR(1), TipoDocumento VARCHAR(5), serie VARCHAR(10), icms DOUBLE NOT NULL DEFAULT 0, descicms DOUBLE NOT NULL DEFAULT 0, cfop VARCHAR(10),
+  chave VARCHAR(44), Difaliquota DOUBLE NOT NULL DEFAULT 0, valordif DOUBLE NOT NULL DEFAULT 0, id_origem INT, id_origemtransp INT NULL,
+  origem VARCHAR(20), TipoLacto VARCHAR(5), tipo_custo INT NULL, finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME,
+  DataAlteracao DATETIME);
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarvalor (id INT AUTO_INCREMENT PRIMARY KEY, IdChave VARCHAR(5), Custo VARCHAR(100), Sinal CHAR(1),
+  IdLancamento INT, Valor DOUBLE NOT NULL DEFAULT 0, IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.vencimentos (IdVencimentos INT AUTO_INCREMENT PRIMARY KEY, IdLancamentos INT, DataVencimento DATE,
+  Documento VARCHAR(30), ValorDocumento DOUBLE NOT NULL DEFAULT 0, Tipo VARCHAR(5), ValorTotal DOUBLE NOT NULL DEFAULT 0, ValorPagar DOUBLE NOT NULL DEFAULT 0,
+  ValorSemAcres DOUBLE NOT NULL DEFAULT 0, status VARCHAR(5), finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.centro_custo (id INT NOT NULL PRIMARY KEY, id_string VARCHAR(20), descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarcentrocusto (id INT AUTO_INCREMENT PRIMARY KEY, IdCentroCusto INT, Codigo VARCHAR(20), Descricao VARCHAR(100),
+  Tabela INT, IdLancamento INT, ValorCentroCusto DOUBLE NOT NULL DEFAULT 0, IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.tipo_custo (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100), id_fornecedor INT NULL,
+  percentual DOUBLE NOT NULL DEFAULT 0);
+-- the daily closing's snapshots of stock and transit, one table per day (frmFechamentoDiario, read back by frmFechamentoDiarioVoltarDia)
+CREATE DATABASE IF NOT EXISTS almox CHARACTER SET utf8;
 -- classification database (vida): types of UC and asset, UAR, modular centres, orders
 CREATE DATABASE IF NOT EXISTS vida CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS vida.`cad_tipo_uc` (cod_tipo_uc INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
@@ -266,6 +373,9 @@ ALTER TABLE almox_matriz.fabricacao ADD COLUMN IF NOT EXISTS data_documento DATE
 CREATE TABLE IF NOT EXISTS almox_matriz.fabricacao_det (id_fabricacao INT NOT NULL, id_colaborador INT NOT NULL, nome_colaborador VARCHAR(150),
   qtde_horas_servico DOUBLE NOT NULL DEFAULT 0, qtde_horas_fabricacao DOUBLE NOT NULL DEFAULT 0, valor_homem_hora DOUBLE NOT NULL DEFAULT 0,
   valor_total DOUBLE NOT NULL DEFAULT 0);
+-- cancellations (fabrication, repair return, modPrincipal's CancelarEntrada / CancelarSaida)
+CREATE TABLE IF NOT EXISTS almox_matriz.cancelamento (id INT AUTO_INCREMENT PRIMARY KEY, id_docto INT NOT NULL, tipo CHAR(1), tipo_movto CHAR(1),
+  data DATE NULL, responsavel VARCHAR(100), motivo VARCHAR(255), id_usuario INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.estrutura_det (id INT NOT NULL, id_material INT NOT NULL);
 ALTER TABLE almox_matriz.estrutura_det ADD COLUMN IF NOT EXISTS descricao VARCHAR(255), ADD COLUMN IF NOT EXISTS unidade VARCHAR(10),
   ADD COLUMN IF NOT EXISTS almox VARCHAR(5), ADD COLUMN IF NOT EXISTS uc INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS quantidade DOUBLE NOT NULL DEFAULT 0;
@@ -275,8 +385,9 @@ ALTER TABLE almox_matriz.entrada_det ADD COLUMN IF NOT EXISTS valor_fabricacao D
   ADD COLUMN IF NOT EXISTS id_transito INT NOT NULL DEFAULT 0;
 ALTER TABLE almox_matriz.empresa ADD COLUMN IF NOT EXISTS uf CHAR(2) NULL;
 -- menu sweep (Programação to Ajuda): the company's account map read by frmPesquisaContabilidade, the families read by CarregaFamilia
-CREATE TABLE IF NOT EXISTS almox_matriz.plano_contas (almox VARCHAR(30), conta VARCHAR(30));
-CREATE TABLE IF NOT EXISTS almox_matriz.familia (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.plano_contas (id INT AUTO_INCREMENT PRIMARY KEY, almox VARCHAR(30), conta VARCHAR(30), regional INT,
+  reduzida VARCHAR(30));
+CREATE TABLE IF NOT EXISTS almox_matriz.familia (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100), controle_individual TINYINT NOT NULL DEFAULT 0);
 -- menu sweep (Cadastros, Movimentações, Compras, toolbar): the taxes of frmCadastroMaterialImposto and its log, the warehouse module flags read by CarregaAlmox_v2 and frmFechamentoDiario
 CREATE TABLE IF NOT EXISTS almox_matriz.material_imposto (id INT AUTO_INCREMENT PRIMARY KEY, imposto VARCHAR(50),
   obra CHAR(1), manutencao CHAR(1), epi CHAR(1), imobilizado CHAR(1), despesa CHAR(1));
