@@ -5,7 +5,7 @@ Public Class frmTransferenciaEntreSaldos
     Private dblPrecoMedioAgregado As Double
 
     Private Sub Calcular()
-        dblNovaQuantidade = txtSaldoFisicoDestino.Text + txtQtdeTransferir.Text
+        dblNovaQuantidade = CDbl(txtSaldoFisicoDestino.Text) + CDbl(txtQtdeTransferir.Text)
         dblNovoPrecoMedio = ((txtSaldoFisicoDestino.Text * txtPrecoMedioDestino.Text) + (txtQtdeTransferir.Text * txtPrecoMedioOrigem.Text)) / dblNovaQuantidade
         dblPrecoMedioAgregado = dblNovoPrecoMedio - txtPrecoMedioDestino.Text
     End Sub
@@ -58,7 +58,7 @@ Public Class frmTransferenciaEntreSaldos
         Call modMySQL.Executar(strSQL, True, True, 0)
 
         strSQL = "UPDATE `material` `m`, `material_detalhe` `d` SET "
-        strSQL &= "`saldo_fisico` = " & Replace(Replace((txtSaldoFisicoDestino.Text + txtQtdeTransferir.Text), ".", ""), ",", ".") & ", "
+        strSQL &= "`saldo_fisico` = " & Replace(Replace((CDbl(txtSaldoFisicoDestino.Text) + CDbl(txtQtdeTransferir.Text)), ".", ""), ",", ".") & ", "
         strSQL &= "`preco_medio` = " & Replace(Replace(dblNovoPrecoMedio, ".", ""), ",", ".") & " "
         strSQL &= "WHERE `m`.`id` = `d`.`id` "
         strSQL &= "AND `d`.`id` = " & intCodigoDestino & " "

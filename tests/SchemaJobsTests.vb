@@ -160,4 +160,147 @@ Public Class SchemaJobsTests
         Assert.Equal("D", Valor("SELECT tipo FROM contabilizacao_item WHERE id_contabilizacao = " & id & " AND conta = '" & conta & "'"))
     End Sub
 
+    ''' A material of its own with a balance in each almox named (almox, saldo físico, preço médio).
+    Private Function NovoMaterial(descricao As String, unidade As String, ParamArray saldos() As Object) As Integer
+        Dim id As Integer = 900000 + New Random().Next(99999)
+        Executar("INSERT INTO material (id, descricao, unidade) VALUES (" & id & ", '" & descricao & "', '" & unidade & "')", "DELETE FROM material WHERE id = " & id)
+        limpeza.Add("DELETE FROM material_detalhe WHERE id = " & id)
+        For i As Integer = 0 To saldos.Length - 1 Step 3
+            Executar("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, preco_medio, saldo_financeiro) VALUES (" & id & ", '" & CStr(saldos(i)) & "', 1, " &
+                     Str(saldos(i + 1)) & ", " & Str(saldos(i + 2)) & ", " & Str(CDbl(saldos(i + 1)) * CDbl(saldos(i + 2))) & ")", "")
+        Next
+        Return id
+    End Function
+
+    Private Shared Function Saldo(id As Integer, almox As String) As Double()
+        Dim rs As New Recordset
+        Assert.True(modMySQL.Consultar("SELECT saldo_fisico, saldo_financeiro, preco_medio FROM material_detalhe WHERE id = " & id & " AND almox = '" & almox & "' AND regional = 1", rs, False))
+        Assert.False(rs.EOF)
+        Saldo = {CDbl(rs.Fields(0).Value), Math.Round(CDbl(rs.Fields(1).Value), 2), Math.Round(CDbl(rs.Fields(2).Value), 4)}
+        rs.Close()
+    End Function
+
+    ''' A warehouse code of two letters that no row holds yet (the transfers read two).
+    Private Function NovoAlmox() As String
+        Dim gerador As New Random()
+        Do
+            NovoAlmox = ChrW(AscW("K") + gerador.Next(10)) & ChrW(AscW("A") + gerador.Next(26))
+        Loop While CLng(Valor("SELECT COUNT(*) FROM almox WHERE id = '" & NovoAlmox & "'")) > 0 OrElse
+                   CLng(Valor("SELECT COUNT(*) FROM material_detalhe WHERE almox = '" & NovoAlmox & "'")) > 0
+        Executar("INSERT INTO almox (id, descricao, estocado) VALUES ('" & NovoAlmox & "', 'Almox teste', 1)", "DELETE FROM almox WHERE id = '" & NovoAlmox & "'")
+    End Function
+
+    ''' The warehouse rows a screen names by code, added only where the database lacks them.
+    Private Sub Almoxarifados(ParamArray almoxes() As String)
+        For i As Integer = 0 To almoxes.Length - 1 Step 2
+            If CLng(Valor("SELECT COUNT(*) FROM almox WHERE id = '" & almoxes(i) & "'")) = 0 Then
+                Executar("INSERT INTO almox (id, descricao, estocado) VALUES ('" & almoxes(i) & "', '" & almoxes(i + 1) & "', 1)", "DELETE FROM almox WHERE id = '" & almoxes(i) & "'")
+            End If
+        Next
+    End Sub
+
+    ''' Undoes what a saved document leaves beside its own row: journal, procedure order, trace.
+    Private Sub DesfazerDocumento(tipo As String, id As Integer, rastro As String)
+        limpeza.Add("DELETE FROM diario WHERE tipo = '" & tipo & "' AND id_docto = " & id)
+        limpeza.Add("DELETE FROM ordem_proc WHERE tipo = '" & tipo & "' AND id_docto = " & id)
+        limpeza.Add("DELETE FROM rastreamento WHERE descricao LIKE '" & rastro & " N.º " & Format(id, "00000") & " %'")
+    End Sub
+
+    ''' Presses a key on a field as the user does, through the form's own KeyDown handler.
+    Private Shared Sub Tecla(form As Form, handler As String, campo As Control, tecla As Keys)
+        form.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form, {campo, New KeyEventArgs(tecla)})
+    End Sub
+
+    Private Shared Function UltimoRelatorio() As DataTable
+        Dim rel As frmRelatorio = Application.OpenForms.OfType(Of frmRelatorio)().Last()
+        UltimoRelatorio = rel.cryRpt.Dados(0)
+        rel.Close()
+    End Function
+
+    <Fact>
+    Public Sub TransferenciaEntreAlmoxarifadosLevaOSaldoDeOBParaME()
+        Dim id As Integer = NovoMaterial("Cabo teste", "M", "OB", 10, 4, "ME", 10, 2)
+        Executar("INSERT INTO natureza (descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES ('Transf teste " & sufixo & "', 'Entre Almox', 'OB', 'T', 1, '1.1.2', '1.1.1')",
+                 "DELETE FROM natureza WHERE descricao = 'Transf teste " & sufixo & "'")
+        Almoxarifados("OB", "Obras", "ME", "Manutenção")
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaEntreAlmox
+            f.Show(dono)
+            f.cmbAlmox.SelectedItem = "OB - Obras"
+            f.LocalizarMaterialOrigem(id)
+            Assert.Equal("ME - Manutenção", f.txtAlmoxDestino.Text)
+            f.txtQtdeTransferir.Text = "5"
+            FecharMensagens(Sub() f.btSalvar.PerformClick())
+            Dim idTransf As Integer = CInt(Valor("SELECT MAX(id) FROM transf_almox WHERE id_origem = " & id))
+            limpeza.Add("DELETE FROM transf_almox WHERE id = " & idTransf)
+            DesfazerDocumento("TA", idTransf, "Transferência entre Almox")
+            Assert.Equal({5.0, 20.0, 4.0}, Saldo(id, "OB"))
+            ' 10 at 2,00 receiving 5 at 4,00: 15, 40,00 and 2,6667.
+            Assert.Equal({15.0, 40.0, 2.6667}, Saldo(id, "ME"))
+            Assert.Equal(5.0, CDbl(Valor("SELECT quantidade_transferida FROM transf_almox WHERE id = " & idTransf)))
+            Assert.Equal("ME", Valor("SELECT almox_destino FROM transf_almox WHERE id = " & idTransf))
+            Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM diario WHERE tipo = 'TA' AND id_docto = " & idTransf)))
+            Assert.Equal(idTransf, CInt(UltimoRelatorio().Rows(0)("id")))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TransferenciaEntreSaldosPassaOFisicoDeUmMaterialAOutro()
+        Dim almox As String = NovoAlmox()
+        Dim origem As Integer = NovoMaterial("Poste teste", "UN", almox, 8, 3)
+        Dim destino As Integer = NovoMaterial("Poste teste B", "UN", almox, 2, 6)
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaEntreSaldos
+            f.Show(dono)
+            f.cmbAlmox.SelectedItem = f.cmbAlmox.Items.Cast(Of Object).First(Function(i) CStr(i).StartsWith(almox & " - "))
+            f.LocalizarMaterialOrigem(origem)
+            f.LocalizarMaterialDestino(destino)
+            f.txtQtdeTransferir.Text = "2"
+            f.txtAutorizado.Text = "Chefe"
+            FecharMensagens(Sub() f.btSalvar.PerformClick())
+            Dim idTransf As Integer = CInt(Valor("SELECT MAX(id) FROM transf_saldo WHERE id_origem = " & origem))
+            limpeza.Add("DELETE FROM transf_saldo WHERE id = " & idTransf)
+            DesfazerDocumento("TD", idTransf, "Transferência entre Saldos")
+            Assert.Equal({6.0, 18.0, 3.0}, Saldo(origem, almox))
+            ' 2 at 6,00 receiving 2 at 3,00: 4 at 4,50.
+            Assert.Equal({4.0, 18.0, 4.5}, Saldo(destino, almox))
+            Assert.Equal(destino, CInt(Valor("SELECT id_destino FROM transf_saldo WHERE id = " & idTransf)))
+            Assert.Equal("Chefe", Valor("SELECT autorizado FROM transf_saldo WHERE id = " & idTransf))
+            Assert.Equal(idTransf, CInt(UltimoRelatorio().Rows(0)("id")))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TransferenciaParaSucataLevaOMaterialAoMS()
+        Dim almox As String = NovoAlmox()
+        Dim origem As Integer = NovoMaterial("Transformador teste", "UN", almox, 3, 100)
+        Dim sucata As Integer = NovoMaterial("Sucata teste", "UN", "MS", 0, 10)
+        Executar("INSERT INTO natureza (descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES ('Sucata teste " & sufixo & "', 'Para Sucata', 'MS', 'T', 1, '3.9.1', '3.9.2'), " &
+                 "('Sucata transf " & sufixo & "', 'Entre Almox', 'MS', 'T', 1, '1.1.9', '1.1.1')", "DELETE FROM natureza WHERE descricao IN ('Sucata teste " & sufixo & "', 'Sucata transf " & sufixo & "')")
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaParaSucata
+            f.Show(dono)
+            f.cmbAlmox.SelectedItem = f.cmbAlmox.Items.Cast(Of Object).First(Function(i) CStr(i).StartsWith(almox & " - "))
+            f.LocalizarMaterialOrigem(origem)
+            f.txtQtdeOrigem.Text = "1"
+            FecharMensagens(Sub() Tecla(f, "txtQtdeTransferir_KeyDown", f.txtQtdeOrigem, Keys.Return))
+            f.LocalizarMaterialDestino(sucata)
+            FecharMensagens(Sub() f.btSalvar.PerformClick())
+            Dim idTransf As Integer = CInt(Valor("SELECT MAX(id) FROM transf_sucata WHERE id_origem = " & origem))
+            limpeza.Add("DELETE FROM transf_sucata WHERE id = " & idTransf)
+            DesfazerDocumento("TS", idTransf, "Transferência para Sucata")
+            Assert.Equal({2.0, 200.0, 100.0}, Saldo(origem, almox))
+            Assert.Equal({1.0, 10.0, 10.0}, Saldo(sucata, "MS"))
+            ' 1 x 100,00 leaves the warehouse and 1 x 10,00 reaches the scrap: a difference of -90,00.
+            Assert.Equal(-90.0, CDbl(Valor("SELECT valor_diferenca FROM transf_sucata WHERE id = " & idTransf)))
+            Assert.Equal(idTransf, CInt(UltimoRelatorio().Rows(0)("id")))
+            f.Close()
+        End Using
+    End Sub
+
 End Class
