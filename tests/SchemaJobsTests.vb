@@ -303,4 +303,45 @@ Public Class SchemaJobsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FabricacaoCanceladaDevolveOsMateriaisEGravaOsCancelamentos()
+        Dim almox As String = NovoAlmox()
+        Dim produto As Integer = NovoMaterial("Estrutura teste", "UN", almox, 3, 50)
+        Dim insumo As Integer = NovoMaterial("Parafuso teste", "UN", almox, 3, 25)
+        Executar("INSERT INTO entrada (data_entrada, almox, natureza, regional) VALUES ('2026-12-05', '" & almox & "', 'Fabricação', 1)", "")
+        Dim idEntrada As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        limpeza.Add("DELETE FROM entrada WHERE id = " & idEntrada)
+        Executar("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_efetivo, valor_total) VALUES (" &
+                 idEntrada & ", " & produto & ", 'Estrutura teste', 'UN', 1, 50, 50, 50)", "DELETE FROM entrada_det WHERE id_entrada = " & idEntrada)
+        Executar("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional) VALUES ('2026-12-05', '2026-12-05', '" & almox & "', 'Fabricação', 1)", "")
+        Dim idSaida As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        limpeza.Add("DELETE FROM saida WHERE id = " & idSaida)
+        Executar("INSERT INTO saida_det (id_saida, id_material, descricao, unidade, quantidade_requisitada, quantidade_saida, valor_unitario, valor_total) VALUES (" &
+                 idSaida & ", " & insumo & ", 'Parafuso teste', 'UN', 2, 2, 25, 50)", "DELETE FROM saida_det WHERE id_saida = " & idSaida)
+        Executar("INSERT INTO fabricacao (data_documento, data_efetivacao, id_saida, id_entrada, descricao, regional) VALUES ('2026-12-05', '2026-12-05', " &
+                 idSaida & ", " & idEntrada & ", 'Fabricação teste " & sufixo & "', 1)", "")
+        Dim idFabricacao As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        limpeza.Add("DELETE FROM fabricacao WHERE id = " & idFabricacao)
+        limpeza.Add("DELETE FROM cancelamento WHERE (tipo = 'E' AND id_docto = " & idEntrada & ") OR (tipo = 'S' AND id_docto = " & idSaida & ")")
+        limpeza.Add("DELETE FROM rastreamento WHERE descricao LIKE 'Entrada N.º " & Format(idEntrada, "00000") & ",%' OR descricao LIKE 'Saída N.º " & Format(idSaida, "00000") & ",%'")
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmFabricacaoCancelamento
+            f.Show(dono)
+            f.txtCodigo.Text = idFabricacao.ToString
+            Tecla(f, "txtCodigo_KeyDown", f.txtCodigo, Keys.Enter)
+            f.txtResponsavel.Text = "Encarregado"
+            f.txtMotivo.Text = "Estrutura montada errada"
+            FecharMensagens(Sub() f.btCancelar.PerformClick())
+            f.Close()
+        End Using
+        Assert.True(IsDBNull(Valor("SELECT data_efetivacao FROM fabricacao WHERE id = " & idFabricacao)))
+        Assert.True(IsDBNull(Valor("SELECT data_entrada FROM entrada WHERE id = " & idEntrada)))
+        Assert.True(IsDBNull(Valor("SELECT data_saida FROM saida WHERE id = " & idSaida)))
+        Assert.Equal({2.0, 100.0, 50.0}, Saldo(produto, almox))
+        Assert.Equal({5.0, 125.0, 25.0}, Saldo(insumo, almox))
+        Assert.Equal("Estrutura montada errada", Valor("SELECT motivo FROM cancelamento WHERE tipo = 'E' AND id_docto = " & idEntrada))
+        Assert.Equal("Encarregado", Valor("SELECT responsavel FROM cancelamento WHERE tipo = 'S' AND id_docto = " & idSaida))
+    End Sub
+
 End Class
