@@ -344,4 +344,55 @@ Public Class SchemaJobsTests
         Assert.Equal("Encarregado", Valor("SELECT responsavel FROM cancelamento WHERE tipo = 'S' AND id_docto = " & idSaida))
     End Sub
 
+    <Fact>
+    Public Sub FechamentoDiarioGuardaOsSaldosEPassaAoDiaSeguinte()
+        ' A regional of its own, so that the closing touches only this test's rows.
+        Dim regional As Integer = 90000 + sufixo Mod 10000
+        Dim almox As String = NovoAlmox()
+        Dim pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "backup" & sufixo)
+        IO.Directory.CreateDirectory(pasta)
+        Dim fotos() As String = {"material_matriz_" & regional & "_20261205", "material_transito_matriz_" & regional & "_20261205"}
+        Executar("UPDATE almox SET suntra = 1 WHERE id = '" & almox & "'", "")
+        Executar("INSERT INTO regional (id, descricao) VALUES (" & regional & ", 'Regional teste')", "DELETE FROM regional WHERE id = " & regional)
+        Executar("INSERT INTO fechamento_diario (regional, data_ativa) VALUES (" & regional & ", '2026-12-05')", "DELETE FROM fechamento_diario WHERE regional = " & regional)
+        Executar("INSERT INTO plano_contas (almox, conta, regional) VALUES ('" & almox & "', '1.1.5." & sufixo & "', " & regional & ")", "DELETE FROM plano_contas WHERE regional = " & regional)
+        Executar("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (4711, '" & almox & "', " & regional & ", 10, 100, 10)",
+                 "DELETE FROM material_detalhe WHERE regional = " & regional)
+        Executar("INSERT INTO diario (tipo, id_docto, data, almox, valor, conta_deb, historico, regional) VALUES ('E', 1, '2026-12-05', '" & almox & "', 40, '1.1.5." & sufixo & "', 'Entrada teste', " & regional & ")",
+                 "DELETE FROM diario WHERE regional = " & regional)
+        For Each foto As String In fotos
+            limpeza.Add("DROP TABLE IF EXISTS `almox`.`" & foto & "`")
+        Next
+        modPrincipal.intRegional = regional
+        modPrincipal.strNomeEmpresa = "matriz"
+        Using dono As New Form
+            dono.Show()
+            ' Ferramentas > Configurações Gerais: the backup folder that the closing asks for.
+            Dim config As New frmConfiguracoes
+            config.Show(dono)
+            config.btAdicionar.PerformClick()
+            Dim edicao As frmConfiguracoesEdit = Application.OpenForms.OfType(Of frmConfiguracoesEdit)().Single()
+            edicao.txtParametro.Text = "empresa.BackupPath"
+            edicao.txtValor.Text = pasta
+            edicao.btOk.PerformClick()
+            limpeza.Add("DELETE FROM configuracao WHERE parametro = 'empresa.BackupPath' AND valor = '" & pasta & "'")
+            limpeza.Add("DELETE FROM rastreamento WHERE descricao LIKE '%" & pasta & "%'")
+            config.Close()
+            Assert.Equal(pasta, modPrincipal.getConfig("empresa.BackupPath"))
+
+            Dim f As New frmFechamentoDiario
+            FecharMensagens(Sub() f.Show(dono))
+            Assert.Equal("05/12/2026", f.txtDataFechamento.Text)
+            FecharMensagens(Sub() f.btProcessar.PerformClick())
+            Assert.Equal("06/12/2026", f.txtDataFechamento.Text)
+            Assert.Equal(almox, CStr(UltimoRelatorio().Rows(0)("almox")))
+            f.Close()
+        End Using
+        Assert.Equal(New Date(2026, 12, 6), modPrincipal.DataAtiva)
+        Assert.Equal(100.0, CDbl(Valor("SELECT saldo FROM fechamento_diario WHERE regional = " & regional & " AND almox = '" & almox & "' AND data_ativa = '2026-12-06'")))
+        Assert.Equal(40.0, CDbl(Valor("SELECT debito FROM fechamento_diario WHERE regional = " & regional & " AND almox = '" & almox & "' AND data_ativa = '2026-12-06'")))
+        Assert.Equal("1.1.5." & sufixo, Valor("SELECT conta FROM fechamento_diario WHERE regional = " & regional & " AND almox = '" & almox & "' AND data_ativa = '2026-12-06'"))
+        Assert.Equal(100.0, CDbl(Valor("SELECT saldo_financeiro FROM `almox`.`" & fotos(0) & "` WHERE id = 4711")))
+    End Sub
+
 End Class
