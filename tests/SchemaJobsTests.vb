@@ -49,7 +49,8 @@ Public Class SchemaJobsTests
                 Sub()
                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                         If f.GetType().Name = "MessageBoxForm" Then
-                            textos.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                            Dim campo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                            textos.Add(If(campo Is Nothing, f.Text, CStr(campo.GetValue(f))))
                             f.Close()
                         End If
                     Next
@@ -136,19 +137,27 @@ Public Class SchemaJobsTests
         Dim almox As String = "Q" & Format(sufixo Mod 1000, "000")
         Dim conta As String = "9.9." & sufixo
         Executar("INSERT INTO almox (id, descricao, mod_comp) VALUES ('" & almox & "', 'Almox teste', 1)", "DELETE FROM almox WHERE id = '" & almox & "'")
-        Executar("INSERT INTO natureza (descricao, tipo, almox, movimento, regional) VALUES ('Serviço " & sufixo & "', 'Compras', '" & almox & "', 'E', 1)",
-                 "DELETE FROM natureza WHERE descricao = 'Serviço " & sufixo & "'")
+        ' The screen's natureza list reads codes as Short: an id of its own below 32768.
+        Dim idNatureza As Integer
+        Do
+            idNatureza = New Random().Next(1000, 32000)
+        Loop While CLng(Valor("SELECT COUNT(*) FROM natureza WHERE id = " & idNatureza)) > 0
+        Executar("INSERT INTO natureza (id, descricao, tipo, almox, movimento, regional) VALUES (" & idNatureza & ", 'Serviço " & sufixo & "', 'Compras', '" & almox & "', 'E', 1)",
+                 "DELETE FROM natureza WHERE id = " & idNatureza)
         Executar("INSERT INTO ctb_plano_contas (conta, conta_impressao, tipo, grau) VALUES ('" & conta & "', '" & conta & "', 'A', 7)",
                  "DELETE FROM ctb_plano_contas WHERE conta = '" & conta & "'")
         limpeza.Add("DELETE FROM contabilizacao_item WHERE conta = '" & conta & "'")
         limpeza.Add("DELETE FROM contabilizacao WHERE almox = '" & almox & "'")
         Using f As New frmCadastroContabilizacao
-            f.Show()
-            f.cmbAlmox.SelectedItem = f.cmbAlmox.Items.Cast(Of String).First(Function(i) i.StartsWith(almox & " - "))
-            f.cmbNatureza.SelectedItem = f.cmbNatureza.Items.Cast(Of String).First(Function(i) i.EndsWith("Serviço " & sufixo))
-            f.txtDescr_hp.Text = "Serviços tomados"
-            f.txtFiltro.Text = conta
-            f.btFiltrar.PerformClick()
+            FecharMensagens(Sub() f.Show())
+            Assert.Empty(FecharMensagens(
+                Sub()
+                    f.cmbAlmox.SelectedItem = f.cmbAlmox.Items.Cast(Of String).First(Function(i) i.StartsWith(almox & " - "))
+                    f.cmbNatureza.SelectedItem = f.cmbNatureza.Items.Cast(Of String).First(Function(i) i.EndsWith("Serviço " & sufixo))
+                    f.txtDescr_hp.Text = "Serviços tomados"
+                    f.txtFiltro.Text = conta
+                    f.btFiltrar.PerformClick()
+                End Sub))
             Assert.Equal(conta, f.lvFiltro.Items(0).Text)
             f.cbxTipo.SelectedItem = "DÉBITO"
             f.lvFiltro.Items(0).Checked = True
@@ -393,6 +402,60 @@ Public Class SchemaJobsTests
         Assert.Equal(40.0, CDbl(Valor("SELECT debito FROM fechamento_diario WHERE regional = " & regional & " AND almox = '" & almox & "' AND data_ativa = '2026-12-06'")))
         Assert.Equal("1.1.5." & sufixo, Valor("SELECT conta FROM fechamento_diario WHERE regional = " & regional & " AND almox = '" & almox & "' AND data_ativa = '2026-12-06'"))
         Assert.Equal(100.0, CDbl(Valor("SELECT saldo_financeiro FROM `almox`.`" & fotos(0) & "` WHERE id = 4711")))
+    End Sub
+
+    <Fact>
+    Public Sub ConsumoDeMateriaisListaAsSaidasDaFamilia()
+        Dim gerador As New Random()
+        Dim familia As Integer
+        Do
+            familia = 10 + gerador.Next(80)
+        Loop While CLng(Valor("SELECT COUNT(*) FROM familia WHERE id = " & familia)) > 0
+        Executar("INSERT INTO familia (id, descricao) VALUES (" & familia & ", 'Família teste')", "DELETE FROM familia WHERE id = " & familia)
+        Dim idMaterial As Integer = familia * 1000 + gerador.Next(1000)
+        Executar("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_ordem, ordem, subordem, id_regional) VALUES ('2026-12-03', '2026-12-03', 'OB', 'Normal', 1, 'ODI', 'SUB" & sufixo & "', 1)", "")
+        Dim idSaida As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        limpeza.Add("DELETE FROM saida WHERE id = " & idSaida)
+        Executar("INSERT INTO saida_det (id_saida, id_material, descricao, unidade, quantidade_saida) VALUES (" & idSaida & ", " & idMaterial & ", 'Isolador teste', 'UN', 7)",
+                 "DELETE FROM saida_det WHERE id_saida = " & idSaida)
+        limpeza.Add("DELETE FROM tmp_rel_matconsumido WHERE id_usuario = 1 AND subordem = 'SUB" & sufixo & "'")
+        limpeza.Add("DELETE FROM tmp_rel_matconsumido_det WHERE id_usuario = 1 AND subordem = 'SUB" & sufixo & "'")
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmRelatorioConsumoMateriais
+            f.Show(dono)
+            f.cmbFamilia.SelectedIndex = f.cmbFamilia.Items.Cast(Of Object).ToList().FindIndex(Function(i) CStr(i).StartsWith(Format(familia, "00")))
+            FecharMensagens(Sub() f.btImprimir.PerformClick())
+            f.Close()
+        End Using
+        Assert.Equal(7.0, CDbl(Valor("SELECT quantidade_saida FROM tmp_rel_matconsumido_det WHERE id_usuario = 1 AND id_material = " & idMaterial & " AND subordem = 'SUB" & sufixo & "'")))
+        Assert.Equal(202612, CInt(Valor("SELECT anomes FROM tmp_rel_matconsumido_det WHERE id_usuario = 1 AND id_material = " & idMaterial & " AND subordem = 'SUB" & sufixo & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub SomatorioPorPeriodoSomaOsLancamentosDaConta()
+        Dim regional As Integer = 90000 + sufixo Mod 10000
+        Dim almox As String = NovoAlmox()
+        Dim conta As String = "1.1.6." & sufixo
+        Executar("INSERT INTO regional (id, descricao) VALUES (" & regional & ", 'Regional teste')", "DELETE FROM regional WHERE id = " & regional)
+        Executar("INSERT INTO plano_contas (almox, conta, regional) VALUES ('" & almox & "', '" & conta & "', " & regional & ")", "DELETE FROM plano_contas WHERE regional = " & regional)
+        Executar("INSERT INTO fechamento_diario (regional, data_ativa, data_fechada, almox, saldo) VALUES (" & regional & ", '2026-12-01', '2026-11-30', '" & almox & "', 100)",
+                 "DELETE FROM fechamento_diario WHERE regional = " & regional)
+        Executar("INSERT INTO diario (tipo, id_docto, data, almox, valor, conta_deb, regional) VALUES ('E', 1, '2026-12-02', '" & almox & "', 40, '" & conta & "', " & regional & ")",
+                 "DELETE FROM diario WHERE regional = " & regional)
+        Executar("INSERT INTO diario (tipo, id_docto, data, almox, valor, conta_cred, regional) VALUES ('S', 2, '2026-12-03', '" & almox & "', 15, '" & conta & "', " & regional & ")", "")
+        limpeza.Add("DELETE FROM relatorio_somatorio_periodo WHERE regional = " & regional)
+        modPrincipal.intRegional = regional
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmRelatorioSomatorioPeriodo
+            f.Show(dono)
+            FecharMensagens(Sub() f.btImprimir.PerformClick())
+            Dim linha As DataRow = UltimoRelatorio().Rows(0)
+            Assert.Equal(almox, CStr(linha("almox")))
+            Assert.Equal({100.0, 40.0, 15.0}, {CDbl(linha("saldo_anterior")), CDbl(linha("entradas")), CDbl(linha("saidas"))})
+            f.Close()
+        End Using
     End Sub
 
 End Class

@@ -137,7 +137,7 @@ ALTER TABLE almox_matriz.fechamento_diario ADD COLUMN IF NOT EXISTS data_fechada
 CREATE TABLE IF NOT EXISTS almox_matriz.tmp_rel_matconsumido (id_usuario INT NOT NULL, id_material_origem INT, descr_material_origem VARCHAR(255),
   total_origem DOUBLE NOT NULL DEFAULT 0, id_material_destino INT, descr_material_destino VARCHAR(255), total_destino DOUBLE NOT NULL DEFAULT 0,
   ordem VARCHAR(30), subordem VARCHAR(30), tipo CHAR(1), anomes INT);
-CREATE TABLE IF NOT EXISTS almox_matriz.tmp_rel_matconsumido_det (id INT NOT NULL, id_usuario INT NOT NULL, id_material INT, descricao VARCHAR(255),
+CREATE TABLE IF NOT EXISTS almox_matriz.tmp_rel_matconsumido_det (id INT AUTO_INCREMENT PRIMARY KEY, id_usuario INT NOT NULL, id_material INT, descricao VARCHAR(255),
   quantidade_desativacao DOUBLE NOT NULL DEFAULT 0, quantidade_sucata DOUBLE NOT NULL DEFAULT 0, quantidade_saida DOUBLE NOT NULL DEFAULT 0,
   subordem VARCHAR(30), anomes INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.relatorio_somatorio_periodo (id INT AUTO_INCREMENT PRIMARY KEY, computador VARCHAR(100), almox VARCHAR(5),
