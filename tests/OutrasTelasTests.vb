@@ -1,0 +1,103 @@
+Imports ADODB
+Imports System.Globalization
+Imports System.Threading
+
+''' The screens of issue 16 that the main menu opens, each driven from its menu item against
+''' almox_matriz: the data it works on is put in by the test and taken out again.
+Public Class OutrasTelasTests
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        BancoTeste.Conectar()
+        modPrincipal.intRegional = 1
+        modPrincipal.DataAtiva = New Date(2026, 12, 5)
+        modPrincipal.usuario.id = 1
+        modPrincipal.usuario.login = "almox"
+        modPrincipal.usuario.nome = "Usuário Almox"
+    End Sub
+
+    ''' Runs acao while a timer closes the message boxes it opens; returns their texts.
+    Private Shared Function FecharMensagens(acao As Action) As List(Of String)
+        Dim textos As New List(Of String)
+        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If f.GetType().Name = "MessageBoxForm" Then
+                            textos.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                            f.Close()
+                        End If
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+        Return textos
+    End Function
+
+    Private Shared Function Folhas(itens As ToolStripItemCollection) As IEnumerable(Of ToolStripItem)
+        Return itens.Cast(Of ToolStripItem).SelectMany(
+            Function(i) If(TypeOf i Is ToolStripMenuItem AndAlso CType(i, ToolStripMenuItem).HasDropDownItems,
+                           Folhas(CType(i, ToolStripMenuItem).DropDownItems), {i}))
+    End Function
+
+    ''' Clicks the main window's menu item by name and returns the screen it opened.
+    Private Shared Function AbrirPeloMenu(Of T As Form)(principal As frmPrincipal, item As String) As T
+        Dim achado As ToolStripItem = Folhas(principal.MenuPrincipal.Items).FirstOrDefault(Function(i) i.Name = item)
+        Assert.NotNull(achado)
+        achado.PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T).Last()
+    End Function
+
+    Private Shared Function Valor(sql As String) As Object
+        Dim rs As New Recordset
+        Assert.True(modMySQL.Consultar(sql, rs, False), sql)
+        If rs.EOF Then
+            Valor = Nothing
+        Else
+            Valor = rs.Fields(0).Value
+        End If
+        rs.Close()
+    End Function
+
+    Private Shared Function Inserir(sql As String) As Integer
+        Assert.True(modMySQL.Executar(sql, False, False, 0), sql)
+        Return CInt(Valor("SELECT LAST_INSERT_ID()"))
+    End Function
+
+    Private Shared Sub Apagar(ParamArray comandos As String())
+        For Each comando As String In comandos
+            modMySQL.Executar(comando, False, False, 0)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CancelamentoDeSaidaDevolveOMaterialEGravaOCancelamento()
+        Dim idMaterial As Integer = 910000 + New Random().Next(9999)
+        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, descricao) VALUES ('2026-12-01', '2026-12-05', 'ZC', 'Normal', 1, 'Saída a cancelar')")
+        Try
+            Apagar("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (" & idMaterial & ", 'ZC', 1, 6, 75, 12.5)",
+                   "INSERT INTO saida_det (id_saida, id_material, quantidade_requisitada, quantidade_saida, valor_unitario, valor_total) VALUES (" & idSaida & ", " & idMaterial & ", 4, 4, 12.5, 50)")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmSaidaCancelamento)(principal, "CancelamentoToolStripMenuItem")
+                tela.LocalizarSaida(idSaida)
+                tela.txtResponsavel.Text = "Responsável teste"
+                ' No reason: a message and nothing written.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btCancelar.PerformClick()))
+                Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM cancelamento WHERE tipo = 'S' AND id_docto = " & idSaida)))
+
+                tela.txtMotivo.Text = "Saída lançada em duplicidade"
+                FecharMensagens(Sub() tela.btCancelar.PerformClick())
+                tela.Close()
+            End Using
+            Assert.True(IsDBNull(Valor("SELECT data_saida FROM saida WHERE id = " & idSaida)))
+            Assert.Equal(10.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE id = " & idMaterial & " AND almox = 'ZC'")))
+            Assert.Equal("Saída lançada em duplicidade", CStr(Valor("SELECT motivo FROM cancelamento WHERE tipo = 'S' AND id_docto = " & idSaida)))
+        Finally
+            Apagar("DELETE FROM cancelamento WHERE tipo = 'S' AND id_docto = " & idSaida, "DELETE FROM saida_det WHERE id_saida = " & idSaida,
+                   "DELETE FROM saida WHERE id = " & idSaida, "DELETE FROM material_detalhe WHERE id = " & idMaterial)
+        End Try
+    End Sub
+
+End Class
