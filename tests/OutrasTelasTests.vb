@@ -100,4 +100,43 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub RazaoPartindoDoSaldoAtualSomaEntradasETiraSaidas()
+        Apagar("INSERT IGNORE INTO almox (id, descricao, estocado) VALUES ('Z7', 'Almox razão teste', 1)",
+               "INSERT INTO fechamento_diario (regional, data_ativa, data_fechada, almox, saldo) VALUES (1, '2026-11-30', '2026-11-30', 'Z7', 100)",
+               "INSERT INTO diario (id_docto, data, tipo, historico, valor, almox, regional, conta_deb, conta_cred) VALUES " &
+               "(71001, '2026-12-02', 'E', 'Entrada teste', 50, 'Z7', 1, '1.1.7', '2.1.7'), (71002, '2026-12-03', 'S', 'Saída teste', 20, 'Z7', 1, '3.1.7', '1.1.7')")
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmRazao)(principal, "RazãoToolStripMenuItem")
+                tela.dt1.Value = New Date(2026, 12, 1)
+                tela.dt2.Value = New Date(2026, 12, 31)
+                ' No almox chosen: a message and no report.
+                Dim antes As Integer = Application.OpenForms.OfType(Of frmRelatorio).Count
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btImprimir.PerformClick()))
+                Assert.Equal(antes, Application.OpenForms.OfType(Of frmRelatorio).Count)
+
+                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf("Z7 - Almox razão teste")
+                tela.btImprimir.PerformClick()
+                Dim relatorio As frmRelatorio = Application.OpenForms.OfType(Of frmRelatorio).Last()
+                Dim linhas As DataTable = relatorio.cryRpt.Dados(0)
+                Assert.Equal({100.0, 150.0, 130.0}, linhas.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("saldo"))).ToArray())
+                relatorio.Close()
+
+                Dim porConta = AbrirPeloMenu(Of frmRazaoPorConta)(principal, "RazãoPorContaToolStripMenuItem")
+                porConta.dt1.Value = New Date(2026, 12, 3)
+                porConta.dt2.Value = New Date(2026, 12, 31)
+                porConta.txtConta.Text = "1.1.7"
+                porConta.btImprimir.PerformClick()
+                relatorio = Application.OpenForms.OfType(Of frmRelatorio).Last()
+                linhas = relatorio.cryRpt.Dados(0)
+                ' 50 debited before the period, 20 credited within it.
+                Assert.Equal({50.0, 30.0}, linhas.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("saldo"))).ToArray())
+                relatorio.Close()
+            End Using
+        Finally
+            Apagar("DELETE FROM diario WHERE almox = 'Z7'", "DELETE FROM fechamento_diario WHERE almox = 'Z7'", "DELETE FROM almox WHERE id = 'Z7'")
+        End Try
+    End Sub
+
 End Class
