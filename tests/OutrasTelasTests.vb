@@ -139,4 +139,47 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub EnvioParaReparoGravaUmItemPorUnidadeEImprimeOEspelho()
+        Dim idMaterial As Integer = 920000 + New Random().Next(9999)
+        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, almox, natureza, id_regional, descricao) VALUES ('2026-12-01', 'ZR', 'Reparo', 1, 'Saída para reparo')")
+        Dim idReparo As Integer = Inserir("INSERT INTO reparo (data, id_saida, almox, descricao_empresa, responsavel, regional) VALUES ('2026-12-01', " & idSaida & ", 'ZR', 'Oficina teste', 'Resp. teste', 1)")
+        Try
+            Apagar("INSERT INTO saida_det (id_saida, id_material, descricao, unidade, quantidade_requisitada, quantidade_saida, valor_unitario, valor_total) VALUES (" & idSaida & ", " & idMaterial & ", 'Medidor teste', 'UN', 2, 2, 40, 80)")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmReparoEnvio)(principal, "MenuMovimentacoes_Reparo_EnvioReparo")
+                tela.LocalizarReparo(idReparo)
+                ' The exit is not effected yet: a message and nothing sent.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btEnviar.PerformClick()))
+                Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM reparo_det WHERE id_reparo = " & idReparo)))
+
+                Apagar("UPDATE saida SET data_saida = '2026-12-05' WHERE id = " & idSaida)
+                tela.LocalizarReparo(idReparo)
+                Assert.Equal(1, tela.lvMaterial.Items.Count)
+                tela.btEnviar.PerformClick()
+                Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM reparo_det WHERE id_reparo = " & idReparo & " AND id_material = " & idMaterial & " AND valor_total = 40")))
+                Assert.Equal(New Date(2026, 12, 5), CDate(Valor("SELECT data_envio FROM reparo WHERE id = " & idReparo)))
+                Assert.Equal(2.0, CDbl(Valor("SELECT saldo_fisico FROM material_transito WHERE id_docto_reparo = " & idReparo)))
+                Assert.Equal(2, tela.lvMaterial.Items.Count)
+
+                ' The identification opens for the units sent.
+                Dim identificacao As frmSaidaIndividualizacao = Application.OpenForms.OfType(Of frmSaidaIndividualizacao).Last()
+                Assert.Equal(2, identificacao.lvMaterial.Items.Count)
+                For Each item As ListViewItem In identificacao.lvMaterial.Items
+                    item.SubItems(5).Text = "ID"
+                Next
+                identificacao.Close()
+
+                tela.btImprimir.PerformClick()
+                Dim relatorio As frmRelatorio = Application.OpenForms.OfType(Of frmRelatorio).Last()
+                Assert.Equal(2, relatorio.cryRpt.Subreports("repReparoEnvioDet.rpt").Dados(0).Rows.Count)
+                relatorio.Close()
+                tela.Close()
+            End Using
+        Finally
+            Apagar("DELETE FROM material_transito WHERE id_docto_reparo = " & idReparo, "DELETE FROM reparo_det WHERE id_reparo = " & idReparo,
+                   "DELETE FROM reparo WHERE id = " & idReparo, "DELETE FROM saida_det WHERE id_saida = " & idSaida, "DELETE FROM saida WHERE id = " & idSaida)
+        End Try
+    End Sub
+
 End Class
