@@ -22,17 +22,155 @@ Partial Class frmDocumentoPendente
     'Não o modifique usando o editor de códigos.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.btPesquisar = New System.Windows.Forms.ToolStripButton()
+        Me.btFechar = New System.Windows.Forms.ToolStripButton()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.dt1 = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.dt2 = New System.Windows.Forms.DateTimePicker()
+        Me.lvDocumento = New System.Windows.Forms.ListView()
+        Me.chlvDocumento0 = New System.Windows.Forms.ColumnHeader()
+        Me.chlvDocumento1 = New System.Windows.Forms.ColumnHeader()
+        Me.chlvDocumento2 = New System.Windows.Forms.ColumnHeader()
+        Me.chlvDocumento3 = New System.Windows.Forms.ColumnHeader()
+        Me.chlvDocumento4 = New System.Windows.Forms.ColumnHeader()
+        Me.chlvDocumento5 = New System.Windows.Forms.ColumnHeader()
+        Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btPesquisar, Me.btFechar})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(784, 25)
+        Me.ToolStrip1.TabIndex = 0
+        '
+        'btPesquisar
+        '
+        Me.btPesquisar.Name = "btPesquisar"
+        Me.btPesquisar.Text = "&Pesquisar"
+        '
+        'btFechar
+        '
+        Me.btFechar.Name = "btFechar"
+        Me.btFechar.Text = "&Fechar"
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 40)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(55, 15)
+        Me.Label1.TabIndex = 1
+        Me.Label1.AutoSize = True
+        Me.Label1.Text = "Período:"
+        '
+        'dt1
+        '
+        Me.dt1.Location = New System.Drawing.Point(80, 36)
+        Me.dt1.Name = "dt1"
+        Me.dt1.Size = New System.Drawing.Size(110, 23)
+        Me.dt1.TabIndex = 2
+        Me.dt1.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(196, 40)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(12, 15)
+        Me.Label2.TabIndex = 3
+        Me.Label2.AutoSize = True
+        Me.Label2.Text = "a"
+        '
+        'dt2
+        '
+        Me.dt2.Location = New System.Drawing.Point(214, 36)
+        Me.dt2.Name = "dt2"
+        Me.dt2.Size = New System.Drawing.Size(110, 23)
+        Me.dt2.TabIndex = 4
+        Me.dt2.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'lvDocumento
+        '
+        Me.lvDocumento.Location = New System.Drawing.Point(12, 70)
+        Me.lvDocumento.Name = "lvDocumento"
+        Me.lvDocumento.Size = New System.Drawing.Size(760, 360)
+        Me.lvDocumento.TabIndex = 5
+        Me.lvDocumento.FullRowSelect = True
+        Me.lvDocumento.GridLines = True
+        Me.lvDocumento.HideSelection = False
+        Me.lvDocumento.UseCompatibleStateImageBehavior = False
+        Me.lvDocumento.View = System.Windows.Forms.View.Details
+        '
+        'chlvDocumento0
+        '
+        Me.chlvDocumento0.Text = "Documento"
+        Me.chlvDocumento0.Width = 110
+        '
+        'chlvDocumento1
+        '
+        Me.chlvDocumento1.Text = "Código"
+        Me.chlvDocumento1.Width = 70
+        '
+        'chlvDocumento2
+        '
+        Me.chlvDocumento2.Text = "Data"
+        Me.chlvDocumento2.Width = 90
+        '
+        'chlvDocumento3
+        '
+        Me.chlvDocumento3.Text = "Almox."
+        Me.chlvDocumento3.Width = 60
+        '
+        'chlvDocumento4
+        '
+        Me.chlvDocumento4.Text = "Natureza"
+        Me.chlvDocumento4.Width = 150
+        '
+        'chlvDocumento5
+        '
+        Me.chlvDocumento5.Text = "Descrição"
+        Me.chlvDocumento5.Width = 260
         '
         'frmDocumentoPendente
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.lvDocumento.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.chlvDocumento0, Me.chlvDocumento1, Me.chlvDocumento2, Me.chlvDocumento3, Me.chlvDocumento4, Me.chlvDocumento5})
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(400, 300)
+        Me.ClientSize = New System.Drawing.Size(784, 442)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.dt1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.dt2)
+        Me.Controls.Add(Me.lvDocumento)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
         Me.Name = "frmDocumentoPendente"
+        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Documentos pendentes"
+        Me.Text = "Documentos Pendentes"
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btPesquisar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dt1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dt2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lvDocumento As System.Windows.Forms.ListView
+    Friend WithEvents chlvDocumento0 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chlvDocumento1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chlvDocumento2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chlvDocumento3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chlvDocumento4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chlvDocumento5 As System.Windows.Forms.ColumnHeader
 End Class

@@ -22,17 +22,171 @@ Partial Class frmRastreamento
     'Não o modifique usando o editor de códigos.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.btPesquisar = New System.Windows.Forms.ToolStripButton()
+        Me.btFechar = New System.Windows.Forms.ToolStripButton()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.dt1 = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.dt2 = New System.Windows.Forms.DateTimePicker()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.cmbUsuario = New System.Windows.Forms.ComboBox()
+        Me.lvRastreamento = New System.Windows.Forms.ListView()
+        Me.chlvRastreamento0 = New System.Windows.Forms.ColumnHeader()
+        Me.chlvRastreamento1 = New System.Windows.Forms.ColumnHeader()
+        Me.chlvRastreamento2 = New System.Windows.Forms.ColumnHeader()
+        Me.chlvRastreamento3 = New System.Windows.Forms.ColumnHeader()
+        Me.chlvRastreamento4 = New System.Windows.Forms.ColumnHeader()
+        Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btPesquisar, Me.btFechar})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(784, 25)
+        Me.ToolStrip1.TabIndex = 0
+        '
+        'btPesquisar
+        '
+        Me.btPesquisar.Name = "btPesquisar"
+        Me.btPesquisar.Text = "&Pesquisar"
+        '
+        'btFechar
+        '
+        Me.btFechar.Name = "btFechar"
+        Me.btFechar.Text = "&Fechar"
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 40)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(55, 15)
+        Me.Label1.TabIndex = 1
+        Me.Label1.AutoSize = True
+        Me.Label1.Text = "Período:"
+        '
+        'dt1
+        '
+        Me.dt1.Location = New System.Drawing.Point(80, 36)
+        Me.dt1.Name = "dt1"
+        Me.dt1.Size = New System.Drawing.Size(110, 23)
+        Me.dt1.TabIndex = 2
+        Me.dt1.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(196, 40)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(12, 15)
+        Me.Label2.TabIndex = 3
+        Me.Label2.AutoSize = True
+        Me.Label2.Text = "a"
+        '
+        'dt2
+        '
+        Me.dt2.Location = New System.Drawing.Point(214, 36)
+        Me.dt2.Name = "dt2"
+        Me.dt2.Size = New System.Drawing.Size(110, 23)
+        Me.dt2.TabIndex = 4
+        Me.dt2.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(340, 40)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(50, 15)
+        Me.Label3.TabIndex = 5
+        Me.Label3.AutoSize = True
+        Me.Label3.Text = "Usuário:"
+        '
+        'cmbUsuario
+        '
+        Me.cmbUsuario.Location = New System.Drawing.Point(396, 36)
+        Me.cmbUsuario.Name = "cmbUsuario"
+        Me.cmbUsuario.Size = New System.Drawing.Size(200, 23)
+        Me.cmbUsuario.TabIndex = 6
+        Me.cmbUsuario.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        '
+        'lvRastreamento
+        '
+        Me.lvRastreamento.Location = New System.Drawing.Point(12, 70)
+        Me.lvRastreamento.Name = "lvRastreamento"
+        Me.lvRastreamento.Size = New System.Drawing.Size(760, 360)
+        Me.lvRastreamento.TabIndex = 7
+        Me.lvRastreamento.FullRowSelect = True
+        Me.lvRastreamento.GridLines = True
+        Me.lvRastreamento.HideSelection = False
+        Me.lvRastreamento.UseCompatibleStateImageBehavior = False
+        Me.lvRastreamento.View = System.Windows.Forms.View.Details
+        '
+        'chlvRastreamento0
+        '
+        Me.chlvRastreamento0.Text = "Data"
+        Me.chlvRastreamento0.Width = 130
+        '
+        'chlvRastreamento1
+        '
+        Me.chlvRastreamento1.Text = "Usuário"
+        Me.chlvRastreamento1.Width = 90
+        '
+        'chlvRastreamento2
+        '
+        Me.chlvRastreamento2.Text = "Computador"
+        Me.chlvRastreamento2.Width = 110
+        '
+        'chlvRastreamento3
+        '
+        Me.chlvRastreamento3.Text = "Descrição"
+        Me.chlvRastreamento3.Width = 340
+        '
+        'chlvRastreamento4
+        '
+        Me.chlvRastreamento4.Text = "Versão"
+        Me.chlvRastreamento4.Width = 70
         '
         'frmRastreamento
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.lvRastreamento.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.chlvRastreamento0, Me.chlvRastreamento1, Me.chlvRastreamento2, Me.chlvRastreamento3, Me.chlvRastreamento4})
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(400, 300)
+        Me.ClientSize = New System.Drawing.Size(784, 442)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.dt1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.dt2)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.cmbUsuario)
+        Me.Controls.Add(Me.lvRastreamento)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
         Me.Name = "frmRastreamento"
+        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Rastreamento de Operações"
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btPesquisar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dt1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dt2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cmbUsuario As System.Windows.Forms.ComboBox
+    Friend WithEvents lvRastreamento As System.Windows.Forms.ListView
+    Friend WithEvents chlvRastreamento0 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chlvRastreamento1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chlvRastreamento2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chlvRastreamento3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chlvRastreamento4 As System.Windows.Forms.ColumnHeader
 End Class

@@ -182,4 +182,75 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub RastreamentoListaAsOperacoesDoUsuarioNoPeriodo()
+        Dim login As String = "t16_" & New Random().Next(99999)
+        Apagar("INSERT INTO rastreamento (cod_usuario, login_usuario, nome_computador, mac_address, descricao, data, versao) VALUES " &
+               "(1, '" & login & "', ENCODE('PC1', '<ENCODE_KEY>'), ENCODE('00', '<ENCODE_KEY>'), ENCODE('Saída N.º 00042 efetivada', '<ENCODE_KEY>'), '2026-12-04 10:00:00', '1.0'), " &
+               "(1, '" & login & "', ENCODE('PC1', '<ENCODE_KEY>'), ENCODE('00', '<ENCODE_KEY>'), ENCODE('Fora do período', '<ENCODE_KEY>'), '2026-11-04 10:00:00', '1.0')")
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmRastreamento)(principal, "MenuRastreamentoDeOperacoes")
+                tela.cmbUsuario.SelectedIndex = tela.cmbUsuario.Items.IndexOf(login)
+                tela.dt1.Value = New Date(2026, 12, 5)
+                tela.dt2.Value = New Date(2026, 12, 1)
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btPesquisar.PerformClick()))
+                Assert.Equal(0, tela.lvRastreamento.Items.Count)
+
+                tela.dt1.Value = New Date(2026, 12, 1)
+                tela.dt2.Value = New Date(2026, 12, 5)
+                tela.btPesquisar.PerformClick()
+                Assert.Equal(1, tela.lvRastreamento.Items.Count)
+                Assert.Equal("Saída N.º 00042 efetivada", tela.lvRastreamento.Items(0).SubItems(3).Text)
+                tela.Close()
+            End Using
+        Finally
+            Apagar("DELETE FROM rastreamento WHERE login_usuario = '" & login & "'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DocumentosPendentesListaOQueFoiSalvoENaoEfetivado()
+        Dim pendente As Integer = Inserir("INSERT INTO saida (data_requisicao, almox, natureza, id_regional, descricao) VALUES ('2026-10-07', 'ZP', 'Normal', 1, 'Requisição pendente teste')")
+        Dim efetivada As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, descricao) VALUES ('2026-10-07', '2026-10-07', 'ZP', 'Normal', 1, 'Requisição efetivada teste')")
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmDocumentoPendente)(principal, "DocumentosPendentesToolStripMenuItem")
+                tela.dt1.Value = New Date(2026, 10, 7)
+                tela.dt2.Value = New Date(2026, 10, 6)
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btPesquisar.PerformClick()))
+
+                tela.dt2.Value = New Date(2026, 10, 7)
+                tela.btPesquisar.PerformClick()
+                Dim codigos = tela.lvDocumento.Items.Cast(Of ListViewItem).Where(Function(i) i.SubItems(3).Text = "ZP").Select(Function(i) CInt(i.SubItems(1).Text)).ToList()
+                Assert.Equal({pendente}, codigos)
+                tela.Close()
+            End Using
+        Finally
+            Apagar("DELETE FROM saida WHERE id IN (" & pendente & ", " & efetivada & ")")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PesquisaDeReparoAchaOsReparosDoMaterial()
+        Dim idMaterial As Integer = 930000 + New Random().Next(9999)
+        Dim idReparo As Integer = Inserir("INSERT INTO reparo (data, data_envio, id_saida, almox, descricao_empresa, regional) VALUES ('2026-12-01', '2026-12-02', 0, 'ZR', 'Oficina pesquisa', 1)")
+        Try
+            Apagar("INSERT INTO reparo_det (id_reparo, id_sub, id_material, descricao_material, identificacao) VALUES (" & idReparo & ", 1, " & idMaterial & ", 'Trafo teste', 'TR-1'), (" & idReparo & ", 2, " & idMaterial & ", 'Trafo teste', 'TR-2')")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmPesquisaReparo)(principal, "PesquisarReparoToolStripMenuItem")
+                ' No EPR, material or period: a message.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btPesquisar.PerformClick()))
+
+                tela.txtCodigoMaterial.Text = idMaterial.ToString
+                tela.btPesquisar.PerformClick()
+                Assert.Equal({"TR-1", "TR-2"}, tela.lvReparo.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(7).Text).ToArray())
+                Assert.Equal(idReparo, CInt(tela.lvReparo.Items(0).Text))
+                tela.Close()
+            End Using
+        Finally
+            Apagar("DELETE FROM reparo_det WHERE id_reparo = " & idReparo, "DELETE FROM reparo WHERE id = " & idReparo)
+        End Try
+    End Sub
+
 End Class
