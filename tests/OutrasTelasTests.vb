@@ -253,4 +253,33 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Theory>
+    <InlineData("GrupotensaoToolStripMenuItem", "grupo_tensao")>
+    <InlineData("ClasseConsumoToolStripMenuItem", "classe_consumo")>
+    <InlineData("ClasseConsToolStripMenuItem", "classe_comunicacao")>
+    <InlineData("TipoAssinanteToolStripMenuItem", "tipo_assinante")>
+    <InlineData("btCodigoServico", "codigo_servico")>
+    Public Sub CadastroDeListaGravaCodigoEDescricao(item As String, tabela As String)
+        Apagar("DELETE FROM `" & tabela & "` WHERE id = 97")
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmCadastroLista)(principal, item)
+                tela.txtCodigo.Text = "97"
+                ' No description: a message and nothing written.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
+                Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM `" & tabela & "` WHERE id = 97")))
+
+                tela.txtDescricao.Text = "Descrição teste 97"
+                If tela.txtCodigoAux.Visible Then tela.txtCodigoAux.Text = "14.01"
+                FecharMensagens(Sub() tela.btSalvar.PerformClick())
+                Assert.Equal("Descrição teste 97", CStr(Valor("SELECT descricao FROM `" & tabela & "` WHERE id = 97")))
+                Assert.Contains(tela.lvLista.Items.Cast(Of ListViewItem), Function(i) i.Text = "97")
+                If tabela = "codigo_servico" Then Assert.Equal("14.01", CStr(Valor("SELECT codigo_servico FROM codigo_servico WHERE id = 97")))
+                tela.Close()
+            End Using
+        Finally
+            Apagar("DELETE FROM `" & tabela & "` WHERE id = 97")
+        End Try
+    End Sub
+
 End Class

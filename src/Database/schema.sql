@@ -157,6 +157,10 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`fechamento_competencia` (ano_mes INT NO
 ALTER TABLE almox_matriz.`fechamento_competencia` ADD COLUMN IF NOT EXISTS `mes_ano` VARCHAR(7);
 CREATE TABLE IF NOT EXISTS almox_matriz.`codigo_servico` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`codigo_servico` ADD COLUMN IF NOT EXISTS `codigo_servico` VARCHAR(20), ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255);
+CREATE TABLE IF NOT EXISTS almox_matriz.`grupo_tensao` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS almox_matriz.`classe_consumo` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS almox_matriz.`classe_comunicacao` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS almox_matriz.`tipo_assinante` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS almox_matriz.`ordem` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`ordem` ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `subordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `id_vida` INT NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.`imposto` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
