@@ -35,6 +35,20 @@ Public Class OutrasTelasTests
         Return textos
     End Function
 
+    ''' Runs acao while a timer answers Yes to the questions it asks.
+    Private Shared Sub ResponderSim(acao As Action)
+        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Yes
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+    End Sub
+
     Private Shared Function Folhas(itens As ToolStripItemCollection) As IEnumerable(Of ToolStripItem)
         Return itens.Cast(Of ToolStripItem).SelectMany(
             Function(i) If(TypeOf i Is ToolStripMenuItem AndAlso CType(i, ToolStripMenuItem).HasDropDownItems,
@@ -279,6 +293,68 @@ Public Class OutrasTelasTests
             End Using
         Finally
             Apagar("DELETE FROM `" & tabela & "` WHERE id = 97")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NotasDaVersaoMostramOHistoricoAoLadoDoPrograma()
+        Dim arquivo As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmChangeLog).Assembly.Location), "historico.txt")
+        IO.File.Delete(arquivo)
+        Try
+            Using principal As New frmPrincipal
+                ' No file yet: a message and an empty screen.
+                Dim tela As frmChangeLog = Nothing
+                Assert.NotEmpty(FecharMensagens(Sub() tela = AbrirPeloMenu(Of frmChangeLog)(principal, "NotasDaVersãoToolStripMenuItem")))
+                Assert.Equal("", tela.txtHistorico.Text)
+                tela.Close()
+
+                IO.File.WriteAllText(arquivo, "1.0.0.9 - 05/12/2026" & vbCrLf & " - Cancelamento de saida" & vbCrLf, System.Text.Encoding.Default)
+                tela = AbrirPeloMenu(Of frmChangeLog)(principal, "NotasDaVersãoToolStripMenuItem")
+                Assert.True(tela.txtHistorico.Text.Contains(" - Cancelamento de saida"), tela.txtHistorico.Text & "|" & arquivo)
+                tela.Close()
+            End Using
+        Finally
+            IO.File.Delete(arquivo)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BackUpGravaOBancoNumArquivoEORestauraDele()
+        Dim banco As String = "almox_teste16"
+        Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "teste16_" & Guid.NewGuid().ToString("N") & ".sql")
+        Dim bancoAnterior As String = modPrincipal.strBancoDados
+        modPrincipal.strBancoDados = banco
+        modPrincipal.mySqlHostName = BancoTeste.Servidor
+        modPrincipal.mySqlPort = "3306"
+        modPrincipal.mySqlUserName = BancoTeste.Usuario
+        modPrincipal.mySqlPassWord = BancoTeste.Senha
+        Apagar("CREATE DATABASE IF NOT EXISTS " & banco, "CREATE TABLE IF NOT EXISTS " & banco & ".item (id INT PRIMARY KEY, nome VARCHAR(50))",
+               "REPLACE INTO " & banco & ".item (id, nome) VALUES (1, 'antes')")
+        Try
+            Using principal As New frmPrincipal
+                Dim backup = AbrirPeloMenu(Of frmMySqlBackUp)(principal, "MenuCriarBackUp")
+                ' A folder that does not exist: a message and no file.
+                backup.txtArquivo.Text = IO.Path.Combine(IO.Path.GetTempPath(), "nao_existe_16", "x.sql")
+                Assert.NotEmpty(FecharMensagens(Sub() backup.btExecutar.PerformClick()))
+                Assert.False(IO.File.Exists(backup.txtArquivo.Text))
+
+                backup.txtArquivo.Text = arquivo
+                FecharMensagens(Sub() backup.btExecutar.PerformClick())
+                Assert.Contains("'antes'", IO.File.ReadAllText(arquivo))
+                backup.Close()
+
+                Apagar("UPDATE " & banco & ".item SET nome = 'depois' WHERE id = 1")
+                Dim restore = AbrirPeloMenu(Of frmMySqlRestore)(principal, "MenuRestaurarBackUp")
+                restore.txtArquivo.Text = arquivo
+                ResponderSim(Sub() restore.btExecutar.PerformClick())
+                FecharMensagens(Sub() Application.DoEvents())
+                restore.Close()
+            End Using
+            Assert.Equal("antes", CStr(Valor("SELECT nome FROM " & banco & ".item WHERE id = 1")))
+        Finally
+            modPrincipal.strBancoDados = bancoAnterior
+            Apagar("DELETE FROM " & banco & ".item")
+            IO.File.Delete(arquivo)
         End Try
     End Sub
 
