@@ -358,4 +358,29 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AlterarOrdemMudaODocumentoESeusLancamentos()
+        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, ordem, subordem) VALUES ('2026-12-01', '2026-12-05', 'ZO', 'Normal', 1, 'OD-ANT', '01')")
+        Dim idOrdem As Integer = Inserir("INSERT INTO ordem (ordem, subordem, tipo, descricao) VALUES ('OD-NOVA', '07', 'ODD', 'Ordem nova teste')")
+        Try
+            Apagar("INSERT INTO diario (id_docto, data, tipo, valor, almox, regional, ordem, subordem) VALUES (" & idSaida & ", '2026-12-05', 'S', 10, 'ZO', 1, 'OD-ANT', '01')")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmManutencaoOrdem)(principal, "AlterarOrdemSubordemDeDocumentosToolStripMenuItem")
+                tela.LocalizarSaida(idSaida)
+                Assert.Equal("OD-ANT", tela.txtOrdem.Text)
+                ' No new order chosen: a message and nothing changed.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
+                Assert.Equal("OD-ANT", CStr(Valor("SELECT ordem FROM saida WHERE id = " & idSaida)))
+
+                tela.LocalizarOrdem(idOrdem)
+                ResponderSim(Sub() tela.btSalvar.PerformClick())
+                tela.Close()
+            End Using
+            Assert.Equal("OD-NOVA/07/" & idOrdem, CStr(Valor("SELECT CONCAT(ordem, '/', subordem, '/', id_ordem) FROM saida WHERE id = " & idSaida)))
+            Assert.Equal("OD-NOVA/07", CStr(Valor("SELECT CONCAT(ordem, '/', subordem) FROM diario WHERE tipo = 'S' AND id_docto = " & idSaida)))
+        Finally
+            Apagar("DELETE FROM diario WHERE tipo = 'S' AND id_docto = " & idSaida, "DELETE FROM saida WHERE id = " & idSaida, "DELETE FROM ordem WHERE id = " & idOrdem)
+        End Try
+    End Sub
+
 End Class
