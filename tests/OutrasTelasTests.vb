@@ -383,4 +383,66 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    ''' An almox with one material of 10 in stock, for the inventory tests.
+    Private Shared Function PrepararInventario(almox As String) As Integer
+        Dim idMaterial As Integer = 940000 + New Random().Next(9999)
+        Apagar("INSERT IGNORE INTO almox (id, descricao, estocado) VALUES ('" & almox & "', 'Almox inventário teste', 1)",
+               "INSERT INTO material (id, descricao, unidade) VALUES (" & idMaterial & ", 'Cabo inventário', 'M')",
+               "INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (" & idMaterial & ", '" & almox & "', 1, 10, 20, 2)")
+        Return idMaterial
+    End Function
+
+    Private Shared Sub ContarMaterial(tela As frmCadastroInventario, almox As String, idMaterial As Integer, quantidade As String)
+        tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf(almox & " - Almox inventário teste")
+        tela.LocalizarMaterial(idMaterial)
+        tela.txtQuantidade.Text = quantidade
+    End Sub
+
+    <Fact>
+    Public Sub InventarioGravaAContagemEEncerra()
+        Dim idMaterial As Integer = PrepararInventario("ZI")
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmCadastroInventario)(principal, "LançamentoToolStripMenuItem")
+                ContarMaterial(tela, "ZI", idMaterial, "")
+                ' No quantity: a message and nothing written.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
+                Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM inventario WHERE almox = 'ZI'")))
+
+                ContarMaterial(tela, "ZI", idMaterial, "8")
+                tela.btSalvar.PerformClick()
+                Assert.Equal("-2,00", tela.lvInventario.Items(0).SubItems(5).Text)
+                ResponderSim(Sub() tela.btEncerrar.PerformClick())
+                Assert.Equal(1, CInt(Valor("SELECT fechado FROM inventario WHERE almox = 'ZI' AND id_material = " & idMaterial)))
+
+                ' A closed count is not changed here.
+                ContarMaterial(tela, "ZI", idMaterial, "9")
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
+                Assert.Equal(8.0, CDbl(Valor("SELECT quantidade FROM inventario WHERE almox = 'ZI' AND id_material = " & idMaterial)))
+                tela.Close()
+            End Using
+        Finally
+            Apagar("DELETE FROM inventario WHERE almox = 'ZI'", "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'ZI'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InventarioDoAdministradorAlteraContagemEncerrada()
+        Dim idMaterial As Integer = PrepararInventario("ZJ")
+        Apagar("INSERT INTO inventario (almox, regional, data, id_material, descricao, unidade, saldo_fisico, quantidade, fechado) VALUES ('ZJ', 1, '2026-12-05', " & idMaterial & ", 'Cabo inventário', 'M', 10, 8, 1)")
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmCadastroInventarioAdmin)(principal, "LançamentoAdministradorToolStripMenuItem")
+                ContarMaterial(tela, "ZJ", idMaterial, "")
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
+                ContarMaterial(tela, "ZJ", idMaterial, "9")
+                tela.btSalvar.PerformClick()
+                tela.Close()
+            End Using
+            Assert.Equal("9/1", CStr(Valor("SELECT CONCAT(quantidade, '/', fechado) FROM inventario WHERE almox = 'ZJ' AND id_material = " & idMaterial)))
+        Finally
+            Apagar("DELETE FROM inventario WHERE almox = 'ZJ'", "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'ZJ'")
+        End Try
+    End Sub
+
 End Class

@@ -54,6 +54,9 @@ CREATE TABLE IF NOT EXISTS almox_matriz.material_detalhe (id INT NOT NULL, almox
   PRIMARY KEY (id, almox, regional));
 ALTER TABLE almox_matriz.material_detalhe ADD COLUMN IF NOT EXISTS saldo_fisico DOUBLE NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS saldo_financeiro DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS preco_medio DOUBLE NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS almox_matriz.inventario (id INT AUTO_INCREMENT PRIMARY KEY, almox VARCHAR(5) NOT NULL, regional INT NOT NULL, data DATE NOT NULL,
+  id_material INT NOT NULL, descricao VARCHAR(255), unidade VARCHAR(10), saldo_fisico DOUBLE NOT NULL DEFAULT 0, quantidade DOUBLE NOT NULL DEFAULT 0,
+  fechado TINYINT NOT NULL DEFAULT 0, id_usuario INT, UNIQUE KEY (almox, regional, data, id_material));
 CREATE TABLE IF NOT EXISTS almox_matriz.setor (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.centro_custo (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), id_setor INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.ordem (id INT AUTO_INCREMENT PRIMARY KEY);
