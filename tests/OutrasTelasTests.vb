@@ -445,4 +445,67 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    ''' Reads a written spreadsheet back, one array of cell texts per row.
+    Private Shared Function LerPlanilha(arquivo As String) As List(Of String())
+        Dim ef As New GemBox.Spreadsheet.ExcelFile
+        ef.LoadXls(arquivo)
+        Dim linhas As New List(Of String())
+        Dim plan = ef.Worksheets(0)
+        Dim i As Integer = 0
+        While plan.Cells(i, 0).Value IsNot Nothing AndAlso plan.Cells(i, 0).Value.ToString <> ""
+            linhas.Add(Enumerable.Range(0, 9).Select(Function(c) If(plan.Cells(i, c).Value, "").ToString).ToArray())
+            i += 1
+        End While
+        Return linhas
+    End Function
+
+    <Fact>
+    Public Sub ExportacaoDeInventarioGravaAContagemNumaPlanilha()
+        Dim idMaterial As Integer = PrepararInventario("ZK")
+        Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "inventario16_" & Guid.NewGuid().ToString("N") & ".xls")
+        Apagar("INSERT INTO inventario (almox, regional, data, id_material, descricao, unidade, saldo_fisico, quantidade, fechado) VALUES ('ZK', 1, '2026-12-05', " & idMaterial & ", 'Cabo inventário', 'M', 10, 7, 1)")
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmExportacaoInventario)(principal, "ExportaçõesToolStripMenuItem")
+                ' No almox chosen: a message and no file.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btExportar.PerformClick()))
+                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf("ZK - Almox inventário teste")
+                Assert.Equal(1, tela.Exportar(arquivo))
+                tela.Close()
+            End Using
+            Dim linhas = LerPlanilha(arquivo)
+            Assert.Equal(idMaterial.ToString, linhas(1)(2))
+            Assert.Equal("-3", linhas(1)(7))
+        Finally
+            IO.File.Delete(arquivo)
+            Apagar("DELETE FROM inventario WHERE almox = 'ZK'", "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'ZK'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExportacaoFisicoMensalGravaEntradasSaidasESaldo()
+        Dim idMaterial As Integer = PrepararInventario("ZF")
+        Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "fisico16_" & Guid.NewGuid().ToString("N") & ".xls")
+        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional) VALUES ('2026-12-02', '2026-12-02', 'ZF', 'Normal', 1)")
+        Try
+            Apagar("INSERT INTO saida_det (id_saida, id_material, quantidade_saida, valor_total) VALUES (" & idSaida & ", " & idMaterial & ", 3, 6)")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmExportacaoFisicoMensal)(principal, "FísicoFinanceiroMensalToolStripMenuItem")
+                tela.dtInicial.Value = New Date(2026, 12, 31)
+                tela.dtFinal.Value = New Date(2026, 12, 1)
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btExportar.PerformClick()))
+                tela.dtInicial.Value = New Date(2026, 12, 1)
+                tela.dtFinal.Value = New Date(2026, 12, 31)
+                tela.Exportar(arquivo)
+                tela.Close()
+            End Using
+            Dim linha = LerPlanilha(arquivo).Single(Function(l) l(0) = "ZF" AndAlso l(1) = idMaterial.ToString)
+            Assert.Equal({"0", "3", "10", "20"}, linha.Skip(4).Take(4).ToArray())
+        Finally
+            IO.File.Delete(arquivo)
+            Apagar("DELETE FROM saida_det WHERE id_saida = " & idSaida, "DELETE FROM saida WHERE id = " & idSaida,
+                   "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'ZF'")
+        End Try
+    End Sub
+
 End Class
