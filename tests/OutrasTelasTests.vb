@@ -508,4 +508,35 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub RateioDasODDsDivideOValorPelasSaidasDeCadaOrdem()
+        Apagar("INSERT IGNORE INTO almox (id, descricao, estocado) VALUES ('ZD', 'Almox rateio teste', 1)")
+        Dim s1 As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, id_ordem, ordem, subordem, tipo_ordem) VALUES ('2026-12-02', '2026-12-02', 'ZD', 'Normal', 1, 801, 'ODD-1', '01', 'ODD')")
+        Dim s2 As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, id_ordem, ordem, subordem, tipo_ordem) VALUES ('2026-12-03', '2026-12-03', 'ZD', 'Normal', 1, 802, 'ODD-2', '01', 'ODD')")
+        Try
+            Apagar("INSERT INTO saida_det (id_saida, id_material, quantidade_saida, valor_total) VALUES (" & s1 & ", 1, 1, 30), (" & s2 & ", 1, 1, 10)")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmRateioODD)(principal, "RateioDasODDsToolStripMenuItem")
+                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf("ZD - Almox rateio teste")
+                ' No value to apportion: a message and nothing listed.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btCalcular.PerformClick()))
+                Assert.Equal(0, tela.lvRateio.Items.Count)
+
+                tela.txtValor.Text = "100"
+                tela.txtContaDeb.Text = "3.9.9"
+                tela.txtContaCred.Text = "1.1.9"
+                tela.btCalcular.PerformClick()
+                FecharMensagens(Sub() tela.btSalvar.PerformClick())
+                tela.Close()
+            End Using
+            Dim idRateio As Integer = CInt(Valor("SELECT MAX(id) FROM rateio_odd WHERE almox = 'ZD'"))
+            Assert.Equal("75.00,25.00", CStr(Valor("SELECT GROUP_CONCAT(FORMAT(valor, 2) ORDER BY ordem) FROM rateio_odd_det WHERE id = " & idRateio)))
+            Assert.Equal(100.0, CDbl(Valor("SELECT SUM(valor) FROM diario WHERE tipo = 'R' AND almox = 'ZD' AND conta_deb = '3.9.9' AND id_docto = " & idRateio)))
+        Finally
+            Apagar("DELETE FROM rateio_odd_det WHERE id IN (SELECT id FROM rateio_odd WHERE almox = 'ZD')", "DELETE FROM rateio_odd WHERE almox = 'ZD'",
+                   "DELETE FROM diario WHERE almox = 'ZD'", "DELETE FROM saida_det WHERE id_saida IN (" & s1 & ", " & s2 & ")",
+                   "DELETE FROM saida WHERE id IN (" & s1 & ", " & s2 & ")", "DELETE FROM almox WHERE id = 'ZD'")
+        End Try
+    End Sub
+
 End Class
