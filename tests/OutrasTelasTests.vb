@@ -539,4 +539,33 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CustoDeReparoSomaAoItemEGravaSeuLancamento()
+        Dim idReparo As Integer = Inserir("INSERT INTO reparo (data, data_envio, id_saida, almox, descricao_empresa, regional) VALUES ('2026-12-01', '2026-12-02', 0, 'ZR', 'Oficina custo', 1)")
+        Dim idTipo As Integer = Inserir("INSERT INTO tipo_custo_reparo (descricao) VALUES ('Mão de obra teste')")
+        Try
+            Apagar("INSERT INTO reparo_det (id_reparo, id_sub, id_material, descricao_material, valor_unitario, quantidade_saida, valor_total) VALUES (" & idReparo & ", 1, 4711, 'Motor teste', 100, 1, 100), (" & idReparo & ", 2, 4711, 'Motor teste', 100, 1, 100)")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmReparoCusto)(principal, "MenuMovimentacoes_Reparo_LancamentoCustosReparo")
+                tela.LocalizarReparo(idReparo)
+                tela.LocalizarTipoCusto(idTipo)
+                tela.txtValor.Text = "15"
+                ' No unit chosen: a message and nothing written.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btAdicionar.PerformClick()))
+                Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM custo_reparo WHERE id_reparo = " & idReparo)))
+
+                tela.lvMaterial.Items(1).Selected = True
+                tela.btAdicionar.PerformClick()
+                Assert.Equal(1, tela.lvCusto.Items.Count)
+                tela.Close()
+            End Using
+            Assert.Equal("15/115", CStr(Valor("SELECT CONCAT(ROUND(valor_reparo), '/', ROUND(valor_total)) FROM reparo_det WHERE id_reparo = " & idReparo & " AND id_sub = 2")))
+            Assert.Equal(15.0, CDbl(Valor("SELECT d.valor FROM diario d, custo_reparo c WHERE d.tipo = 'CR' AND d.id_docto = c.id AND c.id_reparo = " & idReparo)))
+        Finally
+            Apagar("DELETE FROM diario WHERE tipo = 'CR' AND id_docto IN (SELECT id FROM custo_reparo WHERE id_reparo = " & idReparo & ")",
+                   "DELETE FROM custo_reparo WHERE id_reparo = " & idReparo, "DELETE FROM reparo_det WHERE id_reparo = " & idReparo,
+                   "DELETE FROM reparo WHERE id = " & idReparo, "DELETE FROM tipo_custo_reparo WHERE id = " & idTipo)
+        End Try
+    End Sub
+
 End Class

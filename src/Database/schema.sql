@@ -135,6 +135,12 @@ ALTER TABLE almox_matriz.reparo_det ADD COLUMN IF NOT EXISTS id_sub INT NOT NULL
   ADD COLUMN IF NOT EXISTS id_a5 INT NULL, ADD COLUMN IF NOT EXISTS descricao_a5 VARCHAR(150), ADD COLUMN IF NOT EXISTS id_a6 INT NULL,
   ADD COLUMN IF NOT EXISTS descricao_a6 VARCHAR(150);
 
+CREATE TABLE IF NOT EXISTS almox_matriz.tipo_custo_reparo (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.custo_reparo (id INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE almox_matriz.custo_reparo ADD COLUMN IF NOT EXISTS id_reparo INT, ADD COLUMN IF NOT EXISTS id_material INT,
+  ADD COLUMN IF NOT EXISTS id_material_sub INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS id_tipo_custo INT, ADD COLUMN IF NOT EXISTS custo_reparo DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS conta_debito VARCHAR(30), ADD COLUMN IF NOT EXISTS conta_credito VARCHAR(30), ADD COLUMN IF NOT EXISTS numero_nf VARCHAR(20),
+  ADD COLUMN IF NOT EXISTS data_nf DATE NULL, ADD COLUMN IF NOT EXISTS data DATE NULL, ADD COLUMN IF NOT EXISTS id_usuario INT;
 -- entry forms (frmEntrada, frmEntradaDRM, FrmEntradaCombustivel, FrmEntradaNFe, frmEntradaNFServicos, FrmEditorFiscalDRM)
 -- Each table is created with its key, then the columns these screens read and write are added if missing.
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada` (id INT NOT NULL PRIMARY KEY);
