@@ -568,4 +568,28 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PrecoMedioDoLaudoMudaValorETotalDoMaterial()
+        Dim idLaudo As Integer = Inserir("INSERT INTO laudo (data, tipo, descricao) VALUES ('2026-12-01', 'Desativação (UC/UAR)', 'Laudo preço teste')")
+        Try
+            Apagar("INSERT INTO laudo_det (id, id_material_origem, descr_material_origem, unidade_origem, quantidade_origem, valor_origem, valor_total_origem) VALUES (" & idLaudo & ", 4712, 'Poste teste', 'UN', 4, 10, 40)")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmPMMateriaisLaudoAlterar)(principal, "PreçoMédioMateriaisLaudoToolStripMenuItem")
+                tela.LocalizarLaudo(idLaudo)
+                tela.txtPrecoMedio.Text = "12,5"
+                ' No material chosen: a message and nothing changed.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
+                Assert.Equal(10.0, CDbl(Valor("SELECT valor_origem FROM laudo_det WHERE id = " & idLaudo)))
+
+                tela.lvMaterial.Items(0).Selected = True
+                tela.txtPrecoMedio.Text = "12,5"
+                tela.btSalvar.PerformClick()
+                tela.Close()
+            End Using
+            Assert.Equal("12.5/50", CStr(Valor("SELECT CONCAT(valor_origem, '/', valor_total_origem) FROM laudo_det WHERE id = " & idLaudo)))
+        Finally
+            Apagar("DELETE FROM laudo_det WHERE id = " & idLaudo, "DELETE FROM laudo WHERE id = " & idLaudo)
+        End Try
+    End Sub
+
 End Class
