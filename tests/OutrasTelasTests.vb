@@ -592,4 +592,33 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ComposicaoDoCustoDaODCGravaOsItensEOTotal()
+        Dim idOrdem As Integer = Inserir("INSERT INTO ordem (ordem, subordem, tipo, descricao) VALUES ('ODC-16', '01', 'ODC', 'ODC teste')")
+        Dim idCusto As Integer = 0
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmCadastroCustoODC)(principal, "ComposiçãoDoCustoDaODCToolStripMenuItem1")
+                tela.LocalizarOrdem(idOrdem)
+                ' No cost items: a message and nothing written.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
+                Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM custo_odc WHERE id_ordem = " & idOrdem)))
+
+                tela.txtDescricaoItem.Text = "Mão de obra"
+                tela.txtValorItem.Text = "120,50"
+                tela.btAdicionarItem.PerformClick()
+                tela.txtDescricaoItem.Text = "Materiais"
+                tela.txtValorItem.Text = "79,50"
+                tela.btAdicionarItem.PerformClick()
+                FecharMensagens(Sub() tela.btSalvar.PerformClick())
+                idCusto = CInt(tela.txtCodigo.Text)
+                tela.Close()
+            End Using
+            Assert.Equal(200.0, CDbl(Valor("SELECT valor_total FROM custo_odc WHERE id = " & idCusto & " AND ordem = 'ODC-16'")))
+            Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM custo_odc_det WHERE id_custo_odc = " & idCusto)))
+        Finally
+            Apagar("DELETE FROM custo_odc_det WHERE id_custo_odc = " & idCusto, "DELETE FROM custo_odc WHERE id_ordem = " & idOrdem, "DELETE FROM ordem WHERE id = " & idOrdem)
+        End Try
+    End Sub
+
 End Class
