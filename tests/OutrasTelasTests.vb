@@ -621,4 +621,32 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ProgramacaoGravaOsMateriaisDaOrdemNoMes()
+        Dim idOrdem As Integer = Inserir("INSERT INTO ordem (ordem, subordem, tipo, descricao) VALUES ('PRG-16', '01', 'ODI', 'Ordem programação teste')")
+        Dim idMaterial As Integer = 950000 + New Random().Next(9999)
+        Apagar("INSERT INTO material (id, descricao, unidade) VALUES (" & idMaterial & ", 'Isolador teste', 'UN')")
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmProgramacaoM_1)(principal, "ProgramaçãoToolStripMenuItem1")
+                tela.LocalizarMaterial(idMaterial)
+                tela.txtQuantidade.Text = "6"
+                ' No order chosen: a message and nothing written.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
+                Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM programacao_material WHERE id_material = " & idMaterial)))
+
+                tela.LocalizarOrdem(idOrdem)
+                tela.dtMes.Value = New Date(2027, 1, 1)
+                tela.LocalizarMaterial(idMaterial)
+                tela.txtQuantidade.Text = "6"
+                tela.btSalvar.PerformClick()
+                Assert.Equal(1, tela.lvProgramacao.Items.Count)
+                tela.Close()
+            End Using
+            Assert.Equal("202701/6", CStr(Valor("SELECT CONCAT(ano_mes, '/', quantidade) FROM programacao_material WHERE id_ordem = " & idOrdem & " AND id_material = " & idMaterial)))
+        Finally
+            Apagar("DELETE FROM programacao_material WHERE id_ordem = " & idOrdem, "DELETE FROM ordem WHERE id = " & idOrdem, "DELETE FROM material WHERE id = " & idMaterial)
+        End Try
+    End Sub
+
 End Class

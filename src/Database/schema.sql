@@ -179,6 +179,9 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`classe_comunicacao` (id INT NOT NULL PR
 CREATE TABLE IF NOT EXISTS almox_matriz.`tipo_assinante` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS almox_matriz.`ordem` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`ordem` ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `subordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `id_vida` INT NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS almox_matriz.programacao_material (id INT AUTO_INCREMENT PRIMARY KEY, id_ordem INT NOT NULL, ordem VARCHAR(30), subordem VARCHAR(30),
+  ano_mes INT NOT NULL, id_material INT NOT NULL, descricao VARCHAR(255), unidade VARCHAR(10), quantidade DOUBLE NOT NULL DEFAULT 0, regional INT NOT NULL,
+  id_usuario INT, UNIQUE KEY (id_ordem, ano_mes, id_material, regional));
 CREATE TABLE IF NOT EXISTS almox_matriz.custo_odc (id INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.custo_odc ADD COLUMN IF NOT EXISTS data DATE, ADD COLUMN IF NOT EXISTS id_ordem INT, ADD COLUMN IF NOT EXISTS ordem VARCHAR(30),
   ADD COLUMN IF NOT EXISTS subordem VARCHAR(30), ADD COLUMN IF NOT EXISTS descr_ordem VARCHAR(255), ADD COLUMN IF NOT EXISTS valor_total DECIMAL(15,4) NOT NULL DEFAULT 0;
