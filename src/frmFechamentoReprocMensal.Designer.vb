@@ -22,17 +22,108 @@ Partial Class frmFechamentoReprocMensal
     'Não o modifique usando o editor de códigos.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.btProcessar = New System.Windows.Forms.ToolStripButton()
+        Me.btFechar = New System.Windows.Forms.ToolStripButton()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.dt1 = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.dt2 = New System.Windows.Forms.DateTimePicker()
+        Me.lblStatus = New System.Windows.Forms.Label()
+        Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btProcessar, Me.btFechar})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(400, 25)
+        Me.ToolStrip1.TabIndex = 0
+        '
+        'btProcessar
+        '
+        Me.btProcessar.Name = "btProcessar"
+        Me.btProcessar.Text = "&Processar"
+        '
+        'btFechar
+        '
+        Me.btFechar.Name = "btFechar"
+        Me.btFechar.Text = "&Fechar"
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 40)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(55, 15)
+        Me.Label1.TabIndex = 1
+        Me.Label1.AutoSize = True
+        Me.Label1.Text = "Período:"
+        '
+        'dt1
+        '
+        Me.dt1.Location = New System.Drawing.Point(80, 36)
+        Me.dt1.Name = "dt1"
+        Me.dt1.Size = New System.Drawing.Size(110, 23)
+        Me.dt1.TabIndex = 2
+        Me.dt1.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(196, 40)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(12, 15)
+        Me.Label2.TabIndex = 3
+        Me.Label2.AutoSize = True
+        Me.Label2.Text = "a"
+        '
+        'dt2
+        '
+        Me.dt2.Location = New System.Drawing.Point(214, 36)
+        Me.dt2.Name = "dt2"
+        Me.dt2.Size = New System.Drawing.Size(110, 23)
+        Me.dt2.TabIndex = 4
+        Me.dt2.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'lblStatus
+        '
+        Me.lblStatus.Location = New System.Drawing.Point(12, 72)
+        Me.lblStatus.Name = "lblStatus"
+        Me.lblStatus.Size = New System.Drawing.Size(380, 15)
+        Me.lblStatus.TabIndex = 5
+        Me.lblStatus.AutoSize = True
         '
         'frmFechamentoReprocMensal
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(400, 300)
+        Me.ClientSize = New System.Drawing.Size(400, 100)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.dt1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.dt2)
+        Me.Controls.Add(Me.lblStatus)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
         Me.Name = "frmFechamentoReprocMensal"
+        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Reprocessar movimentação por período"
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btProcessar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dt1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dt2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
 End Class

@@ -649,4 +649,62 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    ''' Two closed days of almox ZQ in 2031 with their journal, the closing rows still holding zeros.
+    Private Shared Sub PrepararFechamentos()
+        Apagar("INSERT INTO fechamento_diario (regional, data_fechada, data_ativa, almox, saldo) VALUES (1, '2031-03-09', '2031-03-10', 'ZQ', 100), " &
+               "(1, '2031-03-10', '2031-03-11', 'ZQ', 130), (1, '2031-03-11', '2031-03-12', 'ZQ', 125)",
+               "INSERT INTO diario (id_docto, data, tipo, valor, almox, regional) VALUES (1, '2031-03-10', 'E', 50, 'ZQ', 1), (2, '2031-03-10', 'S', 20, 'ZQ', 1), (3, '2031-03-11', 'S', 5, 'ZQ', 1)")
+        modPrincipal.DataAtiva = New Date(2031, 3, 12)
+    End Sub
+
+    Private Shared Function Movimento(dia As String) As String
+        Return CStr(Valor("SELECT CONCAT(ROUND(saldo_anterior), '/', ROUND(debito), '/', ROUND(credito)) FROM fechamento_diario WHERE almox = 'ZQ' AND data_fechada = '" & dia & "'"))
+    End Function
+
+    <Fact>
+    Public Sub ReprocessarDiaRefazODebitoECreditoDoFechamento()
+        PrepararFechamentos()
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmFechamentoDiarioReprocessar)(principal, "ReprocessarMovimentaçãoDoDiaToolStripMenuItem")
+                Assert.Equal("11/03/2031", tela.txtDataFechamento.Text)
+                ResponderSim(Sub() tela.btProcessar.PerformClick())
+                tela.Close()
+
+                ' With no closing that opened the active day: a message and nothing changed.
+                modPrincipal.DataAtiva = New Date(2031, 3, 20)
+                tela = AbrirPeloMenu(Of frmFechamentoDiarioReprocessar)(principal, "ReprocessarMovimentaçãoDoDiaToolStripMenuItem")
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btProcessar.PerformClick()))
+                tela.Close()
+            End Using
+            Assert.Equal("130/0/5", Movimento("2031-03-11"))
+            Assert.Equal("0/0/0", Movimento("2031-03-10"))
+        Finally
+            Apagar("DELETE FROM fechamento_diario WHERE almox = 'ZQ'", "DELETE FROM diario WHERE almox = 'ZQ'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReprocessarPeriodoRefazCadaDiaFechado()
+        PrepararFechamentos()
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmFechamentoReprocMensal)(principal, "ReprocessarMovimentaçãoPorPeríodoToolStripMenuItem")
+                ' A period reaching the active day: a message and nothing changed.
+                tela.dt1.Value = New Date(2031, 3, 10)
+                tela.dt2.Value = New Date(2031, 3, 12)
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btProcessar.PerformClick()))
+                Assert.Equal("0/0/0", Movimento("2031-03-10"))
+
+                tela.dt2.Value = New Date(2031, 3, 11)
+                ResponderSim(Sub() tela.btProcessar.PerformClick())
+                tela.Close()
+            End Using
+            Assert.Equal("100/50/20", Movimento("2031-03-10"))
+            Assert.Equal("130/0/5", Movimento("2031-03-11"))
+        Finally
+            Apagar("DELETE FROM fechamento_diario WHERE almox = 'ZQ'", "DELETE FROM diario WHERE almox = 'ZQ'")
+        End Try
+    End Sub
+
 End Class
