@@ -707,4 +707,39 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ParametrosDeErdHomemHoraEKmFicamNaConfiguracao()
+        Dim chaves As String() = {"orcamento.valor.erd.valor", "orcamento.valor.homemHora", "orcamento.valor.kmRodado"}
+        Dim anteriores = chaves.Select(Function(c) Valor("SELECT valor FROM configuracao WHERE parametro = '" & c & "'")).ToList()
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmConfigPartFinanceiraHhTrans)(principal, "MenuFerramentasErdHhKm")
+                tela.txtValorERD.Text = "1.234,56"
+                tela.txtValorHomemHora.Text = ""
+                tela.txtValorKm.Text = "2,35"
+                ' An empty man-hour value: a message and nothing written.
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
+                Assert.NotEqual("1234.56", CStr(If(Valor("SELECT valor FROM configuracao WHERE parametro = 'orcamento.valor.erd.valor'"), "")))
+
+                tela.txtValorHomemHora.Text = "87,9"
+                FecharMensagens(Sub() tela.btSalvar.PerformClick())
+                tela.Close()
+                Assert.Equal({"1234.56", "87.9", "2.35"}, chaves.Select(Function(c) CStr(Valor("SELECT valor FROM configuracao WHERE parametro = '" & c & "'"))).ToArray())
+
+                ' Read back when the screen opens again.
+                tela = AbrirPeloMenu(Of frmConfigPartFinanceiraHhTrans)(principal, "MenuFerramentasErdHhKm")
+                Assert.Equal("87,90", tela.txtValorHomemHora.Text)
+                tela.Close()
+            End Using
+        Finally
+            For i As Integer = 0 To chaves.Length - 1
+                If anteriores(i) Is Nothing Then
+                    Apagar("DELETE FROM configuracao WHERE parametro = '" & chaves(i) & "'")
+                Else
+                    modPrincipal.setConfig(chaves(i), anteriores(i).ToString)
+                End If
+            Next
+        End Try
+    End Sub
+
 End Class
