@@ -320,7 +320,7 @@ Public Class OutrasTelasTests
 
     <Fact>
     Public Sub BackUpGravaOBancoNumArquivoEORestauraDele()
-        Dim banco As String = "almox_teste16"
+        Dim banco As String = "teste16_backup"
         Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "teste16_" & Guid.NewGuid().ToString("N") & ".sql")
         Dim bancoAnterior As String = modPrincipal.strBancoDados
         modPrincipal.strBancoDados = banco
