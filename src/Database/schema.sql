@@ -58,6 +58,9 @@ ALTER TABLE almox_matriz.material_detalhe ADD COLUMN IF NOT EXISTS saldo_fisico 
   ADD COLUMN IF NOT EXISTS saldo_financeiro DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS preco_medio DOUBLE NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.material_minmax (id INT NOT NULL, almox VARCHAR(5) NOT NULL, regional INT NOT NULL, minimo DOUBLE NOT NULL DEFAULT 0,
   maximo DOUBLE NOT NULL DEFAULT 0, tolerancia_min DOUBLE NOT NULL DEFAULT 0, tolerancia_max DOUBLE NOT NULL DEFAULT 0, PRIMARY KEY (id, almox, regional));
+CREATE TABLE IF NOT EXISTS almox_matriz.inventario (id INT AUTO_INCREMENT PRIMARY KEY, almox VARCHAR(5) NOT NULL, regional INT NOT NULL, data DATE NOT NULL,
+  id_material INT NOT NULL, descricao VARCHAR(255), unidade VARCHAR(10), saldo_fisico DOUBLE NOT NULL DEFAULT 0, quantidade DOUBLE NOT NULL DEFAULT 0,
+  fechado TINYINT NOT NULL DEFAULT 0, id_usuario INT, UNIQUE KEY (almox, regional, data, id_material));
 CREATE TABLE IF NOT EXISTS almox_matriz.setor (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.centro_custo (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), id_setor INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.ordem (id INT AUTO_INCREMENT PRIMARY KEY);
@@ -146,6 +149,11 @@ CREATE TABLE IF NOT EXISTS almox_matriz.relatorio_somatorio_periodo (id INT AUTO
   regional INT, saldo_anterior DOUBLE NOT NULL DEFAULT 0, entradas DOUBLE NOT NULL DEFAULT 0, entradas_transf DOUBLE NOT NULL DEFAULT 0,
   rateio DOUBLE NOT NULL DEFAULT 0, saidas DOUBLE NOT NULL DEFAULT 0, saidas_transf DOUBLE NOT NULL DEFAULT 0, saldo_atual DOUBLE NOT NULL DEFAULT 0,
   diferenca DOUBLE NOT NULL DEFAULT 0);
+ALTER TABLE almox_matriz.rateio_odd ADD COLUMN IF NOT EXISTS data_inicial DATE, ADD COLUMN IF NOT EXISTS data_final DATE, ADD COLUMN IF NOT EXISTS data DATE,
+  ADD COLUMN IF NOT EXISTS almox VARCHAR(5), ADD COLUMN IF NOT EXISTS valor DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS conta_deb VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS conta_cred VARCHAR(30), ADD COLUMN IF NOT EXISTS historico VARCHAR(255), ADD COLUMN IF NOT EXISTS regional INT, ADD COLUMN IF NOT EXISTS id_usuario INT;
+ALTER TABLE almox_matriz.rateio_odd_det ADD COLUMN IF NOT EXISTS id_ordem INT, ADD COLUMN IF NOT EXISTS ordem VARCHAR(30), ADD COLUMN IF NOT EXISTS subordem VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS valor_base DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS percentual DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS valor DOUBLE NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.reparo (id INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.reparo ADD COLUMN IF NOT EXISTS id_saida INT, ADD COLUMN IF NOT EXISTS observacao VARCHAR(255),
   ADD COLUMN IF NOT EXISTS id_empresa INT NULL, ADD COLUMN IF NOT EXISTS descricao_empresa VARCHAR(150), ADD COLUMN IF NOT EXISTS responsavel VARCHAR(100),
@@ -178,6 +186,11 @@ ALTER TABLE almox_matriz.reparo_det ADD COLUMN IF NOT EXISTS id_sub INT NOT NULL
 CREATE TABLE IF NOT EXISTS almox_matriz.custo_reparo (id INT AUTO_INCREMENT PRIMARY KEY, id_reparo INT, id_material INT,
   id_material_sub INT NOT NULL DEFAULT 0, custo_reparo DOUBLE NOT NULL DEFAULT 0, conta_debito VARCHAR(30), conta_credito VARCHAR(30), data_nf DATE NULL);
 
+CREATE TABLE IF NOT EXISTS almox_matriz.tipo_custo_reparo (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
+ALTER TABLE almox_matriz.custo_reparo ADD COLUMN IF NOT EXISTS id_reparo INT, ADD COLUMN IF NOT EXISTS id_material INT,
+  ADD COLUMN IF NOT EXISTS id_material_sub INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS id_tipo_custo INT, ADD COLUMN IF NOT EXISTS custo_reparo DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS conta_debito VARCHAR(30), ADD COLUMN IF NOT EXISTS conta_credito VARCHAR(30), ADD COLUMN IF NOT EXISTS numero_nf VARCHAR(20),
+  ADD COLUMN IF NOT EXISTS data_nf DATE NULL, ADD COLUMN IF NOT EXISTS data DATE NULL, ADD COLUMN IF NOT EXISTS id_usuario INT;
 -- entry forms (frmEntrada, frmEntradaDRM, FrmEntradaCombustivel, FrmEntradaNFe, frmEntradaNFServicos, FrmEditorFiscalDRM)
 -- Each table is created with its key, then the columns these screens read and write are added if missing.
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada` (id INT NOT NULL PRIMARY KEY);
@@ -236,8 +249,20 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`fechamento_competencia` (ano_mes INT NO
 ALTER TABLE almox_matriz.`fechamento_competencia` ADD COLUMN IF NOT EXISTS `mes_ano` VARCHAR(7), ADD COLUMN IF NOT EXISTS `id_usuario` INT, ADD COLUMN IF NOT EXISTS `data_fechamento` DATE, ADD COLUMN IF NOT EXISTS `responsavel` VARCHAR(100);
 CREATE TABLE IF NOT EXISTS almox_matriz.`codigo_servico` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`codigo_servico` ADD COLUMN IF NOT EXISTS `codigo_servico` VARCHAR(20), ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255);
+CREATE TABLE IF NOT EXISTS almox_matriz.`grupo_tensao` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS almox_matriz.`classe_consumo` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS almox_matriz.`classe_comunicacao` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS almox_matriz.`tipo_assinante` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS almox_matriz.`ordem` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`ordem` ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `subordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `id_vida` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `conta` VARCHAR(30), ADD COLUMN IF NOT EXISTS `tipo_instalacao` INT NULL;
+ALTER TABLE almox_matriz.`ordem` ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `subordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `id_vida` INT NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS almox_matriz.programacao_material (id INT AUTO_INCREMENT PRIMARY KEY, id_ordem INT NOT NULL, ordem VARCHAR(30), subordem VARCHAR(30),
+  ano_mes INT NOT NULL, id_material INT NOT NULL, descricao VARCHAR(255), unidade VARCHAR(10), quantidade DOUBLE NOT NULL DEFAULT 0, regional INT NOT NULL,
+  id_usuario INT, UNIQUE KEY (id_ordem, ano_mes, id_material, regional));
+CREATE TABLE IF NOT EXISTS almox_matriz.custo_odc (id INT AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE almox_matriz.custo_odc ADD COLUMN IF NOT EXISTS data DATE, ADD COLUMN IF NOT EXISTS id_ordem INT, ADD COLUMN IF NOT EXISTS ordem VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS subordem VARCHAR(30), ADD COLUMN IF NOT EXISTS descr_ordem VARCHAR(255), ADD COLUMN IF NOT EXISTS valor_total DECIMAL(15,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS almox_matriz.custo_odc_det (id INT AUTO_INCREMENT PRIMARY KEY, id_custo_odc INT NOT NULL, descricao VARCHAR(255), valor DOUBLE NOT NULL DEFAULT 0);
 CREATE TABLE IF NOT EXISTS almox_matriz.`imposto` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.`imposto` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(50), ADD COLUMN IF NOT EXISTS `conta` VARCHAR(30), ADD COLUMN IF NOT EXISTS `tipo` CHAR(1);
 
@@ -398,7 +423,6 @@ CREATE TABLE IF NOT EXISTS almox_matriz.familia (id INT NOT NULL PRIMARY KEY, de
 -- lists kept by Cadastros (frmCadastroTabela) that no other code reads: code and description
 CREATE TABLE IF NOT EXISTS almox_matriz.`familia_subordem` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), id_familia INT, subordem VARCHAR(30));
 CREATE TABLE IF NOT EXISTS almox_matriz.`marca` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
-CREATE TABLE IF NOT EXISTS almox_matriz.`tipo_custo_reparo` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto_motivo` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto_tipo` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), tipo VARCHAR(10));
 CREATE TABLE IF NOT EXISTS almox_matriz.`unidade` (id VARCHAR(10) NOT NULL PRIMARY KEY, descricao VARCHAR(100));
