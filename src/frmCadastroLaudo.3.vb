@@ -238,7 +238,7 @@ Partial Public Class frmCadastroLaudo
         End If
     End Sub
 
-    Private Sub Imp(ByVal id_laudo As Double)
+    Friend Sub Imp(ByVal id_laudo As Double)
         Dim Sql As String = ""
         Dim rst As New Recordset
         Dim rst2 As New Recordset

@@ -54,6 +54,10 @@ CREATE TABLE IF NOT EXISTS almox_matriz.material_detalhe (id INT NOT NULL, almox
   PRIMARY KEY (id, almox, regional));
 ALTER TABLE almox_matriz.material_detalhe ADD COLUMN IF NOT EXISTS saldo_fisico DOUBLE NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS saldo_financeiro DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS preco_medio DOUBLE NOT NULL DEFAULT 0;
+-- frmRelEstoqueSeguranca: the minimum and maximum stock per material and almox (modPesquisa's p7MatMinMax)
+CREATE TABLE IF NOT EXISTS almox_matriz.material_minmax (id INT NOT NULL, almox VARCHAR(5) NOT NULL, regional INT NOT NULL,
+  minimo DOUBLE NOT NULL DEFAULT 0, maximo DOUBLE NOT NULL DEFAULT 0, tolerancia_min DOUBLE NOT NULL DEFAULT 0,
+  tolerancia_max DOUBLE NOT NULL DEFAULT 0, PRIMARY KEY (id, almox, regional));
 CREATE TABLE IF NOT EXISTS almox_matriz.setor (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.centro_custo (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), id_setor INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.ordem (id INT AUTO_INCREMENT PRIMARY KEY);
@@ -209,7 +213,7 @@ ALTER TABLE almox_matriz.`reparo` ADD COLUMN IF NOT EXISTS `data` DATE NULL, ADD
   ADD COLUMN IF NOT EXISTS `almox` VARCHAR(5), ADD COLUMN IF NOT EXISTS `tipo_ordem` VARCHAR(10);
 ALTER TABLE almox_matriz.`saida` ADD COLUMN IF NOT EXISTS `id_orcamento` INT NULL;
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_anual INT, id_string VARCHAR(20), tipo VARCHAR(5), data DATE,
-  beneficiado VARCHAR(150), descricao_obra VARCHAR(255), referencia VARCHAR(255), id_logradouro INT NOT NULL DEFAULT 0, id_logradouro_integracao INT NOT NULL DEFAULT 0,
+  beneficiado VARCHAR(150), descricao_obra VARCHAR(255), referencia VARCHAR(255), ref_local VARCHAR(255), id_logradouro INT NOT NULL DEFAULT 0, id_logradouro_integracao INT NOT NULL DEFAULT 0,
   caminho_dwg VARCHAR(255), descr_logradouro VARCHAR(255), circuito VARCHAR(50), chave VARCHAR(50), posto VARCHAR(50), ligacao VARCHAR(50), inicio DOUBLE NULL,
   termino DOUBLE NULL, validade INT NULL, circuito_fase VARCHAR(50), rede VARCHAR(50), obra VARCHAR(50), extensao_at DOUBLE NOT NULL DEFAULT 0,
   extensao_bt DOUBLE NOT NULL DEFAULT 0, reforma_at DOUBLE NOT NULL DEFAULT 0, reforma_bt DOUBLE NOT NULL DEFAULT 0, ti VARCHAR(50), recursos INT NULL,
