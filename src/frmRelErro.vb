@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Erros gravados por GravaErro no período.
 ''' </summary>
@@ -11,7 +10,7 @@ Public Class frmRelErro
         strSql += "FROM `erro` "
         strSql += "WHERE DATE(`data`) BETWEEN ? AND ? "
         strSql += "ORDER BY `data`, `id` "
-        MostrarRelatorio(Me, strSql, parametros, "repErro", "Relatório de Erros" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repErro", "Relatório de Erros - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

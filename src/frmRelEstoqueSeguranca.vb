@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Materiais com saldo físico abaixo do estoque mínimo (material_minmax) do almoxarifado.
 ''' </summary>

@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Operações gravadas por GravaRastreamento no período (a descrição fica cifrada na tabela).
 ''' </summary>
@@ -11,7 +10,7 @@ Public Class frmRelRastreamento
         strSql += "FROM `rastreamento` "
         strSql += "WHERE DATE(`data`) BETWEEN ? AND ? "
         strSql += "ORDER BY `data`, `id` "
-        MostrarRelatorio(Me, strSql, parametros, "repRastreamento", "Rastreamento de Operações" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repRastreamento", "Rastreamento de Operações - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Quadro comparativo das cotações de uma PCM: os itens de cada fornecedor cotado, lado a lado por item.
 ''' </summary>

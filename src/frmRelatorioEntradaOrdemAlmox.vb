@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Itens das entradas do período por almoxarifado e ordem. ProcessarOrdemAlmox é comum com frmRelatorioSaidaOrdemAlmox.
 ''' </summary>

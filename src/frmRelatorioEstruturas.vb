@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Estruturas cadastradas com os materiais de cada uma.
 ''' </summary>

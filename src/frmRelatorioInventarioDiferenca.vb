@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Materiais cujo saldo financeiro difere do saldo físico pelo preço médio. ProcessarDiferenca é comum com frmRelatorioInventarioMovtoAcerto.
 ''' </summary>

@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Ficha de contagem: os materiais de cada almoxarifado com a localização e o saldo físico.
 ''' </summary>

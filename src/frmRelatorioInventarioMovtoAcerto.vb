@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Acertos (entradas e saídas) que regularizam as diferenças do inventário (a parte comum está em frmRelatorioInventarioDiferenca).
 ''' </summary>

@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Laudos do período com os materiais de origem e de destino.
 ''' </summary>
@@ -12,7 +11,7 @@ Public Class frmRelatorioLaudoDet
         strSql += "FROM `laudo` `l`, `laudo_det` `d` "
         strSql += "WHERE `l`.`id` = `d`.`id` AND `l`.`data` BETWEEN ? AND ? AND `l`.`regional` = ? "
         strSql += "ORDER BY `l`.`id`, `d`.`id_det` "
-        MostrarRelatorio(Me, strSql, parametros, "repLaudoDet", "Relatório Detalhado de Laudos" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repLaudoDet", "Relatório Detalhado de Laudos - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Movimentação (observações lançadas) dos projetos no período.
 ''' </summary>
@@ -11,7 +10,7 @@ Public Class frmRelatorioMovimentacaoProjeto
         strSql += "FROM `orcamento_projeto` `p`, `orcamento_proj_obs` `o` "
         strSql += "WHERE `p`.`id` = `o`.`id_projeto` AND DATE(`o`.`data`) BETWEEN ? AND ? "
         strSql += "ORDER BY `p`.`id`, `o`.`data` "
-        MostrarRelatorio(Me, strSql, parametros, "repMovimentacaoProjeto", "Movimentação de Projetos" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repMovimentacaoProjeto", "Movimentação de Projetos - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

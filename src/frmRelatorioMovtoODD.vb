@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Somatório dos materiais saídos no período por ODD (a parte comum está em frmRelatorioMovtoOrdem).
 ''' </summary>

@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Somatório dos materiais saídos no período por ODI. ProcessarSomatorio é comum com frmRelatorioMovtoODD.
 ''' </summary>

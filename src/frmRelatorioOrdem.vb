@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Ordens cadastradas, de um tipo ou de todos.
 ''' </summary>

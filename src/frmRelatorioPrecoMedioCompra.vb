@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Preço médio de compra de cada material nas entradas de compras do período.
 ''' </summary>
@@ -13,7 +12,7 @@ Public Class frmRelatorioPrecoMedioCompra
         strSql += "WHERE `e`.`id` = `d`.`id_entrada` AND `e`.`natureza` = 'Compras' AND `e`.`data_entrada` BETWEEN ? AND ? AND `e`.`regional` = ? "
         strSql += FiltroAlmox(cmbAlmox, "`e`.`almox`", parametros)
         strSql += "GROUP BY `d`.`id_material`, `d`.`descricao`, `d`.`unidade` HAVING SUM(`d`.`quantidade`) > 0 ORDER BY `d`.`descricao` "
-        MostrarRelatorio(Me, strSql, parametros, "repPrecoMedioCompra", "Preço Médio de Compra" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repPrecoMedioCompra", "Preço Médio de Compra - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

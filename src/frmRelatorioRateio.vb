@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Lançamentos de rateio das ODDs (tipo R do diário) no período.
 ''' </summary>
@@ -12,7 +11,7 @@ Public Class frmRelatorioRateio
         strSql += "WHERE MID(`tipo`, 1, 1) = 'R' AND `data` BETWEEN ? AND ? AND `regional` = ? "
         strSql += FiltroAlmox(cmbAlmox, "`almox`", parametros)
         strSql += "ORDER BY `data`, `ordem`, `subordem` "
-        MostrarRelatorio(Me, strSql, parametros, "repRateio", "Rateio das ODDs" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repRateio", "Rateio das ODDs - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

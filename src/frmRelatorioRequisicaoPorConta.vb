@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Requisições do período por conta de débito.
 ''' </summary>
@@ -13,7 +12,7 @@ Public Class frmRelatorioRequisicaoPorConta
         strSql += "WHERE `s`.`data_requisicao` BETWEEN ? AND ? AND `s`.`id_regional` = ? "
         strSql += FiltroAlmox(cmbAlmox, "`s`.`almox`", parametros)
         strSql += "ORDER BY `s`.`conta_deb`, `s`.`id` "
-        MostrarRelatorio(Me, strSql, parametros, "repRequisicaoPorConta", "Rel. Requisições por Conta" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repRequisicaoPorConta", "Rel. Requisições por Conta - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

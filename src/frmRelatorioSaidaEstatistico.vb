@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Estatística das saídas do período: requisições, quantidade e valor por material.
 ''' </summary>
@@ -12,7 +11,7 @@ Public Class frmRelatorioSaidaEstatistico
         strSql += "WHERE `s`.`id` = `d`.`id_saida` AND `s`.`data_saida` BETWEEN ? AND ? AND `s`.`id_regional` = ? "
         strSql += FiltroAlmox(cmbAlmox, "`s`.`almox`", parametros)
         strSql += "GROUP BY `d`.`id_material`, `d`.`descricao`, `d`.`unidade` ORDER BY `quantidade` DESC "
-        MostrarRelatorio(Me, strSql, parametros, "repSaidaEstatistico", "Estatístico de Saídas" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repSaidaEstatistico", "Estatístico de Saídas - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

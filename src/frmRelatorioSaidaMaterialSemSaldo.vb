@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Requisições não efetivadas do período cujo material não tem saldo físico para a quantidade requisitada.
 ''' </summary>
@@ -15,7 +14,7 @@ Public Class frmRelatorioSaidaMaterialSemSaldo
         strSql += "AND IFNULL(`m`.`saldo_fisico`, 0) < `d`.`quantidade_requisitada` "
         strSql += FiltroAlmox(cmbAlmox, "`s`.`almox`", parametros)
         strSql += "ORDER BY `s`.`id`, `d`.`id_material` "
-        MostrarRelatorio(Me, strSql, parametros, "repSaidaMaterialSemSaldo", "Materiais sem Saldo Físico" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repSaidaMaterialSemSaldo", "Materiais sem Saldo Físico - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click

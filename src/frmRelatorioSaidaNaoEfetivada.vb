@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Requisições do período não efetivadas ou inutilizadas, como frmRelatorioEntradaNaoEfetivada para as DRMs.
 ''' </summary>

@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Itens das saídas do período por almoxarifado e ordem (a parte comum está em frmRelatorioEntradaOrdemAlmox).
 ''' </summary>

@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Solicitações de material do período, concluídas (item entregue) e em aberto.
 ''' </summary>

@@ -1,4 +1,3 @@
-Imports ADODB
 ''' <summary>
 ''' Unitização: as saídas do período de materiais controlados por UC, por ordem.
 ''' </summary>
@@ -12,7 +11,7 @@ Public Class frmRelatorioUnitizacao
         strSql += "WHERE `s`.`id` = `d`.`id_saida` AND `d`.`uc` = 1 AND `s`.`data_saida` BETWEEN ? AND ? AND `s`.`id_regional` = ? "
         strSql += FiltroOrdem(txtOrdem, txtSubordem, "`s`", parametros)
         strSql += "ORDER BY `s`.`ordem`, `s`.`subordem`, `s`.`id` "
-        MostrarRelatorio(Me, strSql, parametros, "repUnitizacao", "Relatório de Unitização" & " - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
+        MostrarRelatorio(Me, strSql, parametros, "repUnitizacao", "Relatório de Unitização - " & Format(dt1.Value, "dd/MM/yyyy") & " a " & Format(dt2.Value, "dd/MM/yyyy"))
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
