@@ -4,9 +4,9 @@ Imports CrystalDecisions.CrystalReports.Engine
 ''' Parte comum das telas de relatório abertas pelo menu Relatórios que o primeiro commit nomeia:
 ''' o período do mês ativo, os filtros de almoxarifado e de ordem (valores como ?), a busca de um
 ''' código e a consulta levada ao relatório com o cabeçalho padrão, como em
-''' frmRelatorioEntradaTipoCusto.ProcessarTipoCusto.
+''' frmRelatorioEntradaTipoCusto.ProcessarTipoCusto. frmFabricacao imports it by this name.
 ''' </summary>
-Module modRelatorios
+Module modRelatorio
 
     ''' <summary>Do dia 1 ao último dia do mês de DataAtiva, como no Load de frmRelatorioEntradaPorConta.</summary>
     Public Sub PeriodoDoMes(dt1 As DateTimePicker, dt2 As DateTimePicker)
