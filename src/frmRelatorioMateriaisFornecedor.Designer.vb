@@ -24,6 +24,10 @@ Partial Class frmRelatorioMateriaisFornecedor
     Private Sub InitializeComponent()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.Label1 = New System.Windows.Forms.Label()
+        Me.dt1 = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.dt2 = New System.Windows.Forms.DateTimePicker()
+        Me.Label3 = New System.Windows.Forms.Label()
         Me.txtCodigo = New System.Windows.Forms.TextBox()
         Me.txtDescricao = New System.Windows.Forms.TextBox()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
@@ -36,11 +40,15 @@ Partial Class frmRelatorioMateriaisFornecedor
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.dt1)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.dt2)
+        Me.GroupBox1.Controls.Add(Me.Label3)
         Me.GroupBox1.Controls.Add(Me.txtCodigo)
         Me.GroupBox1.Controls.Add(Me.txtDescricao)
         Me.GroupBox1.Location = New System.Drawing.Point(12, 57)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(365, 54)
+        Me.GroupBox1.Size = New System.Drawing.Size(365, 108)
         Me.GroupBox1.TabIndex = 1
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Parâmetros"
@@ -52,25 +60,61 @@ Partial Class frmRelatorioMateriaisFornecedor
         Me.Label1.Location = New System.Drawing.Point(11, 23)
         Me.Label1.Name = "Label1"
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Fornecedor:"
+        Me.Label1.Text = "Data inicial:"
+        '
+        'dt1
+        '
+        Me.dt1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dt1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dt1.Location = New System.Drawing.Point(90, 19)
+        Me.dt1.Name = "dt1"
+        Me.dt1.Size = New System.Drawing.Size(96, 20)
+        Me.dt1.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(11, 50)
+        Me.Label2.Name = "Label2"
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "Data final:"
+        '
+        'dt2
+        '
+        Me.dt2.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dt2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dt2.Location = New System.Drawing.Point(90, 46)
+        Me.dt2.Name = "dt2"
+        Me.dt2.Size = New System.Drawing.Size(96, 20)
+        Me.dt2.TabIndex = 3
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(11, 77)
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 4
+        Me.Label3.Text = "Fornecedor:"
         '
         'txtCodigo
         '
         Me.txtCodigo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodigo.Location = New System.Drawing.Point(90, 19)
+        Me.txtCodigo.Location = New System.Drawing.Point(90, 73)
         Me.txtCodigo.Name = "txtCodigo"
         Me.txtCodigo.Size = New System.Drawing.Size(60, 20)
-        Me.txtCodigo.TabIndex = 1
+        Me.txtCodigo.TabIndex = 5
         '
         'txtDescricao
         '
         Me.txtDescricao.ReadOnly = True
         Me.txtDescricao.TabStop = False
         Me.txtDescricao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtDescricao.Location = New System.Drawing.Point(156, 19)
+        Me.txtDescricao.Location = New System.Drawing.Point(156, 73)
         Me.txtDescricao.Name = "txtDescricao"
         Me.txtDescricao.Size = New System.Drawing.Size(194, 20)
-        Me.txtDescricao.TabIndex = 2
+        Me.txtDescricao.TabIndex = 6
         '
         'ToolStrip1
         '
@@ -97,7 +141,7 @@ Partial Class frmRelatorioMateriaisFornecedor
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(390, 121)
+        Me.ClientSize = New System.Drawing.Size(390, 175)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -118,6 +162,10 @@ Partial Class frmRelatorioMateriaisFornecedor
     End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dt1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dt2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
     Friend WithEvents txtDescricao As System.Windows.Forms.TextBox
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip

@@ -174,9 +174,9 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
-    Public Sub MateriaisPorFornecedorListaOsQueEleEntregou()
+    Public Sub AquisicaoPorFornecedorListaOsMateriaisQueEleEntregouNoPeriodo()
         Entrada(Dentro, {Mat1, Mat2})
-        Entrada(Dentro, {Mat3}, fornecedor:=Fornec + 1)
+        Entrada(Fora, {Mat3})
         Lista(Imprimir(Of frmRelatorioMateriaisFornecedor)(Function(p) p.MateriaisPorFornecedorToolStripMenuItem, Sub(t) t.txtCodigo.Text = CStr(Fornec)), "id_material", Mat1, Mat2, Mat3)
     End Sub
 
