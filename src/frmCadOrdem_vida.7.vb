@@ -128,6 +128,21 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
+    Private Sub frmCadOrdem_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' ExecutarKeyDown and the Enter below are the form's own shortcuts, so the form sees keys first.
+        Me.KeyPreview = True
+        MostrarControlesOrdem()
+        LimparCamposLocal()
+    End Sub
+
+    Private Sub frmCadOrdem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+        ' Enter moves to the next field (the multi-line description keeps its line breaks).
+        If e.KeyChar = ChrW(Keys.Enter) And Not TypeOf Me.ActiveControl Is Button And Not (TypeOf Me.ActiveControl Is TextBox AndAlso CType(Me.ActiveControl, TextBox).Multiline) Then
+            e.Handled = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        End If
+    End Sub
+
     Private Sub frmCadOrdem_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' The owner is raised before Dispose releases this form.
         If Not Me.Owner Is Nothing Then

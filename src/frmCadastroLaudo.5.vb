@@ -97,4 +97,210 @@ Partial Public Class frmCadastroLaudo
         DestravarCampos(Not VerificaVinculo(CLng(codigo), id_entrada))
     End Sub
 
+    ''' <summary>
+    ''' A new report: the header and the material lines cleared, today's dates, the warehouse lists
+    ''' loaded, and the fields unlocked.
+    ''' </summary>
+    Private Sub Limpar()
+        LimparForm(Me)
+        CarregaAlmox(cmbAlmoxOrigem, 1, 1)
+        CarregaAlmox(cmbAlmoxDestino, 1, 1)
+        If cmbAlmoxOrigem.Items.Count > 0 Then cmbAlmoxOrigem.SelectedIndex = 0
+        If cmbAlmoxDestino.Items.Count > 0 Then cmbAlmoxDestino.SelectedIndex = 0
+        cmbTipoLaudo.SelectedIndex = 0
+        cmbEnviadoPara.SelectedIndex = 0
+        cmbEnviadoPara.Enabled = True
+        cmbDestino.SelectedIndex = 0
+        cmbAlmoxOrigem.Enabled = True
+        cmbAlmoxDestino.Enabled = True
+        cmbDestino.Enabled = True
+        txtData.Value = Today
+        txtDataApontamento.Value = Today
+        txtQuantOrigem.Text = "0"
+        txtQuantidadeDestino.Text = "0"
+        txtValorAvalidoDestino.Text = "0,00"
+        txtCodigoReparo.Text = ""
+        btEfetivarReparo.Enabled = False
+        btCancelarEfetivacao.Enabled = False
+        SubDestino = 1
+        IdSubDestino = 0
+        txtQtdeSub.Value = 1
+        txtCodigoMatOrigem.Enabled = True
+        txtQuantOrigem.Enabled = True
+        txtQtdeSub.Enabled = True
+        DestravarCampos(True)
+        txtData.Select()
+    End Sub
+
+    Private Sub btNovo_Click(sender As Object, e As EventArgs) Handles btNovo.Click
+        Limpar()
+    End Sub
+
+    Private Sub btSalvar_Click(sender As Object, e As EventArgs) Handles btSalvar.Click
+        If Salvar() Then MsgBox("Laudo gravado com sucesso!", vbInformation)
+    End Sub
+
+    Private Sub btPesquisar_Click(sender As Object, e As EventArgs) Handles btPesquisar.Click
+        Dim frm As New frmPesquisaSimples
+
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizaLaudo"
+        frm.p3Tabela = "laudo"
+        frm.p4CriterioOpcional = "regional=" & intRegional
+        frm.p5OrdemListagem = "id"
+        frm.p6Colunas = p6Laudo
+        frm.p7ColunasLista = p7Laudo
+        frm.p8ColunasFiltro = p8Laudo
+        frm.p9RetornarResultado = True
+
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btImprimir_Click(sender As Object, e As EventArgs) Handles btImprimir.Click
+        If IsNumeric(txtCodigo.Text) Then Imp(CDbl(txtCodigo.Text))
+    End Sub
+
+    Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The company responsible for the report is a registered supplier (fornecedor).
+    ''' </summary>
+    Public Sub LocalizarEmpresa(ByVal codigo As Double)
+        Dim rs As New Recordset
+
+        If Consultar("SELECT `nome` FROM `fornecedor` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
+            If rs.RecordCount > 0 Then
+                txtCodigoEmpresa.Text = Format(codigo, "00000")
+                txtDescrEmpresa.Text = rs.Fields("nome").Value & ""
+            Else
+                MsgBox("Empresa não cadastrada!", vbExclamation)
+                txtCodigoEmpresa.Clear()
+                txtDescrEmpresa.Clear()
+            End If
+            rs.Close()
+        End If
+    End Sub
+
+    Private Sub btPesqEmpresa_Click(sender As Object, e As EventArgs) Handles btPesqEmpresa.Click
+        Dim frm As New frmPesquisaSimples
+
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarEmpresa"
+        frm.p3Tabela = "fornecedor"
+        frm.p4CriterioOpcional = ""
+        frm.p5OrdemListagem = "nome"
+        frm.p6Colunas = p6Fornec
+        frm.p7ColunasLista = p7Fornec
+        frm.p8ColunasFiltro = p8Fornec
+        frm.p9RetornarResultado = True
+
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btLimparPesqEmpresa_Click(sender As Object, e As EventArgs) Handles btLimparPesqEmpresa.Click
+        txtCodigoEmpresa.Clear()
+        txtDescrEmpresa.Clear()
+        txtCodigoEmpresa.Select()
+    End Sub
+
+    Private Sub txtCodigoEmpresa_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoEmpresa.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtCodigoEmpresa.Text) Then
+            e.SuppressKeyPress = True
+            LocalizarEmpresa(CDbl(txtCodigoEmpresa.Text))
+        ElseIf e.KeyCode = Keys.F3 Then
+            btPesqEmpresa.PerformClick()
+        End If
+    End Sub
+
+    Private Sub cmbAlmoxOrigem_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbAlmoxOrigem.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            cmbTipoUC.Focus()
+        End If
+    End Sub
+
+    Private Sub cmbDestino_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbDestino.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            txtCodigoMatDestino.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' As the destination quantity's Enter does when the warehouse is fixed: the evaluated value is
+    ''' the quantity at the destination warehouse's average price.
+    ''' </summary>
+    Private Sub cmbAlmoxDestino_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbAlmoxDestino.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            CalcularValorAvaliado()
+            txtValorAvalidoDestino.Focus()
+            txtValorAvalidoDestino.SelectAll()
+        End If
+    End Sub
+
+    Private Sub CalcularValorAvaliado()
+        If IsNumeric(txtCodigoMatDestino.Text) And IsNumeric(txtQuantidadeDestino.Text) And cmbAlmoxDestino.SelectedIndex >= 0 Then
+            txtValorAvalidoDestino.Text = Format(CDbl(txtQuantidadeDestino.Text) * LocalizaPrecoMedio(CDbl(txtCodigoMatDestino.Text), Strings.Left(cmbAlmoxDestino.Text, 2)), "###,###,##0.00###")
+        End If
+    End Sub
+
+    Private Sub txtQuantOrigem_TextChanged(sender As Object, e As EventArgs) Handles txtQuantOrigem.TextChanged
+        ' The destination takes the origin's quantity until it is typed otherwise.
+        If txtQuantidadeDestino.Enabled Then txtQuantidadeDestino.Text = txtQuantOrigem.Text
+    End Sub
+
+    Private Sub txtQuantidadeDestino_TextChanged(sender As Object, e As EventArgs) Handles txtQuantidadeDestino.TextChanged
+        CalcularValorAvaliado()
+    End Sub
+
+    Private Sub txtValorAvalidoDestino_KeyDown(sender As Object, e As KeyEventArgs) Handles txtValorAvalidoDestino.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            btIncluirMat.PerformClick()
+        End If
+    End Sub
+
+    Private Sub txtValorAvalidoDestino_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorAvalidoDestino.KeyPress
+        somenteDouble(e.KeyChar, txtValorAvalidoDestino, False)
+    End Sub
+
+    ''' <summary>
+    ''' The chosen line back in the fields: included again, it replaces itself (Salvar_Material
+    ''' deletes the same origin/destination pair first).
+    ''' </summary>
+    Private Sub ltMaterial_Click(sender As Object, e As EventArgs) Handles ltMaterial.Click
+        If ltMaterial.SelectedItems.Count = 0 Then Exit Sub
+        Dim item As ListViewItem = ltMaterial.SelectedItems(0)
+        txtCodigoMatOrigem.Text = item.Text
+        txtDescrMatOrigem.Text = item.SubItems(1).Text
+        cmbAlmoxOrigem.SelectedIndex = cmbAlmoxOrigem.FindString(item.SubItems(2).Text)
+        txtQuantOrigem.Text = item.SubItems(3).Text
+        txtCodigoMatDestino.Text = item.SubItems(4).Text
+        txtDescrMatDestino.Text = item.SubItems(5).Text
+        If item.SubItems(6).Text <> "XX" Then cmbAlmoxDestino.SelectedIndex = cmbAlmoxDestino.FindString(item.SubItems(6).Text)
+        txtQuantidadeDestino.Text = item.SubItems(7).Text
+        txtValorAvalidoDestino.Text = item.SubItems(8).Text
+    End Sub
+
+    ''' <summary>
+    ''' Removes the chosen line from the report (laudo_det) and from the list.
+    ''' </summary>
+    Private Sub btExcluirMat_Click(sender As Object, e As EventArgs) Handles btExcluirMat.Click, ltMaterial.DoubleClick
+        If ltMaterial.SelectedItems.Count = 0 Or Not IsNumeric(txtCodigo.Text) Then Exit Sub
+        Dim item As ListViewItem = ltMaterial.SelectedItems(0)
+
+        If Executar("DELETE FROM `laudo_det` WHERE `id` = ? AND `id_material_origem` = ? AND `id_material_destino` = ?",
+                    New Object() {CLng(txtCodigo.Text), CLng(item.Text), CLng(item.SubItems(4).Text)}, True, True, 0) Then
+            ltMaterial.Items.Remove(item)
+        End If
+        If ltMaterial.Items.Count = 0 Then
+            cmbAlmoxOrigem.Enabled = True
+            cmbAlmoxDestino.Enabled = True
+            cmbDestino.Enabled = True
+        End If
+    End Sub
+
 End Class

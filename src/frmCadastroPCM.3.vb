@@ -255,4 +255,37 @@ Partial Public Class frmCadastroPCM
         SomarQuantidades()
     End Sub
 
+    Private Sub frmCadastroPCM_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If Not Me.Owner Is Nothing Then Me.Owner.BringToFront()
+        Me.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' KeyPreview is set on the form: the toolbar's shortcuts, as the other register forms have them.
+    ''' </summary>
+    Private Sub TratamentoTeclasDeAtalho(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.Control Then
+            Select Case e.KeyCode
+                Case Keys.N
+                    e.SuppressKeyPress = True
+                    btNovo.PerformClick()
+                Case Keys.S
+                    e.SuppressKeyPress = True
+                    btSalvar.PerformClick()
+                Case Keys.E
+                    e.SuppressKeyPress = True
+                    btExcluir.PerformClick()
+                Case Keys.L
+                    e.SuppressKeyPress = True
+                    btPesquisar.PerformClick()
+                Case Keys.P
+                    e.SuppressKeyPress = True
+                    btImprimir.PerformClick()
+            End Select
+        ElseIf e.KeyCode = Keys.Escape Then
+            e.SuppressKeyPress = True
+            btFechar.PerformClick()
+        End If
+    End Sub
+
 End Class

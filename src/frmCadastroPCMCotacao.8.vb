@@ -281,4 +281,34 @@ Partial Public Class frmCadastroPCMCotacao
         frmRel.Show(Me)
     End Sub
 
+    Private Sub frmCadastroPCMCotacao_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If Not Me.Owner Is Nothing Then Me.Owner.BringToFront()
+        Me.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' KeyPreview is set on the form: the toolbar's shortcuts, as the other register forms have them.
+    ''' </summary>
+    Private Sub TratamentoTeclasDeAtalho(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.Control Then
+            Select Case e.KeyCode
+                Case Keys.N
+                    e.SuppressKeyPress = True
+                    btNovo.PerformClick()
+                Case Keys.S
+                    e.SuppressKeyPress = True
+                    btSalvar.PerformClick()
+                Case Keys.E
+                    e.SuppressKeyPress = True
+                    btExcluir.PerformClick()
+                Case Keys.P
+                    e.SuppressKeyPress = True
+                    btImprimir.PerformClick()
+            End Select
+        ElseIf e.KeyCode = Keys.Escape Then
+            e.SuppressKeyPress = True
+            btFechar.PerformClick()
+        End If
+    End Sub
+
 End Class

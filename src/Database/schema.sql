@@ -162,7 +162,12 @@ ALTER TABLE almox_matriz.`imposto` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(
 
 -- shared code (search dialog frmPesquisaSimples: the material search p6/p7/p8MatSimples)
 CREATE TABLE IF NOT EXISTS almox_matriz.`material` (id INT NOT NULL PRIMARY KEY);
-ALTER TABLE almox_matriz.`material` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255), ADD COLUMN IF NOT EXISTS `unidade` VARCHAR(10), ADD COLUMN IF NOT EXISTS `descricao_localizacao` VARCHAR(100);
+ALTER TABLE almox_matriz.`material` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255), ADD COLUMN IF NOT EXISTS `unidade` VARCHAR(10), ADD COLUMN IF NOT EXISTS `descricao_localizacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `descricao_det` VARCHAR(255),
+  ADD COLUMN IF NOT EXISTS `negocio` INT NULL, ADD COLUMN IF NOT EXISTS `codigo_ncm` VARCHAR(8), ADD COLUMN IF NOT EXISTS `tipo_item` VARCHAR(2), ADD COLUMN IF NOT EXISTS `id_localizacao` INT NULL;
+-- frmCadastroMaterial: its units, locations, and suppliers/transporters
+CREATE TABLE IF NOT EXISTS almox_matriz.`unidade` (id VARCHAR(10) NOT NULL PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.`localizacao` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.`material_fornecedor` (id_material INT NOT NULL, id_fornecedor INT NOT NULL, PRIMARY KEY (id_material, id_fornecedor));
 
 -- other forms (accounting export, PCM and quotes, laudo, budget, requisition, projects, classification)
 ALTER TABLE almox_matriz.`diario_compras` ADD COLUMN IF NOT EXISTS `data_exportacao` DATE NULL;
@@ -252,6 +257,8 @@ CREATE TABLE IF NOT EXISTS vida.`cad_tipo_bem` (cod_tipo_bem INT NOT NULL, cod_t
   a4 VARCHAR(50), a5 VARCHAR(50), a6 VARCHAR(50), PRIMARY KEY (cod_tipo_bem, cod_tipo_uc));
 CREATE TABLE IF NOT EXISTS vida.`cad_uar` (cod_uar INT NOT NULL, cod_tipo_uc INT NOT NULL, descricao VARCHAR(150), PRIMARY KEY (cod_uar, cod_tipo_uc));
 CREATE TABLE IF NOT EXISTS vida.`cad_tabela` (codigo INT NOT NULL, tabela VARCHAR(50) NOT NULL, descricao VARCHAR(150), PRIMARY KEY (codigo, tabela));
+CREATE TABLE IF NOT EXISTS vida.`material` (id INT NOT NULL, uc TINYINT NOT NULL DEFAULT 0, forma_cadast CHAR(1), a2 INT NULL, a3 INT NULL, a4 INT NULL,
+  a5 INT NULL, a6 INT NULL, tipo_bem INT NULL, tipo_uc INT NULL, uar INT NULL, tipo_uc2 INT NULL, tipo_uc3 INT NULL, PRIMARY KEY (id, uc));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm1` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm2` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm3` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
