@@ -387,7 +387,7 @@ Partial Public Class frmCadastroMaterial
             Do While Not rs.EOF
                 Dim item As ListViewItem = listFornecedor.Items.Add(Format(rs.Fields("id").Value, "00000"))
                 item.SubItems.Add(rs.Fields("nome").Value & "")
-                item.SubItems.Add(IIf(IsDBNull(rs.Fields("ultima_compra").Value), "", Format(rs.Fields("ultima_compra").Value, "dd/MM/yyyy")))
+                item.SubItems.Add(If(IsDBNull(rs.Fields("ultima_compra").Value), "", Format(rs.Fields("ultima_compra").Value, "dd/MM/yyyy")))
                 rs.MoveNext()
             Loop
             rs.Close()

@@ -1,0 +1,248 @@
+Imports ADODB
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+
+''' The registers opened from the main menu (material, supplier, laudos, project, Vida order, PCM),
+''' driven as a user drives them: fields filled, toolbar buttons clicked, then the rows written.
+Public Class CadastrosTests
+    Implements IDisposable
+
+    Private ReadOnly sufixo As Integer = New Random().Next(100000, 999999)
+    Private ReadOnly limpeza As New List(Of String)
+    Private ReadOnly dono As New Form
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        BancoTeste.Conectar()
+        modPrincipal.intRegional = 1
+        modPrincipal.DataAtiva = New Date(2026, 12, 5)
+        dono.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each sql As String In limpeza
+            modMySQL.Executar(sql, False, False, 0)
+        Next
+        dono.Close()
+    End Sub
+
+    Private Shared Function Valor(sql As String) As Object
+        Dim rs As New Recordset
+        Assert.True(modMySQL.Consultar(sql, rs, False))
+        If rs.EOF Then
+            Valor = Nothing
+        Else
+            Valor = rs.Fields(0).Value
+        End If
+        rs.Close()
+    End Function
+
+    Private Sub Executar(sql As String, desfazer As String)
+        Assert.True(modMySQL.Executar(sql, False, False, 0), sql)
+        If desfazer <> "" Then limpeza.Add(desfazer)
+    End Sub
+
+    Private Sub Configurar(parametro As String, valor As String)
+        modMySQL.Executar("DELETE FROM configuracao WHERE parametro = '" & parametro & "'", False, False, 0)
+        Executar("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('" & parametro & "', '" & valor & "', 'teste')",
+                 "DELETE FROM configuracao WHERE parametro = '" & parametro & "'")
+    End Sub
+
+    ''' Runs acao while message boxes are answered as they open (botao, or OK where the box has no
+    ''' such button); returns their texts. responder, when given, handles the other modal forms
+    ''' (posted, so that the timer goes on answering the boxes they open).
+    Private Shared Function Mensagens(acao As Action, Optional responder As Action(Of Form) = Nothing, Optional botao As String = "OK") As List(Of String)
+        Dim textos As New List(Of String)
+        Dim vistas As New HashSet(Of Form)
+        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If f.GetType().Name = "MessageBoxForm" Then
+                            If vistas.Add(f) Then
+                                textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                Dim botoes As List(Of Button) = f.Controls.OfType(Of Button).ToList()
+                                Dim b As Button = botoes.FirstOrDefault(Function(x) x.Text = botao)
+                                If b Is Nothing Then b = botoes.First()
+                                f.BeginInvoke(New Action(AddressOf b.PerformClick))
+                            End If
+                        ElseIf f.Modal AndAlso responder IsNot Nothing AndAlso vistas.Add(f) Then
+                            Dim modal As Form = f
+                            f.BeginInvoke(New Action(Sub() responder(modal)))
+                        End If
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+        Return textos
+    End Function
+
+    Private Shared Sub Tecla(controle As Control, tecla As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {New KeyEventArgs(tecla)})
+    End Sub
+
+    ''' A family of its own, with no material, and a unit.
+    Private Function NovaFamilia() As Integer
+        Dim familia As Integer
+        Do
+            familia = New Random().Next(60, 99)
+        Loop Until Valor("SELECT COUNT(*) FROM material WHERE id BETWEEN " & familia & "000 AND " & familia & "999") = 0 _
+            And Valor("SELECT COUNT(*) FROM familia WHERE id = " & familia) = 0
+        Executar("INSERT INTO familia (id, descricao) VALUES (" & familia & ", 'Família teste " & sufixo & "')", "DELETE FROM familia WHERE id = " & familia)
+        limpeza.Add("DELETE FROM material WHERE id BETWEEN " & familia & "000 AND " & familia & "999")
+        Executar("INSERT INTO unidade (id, descricao) VALUES ('U" & sufixo & "', 'Unidade teste')", "DELETE FROM unidade WHERE id = 'U" & sufixo & "'")
+        Return familia
+    End Function
+
+    Private Function NovoMaterial(id As Integer) As Integer
+        Executar("INSERT INTO material (id, descricao, unidade, uc) VALUES (" & id & ", 'Material teste " & sufixo & "', 'UN', 1)", "DELETE FROM material WHERE id = " & id)
+        Return id
+    End Function
+
+    Private Function NovoFornecedor(nome As String) As Integer
+        Dim id As Integer = 8000000 + New Random().Next(999999)
+        Executar("INSERT INTO fornecedor (id, nome, tipo) VALUES (" & id & ", '" & nome & "', 'F')", "DELETE FROM fornecedor WHERE id = " & id)
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub Material_NovoSalvoComCodigoVagoLocalizadoAlteradoEExcluido()
+        Dim familia As Integer = NovaFamilia()
+        Dim f As New frmCadastroMaterial
+        f.Show(dono)
+
+        f.btNovo.PerformClick()
+        f.cmbFamilia.SelectedIndex = f.cmbFamilia.FindString(Format(familia, "00") & " - ")
+        f.txtDescricao.Text = "Cabo teste " & sufixo
+        f.cmbUnidade.SelectedIndex = f.cmbUnidade.FindStringExact("U" & sufixo)
+        f.cmbNegocio.SelectedIndex = 2
+        f.txtCodigoNcm.Text = "85444900"
+        ' The free codes of the family open; the first one (xx001) is chosen.
+        Dim escolhidas As New List(Of String)
+        Mensagens(Sub() f.btSalvar.PerformClick(),
+                  Sub(modal)
+                      Dim vago As frmSelecionaCodigoVago = CType(modal, frmSelecionaCodigoVago)
+                      escolhidas.Add(vago.ls.Items(0).Text)
+                      vago.ls.Items(0).Selected = True
+                      vago.btSelecionar.PerformClick()
+                  End Sub)
+        Dim codigo As Integer = familia * 1000 + 1
+        Assert.Equal({Format(codigo, "00000")}, escolhidas.ToArray())
+        Assert.Equal("Cabo teste " & sufixo, Valor("SELECT descricao FROM material WHERE id = " & codigo))
+        Assert.Equal("85444900", Valor("SELECT codigo_ncm FROM material WHERE id = " & codigo))
+        Assert.Equal(3, CInt(Valor("SELECT negocio FROM material WHERE id = " & codigo)))
+
+        ' Found again by its code and Enter, changed and saved under the same code.
+        f.btNovo.PerformClick()
+        Assert.Equal("", f.txtDescricao.Text)
+        f.txtCodigoComposto.Text = codigo.ToString
+        Tecla(f.txtCodigoComposto, Keys.Enter)
+        Assert.Equal("Cabo teste " & sufixo, f.txtDescricao.Text)
+        Assert.Equal(Format(familia, "00") & " - Família teste " & sufixo, f.cmbFamilia.Text)
+        f.txtDescricao.Text = "Cabo alterado " & sufixo
+        Mensagens(Sub() f.btSalvar.PerformClick())
+        Assert.Equal("Cabo alterado " & sufixo, Valor("SELECT descricao FROM material WHERE id = " & codigo))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM material WHERE id BETWEEN " & familia & "000 AND " & familia & "999")))
+
+        ' Pesquisar lists it and hands it back.
+        f.btNovo.PerformClick()
+        f.btPesquisar.PerformClick()
+        Dim pesquisa As frmPesquisaSimples = f.OwnedForms.OfType(Of frmPesquisaSimples)().Single()
+        pesquisa.txtPesquisa.Text = "Cabo alterado " & sufixo
+        Assert.Equal(1, pesquisa.ltResultado.Items.Count)
+        pesquisa.ltResultado.Items(0).Selected = True
+        pesquisa.btSelecionar.PerformClick()
+        Assert.Equal(Format(codigo, "00000"), f.txtCodigoComposto.Text)
+
+        ' Excluir, confirmed.
+        Assert.Equal({"Tem certeza de que deseja excluir o material " & Format(codigo, "00000") & "?", "Material excluído com sucesso!"},
+                     Mensagens(Sub() f.btExcluir.PerformClick(), Nothing, "Yes").ToArray())
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM material WHERE id = " & codigo)))
+        Assert.Equal("", f.txtCodigoComposto.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Material_ClassificacaoVidaGravada()
+        Configurar("integracao.bd.vida", "vida")
+        Dim id As Integer = NovoMaterial(9100000 + New Random().Next(99999))
+        Dim tipoUc As Integer = 9000 + New Random().Next(999)
+        Dim tabela As String = "ATR" & sufixo
+        Executar("INSERT INTO vida.cad_tipo_uc (cod_tipo_uc, descricao) VALUES (" & tipoUc & ", 'Transformador " & sufixo & "')", "DELETE FROM vida.cad_tipo_uc WHERE cod_tipo_uc = " & tipoUc)
+        Executar("INSERT INTO vida.cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, descricao, a2) VALUES (7, " & tipoUc & ", 'Trafo de distribuição', '" & tabela & "')", "DELETE FROM vida.cad_tipo_bem WHERE cod_tipo_uc = " & tipoUc)
+        Executar("INSERT INTO vida.cad_tabela (codigo, tabela, descricao) VALUES (3, '" & tabela & "', 'Trifásico')", "DELETE FROM vida.cad_tabela WHERE tabela = '" & tabela & "'")
+        limpeza.Add("DELETE FROM vida.material WHERE id = " & id)
+
+        Dim f As New frmCadastroMaterial
+        f.Show(dono)
+        f.txtCodigoComposto.Text = id.ToString
+        Tecla(f.txtCodigoComposto, Keys.Enter)
+        Assert.Equal("UC", f.cmbTipo.Text)
+        Assert.Equal("Material não classificado.", f.lblStatus.Text)
+        f.TabControl1.SelectedTab = f.TabPage2
+
+        f.cmbFormaCadast.SelectedIndex = 1
+        f.txtCodigoTipoUC.Text = tipoUc.ToString
+        Tecla(f.txtCodigoTipoUC, Keys.Enter)
+        f.txtCodigoTipoBem.Text = "7"
+        Tecla(f.txtCodigoTipoBem, Keys.Enter)
+        f.txtCodigoA2.Text = "3"
+        Tecla(f.txtCodigoA2, Keys.Enter)
+        Assert.Equal("Transformador " & sufixo, f.txtDescrTipoUC.Text)
+        Assert.Equal("Trafo de distribuição", f.txtDescrTipoBem.Text)
+        Assert.Equal("Trifásico", f.txtDescrA2.Text)
+
+        Assert.Equal({"Classificação gravada com sucesso!"}, Mensagens(Sub() f.btSalvarClassificacao.PerformClick()).ToArray())
+        Assert.Equal("I", Valor("SELECT forma_cadast FROM vida.material WHERE id = " & id & " AND uc = 1"))
+        Assert.Equal(tipoUc, CInt(Valor("SELECT tipo_uc FROM vida.material WHERE id = " & id & " AND uc = 1")))
+        Assert.Equal(3, CInt(Valor("SELECT a2 FROM vida.material WHERE id = " & id & " AND uc = 1")))
+        Assert.Equal("Material classificado.", f.lblStatus.Text)
+        Assert.Equal("Trifásico", f.txtDescrA2.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Material_FornecedorIncluidoERemovido()
+        Dim id As Integer = NovoMaterial(9100000 + New Random().Next(99999))
+        Dim fornecedor As Integer = NovoFornecedor("Fornecedor teste " & sufixo)
+        limpeza.Add("DELETE FROM material_fornecedor WHERE id_material = " & id)
+
+        Dim f As New frmCadastroMaterial
+        f.Show(dono)
+        f.txtCodigoComposto.Text = id.ToString
+        Tecla(f.txtCodigoComposto, Keys.Enter)
+        f.TabControl1.SelectedTab = f.TabPage3
+        f.txtCodigoFornecedor.Text = fornecedor.ToString
+        Tecla(f.txtCodigoFornecedor, Keys.Enter)
+        Assert.Equal("Fornecedor teste " & sufixo, f.txtDescrFornecedor.Text)
+        f.btAddTransp.PerformClick()
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM material_fornecedor WHERE id_material = " & id & " AND id_fornecedor = " & fornecedor)))
+        Assert.Equal("Fornecedor teste " & sufixo, f.listFornecedor.Items(0).SubItems(1).Text)
+        Assert.Equal("", f.txtCodigoFornecedor.Text)
+
+        f.listFornecedor.Items(0).Selected = True
+        f.btDelTransp.PerformClick()
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM material_fornecedor WHERE id_material = " & id)))
+        Assert.Equal(0, f.listFornecedor.Items.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Material_SemDescricao_AvisaENadaGrava()
+        Dim familia As Integer = NovaFamilia()
+        Dim f As New frmCadastroMaterial
+        f.Show(dono)
+        f.cmbFamilia.SelectedIndex = f.cmbFamilia.FindString(Format(familia, "00") & " - ")
+        f.cmbUnidade.SelectedIndex = f.cmbUnidade.FindStringExact("U" & sufixo)
+        Dim abertas As New List(Of Form)
+        Dim textos As List(Of String) = Mensagens(Sub() f.btSalvar.PerformClick(), Sub(m) abertas.Add(m))
+        Assert.Single(textos)
+        Assert.Contains("não foi preenchido", textos(0))
+        Assert.Empty(abertas)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM material WHERE id BETWEEN " & familia & "000 AND " & familia & "999")))
+        f.Close()
+    End Sub
+
+End Class
