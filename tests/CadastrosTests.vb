@@ -245,4 +245,92 @@ Public Class CadastrosTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub Fornecedor_CadastradoComContatoLocalizadoAlteradoEExcluido()
+        Dim contato As Integer
+        Executar("INSERT INTO fornecedor_contato (nome, email, cidade, uf, telefone) VALUES ('Contato teste " & sufixo & "', 'compras" & sufixo & "@exemplo.com', 'Curitiba', 'PR', '4133334444')", "")
+        contato = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        limpeza.Add("DELETE FROM fornecedor_contato WHERE id = " & contato)
+        limpeza.Add("DELETE FROM fornecedor WHERE nome LIKE 'Transportes teste " & sufixo & "%'")
+
+        Dim f As New frmCadastroFornecedor
+        f.Show(dono)
+        f.btNovo.PerformClick()
+        f.txtRazaoSocial.Text = "Transportes teste " & sufixo
+        f.txtCnpj.Text = "12345678000195"
+        f.txtMunicipio.Text = "Curitiba"
+        f.txtUf.Text = "PR"
+        f.btProcurarContato.PerformClick()
+        Dim pesquisa As frmPesquisaSimples = f.OwnedForms.OfType(Of frmPesquisaSimples)().Single()
+        pesquisa.txtPesquisa.Text = "Contato teste " & sufixo
+        pesquisa.ltResultado.Items(0).Selected = True
+        pesquisa.btSelecionar.PerformClick()
+        Assert.Equal("compras" & sufixo & "@exemplo.com", f.txtEmailContato.Text)
+
+        Assert.Equal({"Fornecedor gravado com sucesso!"}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Dim codigo As Integer = CInt(f.txtCodigo.Text)
+        Assert.Equal("Transportes teste " & sufixo, Valor("SELECT nome FROM fornecedor WHERE id = " & codigo))
+        Assert.Equal(contato, CInt(Valor("SELECT id_contato FROM fornecedor WHERE id = " & codigo)))
+        Assert.Equal("J", Valor("SELECT tipo FROM fornecedor WHERE id = " & codigo))
+
+        ' Found again by its code, changed, the contact removed.
+        f.btNovo.PerformClick()
+        f.txtCodigo.Text = codigo.ToString
+        Tecla(f.txtCodigo, Keys.Enter)
+        Assert.Equal("Transportes teste " & sufixo, f.txtRazaoSocial.Text)
+        Assert.Equal("Contato teste " & sufixo, f.txtNomeContato.Text)
+        f.txtRazaoSocial.Text = "Transportes teste " & sufixo & " Ltda"
+        f.btRemoverContato.PerformClick()
+        Mensagens(Sub() f.btSalvar.PerformClick())
+        Assert.Equal("Transportes teste " & sufixo & " Ltda", Valor("SELECT nome FROM fornecedor WHERE id = " & codigo))
+        Assert.True(IsDBNull(Valor("SELECT id_contato FROM fornecedor WHERE id = " & codigo)))
+
+        Assert.Equal({"Tem certeza de que deseja excluir o fornecedor selecionado?", "Fornecedor excluído com sucesso!"},
+                     Mensagens(Sub() f.btExcluir.PerformClick(), Nothing, "Yes").ToArray())
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM fornecedor WHERE id = " & codigo)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Fornecedor_AcharPreencheComOsDadosDaReceita()
+        Dim f As New frmCadastroFornecedor
+        f.Show(dono)
+        Dim abertas As New List(Of Form)
+        ' The lookup itself goes to the Receita's service; the form it opens is answered as the
+        ' lookup answers: the company's data in the module's fields, then closed.
+        Mensagens(Sub() f.ToolStripButton1.PerformClick(),
+                  Sub(m)
+                      abertas.Add(m)
+                      razaoSocialFornecedorReceita = "Eletro teste " & sufixo
+                      cnpjFornecedorReceita = "12345678000195"
+                      enderecoFornecedorReceita = "Rua XV"
+                      numeroFornecedorReceita = "100"
+                      cepFornecedorReceita = "80.020-310"
+                      complementoFornecedorReceita = ""
+                      bairroFornecedorReceita = "Centro"
+                      municipioFornecedorReceita = "Curitiba"
+                      ufFornecedorReceita = "PR"
+                      ieFornecedorReceita = "1234567890"
+                      m.Close()
+                  End Sub)
+        Assert.IsType(Of FrmAcharFornecedor)(abertas.Single())
+        Assert.Equal("Eletro teste " & sufixo, f.txtRazaoSocial.Text)
+        Assert.Equal("Curitiba", f.txtMunicipio.Text)
+        Assert.Equal("80020-310", f.txtCep.Text)
+        Assert.Equal("", f.txtCodigo.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Fornecedor_SemRazaoSocial_AvisaENadaGrava()
+        Dim f As New frmCadastroFornecedor
+        f.Show(dono)
+        f.txtCnpj.Text = "12345678000195"
+        Dim textos As List(Of String) = Mensagens(Sub() f.btSalvar.PerformClick())
+        Assert.Single(textos)
+        Assert.Contains("não foi preenchido", textos(0))
+        Assert.Equal("", f.txtCodigo.Text)
+        f.Close()
+    End Sub
+
 End Class

@@ -173,8 +173,12 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`material_fornecedor` (id_material INT N
 ALTER TABLE almox_matriz.`diario_compras` ADD COLUMN IF NOT EXISTS `data_exportacao` DATE NULL;
 ALTER TABLE almox_matriz.`diario` ADD COLUMN IF NOT EXISTS `data_exportacao` DATE NULL;
 ALTER TABLE almox_matriz.`material` ADD COLUMN IF NOT EXISTS `uc` TINYINT NOT NULL DEFAULT 0;
-ALTER TABLE almox_matriz.`fornecedor` ADD COLUMN IF NOT EXISTS `id_contato` INT NULL, ADD COLUMN IF NOT EXISTS `telefone` VARCHAR(30), ADD COLUMN IF NOT EXISTS `fax` VARCHAR(30);
-CREATE TABLE IF NOT EXISTS almox_matriz.`fornecedor_contato` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nome VARCHAR(100), email VARCHAR(150), email_alternativo VARCHAR(150));
+ALTER TABLE almox_matriz.`fornecedor` ADD COLUMN IF NOT EXISTS `id_contato` INT NULL, ADD COLUMN IF NOT EXISTS `telefone` VARCHAR(30), ADD COLUMN IF NOT EXISTS `fax` VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS `im` VARCHAR(20), ADD COLUMN IF NOT EXISTS `somente_poste` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `almox` VARCHAR(5),
+  ADD COLUMN IF NOT EXISTS `conta_debito` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_adiantamento` VARCHAR(30), ADD COLUMN IF NOT EXISTS `banco` VARCHAR(50),
+  ADD COLUMN IF NOT EXISTS `agencia` VARCHAR(20), ADD COLUMN IF NOT EXISTS `conta` VARCHAR(30), ADD COLUMN IF NOT EXISTS `obs` TEXT;
+CREATE TABLE IF NOT EXISTS almox_matriz.`fornecedor_contato` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nome VARCHAR(100), email VARCHAR(150), email_alternativo VARCHAR(150),
+  endereco VARCHAR(150), cidade VARCHAR(100), uf VARCHAR(2), cep VARCHAR(10), telefone VARCHAR(20), celular VARCHAR(20), fax VARCHAR(20));
 CREATE TABLE IF NOT EXISTS almox_matriz.`enderecos_entrega_almox` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nome VARCHAR(100), endereco_completo VARCHAR(255));
 CREATE TABLE IF NOT EXISTS almox_matriz.`pcm` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_ordem INT NOT NULL DEFAULT 0, ordem VARCHAR(30), subordem VARCHAR(30),
   conta_deb VARCHAR(30), conta_cred VARCHAR(30), id_setor INT, id_centro_custo INT, origem_recursos VARCHAR(20), destino VARCHAR(255), almox VARCHAR(5),
