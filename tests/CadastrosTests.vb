@@ -333,4 +333,97 @@ Public Class CadastrosTests
         f.Close()
     End Sub
 
+    ''' Two materials with an average price in a warehouse of their own.
+    Private Function NovoAlmoxComMateriais(ByRef origem As Integer, ByRef destino As Integer) As String
+        ' The laudo reads the warehouse as the first two characters of its list entry.
+        Dim almox As String
+        Do
+            almox = "Q" & Chr(65 + New Random().Next(26))
+        Loop Until Valor("SELECT COUNT(*) FROM almox WHERE id = '" & almox & "'") = 0
+        Executar("INSERT INTO almox (id, descricao) VALUES ('" & almox & "', 'Almox teste " & sufixo & "')", "DELETE FROM almox WHERE id = '" & almox & "'")
+        origem = NovoMaterial(9200000 + New Random().Next(49999))
+        destino = NovoMaterial(origem + 50000)
+        Executar("INSERT INTO material_detalhe (id, almox, regional, preco_medio) VALUES (" & origem & ", '" & almox & "', 1, 10), (" & destino & ", '" & almox & "', 1, 4)",
+                 "DELETE FROM material_detalhe WHERE almox = '" & almox & "'")
+        Return almox
+    End Function
+
+    <Fact>
+    Public Sub Laudo_NovoComLinhasSalvoPesquisadoEImpresso()
+        Dim origem, destino As Integer
+        Dim almox As String = NovoAlmoxComMateriais(origem, destino)
+        Dim empresa As Integer = NovoFornecedor("Empresa laudo " & sufixo)
+        limpeza.Add("DELETE FROM laudo_det WHERE id IN (SELECT id FROM laudo WHERE descricao = 'Laudo teste " & sufixo & "')")
+        limpeza.Add("DELETE FROM laudo WHERE descricao = 'Laudo teste " & sufixo & "'")
+
+        Dim f As New frmCadastroLaudo
+        f.Show(dono)
+        f.btNovo.PerformClick()
+        f.cmbTipoLaudo.SelectedIndex = 1
+        f.txtDescricao.Text = "Laudo teste " & sufixo
+        f.txtResponsavel.Text = "Eng. Teste"
+        f.txtCodigoSetor.Text = "1"
+        f.cmbCentroCusto.SelectedIndex = 0
+        f.txtCodigoEmpresa.Text = empresa.ToString
+        Tecla(f.txtCodigoEmpresa, Keys.Enter)
+        Assert.Equal("Empresa laudo " & sufixo, f.txtDescrEmpresa.Text)
+        Assert.Equal({"Laudo gravado com sucesso!"}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Dim id As Integer = CInt(f.txtCodigo.Text)
+        Assert.Equal(empresa.ToString("00000"), Valor("SELECT id_empresa FROM laudo WHERE id = " & id))
+
+        ' A line: 2 of the origin material become 2 of the destination one, valued at its average price.
+        f.cmbAlmoxOrigem.SelectedIndex = f.cmbAlmoxOrigem.FindString(almox & " - ")
+        f.txtCodigoMatOrigem.Text = origem.ToString
+        Tecla(f.txtCodigoMatOrigem, Keys.Enter)
+        f.txtQuantOrigem.Text = "2"
+        Assert.Equal("2", f.txtQuantidadeDestino.Text)
+        f.cmbDestino.SelectedIndex = 0
+        f.cmbAlmoxDestino.SelectedIndex = f.cmbAlmoxDestino.FindString(almox & " - ")
+        f.txtCodigoMatDestino.Text = destino.ToString
+        Tecla(f.txtCodigoMatDestino, Keys.Enter)
+        Tecla(f.txtQuantidadeDestino, Keys.Enter)
+        Tecla(f.cmbAlmoxDestino, Keys.Enter)
+        Assert.Equal(8.0, CDbl(f.txtValorAvalidoDestino.Text))
+        Tecla(f.txtValorAvalidoDestino, Keys.Enter)
+        Assert.Equal(1, f.ltMaterial.Items.Count)
+        Assert.Equal(20.0, CDbl(Valor("SELECT valor_total_origem FROM laudo_det WHERE id = " & id)))
+        Assert.Equal(8.0, CDbl(Valor("SELECT valor_total_destino FROM laudo_det WHERE id = " & id)))
+
+        ' Found again through Pesquisar, then printed.
+        f.btNovo.PerformClick()
+        f.btPesquisar.PerformClick()
+        Dim pesquisa As frmPesquisaSimples = f.OwnedForms.OfType(Of frmPesquisaSimples)().Single()
+        pesquisa.txtPesquisa.Text = "Laudo teste " & sufixo
+        pesquisa.ltResultado.Items(0).Selected = True
+        pesquisa.btSelecionar.PerformClick()
+        Assert.Equal(id.ToString("00000"), f.txtCodigo.Text)
+        Assert.Equal(1, f.ltMaterial.Items.Count)
+        f.btImprimir.PerformClick()
+        Dim rel As frmRelatorio = f.OwnedForms.OfType(Of frmRelatorio)().Single()
+        Assert.Equal("Laudo teste " & sufixo, rel.cryRpt.Dados(0).Rows(0)("descricao"))
+        Assert.Equal(2, rel.cryRpt.Subreports("repLaudo_det.rpt").Dados(0).Rows.Count)
+        rel.Close()
+
+        ' The line removed.
+        f.ltMaterial.Items(0).Selected = True
+        f.btExcluirMat.PerformClick()
+        Assert.Equal(0, f.ltMaterial.Items.Count)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM laudo_det WHERE id = " & id)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Laudo_DesativacaoSemODD_AvisaENadaGrava()
+        limpeza.Add("DELETE FROM laudo WHERE descricao = 'Laudo sem ODD " & sufixo & "'")
+        Dim f As New frmCadastroLaudo
+        f.Show(dono)
+        f.btNovo.PerformClick()
+        f.cmbTipoLaudo.SelectedIndex = 0
+        f.txtDescricao.Text = "Laudo sem ODD " & sufixo
+        Assert.Equal({"É necessário informar a ODD."}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Assert.Equal("", f.txtCodigo.Text)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM laudo WHERE descricao = 'Laudo sem ODD " & sufixo & "'")))
+        f.Close()
+    End Sub
+
 End Class
