@@ -426,4 +426,45 @@ Public Class CadastrosTests
         f.Close()
     End Sub
 
+    Private Shared Sub Atalho(f As Form, tecla As Keys)
+        GetType(Form).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(tecla)})
+    End Sub
+
+    <Fact>
+    Public Sub OrdemVida_AbreComSeusAtalhos_EnterAvancaEscFecha()
+        Configurar("integracao.bd.vida", "vida")
+        Dim f As New frmCadOrdem_vida
+        Dim textos As List(Of String) = Mensagens(Sub() f.Show(dono))
+        Assert.Empty(textos)
+        Assert.True(f.KeyPreview)
+        Assert.True(f.chkContabilizar.Checked)
+        Assert.False(f.btDuplicar.Enabled)
+
+        Dim e As New KeyPressEventArgs(ChrW(Keys.Enter))
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {e})
+        Assert.True(e.Handled)
+
+        Atalho(f, Keys.Escape)
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub PCMECotacao_AtalhosDaBarraEEscFecham()
+        Dim pcm As New frmCadastroPCM
+        pcm.Show(dono)
+        pcm.txtAplicacao.Text = "Aplicação " & sufixo
+        Atalho(pcm, Keys.Control Or Keys.N)
+        Assert.Equal("", pcm.txtAplicacao.Text)
+        Atalho(pcm, Keys.Escape)
+        Assert.True(pcm.IsDisposed)
+
+        Dim cotacao As New frmCadastroPCMCotacao
+        cotacao.Show(dono)
+        cotacao.txtCodigoCotacao.Text = "123"
+        Atalho(cotacao, Keys.Control Or Keys.N)
+        Assert.Equal("", cotacao.txtCodigoCotacao.Text)
+        Atalho(cotacao, Keys.Escape)
+        Assert.True(cotacao.IsDisposed)
+    End Sub
+
 End Class
