@@ -36,9 +36,9 @@ Partial Class frmCadastroOrcProjeto
         cmbTipoMotivo.SelectedIndex = cmbTipoMotivo.FindString(rs.Fields("tipo_motivo").Value & "")
         cmbPrioridade.SelectedIndex = cmbPrioridade.FindString(rs.Fields("prioridade").Value & "")
         If Not IsDBNull(rs.Fields("data_limite").Value) Then dtpDataLimite.Value = rs.Fields("data_limite").Value
-        txtDataInicio.Text = IIf(IsDBNull(rs.Fields("data_inicio").Value), "", Format(rs.Fields("data_inicio").Value, "dd/MM/yyyy"))
-        txtDataConclusao.Text = IIf(IsDBNull(rs.Fields("data_conclusao").Value), "", Format(rs.Fields("data_conclusao").Value, "dd/MM/yyyy"))
-        txtDataCancelamento.Text = IIf(IsDBNull(rs.Fields("data_cancelamento").Value), "", Format(rs.Fields("data_cancelamento").Value, "dd/MM/yyyy"))
+        txtDataInicio.Text = If(IsDBNull(rs.Fields("data_inicio").Value), "", Format(rs.Fields("data_inicio").Value, "dd/MM/yyyy"))
+        txtDataConclusao.Text = If(IsDBNull(rs.Fields("data_conclusao").Value), "", Format(rs.Fields("data_conclusao").Value, "dd/MM/yyyy"))
+        txtDataCancelamento.Text = If(IsDBNull(rs.Fields("data_cancelamento").Value), "", Format(rs.Fields("data_cancelamento").Value, "dd/MM/yyyy"))
         txtDescrCancelamento.Text = rs.Fields("descricao_cancelamento").Value & ""
         tsLabelStatus2.Text = rs.Fields("status").Value & ""
         auxIdColaborador = Val(rs.Fields("id_colaborador").Value & "")

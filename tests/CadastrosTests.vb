@@ -467,4 +467,62 @@ Public Class CadastrosTests
         Assert.True(cotacao.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub Projeto_DatasStatusEObservacoesGravados()
+        modPrincipal.usuario.id = 1
+        modPrincipal.usuario.nome = "Usuário teste"
+        limpeza.Add("DELETE FROM orcamento_proj_obs WHERE id_projeto IN (SELECT id FROM orcamento_projeto WHERE beneficiado = 'Projeto teste " & sufixo & "')")
+        limpeza.Add("DELETE FROM orcamento_projeto WHERE beneficiado = 'Projeto teste " & sufixo & "'")
+
+        Dim f As New frmCadastroOrcProjeto
+        f.Show(dono)
+        f.btNovo.PerformClick()
+        f.txtBeneficiado.Text = "Projeto teste " & sufixo
+        f.txtDescricao.Text = "Extensão de rede"
+        f.txtDataInicio.Text = "01/12/2026"
+        f.dtpDataLimite.Value = New Date(2026, 12, 20)
+        Assert.Equal({"Projeto gravado com sucesso!"}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Dim id As Integer = CInt(f.txtCodigo.Text)
+        Assert.Equal("PE", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
+        Assert.Equal(New Date(2026, 12, 1), CDate(Valor("SELECT data_inicio FROM orcamento_projeto WHERE id = " & id)))
+        Assert.Equal(New Date(2026, 12, 20), CDate(Valor("SELECT data_limite FROM orcamento_projeto WHERE id = " & id)))
+
+        f.TabControl1.SelectedTab = f.Acompanhamento
+        f.txtObs.Text = "Aguardando a vistoria"
+        f.btAddObs.PerformClick()
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM orcamento_proj_obs WHERE id_projeto = " & id & " AND tipo_obs = 'U' AND observacao = 'Aguardando a vistoria'")))
+
+        ' A cancellation with no reason is refused; an approval is written with its note.
+        Assert.Equal({"Informe o motivo do cancelamento."}, Mensagens(Sub() f.btCancelar.PerformClick()).ToArray())
+        Assert.Equal("PE", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
+        f.btAprovar.PerformClick()
+        Assert.Equal("AP", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
+        Assert.Equal("AP", f.tsLabelStatus2.Text)
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM orcamento_proj_obs WHERE id_projeto = " & id & " AND tipo_obs = 'S' AND observacao = 'Status alterado para Aprovado.'")))
+        Assert.Equal(3, f.lvObs.Items.Count)
+
+        ' Opened again as the follow-up screen opens it.
+        f.Close()
+        Dim g As New frmCadastroOrcProjeto
+        g.Show(dono)
+        g.LocalizarProjeto(id)
+        Assert.Equal("01/12/2026", g.txtDataInicio.Text)
+        Assert.Equal("AP", g.tsLabelStatus2.Text)
+        Assert.Equal(3, g.lvObs.Items.Count)
+        g.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Projeto_DataInvalida_AvisaENadaGrava()
+        limpeza.Add("DELETE FROM orcamento_projeto WHERE beneficiado = 'Projeto data " & sufixo & "'")
+        Dim f As New frmCadastroOrcProjeto
+        f.Show(dono)
+        f.txtBeneficiado.Text = "Projeto data " & sufixo
+        f.txtDescricao.Text = "Reforma"
+        f.txtDataInicio.Text = "31/02/2026"
+        Assert.Equal({"A data ""31/02/2026"" não é válida."}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM orcamento_projeto WHERE beneficiado = 'Projeto data " & sufixo & "'")))
+        f.Close()
+    End Sub
+
 End Class
