@@ -525,4 +525,70 @@ Public Class CadastrosTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub LaudoEquipGeral_SalvoComOBemEImpresso()
+        Dim origem, destino As Integer
+        Dim almox As String = NovoAlmoxComMateriais(origem, destino)
+        Dim empresa As Integer = NovoFornecedor("Empresa EG " & sufixo)
+        Dim ordem As Integer = 9300000 + New Random().Next(99999)
+        Executar("INSERT INTO ordem (id, ordem, subordem) VALUES (" & ordem & ", 'ODD-" & sufixo & "', '001')", "DELETE FROM ordem WHERE id = " & ordem)
+        Executar("INSERT INTO setor (descricao) VALUES ('Setor EG " & sufixo & "')", "DELETE FROM setor WHERE descricao = 'Setor EG " & sufixo & "'")
+        Dim setor As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        Executar("INSERT INTO centro_custo (descricao, id_setor) VALUES ('Manutenção', " & setor & ")", "DELETE FROM centro_custo WHERE id_setor = " & setor)
+        limpeza.Add("DELETE FROM laudo_det WHERE id IN (SELECT id FROM laudo WHERE descricao = 'EG teste " & sufixo & "')")
+        limpeza.Add("DELETE FROM laudo WHERE descricao = 'EG teste " & sufixo & "'")
+
+        Dim f As New frmCadastroLaudoEquipGeral
+        f.Show(dono)
+        f.btNovo.PerformClick()
+        f.txtDescricao.Text = "EG teste " & sufixo
+        f.txtCodigoOrdem.Text = ordem.ToString
+        Tecla(f.txtCodigoOrdem, Keys.Enter)
+        Assert.Equal("ODD-" & sufixo, f.txtOrdem.Text)
+        f.txtCodigoSetor.Text = setor.ToString
+        Tecla(f.txtCodigoSetor, Keys.Enter)
+        Assert.Equal("Setor EG " & sufixo, f.txtDescrSetor.Text)
+        f.cmbCentroCusto.SelectedIndex = 0
+        f.txtCodigoEmpresa.Text = empresa.ToString
+        Tecla(f.txtCodigoEmpresa, Keys.Enter)
+
+        ' The asset, its patrimonial number and its destination, included (the report saved first).
+        f.txtRegistro.Text = origem.ToString
+        Tecla(f.txtRegistro, Keys.Enter)
+        f.txtNumPatrimonial.Text = "PAT-" & sufixo
+        f.txtQuantOrigem.Text = "1"
+        f.cmbAlmoxDestino.SelectedIndex = f.cmbAlmoxDestino.FindString(almox & " - ")
+        f.txtCodigoMatDestino.Text = destino.ToString
+        Tecla(f.txtCodigoMatDestino, Keys.Enter)
+        f.txtQuantidadeDestino.Text = "1"
+        f.txtValorAvalidoDestino.Text = "35,50"
+        f.btIncluirMat.PerformClick()
+        Dim id As Integer = CInt(f.txtCodigo.Text)
+        Assert.Equal("Desativação Individual (EG)", Valor("SELECT tipo FROM laudo WHERE id = " & id))
+        Assert.Equal("Setor EG " & sufixo, Valor("SELECT descricao_setor FROM laudo WHERE id = " & id))
+        Assert.Equal("PAT-" & sufixo, Valor("SELECT num_patrimonial FROM laudo_det WHERE id = " & id))
+        Assert.Equal(35.5, CDbl(Valor("SELECT valor_total_destino FROM laudo_det WHERE id = " & id)))
+        Assert.Equal(almox, Valor("SELECT almox_destino FROM laudo_det WHERE id = " & id))
+        Assert.Equal(1, f.ltMaterial.Items.Count)
+
+        f.btImprimir.PerformClick()
+        Dim rel As frmRelatorio = f.OwnedForms.OfType(Of frmRelatorio)().Single()
+        Assert.Equal("EG teste " & sufixo, rel.cryRpt.Dados(0).Rows(0)("descricao"))
+        Assert.Equal(2, rel.cryRpt.Subreports("repLaudo_det.rpt").Dados(0).Rows.Count)
+        rel.Close()
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LaudoEquipGeral_SemODD_AvisaENadaGrava()
+        limpeza.Add("DELETE FROM laudo WHERE descricao = 'EG sem ODD " & sufixo & "'")
+        Dim f As New frmCadastroLaudoEquipGeral
+        f.Show(dono)
+        f.txtDescricao.Text = "EG sem ODD " & sufixo
+        Assert.Equal({"É necessário informar a ODD."}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Assert.Equal("", f.txtCodigo.Text)
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM laudo WHERE descricao = 'EG sem ODD " & sufixo & "'")))
+        f.Close()
+    End Sub
+
 End Class
