@@ -431,14 +431,15 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
-    Public Sub OrdemVida_AbreComSeusAtalhos_EnterAvancaEscFecha()
+    Public Sub OrdemVida_AbreComOsCamposDoModeloEAtalhos_EnterAvancaEscFecha()
         Configurar("integracao.bd.vida", "vida")
         Dim f As New frmCadOrdem_vida
         Dim textos As List(Of String) = Mensagens(Sub() f.Show(dono))
         Assert.Empty(textos)
         Assert.True(f.KeyPreview)
-        Assert.True(f.chkContabilizar.Checked)
-        Assert.False(f.btDuplicar.Enabled)
+        ' The fields of the form's order model (ODC) are shown, the others hidden.
+        Assert.True(f.txtSub_ordem.Visible)
+        Assert.False(f.gbxOrdemRelacionada.Visible)
 
         Dim e As New KeyPressEventArgs(ChrW(Keys.Enter))
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {e})
@@ -446,6 +447,7 @@ Public Class CadastrosTests
 
         Atalho(f, Keys.Escape)
         Assert.True(f.IsDisposed)
+        Assert.DoesNotContain(f, Application.OpenForms.Cast(Of Form))
     End Sub
 
     <Fact>
