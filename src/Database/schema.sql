@@ -271,13 +271,23 @@ ALTER TABLE almox_matriz.`imposto` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(
 -- shared code (search dialog frmPesquisaSimples: the material search p6/p7/p8MatSimples)
 CREATE TABLE IF NOT EXISTS almox_matriz.`material` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`material` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255), ADD COLUMN IF NOT EXISTS `unidade` VARCHAR(10), ADD COLUMN IF NOT EXISTS `descricao_localizacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `codigo_ncm` VARCHAR(10), ADD COLUMN IF NOT EXISTS `descricao_det` VARCHAR(255), ADD COLUMN IF NOT EXISTS `negocio` INT NULL;
+ALTER TABLE almox_matriz.`material` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255), ADD COLUMN IF NOT EXISTS `unidade` VARCHAR(10), ADD COLUMN IF NOT EXISTS `descricao_localizacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `descricao_det` VARCHAR(255),
+  ADD COLUMN IF NOT EXISTS `negocio` INT NULL, ADD COLUMN IF NOT EXISTS `codigo_ncm` VARCHAR(8), ADD COLUMN IF NOT EXISTS `tipo_item` VARCHAR(2), ADD COLUMN IF NOT EXISTS `id_localizacao` INT NULL;
+-- frmCadastroMaterial: its units, locations, and suppliers/transporters
+CREATE TABLE IF NOT EXISTS almox_matriz.`unidade` (id VARCHAR(10) NOT NULL PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.`localizacao` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS almox_matriz.`material_fornecedor` (id_material INT NOT NULL, id_fornecedor INT NOT NULL, PRIMARY KEY (id_material, id_fornecedor));
 
 -- other forms (accounting export, PCM and quotes, laudo, budget, requisition, projects, classification)
 ALTER TABLE almox_matriz.`diario_compras` ADD COLUMN IF NOT EXISTS `data_exportacao` DATE NULL;
 ALTER TABLE almox_matriz.`diario` ADD COLUMN IF NOT EXISTS `data_exportacao` DATE NULL;
 ALTER TABLE almox_matriz.`material` ADD COLUMN IF NOT EXISTS `uc` TINYINT NOT NULL DEFAULT 0;
-ALTER TABLE almox_matriz.`fornecedor` ADD COLUMN IF NOT EXISTS `id_contato` INT NULL, ADD COLUMN IF NOT EXISTS `telefone` VARCHAR(30), ADD COLUMN IF NOT EXISTS `fax` VARCHAR(30);
-CREATE TABLE IF NOT EXISTS almox_matriz.`fornecedor_contato` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nome VARCHAR(100), email VARCHAR(150), email_alternativo VARCHAR(150));
+ALTER TABLE almox_matriz.`fornecedor` ADD COLUMN IF NOT EXISTS `id_contato` INT NULL, ADD COLUMN IF NOT EXISTS `telefone` VARCHAR(30), ADD COLUMN IF NOT EXISTS `fax` VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS `im` VARCHAR(20), ADD COLUMN IF NOT EXISTS `somente_poste` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `almox` VARCHAR(5),
+  ADD COLUMN IF NOT EXISTS `conta_debito` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_adiantamento` VARCHAR(30), ADD COLUMN IF NOT EXISTS `banco` VARCHAR(50),
+  ADD COLUMN IF NOT EXISTS `agencia` VARCHAR(20), ADD COLUMN IF NOT EXISTS `conta` VARCHAR(30), ADD COLUMN IF NOT EXISTS `obs` TEXT;
+CREATE TABLE IF NOT EXISTS almox_matriz.`fornecedor_contato` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nome VARCHAR(100), email VARCHAR(150), email_alternativo VARCHAR(150),
+  endereco VARCHAR(150), cidade VARCHAR(100), uf VARCHAR(2), cep VARCHAR(10), telefone VARCHAR(20), celular VARCHAR(20), fax VARCHAR(20));
 CREATE TABLE IF NOT EXISTS almox_matriz.`enderecos_entrega_almox` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, nome VARCHAR(100), endereco_completo VARCHAR(255));
 CREATE TABLE IF NOT EXISTS almox_matriz.`pcm` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_ordem INT NOT NULL DEFAULT 0, ordem VARCHAR(30), subordem VARCHAR(30),
   conta_deb VARCHAR(30), conta_cred VARCHAR(30), id_setor INT, id_centro_custo INT, origem_recursos VARCHAR(20), destino VARCHAR(255), almox VARCHAR(5),
@@ -312,7 +322,7 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`laudo_det` (id_det INT NOT NULL AUTO_IN
   id_material_origem INT, descr_material_origem VARCHAR(255), unidade_origem VARCHAR(10), quantidade_origem DOUBLE NOT NULL DEFAULT 0,
   valor_origem DOUBLE NOT NULL DEFAULT 0, valor_total_origem DOUBLE NOT NULL DEFAULT 0, almox_origem VARCHAR(5), uc_origem TINYINT NOT NULL DEFAULT 0,
   destino VARCHAR(50), id_material_destino INT, descr_material_destino VARCHAR(255), unidade_destino VARCHAR(10), quantidade_destino DOUBLE NOT NULL DEFAULT 0,
-  valor_destino DOUBLE NOT NULL DEFAULT 0, valor_total_destino DOUBLE NOT NULL DEFAULT 0, almox_destino VARCHAR(5));
+  valor_destino DOUBLE NOT NULL DEFAULT 0, valor_total_destino DOUBLE NOT NULL DEFAULT 0, almox_destino VARCHAR(5), num_patrimonial VARCHAR(30));
 ALTER TABLE almox_matriz.`reparo` ADD COLUMN IF NOT EXISTS `data` DATE NULL, ADD COLUMN IF NOT EXISTS `data_envio` DATE NULL, ADD COLUMN IF NOT EXISTS `data_cancelamento` DATE NULL,
   ADD COLUMN IF NOT EXISTS `almox` VARCHAR(5), ADD COLUMN IF NOT EXISTS `tipo_ordem` VARCHAR(10);
 ALTER TABLE almox_matriz.`saida` ADD COLUMN IF NOT EXISTS `id_orcamento` INT NULL;
@@ -393,6 +403,8 @@ CREATE TABLE IF NOT EXISTS vida.`cad_tipo_bem` (cod_tipo_bem INT NOT NULL, cod_t
   a4 VARCHAR(50), a5 VARCHAR(50), a6 VARCHAR(50), PRIMARY KEY (cod_tipo_bem, cod_tipo_uc));
 CREATE TABLE IF NOT EXISTS vida.`cad_uar` (cod_uar INT NOT NULL, cod_tipo_uc INT NOT NULL, descricao VARCHAR(150), PRIMARY KEY (cod_uar, cod_tipo_uc));
 CREATE TABLE IF NOT EXISTS vida.`cad_tabela` (codigo INT NOT NULL, tabela VARCHAR(50) NOT NULL, descricao VARCHAR(150), PRIMARY KEY (codigo, tabela));
+CREATE TABLE IF NOT EXISTS vida.`material` (id INT NOT NULL, uc TINYINT NOT NULL DEFAULT 0, forma_cadast CHAR(1), a2 INT NULL, a3 INT NULL, a4 INT NULL,
+  a5 INT NULL, a6 INT NULL, tipo_bem INT NULL, tipo_uc INT NULL, uar INT NULL, tipo_uc2 INT NULL, tipo_uc3 INT NULL, PRIMARY KEY (id, uc));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm1` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm2` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm3` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
@@ -427,8 +439,6 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`familia_subordem` (id INT NOT NULL AUTO
 CREATE TABLE IF NOT EXISTS almox_matriz.`marca` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto_motivo` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto_tipo` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), tipo VARCHAR(10));
-CREATE TABLE IF NOT EXISTS almox_matriz.`unidade` (id VARCHAR(10) NOT NULL PRIMARY KEY, descricao VARCHAR(100));
-CREATE TABLE IF NOT EXISTS almox_matriz.`localizacao` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
 -- menu sweep (Cadastros, Movimentações, Compras, toolbar): the taxes of frmCadastroMaterialImposto and its log, the warehouse module flags read by CarregaAlmox_v2 and frmFechamentoDiario
 CREATE TABLE IF NOT EXISTS almox_matriz.material_imposto (id INT AUTO_INCREMENT PRIMARY KEY, imposto VARCHAR(50),
   obra CHAR(1), manutencao CHAR(1), epi CHAR(1), imobilizado CHAR(1), despesa CHAR(1));
