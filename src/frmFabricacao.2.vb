@@ -315,12 +315,12 @@ Partial Public Class frmFabricacao
         Salvar(True)
     End Sub
 
-    Private Sub frmFabricacao_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmFabricacao_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Owner.BringToFront()
         Me.Dispose()
     End Sub
 
-    Private Sub frmFabricacao_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmFabricacao_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If (e.KeyCode = Keys.Escape) Then
             Me.Close()
@@ -332,7 +332,7 @@ Partial Public Class frmFabricacao
 
     End Sub
 
-    Private Sub frmFabricacao_Load(sender As Object, e As System.EventArgs)
+    Private Sub frmFabricacao_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         btNovo.PerformClick()
         txtRegional.Text = intRegional
     End Sub
