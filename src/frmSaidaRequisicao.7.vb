@@ -88,7 +88,7 @@ Partial Public Class frmSaidaRequisicao
         Dim frmRel As New frmRelatorio
         frmRel.cryRpt = rpt
         frmRel.Text = "Requisição de Material nº " & Format(CLng(id_saida), "00000")
-        frmRel.Show()
+        frmRel.Show(Me)
     End Sub
 
 End Class

@@ -110,11 +110,12 @@ Partial Public Class frmSaidaRequisicao
     ' ---- Tipo e conta
 
     ''' <summary>
-    ''' The accounts depend on the type. Repairs name their laudo, and returns of purchases their
-    ''' entry, in the entry field.
+    ''' The accounts depend on the type. A repair shows its sending data (supplier, vehicle,
+    ''' driver); repairs name their laudo, and returns of purchases their entry, in the entry field.
     ''' </summary>
     Private Sub cmbTipo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbTipo.SelectedIndexChanged
         PesquisaContas()
+        GroupBox7.Visible = (cmbTipo.Text = "Reparo")
         Dim blnEntrada As Boolean = (cmbTipo.Text = "Reparo" Or cmbTipo.Text = "Devolução de Compras")
         txtCodigoEntrada.Enabled = blnEntrada
         btPesqEntrada.Enabled = blnEntrada

@@ -58,7 +58,8 @@ CREATE TABLE IF NOT EXISTS almox_matriz.setor (id INT AUTO_INCREMENT PRIMARY KEY
 CREATE TABLE IF NOT EXISTS almox_matriz.centro_custo (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), id_setor INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.ordem (id INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.ordem ADD COLUMN IF NOT EXISTS ordem VARCHAR(30), ADD COLUMN IF NOT EXISTS subordem VARCHAR(30),
-  ADD COLUMN IF NOT EXISTS tipo VARCHAR(10), ADD COLUMN IF NOT EXISTS descricao VARCHAR(255), ADD COLUMN IF NOT EXISTS tipo_instalacao INT NULL;
+  ADD COLUMN IF NOT EXISTS tipo VARCHAR(10), ADD COLUMN IF NOT EXISTS descricao VARCHAR(255), ADD COLUMN IF NOT EXISTS tipo_instalacao INT NULL,
+  ADD COLUMN IF NOT EXISTS data_acoc DATE NULL;
 CREATE TABLE IF NOT EXISTS almox_matriz.saida (id INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.saida ADD COLUMN IF NOT EXISTS data_requisicao DATE, ADD COLUMN IF NOT EXISTS data_saida DATE NULL,
   ADD COLUMN IF NOT EXISTS data_cancelamento DATE NULL, ADD COLUMN IF NOT EXISTS id_usuario_rm INT, ADD COLUMN IF NOT EXISTS almox VARCHAR(5),
@@ -222,7 +223,7 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento` (id INT NOT NULL AUTO_INCREM
   transp_valor_km DOUBLE NOT NULL DEFAULT 0, transp_km DOUBLE NOT NULL DEFAULT 0, transp_valor DOUBLE NOT NULL DEFAULT 0, transp_valor_km_ret DOUBLE NOT NULL DEFAULT 0,
   transp_km_ret DOUBLE NOT NULL DEFAULT 0, transp_valor_ret DOUBLE NOT NULL DEFAULT 0, custo_adm_percentual DOUBLE NOT NULL DEFAULT 0,
   custo_administrativo DOUBLE NOT NULL DEFAULT 0, custo_outro DOUBLE NOT NULL DEFAULT 0, pf_classe_consumo VARCHAR(10), pf_kw DOUBLE NOT NULL DEFAULT 0,
-  pf_periodo INT NOT NULL DEFAULT 0, observacao TEXT, valor_unitario_homem_hora DOUBLE NOT NULL DEFAULT 0, id_projeto INT NULL, regional INT);
+  pf_periodo INT NOT NULL DEFAULT 0, observacao TEXT, valor_unitario_homem_hora DOUBLE NOT NULL DEFAULT 0, id_projeto INT NULL, regional INT, data_processamento DATE NULL);
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_det` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento INT NOT NULL, id_variavel INT, id_variavel_det INT NULL,
   id_string VARCHAR(30), descricao VARCHAR(255), almox VARCHAR(5), unidade VARCHAR(10), quantidade DOUBLE NOT NULL DEFAULT 0, quantidade_saida DOUBLE NOT NULL DEFAULT 0,
   valor_unitario DOUBLE NOT NULL DEFAULT 0, valor_total DOUBLE NOT NULL DEFAULT 0, valor_unitario_homem_hora DOUBLE NOT NULL DEFAULT 0,
@@ -262,6 +263,11 @@ CREATE TABLE IF NOT EXISTS vida.`cad_cm1` (id INT NOT NULL PRIMARY KEY, descrica
 CREATE TABLE IF NOT EXISTS vida.`cad_cm2` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm3` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_ordem` (id_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento_string VARCHAR(20), part_fin_cons DOUBLE NOT NULL DEFAULT 0);
+-- vehicle system database (named by configuration integracao.bd.veiculos): drivers and their hourly cost, vehicles
+CREATE DATABASE IF NOT EXISTS veiculos CHARACTER SET utf8;
+CREATE TABLE IF NOT EXISTS veiculos.`colaborador` (id INT NOT NULL PRIMARY KEY, nome VARCHAR(150), cpf VARCHAR(20), rg VARCHAR(20), descricao_setor VARCHAR(100), profissao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS veiculos.`colaborador_salario` (id_colaborador INT NOT NULL, ano_mes INT NOT NULL, custo_hora DOUBLE NULL);
+CREATE TABLE IF NOT EXISTS veiculos.`veiculo` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150), placa VARCHAR(10), descricao_marca VARCHAR(100), ano INT NULL, modelo VARCHAR(50));
 -- frmSaida (cont.): the fabrication whose exit frmSaida effects (frmFabricacao)
 CREATE TABLE IF NOT EXISTS almox_matriz.fabricacao (id INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.fabricacao ADD COLUMN IF NOT EXISTS data_documento DATE, ADD COLUMN IF NOT EXISTS data_efetivacao DATE NULL,
