@@ -61,6 +61,7 @@ Partial Public Class frmEntradaDRM
                     cmbTipoNotaFiscal.SelectedIndex = cmbTipoNotaFiscal.FindString(rs.Fields("id_tipo_nota").Value & " - ")
                 End If
 
+                cmbConta.SelectedIndex = cmbConta.FindString(Format(rs.Fields("id_natureza").Value, "00000"))
                 txtContaDebito.Text = rs.Fields("conta_deb").Value & ""
                 txtContaCredito.Text = rs.Fields("conta_cred").Value & ""
 
@@ -74,13 +75,21 @@ Partial Public Class frmEntradaDRM
                 txtSubOrdem.Text = rs.Fields("subordem").Value & ""
                 txtTipoOrdem.Text = rs.Fields("tipo_ordem").Value & ""
 
+                txtCodigo_Var.Text = IIf(Val(rs.Fields("id_pcm").Value & "") > 0, rs.Fields("id_pcm").Value & "", "")
+                If Val(rs.Fields("id_setor").Value & "") > 0 Then LocalizarSetor(rs.Fields("id_setor").Value)
+                If Val(rs.Fields("id_centrocusto").Value & "") > 0 Then SelectCentroCusto(rs.Fields("id_centrocusto").Value)
+                txtVlrCustoODC.Text = Format(ValorCampo(rs, "valor_custo_odc"), "Standard")
+
                 txtLocOrigem.Text = rs.Fields("id_origem").Value & ""
                 txtLocOrigemDescr.Text = rs.Fields("descr_origem").Value & ""
                 txtLocDestino.Text = rs.Fields("id_destino").Value & ""
                 txtLocDestinoDescr.Text = rs.Fields("descr_destino").Value & ""
 
                 'Situação da DRM: efetivada quando tem data de entrada
-                If IsDBNull(rs.Fields("data_entrada").Value) Then
+                btPesqInutilizacao.Enabled = False
+                If Not IsDBNull(rs.Fields("data_cancelamento").Value) Then
+                    StatusInutilizada()
+                ElseIf IsDBNull(rs.Fields("data_entrada").Value) Then
                     lblStatus.Image = imgList.Images(0)
                     lblStatusDescr.Text = "Entrada não efetivada"
                     BloqueiaCampos(False)
@@ -199,7 +208,11 @@ Partial Public Class frmEntradaDRM
     Public Sub LocalizarMaterial(ByVal codigo As String)
         Dim rs As New ADODB.Recordset
 
-        If Not IsNumeric(codigo) Or Not IsNumeric(txtCodigoAux.Text) Then Exit Sub
+        If Not IsNumeric(codigo) Then Exit Sub
+        If Not IsNumeric(txtCodigoAux.Text) Then
+            LocalizarMaterialCadastro(codigo)
+            Exit Sub
+        End If
 
         If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = ? AND `id_material` = ?", New Object() {CInt(txtCodigoAux.Text), CInt(codigo)}, rs, True, False) Then
             If rs.RecordCount > 0 Then
@@ -231,6 +244,8 @@ Partial Public Class frmEntradaDRM
                 txtAliqCofins.Text = Format(ValorCampo(rs, "aliq_cofins"), "Standard")
                 txtValorCofins.Text = Format(ValorCampo(rs, "valor_cofins"), "Standard")
                 calcularValoresIPI()
+            Else
+                LocalizarMaterialCadastro(codigo)
             End If
             rs.Close()
         End If
@@ -554,6 +569,10 @@ Partial Public Class frmEntradaDRM
         sSQL &= "`apenas_transporte` = ?, " & vbNewLine
         sSQL &= "`flag_cancelar_nf` = ?, " & vbNewLine
         sSQL &= "`obs` = ?, " & vbNewLine
+        sSQL &= "`id_pcm` = ?, " & vbNewLine
+        sSQL &= "`id_setor` = ?, " & vbNewLine
+        sSQL &= "`id_centrocusto` = ?, " & vbNewLine
+        sSQL &= "`valor_custo_odc` = ?, " & vbNewLine
         sSQL &= "`regional` = ? " & vbNewLine
         valores.AddRange(New Object() {dtpDataRecebimento.Value.Date, usuario.id, almox, cmbNatureza.Text, Val(Strings.Left(cmbConta.Text, 5)),
                                        txtContaDebito.Text, txtContaCredito.Text, txtContaCredFornec.Text, Val(txtCodigoFornecedor.Text), txtDescrFornecedor.Text,
@@ -561,7 +580,8 @@ Partial Public Class frmEntradaDRM
                                        Numero(txtValorTotalNF.Text), Numero(txtTotalVencimentoNF.Text), Numero(txtValorDesconto.Text), Numero(txtIsentas.Text), Numero(txtOutras.Text),
                                        txtHistoricoNF.Text.Trim, tipo_nota, descr_nota, Val(TxtCodigoCentroCusto.Text), Val(txtCodigoOrdem.Text),
                                        txtOrdem.Text, txtSubOrdem.Text, txtTipoOrdem.Text, IIf(chkCIAP.Checked, 1, 0), IIf(chkSimplesNacionalNota.Checked, 1, 0),
-                                       IIf(ChkApenasTransp.Checked, 1, 0), IIf(chkCancelarNF.Checked, 1, 0), txtMotivoCancelar.Text, intRegional})
+                                       IIf(ChkApenasTransp.Checked, 1, 0), IIf(chkCancelarNF.Checked, 1, 0), txtMotivoCancelar.Text,
+                                       Val(txtCodigo_Var.Text), Val(txtCodigoSetor.Text), Val(Strings.Left(cmbCentroCusto.Text, 3)), Numero(txtVlrCustoODC.Text), intRegional})
         If Not novo Then
             sSQL &= "WHERE `id` = ?"
             valores.Add(id_entrada)
