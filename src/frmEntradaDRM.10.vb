@@ -585,7 +585,11 @@ Partial Public Class frmEntradaDRM
     End Sub
 
     Private Sub SomaValorVencimentoNF()
-        FrmEntradaCombustivel.SomaValorVencimentoNF(lvVencimentoNF, txtTotalVencimentoNF)
+        Dim total As Double = 0
+        For Each item As ListViewItem In lvVencimentoNF.Items
+            total += Convert.ToDouble(item.SubItems(3).Text)
+        Next
+        txtTotalVencimentoNF.Text = Format(total, "Standard")
     End Sub
 
     Private Sub txtDtVencimentoNF_ValueChanged(sender As Object, e As EventArgs) Handles txtDtVencimentoNF.ValueChanged
