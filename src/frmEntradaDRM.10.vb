@@ -107,11 +107,11 @@ Partial Public Class frmEntradaDRM
     End Sub
 
     Private Sub cmbNatureza_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbNatureza.SelectedIndexChanged
-        'O PCM é a origem das DRMs de compras
+        'O PCM e o custo da ODC são das DRMs de compras
         Dim compras As Boolean = (cmbNatureza.Text = "Compras")
-        txtCodigo_Var.Enabled = compras
-        btPesquisarVar.Enabled = compras
-        btLimparPesquisarVar.Enabled = compras
+        For Each ctl As Control In New Control() {txtCodigo_Var, btPesquisarVar, btLimparPesquisarVar, txtCodigoCustoODC, btPesquisarCustoODC, btLimparPesquisarCustoODC}
+            ctl.Enabled = compras
+        Next
         PesquisaContas()
     End Sub
 

@@ -27,6 +27,7 @@ Public Class EntradaDRMTests
         Sql("INSERT INTO centro_custo (id, descricao, id_setor) VALUES (" & id & ", 'Centro DRM', " & id & ")")
         Sql("INSERT INTO ordem (id, ordem, subordem, tipo, descricao) VALUES (" & id & ", 'O" & id & "', 'S1', 'ODC', 'Ordem DRM')")
         Sql("INSERT INTO custo_odc (id, data, ordem, subordem, descr_ordem, valor_total) VALUES (" & id & ", '2026-12-01', 'O" & id & "', 'S1', 'Ordem DRM', 321.5)")
+        Sql("INSERT INTO grupo_tensao (id, descricao) VALUES (" & id & ", 'Grupo DRM')")
         Sql("INSERT INTO pcm (id, descricao, almox, regional) VALUES (" & id & ", 'PCM DRM " & id & "', '" & almox & "', 1)")
         Sql("INSERT INTO pcm_det (id_pcm, item, id_material, descricao, unidade, quantidade_pedida, valor_unitario) VALUES (" & id & ", 1, " & id & ", 'Cabo DRM', 'M', 4, 5), (" & id & ", 2, " & id + 1 & ", 'Poste DRM', 'UN', 1, 100)")
     End Sub
@@ -38,7 +39,7 @@ Public Class EntradaDRMTests
         Next
         Sql("DELETE FROM entrada WHERE id_fornecedor = " & id)
         Sql("DELETE FROM pcm_det WHERE id_pcm = " & id)
-        For Each tabela As String In {"pcm", "custo_odc", "ordem", "centro_custo", "setor", "fornecedor"}
+        For Each tabela As String In {"grupo_tensao", "pcm", "custo_odc", "ordem", "centro_custo", "setor", "fornecedor"}
             Sql("DELETE FROM " & tabela & " WHERE id = " & id)
         Next
         Sql("DELETE FROM material WHERE id IN (" & id & ", " & id + 1 & ")")
@@ -150,6 +151,8 @@ Public Class EntradaDRMTests
         Assert.Equal(321.5, CDbl(frm.txtVlrCustoODC.Text))
         frm.txtCodigo_Var.Text = CStr(id)
         Assert.Equal("PCM DRM " & id, frm.txtDescricaoVar.Text)
+        frm.TabControl1.SelectedTab = frm.TabPage5
+        Assert.Contains(id & " - Grupo DRM", frm.cmbGrupoTensao.Items.Cast(Of String)())
 
         ' A material by its code: quantity, unit value, CFOP, CST and ICMS.
         frm.TabControl1.SelectedTab = frm.TabPage3
