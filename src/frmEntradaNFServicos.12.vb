@@ -123,7 +123,7 @@ Partial Public Class frmEntradaNFServicos
 
 #Region "Localizar"
 
-    Private Sub LocalizarCentroCusto(ByVal codigo As Integer)
+    Public Sub LocalizarCentroCusto(ByVal codigo As Integer)
         modEntradaCompras.LocalizarCentroCusto(codigo, TxtCodigoCentroCusto, txtDescricaoCentroCusto)
     End Sub
 
@@ -346,5 +346,912 @@ Partial Public Class frmEntradaNFServicos
     End Function
 
 #End Region
+
+#Region "Eventos"
+
+    Private Sub frmEntradaNFServicos_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Um dos dois conjuntos de centro de custo, como na entrada de NF-e
+        TxtCodigoCentroCusto.Visible = preencheCentroCusto <> "S"
+        btPesquisarCentroCusto.Visible = preencheCentroCusto <> "S"
+        btApagarCentroCusto.Visible = preencheCentroCusto <> "S"
+        txtDescricaoCentroCusto.Visible = preencheCentroCusto <> "S"
+        txtIDCentroCustoSR.Visible = preencheCentroCusto = "S"
+        btPesquisaCentroCustoSR.Visible = preencheCentroCusto = "S"
+        btExcluirCentroCustoSR.Visible = preencheCentroCusto = "S"
+        txtCentroCustoSR.Visible = preencheCentroCusto = "S"
+
+        FrmEditorFiscalDRM.carregarTipoNota(cmbTipoNotaFiscal)
+        CarregaAlmox(cmbAlmx, 1, 1)
+        CarregaAlmox_v2(CmbAlmox1, "servico")
+        limpar()
+        ' Alíquotas de PIS e COFINS que a tela assume quando a DRS não traz as suas
+        txtAliqPIS.Text = "1,65"
+        txtAliqCofins.Text = "7,60"
+        abrirCampos()
+    End Sub
+
+    Private Sub btSalvar_Click(sender As Object, e As EventArgs) Handles btSalvar.Click
+        Salvar()
+    End Sub
+
+    Private Sub txtCodigo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigo.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtCodigo.Text) Then
+            LocalizarServico(CInt(txtCodigo.Text))
+        End If
+    End Sub
+
+    'Estorno: desfaz o contas a pagar, a contabilização e as ordens do Vida da DRS e a libera para alteração
+    Private Sub btHabilitar_Click(sender As Object, e As EventArgs) Handles btHabilitar.Click
+        Dim bd_financeiro As String = getConfig("integracao.bd.financeiro", "")
+        Dim rs As New ADODB.Recordset
+        Dim idOrigem As Long
+
+        If txtCodigoAux.Text = "" Then Exit Sub
+        If MsgBox("    Deseja estornar essa entrada de serviços? " & vbNewLine & vbNewLine & "Atenção, esse processo é irreversível.", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+            Exit Sub
+        End If
+        idOrigem = CLng(txtCodigoAux.Text)
+
+        If Consultar("SELECT COUNT(*) AS `qtde` FROM `" & bd_financeiro & "`.`pagar` `a` INNER JOIN `" & bd_financeiro & "`.`vencimentos` `b` ON (`a`.`IdLancamento` = `b`.`IdLancamentos`) " &
+                     "WHERE `a`.`id_origem` = ? AND (`b`.`status` = 'Aprovado' OR `b`.`pago` = 'S')", New Object() {idOrigem}, rs, True, False) Then
+            If rs.Fields("qtde").Value > 0 Then
+                rs.Close()
+                MsgBox("Não é possivel realizar o estorno quando o Status for igual a Aprovado ou estiver Pago !", vbInformation, "Aviso")
+                Exit Sub
+            End If
+            rs.Close()
+        End If
+
+        Executar("START TRANSACTION;", True, True, 0)
+        If Consultar("SELECT `idLancamento` FROM `" & bd_financeiro & "`.`pagar` WHERE `id_origem` = ?", New Object() {idOrigem}, rs, True, False) Then
+            Do While Not rs.EOF
+                For Each tabela As String In New String() {"vencimentos` WHERE `IdLancamentos", "pagarvalor` WHERE `IdLancamento", "pagarcentrocusto` WHERE `IdLancamento", "pagar` WHERE `IdLancamento"}
+                    Executar("DELETE FROM `" & bd_financeiro & "`.`" & tabela & "` = ?", New Object() {rs.Fields("idLancamento").Value}, True, True, 0)
+                Next
+                rs.MoveNext()
+            Loop
+            rs.Close()
+        End If
+        Executar("DELETE FROM `" & IIf(getConfig("modo.Sistema", "") = "COMPRAS", "diario_compras", "diario") & "` WHERE `id_docto` = ? AND `tipo` = 'E'", New Object() {idOrigem}, True, True, 0)
+        If txtCodEspelhoODI_O.Text <> "" Then deleteVida(txtCodigoAux.Text, txtCodEspelhoODI_O.Text)
+        If txtCodEspelhoODD_O.Text <> "" Then deleteVida(txtCodigoAux.Text, txtCodEspelhoODD_O.Text)
+        Executar("UPDATE `entrada_servicos` SET `data_exportacao` = NULL WHERE `id` = ?", New Object() {idOrigem}, True, True, 0)
+        Executar("COMMIT;", True, True, 0)
+
+        txtExportado.Text = "Não Exportado"
+        abrirCampos()
+    End Sub
+
+    'Reparo: as telas de retorno e de custos do reparo, como no menu
+    Private Sub btRetornoReparo_Click(sender As Object, e As EventArgs) Handles btRetornoReparo.Click
+        Dim frm As New frmReparoRetorno
+        frm.Show(Me)
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim frm As New frmReparoCusto
+        frm.Show(Me)
+    End Sub
+
+    Private Sub ChkApenasFiscal_CheckedChanged(sender As Object, e As EventArgs) Handles ChkApenasFiscal.CheckedChanged
+        verificaSomenteFiscal()
+    End Sub
+
+    'DARF exige o tipo da nota
+    Private Sub ChkDarf_CheckedChanged(sender As Object, e As EventArgs) Handles ChkDarf.CheckedChanged
+        If ChkDarf.Checked And cmbTipoNotaFiscal.Text = "" Then cmbTipoNotaFiscal.Select()
+    End Sub
+
+    Private Sub chkContabilManual_CheckedChanged(sender As Object, e As EventArgs) Handles chkContabilManual.CheckedChanged
+        verificarConabilizacaoManual()
+        btAddManual.Enabled = chkContabilManual.Checked
+    End Sub
+
+    'O total dos custos só vai para a nota sem contabilização manual
+    Private Sub chkContabilManual_Click(sender As Object, e As EventArgs) Handles chkContabilManual.Click
+        SomaValorCusto()
+    End Sub
+
+    'Contas da contabilização manual da DRS, como na entrada
+    Private Sub btAddManual_Click(sender As Object, e As EventArgs) Handles btAddManual.Click
+        If txtCodigoAux.Text <> "" Then
+            Dim frm As New FrmContabilManual(CInt(txtCodigoAux.Text), txtContaCredFornec.Text, txtValorTotCusto.Text, "", txtContaDebito.Text, txtContaCredFornec.Text, txtValorTotalNF.Text)
+            frm.ShowDialog()
+        Else
+            MsgBox("Selecione uma DRS.", MsgBoxStyle.Information, "Contabilização")
+        End If
+    End Sub
+
+    Private Sub chkItemImobilizado_Click(sender As Object, e As EventArgs) Handles chkItemImobilizado.Click
+        verificarItemImobilizado()
+    End Sub
+
+    Private Sub chkItemImobilizadoODD_Click(sender As Object, e As EventArgs) Handles chkItemImobilizadoODD.Click
+        verificarItemImobilizadoODD()
+    End Sub
+
+    '--- datas: a máscara e o calendário mostram a mesma data
+    Private Sub validarData(ByVal msk As MaskedTextBox, ByVal dtp As DateTimePicker)
+        If msk.Text = "  /  /" Then Exit Sub
+        If Not IsDate(msk.Text) Then
+            MsgBox("Data Inválida.", vbExclamation, "Atenção")
+            msk.Text = ""
+            msk.Focus()
+        Else
+            dtp.Value = CDate(msk.Text)
+        End If
+    End Sub
+
+    Private Sub MSK_dataLancamento_LostFocus(sender As Object, e As EventArgs) Handles MSK_dataLancamento.LostFocus
+        validarData(MSK_dataLancamento, dtLancamento)
+    End Sub
+
+    Private Sub MskDataEmissao_LostFocus(sender As Object, e As EventArgs) Handles MskDataEmissao.LostFocus
+        validarData(MskDataEmissao, dtpDataEmissao)
+    End Sub
+
+    Private Sub MskVEncimento_LostFocus(sender As Object, e As EventArgs) Handles MskVEncimento.LostFocus
+        validarData(MskVEncimento, txtDtVencimentoNF)
+    End Sub
+
+    Private Sub dtLancamento_ValueChanged(sender As Object, e As EventArgs) Handles dtLancamento.ValueChanged
+        MSK_dataLancamento.Text = dtLancamento.Value.ToShortDateString
+        dtCusto.Value = dtLancamento.Value
+    End Sub
+
+    Private Sub dtpDataEmissao_ValueChanged(sender As Object, e As EventArgs) Handles dtpDataEmissao.ValueChanged
+        MskDataEmissao.Text = dtpDataEmissao.Value.ToShortDateString
+    End Sub
+
+    Private Sub txtDtVencimentoNF_ValueChanged(sender As Object, e As EventArgs) Handles txtDtVencimentoNF.ValueChanged
+        MskVEncimento.Text = txtDtVencimentoNF.Value.ToShortDateString
+    End Sub
+
+    'Duplo clique tira o vencimento da lista
+    Private Sub lvVencimentoNF_DoubleClick(sender As Object, e As EventArgs) Handles lvVencimentoNF.DoubleClick
+        For Each item As ListViewItem In lvVencimentoNF.SelectedItems
+            item.Remove()
+        Next
+        SomaValorVencimentoNF()
+    End Sub
+
+    '--- fornecedor, histórico, nota
+    Private Sub txtCodigoFornecedor_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoFornecedor.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtCodigoFornecedor.Text) Then LocalizarFornecedor(CInt(txtCodigoFornecedor.Text))
+    End Sub
+
+    Private Sub btLimparFornecedor_Click(sender As Object, e As EventArgs) Handles btLimparFornecedor.Click
+        txtCodigoFornecedor.Clear()
+        txtDescricaoFornecedor.Clear()
+        txtContaCredFornec.Clear()
+        txtCNPJFornec.Clear()
+        txtIdUfFornecedor.Clear()
+        txtIdNaturezaRendimento.Clear()
+        txtCodigoNatureza.Clear()
+    End Sub
+
+    Private Sub btLocalizarHistorico_Click(sender As Object, e As EventArgs) Handles btLocalizarHistorico.Click
+        PesquisarHistorico(Me, "LocalizarHistorico", "ativo=1")
+    End Sub
+
+    Private Sub txtCodigoHistorico_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoHistorico.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtCodigoHistorico.Text) Then LocalizarHistorico(CDbl(txtCodigoHistorico.Text))
+    End Sub
+
+    'O complemento vai para o histórico da nota
+    Private Sub txtComplementoHistorico_Leave(sender As Object, e As EventArgs) Handles txtComplementoHistorico.Leave
+        If txtComplementoHistorico.Text.Trim <> "" Then
+            txtHistoricoNF.Text = Trim(txtDescricaoHistorico.Text & " " & txtComplementoHistorico.Text.Trim)
+        End If
+    End Sub
+
+    Private Sub txtNumeroNF_LostFocus(sender As Object, e As EventArgs) Handles txtNumeroNF.LostFocus
+        If txtNumeroNF.Text <> "" And txtCodigoFornecedor.Text <> "" Then VerificarNota()
+        preencherChave()
+    End Sub
+
+    Private Sub txtSerieNf_LostFocus(sender As Object, e As EventArgs) Handles txtSerieNf.LostFocus
+        preencherChave()
+    End Sub
+
+    Private Sub cmbTipoNotaFiscal_LostFocus(sender As Object, e As EventArgs) Handles cmbTipoNotaFiscal.LostFocus
+        preencherChave()
+    End Sub
+
+    Private Sub txtChaveEletronica_GotFocus(sender As Object, e As EventArgs) Handles txtChaveEletronica.GotFocus
+        preencherChave()
+    End Sub
+
+    Private Sub txtChaveEletronica_LostFocus(sender As Object, e As EventArgs) Handles txtChaveEletronica.LostFocus
+        If txtChaveEletronica.Text <> "" And txtChaveEletronica.Text.Length <> 44 Then
+            MsgBox("O campo Chave Eletrônica precisa ter 44 dígitos!", vbExclamation, "Atenção.")
+        End If
+    End Sub
+
+    Private Sub btPesquisaCFOP_Click(sender As Object, e As EventArgs) Handles btPesquisaCFOP.Click
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarCFOP"
+        frm.p3Tabela = "cfop"
+        frm.p4CriterioOpcional = ""
+        frm.p5OrdemListagem = "cfop"
+        frm.p6Colunas = cfopPesqP6
+        frm.p7ColunasLista = cfopPesqP7
+        frm.p8ColunasFiltro = cfopPesqP8
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Public Sub LocalizarCFOP(ByVal id As Integer, ByVal cfop As String)
+        txtCFOP.Text = cfop
+        If txtMaterialCFOP.Text = "" Then txtMaterialCFOP.Text = cfop
+    End Sub
+
+    'O CFOP da nota é o dos itens que não têm o seu
+    Private Sub txtCFOP_LostFocus(sender As Object, e As EventArgs) Handles txtCFOP.LostFocus
+        If txtMaterialCFOP.Text = "" Then txtMaterialCFOP.Text = txtCFOP.Text
+    End Sub
+
+    Private Sub txtMaterialCFOP_LostFocus(sender As Object, e As EventArgs) Handles txtMaterialCFOP.LostFocus
+        If txtMaterialCFOP.Text = "" Then txtMaterialCFOP.Text = txtCFOP.Text
+    End Sub
+
+    Private Sub txtCstICMS_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCstICMS.KeyPress
+        somenteInteger(e.KeyChar, txtCstICMS, False)
+    End Sub
+
+    '--- valores da nota
+    Private Sub formatarValor(ByVal txt As TextBox)
+        If IsNumeric(txt.Text) Then
+            txt.Text = Format(CDbl(txt.Text), "Standard")
+        Else
+            txt.Text = "0,00"
+        End If
+    End Sub
+
+    Private Sub txtValorTotalNF_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorTotalNF.KeyPress
+        somenteDouble(e.KeyChar, txtValorTotalNF, False)
+    End Sub
+
+    Private Sub txtValorTotalNF_LostFocus(sender As Object, e As EventArgs) Handles txtValorTotalNF.LostFocus
+        formatarValor(txtValorTotalNF)
+    End Sub
+
+    Private Sub txtOutras_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtOutras.KeyPress
+        somenteDouble(e.KeyChar, txtOutras, False)
+    End Sub
+
+    Private Sub txtIsentas_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtIsentas.KeyPress
+        somenteDouble(e.KeyChar, txtIsentas, False)
+    End Sub
+
+    'Isentas e outras somam o valor da nota
+    Private Sub txtIsentas_LostFocus(sender As Object, e As EventArgs) Handles txtIsentas.LostFocus
+        formatarValor(txtIsentas)
+        txtOutras.Text = Format(Numero(txtValorTotalNF.Text) - CDbl(txtIsentas.Text), "Standard")
+    End Sub
+
+    '--- PIS e COFINS: valor = base x alíquota
+    Private Sub calcularPisCofins()
+        formatarValor(txtBasePIS_COFINS)
+        formatarValor(txtAliqPIS)
+        formatarValor(txtAliqCofins)
+        txtValorPIS.Text = Format(CDbl(txtBasePIS_COFINS.Text) * CDbl(txtAliqPIS.Text) / 100, "Standard")
+        txtValorCofins.Text = Format(CDbl(txtBasePIS_COFINS.Text) * CDbl(txtAliqCofins.Text) / 100, "Standard")
+    End Sub
+
+    Private Sub txtPisCofins_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBasePIS_COFINS.KeyDown, txtAliqPIS.KeyDown, txtAliqCofins.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            SelectNextControl(CType(sender, Control), True, True, True, True)
+        End If
+    End Sub
+
+    Private Sub txtBasePIS_COFINS_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBasePIS_COFINS.KeyPress
+        somenteDouble(e.KeyChar, txtBasePIS_COFINS, False)
+    End Sub
+
+    Private Sub txtAliqPIS_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqPIS.KeyPress
+        somenteDouble(e.KeyChar, txtAliqPIS, False)
+    End Sub
+
+    Private Sub txtAliqCofins_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqCofins.KeyPress
+        somenteDouble(e.KeyChar, txtAliqCofins, False)
+    End Sub
+
+    Private Sub txtPisCofins_LostFocus(sender As Object, e As EventArgs) Handles txtBasePIS_COFINS.LostFocus, txtAliqPIS.LostFocus, txtAliqCofins.LostFocus
+        calcularPisCofins()
+    End Sub
+
+    '--- serviço (almox do módulo serviço), código de serviço, contrato, centro de custo
+    Public Sub LocalizarAlmox(ByVal codigo As String)
+        CmbAlmox1.SelectedIndex = -1
+        For i As Integer = 0 To CmbAlmox1.Items.Count - 1
+            If CmbAlmox1.Items(i).ToString.Split("-"c)(0).Trim = codigo.Trim Then CmbAlmox1.SelectedIndex = i
+        Next
+        If CmbAlmox1.SelectedIndex = -1 Then
+            TxtCodigoAlmox.Clear()
+            txtDescricaoAlmox.Clear()
+        End If
+    End Sub
+
+    'O serviço escolhido no combo aparece nos campos e dá as contas do custo informado
+    Private Sub CmbAlmox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbAlmox1.SelectedIndexChanged
+        If CmbAlmox1.SelectedIndex = -1 Then Exit Sub
+        Dim partes() As String = CmbAlmox1.Text.Split(New Char() {"-"c}, 2)
+        TxtCodigoAlmox.Text = partes(0).Trim
+        txtDescricaoAlmox.Text = IIf(partes.Length > 1, partes(partes.Length - 1), "").ToString.Trim
+        If txtCodCusto.Text <> "" Then sCarregaSemFornecedor()
+    End Sub
+
+    Private Sub TxtCodigoAlmox_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtCodigoAlmox.KeyDown
+        If e.KeyCode = Keys.Enter And TxtCodigoAlmox.Text <> "" Then LocalizarAlmox(TxtCodigoAlmox.Text)
+    End Sub
+
+    Private Sub btPesquisaAlmox_Click(sender As Object, e As EventArgs) Handles btPesquisaAlmox.Click
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarAlmox"
+        frm.p3Tabela = "almox"
+        frm.p4CriterioOpcional = "mod_serv=1"
+        frm.p5OrdemListagem = "id"
+        frm.p6Colunas = p6Almox
+        frm.p7ColunasLista = p7Almox
+        frm.p8ColunasFiltro = p8Almox
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btLimpaAlmox_Click(sender As Object, e As EventArgs) Handles btLimpaAlmox.Click
+        CmbAlmox1.SelectedIndex = -1
+        TxtCodigoAlmox.Clear()
+        txtDescricaoAlmox.Clear()
+    End Sub
+
+    Private Sub btBuscarCodigoServico_Click(sender As Object, e As EventArgs) Handles btBuscarCodigoServico.Click
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarCodigoServico"
+        frm.p3Tabela = "codigo_servico"
+        frm.p4CriterioOpcional = ""
+        frm.p5OrdemListagem = "codigo_servico"
+        frm.p6Colunas = p6CodServico
+        frm.p7ColunasLista = p7CodServico
+        frm.p8ColunasFiltro = p8CodServico
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Private Sub txtIdCodigoServico_KeyDown(sender As Object, e As KeyEventArgs) Handles txtIdCodigoServico.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtIdCodigoServico.Text) Then LocalizarCodigoServico(CInt(txtIdCodigoServico.Text))
+    End Sub
+
+    Private Sub txtIdCodigoServico_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtIdCodigoServico.KeyPress
+        somenteInteger(e.KeyChar, txtIdCodigoServico, False)
+    End Sub
+
+    Private Sub btBuscaContrato_Click(sender As Object, e As EventArgs) Handles btBuscaContrato.Click
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarContrato"
+        frm.p3Tabela = "`" & getConfig("integracao.bd.financeiro", "") & "`.`contrato`"
+        frm.p4CriterioOpcional = ""
+        frm.p5OrdemListagem = "contrato"
+        frm.p6Colunas = contratoP6
+        frm.p7ColunasLista = contratoP7
+        frm.p8ColunasFiltro = contratoP8
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btExcluirContrato_Click(sender As Object, e As EventArgs) Handles btExcluirContrato.Click
+        txtNumeroContrato.Text = ""
+        txtDescricaoContrato.Text = ""
+        txtIdContrato.Text = ""
+    End Sub
+
+    'Enter no número do contrato procura o contrato com esse número
+    Private Sub txtNumeroContrato_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNumeroContrato.KeyDown
+        Dim rs As New ADODB.Recordset
+        If e.KeyCode <> Keys.Enter Or txtNumeroContrato.Text = "" Then Exit Sub
+        If Consultar("SELECT `id` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`contrato` WHERE `contrato` = ?", New Object() {txtNumeroContrato.Text}, rs, True, False) Then
+            If rs.RecordCount > 0 Then
+                LocalizarContrato(rs.Fields("id").Value)
+            Else
+                btExcluirContrato.PerformClick()
+            End If
+            rs.Close()
+        End If
+    End Sub
+
+    Private Sub btPesquisarCentroCusto_Click(sender As Object, e As EventArgs) Handles btPesquisarCentroCusto.Click
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarCentroCusto"
+        frm.p3Tabela = "`" & getConfig("integracao.bd.financeiro", "") & "`.`centro_custo`"
+        frm.p4CriterioOpcional = ""
+        frm.p5OrdemListagem = "id"
+        frm.p6Colunas = centroCustoP6
+        frm.p7ColunasLista = centroCustoP7
+        frm.p8ColunasFiltro = centroCustoP8
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Private Sub TxtCodigoCentroCusto_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtCodigoCentroCusto.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(TxtCodigoCentroCusto.Text) Then LocalizarCentroCusto(CInt(TxtCodigoCentroCusto.Text))
+    End Sub
+
+    Private Sub TxtCodigoCentroCusto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtCodigoCentroCusto.KeyPress
+        somenteInteger(e.KeyChar, TxtCodigoCentroCusto, False)
+    End Sub
+
+    Private Sub btApagarCentroCusto_Click(sender As Object, e As EventArgs) Handles btApagarCentroCusto.Click
+        TxtCodigoCentroCusto.Clear()
+        txtDescricaoCentroCusto.Clear()
+    End Sub
+
+    'Centro de custo SR (preenche.centro.custo.automatico): o mesmo centro de custo do financeiro
+    Public Sub LocalizarCentroCustoSR(ByVal codigo As Integer)
+        modEntradaCompras.LocalizarCentroCusto(codigo, txtIDCentroCustoSR, txtCentroCustoSR)
+        txtCodigoCCustoSR.Text = txtIDCentroCustoSR.Text
+    End Sub
+
+    Private Sub btPesquisaCentroCustoSR_Click(sender As Object, e As EventArgs) Handles btPesquisaCentroCustoSR.Click
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarCentroCustoSR"
+        frm.p3Tabela = "`" & getConfig("integracao.bd.financeiro", "") & "`.`centro_custo`"
+        frm.p4CriterioOpcional = ""
+        frm.p5OrdemListagem = "id"
+        frm.p6Colunas = centroCustoSRP6
+        frm.p7ColunasLista = centroCustoSRP7
+        frm.p8ColunasFiltro = centroCustoSRP8
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Private Sub txtIDCentroCustoSR_KeyDown(sender As Object, e As KeyEventArgs) Handles txtIDCentroCustoSR.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtIDCentroCustoSR.Text) Then LocalizarCentroCustoSR(CInt(txtIDCentroCustoSR.Text))
+    End Sub
+
+    Private Sub btExcluirCentroCustoSR_Click(sender As Object, e As EventArgs) Handles btExcluirCentroCustoSR.Click
+        txtIDCentroCustoSR.Clear()
+        txtCentroCustoSR.Clear()
+        txtCodigoCCustoSR.Clear()
+    End Sub
+
+    '--- local de origem e de destino (cidades)
+    Public Sub LocalizarCidadeOrigem(ByVal codigo As Double)
+        LocalizarCidade(codigo, txtLocOrigem, txtLocOrigemDescr)
+    End Sub
+
+    Public Sub LocalizarCidadeDestino(ByVal codigo As Double)
+        LocalizarCidade(codigo, txtLocDestino, txtLocDestinoDescr)
+    End Sub
+
+    Private Sub LocalizarCidade(ByVal codigo As Double, ByVal txtCodigoCidade As TextBox, ByVal txtDescricaoCidade As TextBox)
+        Dim rst As New ADODB.Recordset
+        txtCodigoCidade.Text = ""
+        txtDescricaoCidade.Text = ""
+        If Consultar("SELECT a.id, concat(a.descricao,'-', b.sigla) AS cidade FROM " & strServidorCEP & ".cidade a, " & strServidorCEP & ".uf b WHERE a.id_uf = b.id AND a.id = ?", New Object() {codigo}, rst, True, False) Then
+            If rst.RecordCount > 0 Then
+                txtCodigoCidade.Text = rst.Fields("id").Value
+                txtDescricaoCidade.Text = rst.Fields("cidade").Value & ""
+            End If
+            rst.Close()
+        End If
+    End Sub
+
+    Private Sub PesquisarCidade(ByVal metodo As String)
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = metodo
+        frm.p3Tabela = strServidorCEP & ".cidade a," & strServidorCEP & ".uf b"
+        frm.p4CriterioOpcional = "a.id_uf = b.id"
+        frm.p5OrdemListagem = "a.id"
+        frm.p6Colunas = p6Cidadenss
+        frm.p7ColunasLista = p7Cidadenss
+        frm.p8ColunasFiltro = p8Cidadenss
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btPesquisaLocOrigem_Click(sender As Object, e As EventArgs) Handles btPesquisaLocOrigem.Click
+        PesquisarCidade("LocalizarCidadeOrigem")
+    End Sub
+
+    Private Sub btPesquisaLocDestino_Click(sender As Object, e As EventArgs) Handles btPesquisaLocDestino.Click
+        PesquisarCidade("LocalizarCidadeDestino")
+    End Sub
+
+    Private Sub btLocOrigemDel_Click(sender As Object, e As EventArgs) Handles btLocOrigemDel.Click
+        txtLocOrigem.Clear()
+        txtLocOrigemDescr.Clear()
+    End Sub
+
+    Private Sub btLocDestinoDel_Click(sender As Object, e As EventArgs) Handles btLocDestinoDel.Click
+        txtLocDestino.Clear()
+        txtLocDestinoDescr.Clear()
+    End Sub
+
+    Private Sub txtLocOrigem_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLocOrigem.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtLocOrigem.Text) Then LocalizarCidadeOrigem(CDbl(txtLocOrigem.Text))
+    End Sub
+
+    Private Sub txtLocDestino_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLocDestino.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtLocDestino.Text) Then LocalizarCidadeDestino(CDbl(txtLocDestino.Text))
+    End Sub
+
+    Private Sub txtLocOrigem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtLocOrigem.KeyPress
+        somenteInteger(e.KeyChar, txtLocOrigem, False)
+    End Sub
+
+    Private Sub txtLocDestino_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtLocDestino.KeyPress
+        somenteInteger(e.KeyChar, txtLocDestino, False)
+    End Sub
+
+    '--- materiais
+    Public Sub LocalizarMaterial(ByVal codigo As Integer)
+        Dim rs As New ADODB.Recordset
+        txtCodigoMaterial.Text = ""
+        txtDescrMaterial.Text = ""
+        txtUnidade.Text = ""
+        If Consultar("SELECT `id`, `descricao`, `unidade` FROM `material` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
+            If rs.RecordCount > 0 Then
+                txtCodigoMaterial.Text = Format(rs.Fields("id").Value, "00000")
+                txtDescrMaterial.Text = rs.Fields("descricao").Value & ""
+                txtUnidade.Text = rs.Fields("unidade").Value & ""
+            End If
+            rs.Close()
+        End If
+    End Sub
+
+    Private Sub btPesquisarMaterial_Click(sender As Object, e As EventArgs) Handles btPesquisarMaterial.Click
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarMaterial"
+        frm.p3Tabela = "material"
+        frm.p4CriterioOpcional = ""
+        frm.p5OrdemListagem = "id"
+        frm.p6Colunas = p6MatSimples
+        frm.p7ColunasLista = p7MatSimples
+        frm.p8ColunasFiltro = p8MatSimples
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    'Código digitado e ainda não procurado: procura ao sair da pesquisa
+    Private Sub btPesquisarMaterial_LostFocus(sender As Object, e As EventArgs) Handles btPesquisarMaterial.LostFocus
+        If IsNumeric(txtCodigoMaterial.Text) And txtDescrMaterial.Text = "" Then LocalizarMaterial(CInt(txtCodigoMaterial.Text))
+    End Sub
+
+    Private Sub btLimparPesquisarMaterial_Click(sender As Object, e As EventArgs) Handles btLimparPesquisarMaterial.Click
+        txtCodigoMaterial.Clear()
+        txtDescrMaterial.Clear()
+        txtUnidade.Clear()
+    End Sub
+
+    Private Sub txtCodigoMaterial_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoMaterial.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtCodigoMaterial.Text) Then
+            e.SuppressKeyPress = True
+            LocalizarMaterial(CInt(txtCodigoMaterial.Text))
+        End If
+    End Sub
+
+    Private Sub txtCodigoMaterial_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoMaterial.KeyPress
+        somenteInteger(e.KeyChar, txtCodigoMaterial, False)
+    End Sub
+
+    'Valor do item: quantidade x unitário - desconto
+    Private Sub calcularItemMaterial()
+        formatarValor(txtQtdeMaterial)
+        formatarValor(txtValorUnitMaterial)
+        formatarValor(txtDescontoItem)
+        If CDbl(txtQtdeMaterial.Text) > 0 And CDbl(txtValorUnitMaterial.Text) > 0 Then
+            txtValorTotalItemMaterial.Text = Format(CDbl(txtQtdeMaterial.Text) * CDbl(txtValorUnitMaterial.Text) - CDbl(txtDescontoItem.Text), "Standard")
+        End If
+    End Sub
+
+    Private Sub txtItemMaterial_LostFocus(sender As Object, e As EventArgs) Handles txtQtdeMaterial.LostFocus, txtValorUnitMaterial.LostFocus, txtDescontoItem.LostFocus
+        calcularItemMaterial()
+    End Sub
+
+    Private Sub txtValorTotalItemMaterial_LostFocus(sender As Object, e As EventArgs) Handles txtValorTotalItemMaterial.LostFocus
+        formatarValor(txtValorTotalItemMaterial)
+    End Sub
+
+    'Linha de listMaterial nas colunas que carregarMateriais lê e sSalva_GridMateriais grava
+    Private Function itemMaterial() As ListViewItem
+        Dim item As New ListViewItem(Format(Val(txtCodigoMaterial.Text), "00000"))
+        item.SubItems.Add(txtDescrMaterial.Text)
+        For Each txt As TextBox In New TextBox() {txtQtdeMaterial, txtValorUnitMaterial, txtValorTotalItemMaterial, txtValorICMSUnitarioMat, txtValorICMSSubst, txtDescontoItem}
+            item.SubItems.Add(Format(Numero(txt.Text), "Standard"))
+        Next
+        item.SubItems.Add(txtUnidade.Text)
+        item.SubItems.Add(txtNCM.Text)
+        item.SubItems.Add(txtCST.Text)
+        item.SubItems.Add(txtMaterialCFOP.Text)
+        item.SubItems.Add(Format(Numero(txtAliqICMSMaterial.Text), "Standard"))
+        item.SubItems.Add(Format(Numero(txtAliqicmsSub.Text), "Standard"))
+        item.SubItems.Add(cboParcela.Text)
+        Return item
+    End Function
+
+    Private Sub somarMateriais()
+        Dim total As Double = 0
+        For Each item As ListViewItem In listMaterial.Items
+            total += CDbl(item.SubItems(4).Text)
+        Next
+        txtValorTotalMaterial.Text = Format(total, "Standard")
+    End Sub
+
+    Private Sub btAddMaterial_Click(sender As Object, e As EventArgs) Handles btAddMaterial.Click
+        If txtCodigoMaterial.Text = "" Or txtDescrMaterial.Text = "" Then
+            MsgBox("Favor informar o material!", vbExclamation)
+            txtCodigoMaterial.Focus()
+            Exit Sub
+        End If
+        calcularItemMaterial()
+        If CDbl(txtValorTotalItemMaterial.Text) <= 0 Then
+            MsgBox("O valor do item deve ser maior que zero!", vbExclamation)
+            txtQtdeMaterial.Focus()
+            Exit Sub
+        End If
+        listMaterial.Items.Add(itemMaterial())
+        LimparCamposMaterial(False)
+        somarMateriais()
+        txtCodigoMaterial.Focus()
+    End Sub
+
+    'Troca a linha marcada pelos valores dos campos
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If listMaterial.SelectedItems.Count = 0 Or txtCodigoMaterial.Text = "" Then Exit Sub
+        calcularItemMaterial()
+        Dim indice As Integer = listMaterial.SelectedItems(0).Index
+        listMaterial.Items.RemoveAt(indice)
+        listMaterial.Items.Insert(indice, itemMaterial())
+        LimparCamposMaterial(False)
+        somarMateriais()
+    End Sub
+
+    Private Sub btDelMaterial_Click(sender As Object, e As EventArgs) Handles btDelMaterial.Click
+        For Each item As ListViewItem In listMaterial.SelectedItems
+            item.Remove()
+        Next
+        somarMateriais()
+    End Sub
+
+    Private Sub btExcluirTudo_Click(sender As Object, e As EventArgs) Handles btExcluirTudo.Click
+        If listMaterial.Items.Count = 0 Then Exit Sub
+        If MsgBox("Deseja excluir todos os materiais?", vbQuestion + vbYesNo) = vbYes Then
+            LimparCamposMaterial(True)
+        End If
+    End Sub
+
+    '--- custos
+    Private Sub btLocalizarTipoCusto_Click(sender As Object, e As EventArgs) Handles btLocalizarTipoCusto.Click
+        If getConfig("integracao.bd.financeiro", "") <> "" Then
+            PesquisarTipoCusto(Me, "LocalizarCusto", "ativo=1")
+        Else
+            MsgBox("Integração com financeiro.NET inexistente! Favor inserir o custo manualmente.", MsgBoxStyle.Exclamation)
+        End If
+    End Sub
+
+    Private Sub btLimparTipoCusto_Click(sender As Object, e As EventArgs) Handles btLimparTipoCusto.Click
+        txtCodCusto.Clear()
+        txtDescCusto.Clear()
+        cmbContaCusto.Items.Clear()
+        cmbContaCusto.Text = ""
+        cmbContaCusto_D.Items.Clear()
+        cmbContaCusto_D.Text = ""
+        txtValorCusto.Text = "0,00"
+    End Sub
+
+    Private Sub btAddCusto_Click(sender As Object, e As EventArgs) Handles btAddCusto.Click
+        addCustos()
+    End Sub
+
+    Private Sub btRemoveCusto_Click(sender As Object, e As EventArgs) Handles btRemoveCusto.Click
+        removeCustoLista()
+    End Sub
+
+    Private Sub txtValorCusto_KeyDown(sender As Object, e As KeyEventArgs) Handles txtValorCusto.KeyDown
+        If e.KeyCode = Keys.Enter Then btAddCusto.Focus()
+    End Sub
+
+    Private Sub txtValorCusto_LostFocus(sender As Object, e As EventArgs) Handles txtValorCusto.LostFocus
+        formatarValor(txtValorCusto)
+    End Sub
+
+    Private Sub txtValorTotCusto_Leave(sender As Object, e As EventArgs) Handles txtValorTotCusto.Leave
+        formatarValor(txtValorTotCusto)
+    End Sub
+
+    '--- ordens do Vida (ODI e ODD) do item imobilizado
+    Public Sub LocalizarEspelhoODI(ByVal codigo As String)
+        txtCodEspelhoODI.Text = codigo
+        LocalizarOrdemODI(codigo, txtCodigoAux.Text)
+    End Sub
+
+    Public Sub LocalizarEspelhoODD(ByVal codigo As String)
+        txtCodEspelhoODD.Text = codigo
+        LocalizarOrdemODD(codigo, txtCodigoAux.Text)
+    End Sub
+
+    Private Sub PesquisarOrdemVida(ByVal metodo As String, ByVal modelos As String, ByVal p6(,) As String, ByVal p7() As String, ByVal p8() As String)
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = metodo
+        frm.p3Tabela = "`" & getConfig("integracao.bd.vida", "") & "`.`cad_ordem`"
+        frm.p4CriterioOpcional = "`modelo_ordem` IN (" & modelos & ") AND (ISNULL(acoc_dt_emissao) OR acoc_dt_emissao = '0000-00-00')"
+        frm.p5OrdemListagem = "id_ordem,sub_ordem"
+        frm.p6Colunas = p6
+        frm.p7ColunasLista = p7
+        frm.p8ColunasFiltro = p8
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btPesqCustoODI_Click(sender As Object, e As EventArgs) Handles btPesqCustoODI.Click
+        PesquisarOrdemVida("LocalizarEspelhoODI", "'ODI','ODS'", p6OrdemODI, p7OrdemODI, p8OrdemODI)
+    End Sub
+
+    Private Sub btPesqCustoODD_Click(sender As Object, e As EventArgs) Handles btPesqCustoODD.Click
+        PesquisarOrdemVida("LocalizarEspelhoODD", "'ODD'", p6OrdemODD, p7OrdemODD, p8OrdemODD)
+    End Sub
+
+    Private Sub btLimpaCamposODI_Click(sender As Object, e As EventArgs) Handles btLimpaCamposODI.Click
+        txtCodEspelhoODI.Text = ""
+        txtOrdemODI.Text = ""
+        txtSubOrdemODI.Text = ""
+        txtTipoOrdemODI.Text = ""
+        txtDescricaoODI.Text = ""
+    End Sub
+
+    Private Sub btLimpaCamposODD_Click(sender As Object, e As EventArgs) Handles btLimpaCamposODD.Click
+        txtCodEspelhoODD.Text = ""
+        txtOrdemODD.Text = ""
+        txtSubOrdemODD.Text = ""
+        txtTipoOrdemODD.Text = ""
+        txtDescricaoODD.Text = ""
+    End Sub
+
+    Private Sub txtCodEspelhoODI_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodEspelhoODI.KeyDown
+        If e.KeyCode = Keys.Enter And txtCodEspelhoODI.Text <> "" Then LocalizarEspelhoODI(txtCodEspelhoODI.Text)
+    End Sub
+
+    Private Sub txtCodEspelhoODD_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodEspelhoODD.KeyDown
+        If e.KeyCode = Keys.Enter And txtCodEspelhoODD.Text <> "" Then LocalizarEspelhoODD(txtCodEspelhoODD.Text)
+    End Sub
+
+    Private Sub txtCodEspelhoODI_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodEspelhoODI.KeyPress
+        somenteInteger(e.KeyChar, txtCodEspelhoODI, False)
+    End Sub
+
+    Private Sub txtCodEspelhoODD_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodEspelhoODD.KeyPress
+        somenteInteger(e.KeyChar, txtCodEspelhoODD, False)
+    End Sub
+
+    Private Sub txtValorTotODI_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorTotODI.KeyPress
+        somenteDouble(e.KeyChar, txtValorTotODI, False)
+    End Sub
+
+    Private Sub txtValorTotODD_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorTotODD.KeyPress
+        somenteDouble(e.KeyChar, txtValorTotODD, False)
+    End Sub
+
+    '--- retenções: linhas de custo do tipo do tributo, vistas em dgvBloco1 (como em carregarRetencao)
+    Public Sub LocalizarCustoRetencao(ByVal id As Double)
+        Dim rs As New ADODB.Recordset
+        txtCodCustoRetencao.Text = ""
+        txtDescricaoCustoRetencao.Text = ""
+        txtAliquotaRetencao.Text = "0,00"
+        If Consultar("SELECT `descricao`, `sinal`, `percentual` FROM `" & getConfig("integracao.bd.financeiro", "") & "`.`tipo_custo` WHERE `id` = ?", New Object() {id}, rs, True, False) Then
+            If rs.RecordCount > 0 Then
+                txtCodCustoRetencao.Text = Format(id, "00000")
+                txtDescricaoCustoRetencao.Text = rs.Fields("descricao").Value & ""
+                txtSomar_SubtrairRetencao.Text = rs.Fields("sinal").Value & ""
+                txtAliquotaRetencao.Text = Format(Numero(rs.Fields("percentual").Value & ""), "Standard")
+            End If
+            rs.Close()
+        End If
+        formatarValor(txtValorBaseRetencao)
+        txtImpostoRetencao.Text = Format(CDbl(txtValorBaseRetencao.Text) * CDbl(txtAliquotaRetencao.Text) / 100, "Standard")
+    End Sub
+
+    Private Sub btPesquisarCustoRetencao_Click(sender As Object, e As EventArgs) Handles btPesquisarCustoRetencao.Click
+        PesquisarTipoCusto(Me, "LocalizarCustoRetencao", "ativo=1")
+    End Sub
+
+    Private Sub txtCodCustoRetencao_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodCustoRetencao.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtCodCustoRetencao.Text) Then LocalizarCustoRetencao(CDbl(txtCodCustoRetencao.Text))
+    End Sub
+
+    Private Sub txtCodCustoRetencao_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodCustoRetencao.KeyPress
+        somenteInteger(e.KeyChar, txtCodCustoRetencao, False)
+    End Sub
+
+    Private Sub btLimparCustoRetencao_Click(sender As Object, e As EventArgs) Handles btLimparCustoRetencao.Click
+        txtCodCustoRetencao.Clear()
+        txtDescricaoCustoRetencao.Clear()
+        txtAliquotaRetencao.Text = "0,00"
+        txtImpostoRetencao.Text = "0,00"
+    End Sub
+
+    Public Sub LocalizarContaDebitoRetencao(ByVal conta As String)
+        txtRetencaoContaDebito.Text = conta
+    End Sub
+
+    Public Sub LocalizarContaCreditoRetencao(ByVal conta As String)
+        txtRetencaoContaCredito.Text = conta
+    End Sub
+
+    Private Sub PesquisarConta(ByVal metodo As String)
+        Dim frm As New frmPesquisaSimples
+        frm.p0TituloJanelaPesquisa = "Pesquisar Contabil"
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = metodo
+        frm.p3Tabela = getConfig("integracao.bd.contab.planocontas", "") & ".`plano_contas`"
+        frm.p4CriterioOpcional = "ativo=1"
+        frm.p5OrdemListagem = ""
+        frm.p6Colunas = p6PlanoContasCTB
+        frm.p7ColunasLista = p7PlanoContasCTB
+        frm.p8ColunasFiltro = p8PlanoContasCTB
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Private Sub btnPesqContaDebito_Click(sender As Object, e As EventArgs) Handles btnPesqContaDebito.Click
+        PesquisarConta("LocalizarContaDebitoRetencao")
+    End Sub
+
+    Private Sub btnPesqContaCredito_Click(sender As Object, e As EventArgs) Handles btnPesqContaCredito.Click
+        PesquisarConta("LocalizarContaCreditoRetencao")
+    End Sub
+
+    Private Sub btIncluirRetencao_Click(sender As Object, e As EventArgs) Handles btIncluirRetencao.Click
+        Dim almox As String = CmbAlmox1.Text.Split("-"c)(0).Trim
+        If txtCodCustoRetencao.Text = "" Or Numero(txtImpostoRetencao.Text) <= 0 Then
+            MsgBox("Favor informar o tributo e o valor da retenção!", vbExclamation)
+            txtCodCustoRetencao.Focus()
+            Exit Sub
+        End If
+        If txtRetencaoContaDebito.Text = "" Or txtRetencaoContaCredito.Text = "" Then
+            MsgBox("Favor informar as contas de débito e de crédito da retenção!", vbExclamation)
+            Exit Sub
+        End If
+
+        lsCusto = lsvitem.Items.Add(txtCodCustoRetencao.Text)
+        lsCusto.SubItems.Add(txtDescricaoCustoRetencao.Text)
+        lsCusto.SubItems.Add(txtRetencaoContaDebito.Text)
+        lsCusto.SubItems.Add(txtRetencaoContaCredito.Text)
+        lsCusto.SubItems.Add(dtLancamento.Text)
+        lsCusto.SubItems.Add(Format(CDbl(txtImpostoRetencao.Text), "Standard"))
+        lsCusto.SubItems.Add(txtSomar_SubtrairRetencao.Text)
+        lsCusto.SubItems.Add(almox)
+        lsCusto.SubItems.Add("NÃO")
+        dgvBloco1.Rows.Add(txtCodCustoRetencao.Text, txtDescricaoCustoRetencao.Text, Format(Numero(txtValorBaseRetencao.Text), "Standard"),
+                           Format(Numero(txtAliquotaRetencao.Text), "Standard"), Format(CDbl(txtImpostoRetencao.Text), "Standard"),
+                           txtRetencaoContaDebito.Text, txtRetencaoContaCredito.Text, txtSomar_SubtrairRetencao.Text)
+        SomaValorCusto()
+        btLimparCustoRetencao.PerformClick()
+    End Sub
+
+    Private Sub btExcluirRetencao_Click(sender As Object, e As EventArgs) Handles btExcluirRetencao.Click
+        If dgvBloco1.CurrentRow Is Nothing OrElse dgvBloco1.CurrentRow.IsNewRow Then Exit Sub
+        Dim codigo As String = dgvBloco1.CurrentRow.Cells(0).Value.ToString
+        dgvBloco1.Rows.Remove(dgvBloco1.CurrentRow)
+        For Each item As ListViewItem In lsvitem.Items
+            If item.Text = codigo Then
+                item.Remove()
+                Exit For
+            End If
+        Next
+        SomaValorCusto()
+    End Sub
+
+#End Region
+
 
 End Class

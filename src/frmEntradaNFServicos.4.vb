@@ -364,7 +364,7 @@ Partial Public Class frmEntradaNFServicos
                 sSQL = sSQL & "`documento` = '" & SetStringMySql(txtNumeroDocumento.Text, False) & "', "
                 If txtCodigoHistorico.Text <> "" Then sSQL = sSQL & "`id_historico` = '" & SetStringMySql(txtCodigoHistorico.Text, False) & "', "
                 sSQL = sSQL & "`descricao_historico` = '" & SetStringMySql(txtDescricaoHistorico.Text, False) & "', "
-                sSQL = sSQL & "`complemento_historico` = '" & SetStringMySql(txtDescricaoHistorico.Text, False) & "', "
+                sSQL = sSQL & "`complemento_historico` = '" & SetStringMySql(txtComplementoHistorico.Text, False) & "', "
                 sSQL = sSQL & "`data_lancamento` = '" & Format(dtLancamento.Value, "yyyy-MM-dd") & "', "
                 sSQL = sSQL & "`ciap` = '" & SetStringMySql(IIf(chkCIAP.Checked = True, 1, 0), False) & "', "
                 If IsNumeric(txtAliqDif.Text) = True Then
