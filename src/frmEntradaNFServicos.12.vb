@@ -64,6 +64,7 @@ Partial Public Class frmEntradaNFServicos
 
     'Os vencimentos só são informados quando a nota tem vencimentos próprios
     Private Sub carregarVencimento()
+        GroupBox7.Enabled = chkVencimentoNF.Checked
         txtDtVencimentoNF.Enabled = chkVencimentoNF.Checked
         txtValorVencimentoNF.Enabled = chkVencimentoNF.Checked
         txtNumeroNFVenc.Enabled = chkVencimentoNF.Checked

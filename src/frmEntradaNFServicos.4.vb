@@ -324,7 +324,7 @@ Partial Public Class frmEntradaNFServicos
                 sSQL = sSQL & "FROM `entrada` "
                 If Consultar(sSQL, rsConsulta, True, False) Then
                     If rsConsulta.RecordCount > 0 Then
-                        total_entrada = rsConsulta.Fields("ultimoID").Value
+                        total_entrada = IIf(IsDBNull(rsConsulta.Fields("ultimoID").Value), 0, rsConsulta.Fields("ultimoID").Value)
                     End If
                 End If
                 rsConsulta.Close()
