@@ -101,8 +101,7 @@ Public Class EntradaNFServicosTests
                         If f.GetType().Name = "MessageBoxForm" Then
                             Dim campo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                             textos.Add(If(campo IsNot Nothing, CStr(campo.GetValue(f)), f.Text))
-                            Dim sim As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes)
-                            f.DialogResult = If(sim IsNot Nothing, DialogResult.Yes, DialogResult.OK)
+                            f.DialogResult = DialogResult.Yes
                             f.Close()
                         End If
                     Next
@@ -300,6 +299,133 @@ Public Class EntradaNFServicosTests
             Apagar(frm.txtCodigoAux.Text)
             frm.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ServicoGravado_LocalizadoEstornadoAlteradoGravadoDeNovoEExcluido()
+        Dim id As String = ""
+        Try
+            Using frm As frmEntradaNFServicos = Abrir()
+                PreencherCabecalho(frm)
+                LancarCusto(frm, 1, "500,00")
+                Assert.Equal({"Salvo com Sucesso!"}, Salvar(frm).ToArray())
+                id = frm.txtCodigoAux.Text
+            End Using
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM financeiro.pagar WHERE id_origem = " & id)))
+
+            Using frm As frmEntradaNFServicos = Abrir()
+                ' pelo número (Enter) e pela pesquisa
+                frm.txtCodigo.Text = id
+                Enter(frm.txtCodigo)
+                Assert.Equal("Prestador Teste " & sufixo, frm.txtDescricaoFornecedor.Text)
+                frm.btNovo.PerformClick()
+                Assert.Equal("", frm.txtCodigoAux.Text)
+                frm.btPesquisar.PerformClick()
+                Dim pesquisa As frmPesquisaSimples = Application.OpenForms.OfType(Of frmPesquisaSimples).Last()
+                pesquisa.txtPesquisa.Text = "S" & sufixo
+                pesquisa.ltResultado.Items(0).Selected = True
+                pesquisa.btSelecionar.PerformClick()
+                Assert.Equal(Format(CInt(id), "00000"), frm.txtCodigoAux.Text)
+                Assert.Equal(1, frm.lsvitem.Items.Count)
+                Assert.Equal("500,00", frm.txtValorTotCusto.Text)
+                Assert.False(frm.btSalvar.Enabled)
+                Assert.StartsWith("Data exportação: ", frm.txtExportado.Text)
+
+                ' estorno: o contas a pagar e o diário saem, a tela volta a aceitar alteração
+                Assert.Empty(Mensagens(Sub() frm.btHabilitar.PerformClick()).Where(Function(m) Not m.Contains("estornar")))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM financeiro.pagar WHERE id_origem = " & id)))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM diario WHERE id_docto = " & id)))
+                Assert.True(IsDBNull(Valor("SELECT data_exportacao FROM entrada_servicos WHERE id = " & id)))
+                Assert.True(frm.btSalvar.Enabled)
+
+                ' alterada e gravada de novo: o mesmo registro, o contas a pagar refeito
+                frm.txtHistoricoNF.Text = "SERVIÇO ALTERADO " & sufixo
+                Assert.Equal({"Salvo com Sucesso!"}, Salvar(frm).ToArray())
+                Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM entrada_servicos WHERE id = " & id)))
+                Assert.Equal("SERVIÇO ALTERADO " & sufixo, Valor("SELECT historico_nf FROM entrada_servicos WHERE id = " & id))
+                Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM financeiro.pagar WHERE id_origem = " & id)))
+
+                ' excluída
+                Assert.Contains("Registro apagado com sucesso !", Mensagens(Sub() frm.btExcluir.PerformClick()))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM entrada_servicos WHERE id = " & id)))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM entrada_det_custo WHERE id_entrada = " & id)))
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM financeiro.pagar WHERE id_origem = " & id)))
+            End Using
+        Finally
+            Apagar(id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VencimentoSemData_ECustoFaltando_DaoAsMensagensDoCodigo_ContabilManualGravaSemCusto()
+        Dim frm As frmEntradaNFServicos = Abrir()
+        Try
+            PreencherCabecalho(frm)
+            frm.chkVencimentoNF.Checked = True
+            frm.MskVEncimento.Text = ""
+            frm.txtValorVencimentoNF.Text = "100,00"
+            Assert.Equal({"Data Vencimento é obrigatória!"}, Mensagens(Sub() frm.btAddVencimento.PerformClick()).ToArray())
+            Assert.Empty(frm.lvVencimentoNF.Items)
+
+            Assert.Equal({"Lançamento sem valor de Custo!"}, Salvar(frm).ToArray())
+            Assert.Equal("", frm.txtCodigoAux.Text)
+
+            ' contabilização manual: as contas vêm da tela de contas manuais, a nota grava sem custo
+            frm.TabControl1.SelectedTab = frm.TabPage1
+            GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.chkContabilManual, {EventArgs.Empty})
+            Assert.True(frm.chkContabilManual.Checked)
+            Assert.True(frm.btAddManual.Enabled)
+            Assert.False(frm.btContabilizar.Enabled)
+            Assert.Equal({"Salvo com Sucesso!"}, Salvar(frm).ToArray())
+            Assert.Equal("S", Valor("SELECT contas_manual FROM entrada_servicos WHERE id = " & frm.txtCodigoAux.Text))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM financeiro.pagar WHERE id_origem = " & frm.txtCodigoAux.Text)))
+        Finally
+            Apagar(frm.txtCodigoAux.Text)
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Materiais_Button2TrocaALinhaMarcada_ExcluirTudoEsvaziaALista()
+        Using frm As frmEntradaNFServicos = Abrir()
+            frm.TabControl1.SelectedTab = frm.TabPage5
+            For Each material As Integer In {idFornecedor, idFornecedor + 1}
+                frm.txtCodigoMaterial.Text = CStr(material)
+                Enter(frm.txtCodigoMaterial)
+                frm.txtQtdeMaterial.Text = "1"
+                frm.txtValorUnitMaterial.Text = "10"
+                Sair(frm.txtValorUnitMaterial)
+                frm.btAddMaterial.PerformClick()
+            Next
+            frm.listMaterial.Items(0).Selected = True
+            frm.txtCodigoMaterial.Text = CStr(idFornecedor)
+            Enter(frm.txtCodigoMaterial)
+            frm.txtQtdeMaterial.Text = "3"
+            frm.txtValorUnitMaterial.Text = "10"
+            Sair(frm.txtQtdeMaterial)
+            frm.Button2.PerformClick()
+            Assert.Equal(2, frm.listMaterial.Items.Count)
+            Assert.Equal("30,00", frm.listMaterial.Items(0).SubItems(4).Text)
+            Assert.Equal("40,00", frm.txtValorTotalMaterial.Text)
+
+            Assert.Equal({"Deseja excluir todos os materiais?"}, Mensagens(Sub() frm.btExcluirTudo.PerformClick()).ToArray())
+            Assert.Empty(frm.listMaterial.Items)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Reparo_Button1EbtRetornoReparo_AbremAsTelasDoReparo()
+        Using frm As frmEntradaNFServicos = Abrir()
+            frm.TabControl1.SelectedTab = frm.TabPage6
+            frm.Button1.PerformClick()
+            frm.btRetornoReparo.PerformClick()
+            Dim donas = frm.OwnedForms
+            Assert.Contains(donas, Function(f) TypeOf f Is frmReparoCusto)
+            Assert.Contains(donas, Function(f) TypeOf f Is frmReparoRetorno)
+            For Each f As Form In donas
+                f.Dispose()
+            Next
+        End Using
     End Sub
 
 End Class
