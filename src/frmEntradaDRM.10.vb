@@ -165,7 +165,7 @@ Partial Public Class frmEntradaDRM
             CarregarCodigos(cmbClasseConsumo, "classe_consumo")
         ElseIf TabControl1.SelectedTab Is TabPage6 And cmbTipoAssinante.Items.Count = 0 Then
             CarregarCodigos(cmbTipoAssinante, "tipo_assinante")
-            CarregarCodigos(cmbConsComunicacao, "classe_consumo_comunicacao")
+            CarregarCodigos(cmbConsComunicacao, "classe_comunicacao")
         ElseIf TabControl1.SelectedTab Is TabPage3 Then
             txtCodigoMaterial.Select()
         End If

@@ -324,7 +324,7 @@ Partial Public Class frmEntradaNFServicos
                 sSQL = sSQL & "FROM `entrada` "
                 If Consultar(sSQL, rsConsulta, True, False) Then
                     If rsConsulta.RecordCount > 0 Then
-                        total_entrada = rsConsulta.Fields("ultimoID").Value
+                        total_entrada = IIf(IsDBNull(rsConsulta.Fields("ultimoID").Value), 0, rsConsulta.Fields("ultimoID").Value)
                     End If
                 End If
                 rsConsulta.Close()
@@ -364,7 +364,7 @@ Partial Public Class frmEntradaNFServicos
                 sSQL = sSQL & "`documento` = '" & SetStringMySql(txtNumeroDocumento.Text, False) & "', "
                 If txtCodigoHistorico.Text <> "" Then sSQL = sSQL & "`id_historico` = '" & SetStringMySql(txtCodigoHistorico.Text, False) & "', "
                 sSQL = sSQL & "`descricao_historico` = '" & SetStringMySql(txtDescricaoHistorico.Text, False) & "', "
-                sSQL = sSQL & "`complemento_historico` = '" & SetStringMySql(txtDescricaoHistorico.Text, False) & "', "
+                sSQL = sSQL & "`complemento_historico` = '" & SetStringMySql(txtComplementoHistorico.Text, False) & "', "
                 sSQL = sSQL & "`data_lancamento` = '" & Format(dtLancamento.Value, "yyyy-MM-dd") & "', "
                 sSQL = sSQL & "`ciap` = '" & SetStringMySql(IIf(chkCIAP.Checked = True, 1, 0), False) & "', "
                 If IsNumeric(txtAliqDif.Text) = True Then

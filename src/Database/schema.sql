@@ -212,18 +212,13 @@ ALTER TABLE almox_matriz.`entrada_det_custo` ADD COLUMN IF NOT EXISTS `id_entrad
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada_inutilizacao` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_entrada INT NOT NULL, data DATETIME, id_usuario INT, login_usuario VARCHAR(50));
 CREATE TABLE IF NOT EXISTS almox_matriz.`custo_odc` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, data DATE, ordem VARCHAR(30), subordem VARCHAR(30), descr_ordem VARCHAR(255),
   valor_total DECIMAL(15,4) NOT NULL DEFAULT 0);
-CREATE TABLE IF NOT EXISTS almox_matriz.`grupo_tensao` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100));
-CREATE TABLE IF NOT EXISTS almox_matriz.`classe_consumo` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100));
-CREATE TABLE IF NOT EXISTS almox_matriz.`tipo_assinante` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100));
-CREATE TABLE IF NOT EXISTS almox_matriz.`classe_consumo_comunicacao` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada_servicos` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`entrada_servicos` ADD COLUMN IF NOT EXISTS `documento` VARCHAR(30), ADD COLUMN IF NOT EXISTS `id_historico` INT, ADD COLUMN IF NOT EXISTS `descricao_historico` VARCHAR(255), ADD COLUMN IF NOT EXISTS `complemento_historico` VARCHAR(255), ADD COLUMN IF NOT EXISTS `data_lancamento` DATE, ADD COLUMN IF NOT EXISTS `id_fornecedor` INT, ADD COLUMN IF NOT EXISTS `ciap` VARCHAR(1), ADD COLUMN IF NOT EXISTS `codigo_servico` INT, ADD COLUMN IF NOT EXISTS `somente_fiscal` VARCHAR(1), ADD COLUMN IF NOT EXISTS `somente_darf` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `contas_manual` VARCHAR(1), ADD COLUMN IF NOT EXISTS `numero_nf` VARCHAR(20), ADD COLUMN IF NOT EXISTS `serie_nf` VARCHAR(10), ADD COLUMN IF NOT EXISTS `chave_eletronica_nf` VARCHAR(44), ADD COLUMN IF NOT EXISTS `data_nf` DATE, ADD COLUMN IF NOT EXISTS `id_origem` INT, ADD COLUMN IF NOT EXISTS `descr_origem` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_destino` INT, ADD COLUMN IF NOT EXISTS `descr_destino` VARCHAR(100), ADD COLUMN IF NOT EXISTS `cst` VARCHAR(5), ADD COLUMN IF NOT EXISTS `codigo_centro_custo` INT, ADD COLUMN IF NOT EXISTS `flag_cancelar_nf` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `observacao` TEXT, ADD COLUMN IF NOT EXISTS `cfop` INT, ADD COLUMN IF NOT EXISTS `valor_icms_substituicao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `desconto` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_contrato` INT, ADD COLUMN IF NOT EXISTS `item_imobilizado` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `espelhoODI` VARCHAR(20), ADD COLUMN IF NOT EXISTS `espelhoODD` VARCHAR(20), ADD COLUMN IF NOT EXISTS `retorno_odi_vida` VARCHAR(255), ADD COLUMN IF NOT EXISTS `retorno_odd_vida` VARCHAR(255), ADD COLUMN IF NOT EXISTS `aliquota_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `base_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `historico_nf` TEXT, ADD COLUMN IF NOT EXISTS `conta_fornec` VARCHAR(30), ADD COLUMN IF NOT EXISTS `base_pis_cofins` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliquota_pis` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_pis` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliquota_cofins` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_cofins` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `qtde_forn_energia` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `vlr_forn_comunicacao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_grupo_tensao` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_grupo_tensao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_classe_consumo` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_classe_consumo` VARCHAR(100), ADD COLUMN IF NOT EXISTS `descr_tipo_ligacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_classe_comunicacao` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_classe_comunicacao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_tipo_assinante` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `descr_tipo_assinante` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_tipo_nota` VARCHAR(5), ADD COLUMN IF NOT EXISTS `descr_nota` VARCHAR(100), ADD COLUMN IF NOT EXISTS `valor_nf` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_outras` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_isentas` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `data_exportacao` DATETIME, ADD COLUMN IF NOT EXISTS `conta_credito` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_debito` VARCHAR(30),
   ADD COLUMN IF NOT EXISTS `contrato` VARCHAR(30), ADD COLUMN IF NOT EXISTS `nome_fornecedor` VARCHAR(150), ADD COLUMN IF NOT EXISTS `id_usuario` INT, ADD COLUMN IF NOT EXISTS `nome_usuario` VARCHAR(100),
   ADD COLUMN IF NOT EXISTS `data_hora_usuario` DATETIME, ADD COLUMN IF NOT EXISTS `id_tipo_ligacao` INT NULL, ADD COLUMN IF NOT EXISTS `regional` INT;
 -- accounting rules (Cadastros > Contabilização de Serviços) and the accounts of the entries (frmEntrada, frmEntradaNFServicos, FrmContabilManual)
-CREATE TABLE IF NOT EXISTS almox_matriz.contabilizacao (id INT AUTO_INCREMENT PRIMARY KEY, almox VARCHAR(5), id_natureza INT, natureza VARCHAR(50),
-  debito VARCHAR(30), credito VARCHAR(30), historico VARCHAR(255), id_custo INT, desc_custo VARCHAR(100), fornecedor_conta CHAR(1),
-  id_usuario INT, data_hora_usuario DATETIME);
+CREATE TABLE IF NOT EXISTS almox_matriz.`contabilizacao` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, almox VARCHAR(10), id_natureza INT NOT NULL DEFAULT 0, natureza VARCHAR(50),
+  credito VARCHAR(30), debito VARCHAR(30), historico VARCHAR(255), id_custo INT, desc_custo VARCHAR(100), fornecedor_conta CHAR(1), id_usuario INT, data_hora_usuario DATETIME);
 CREATE TABLE IF NOT EXISTS almox_matriz.contabilizacao_item (id INT AUTO_INCREMENT PRIMARY KEY, id_contabilizacao INT NOT NULL, conta VARCHAR(30), tipo CHAR(1));
 CREATE TABLE IF NOT EXISTS almox_matriz.contabilizacao_manual_debito (id INT AUTO_INCREMENT PRIMARY KEY, id_entrada INT NOT NULL, destino CHAR(1),
   conta VARCHAR(30), conta_credito VARCHAR(30), valor_debito DOUBLE NOT NULL DEFAULT 0);
@@ -234,6 +229,9 @@ CREATE TABLE IF NOT EXISTS almox_matriz.config_xml_drml (id INT AUTO_INCREMENT P
   aliq_pis DOUBLE NOT NULL DEFAULT 0, id_material INT, cst_icms VARCHAR(5), descricao_cfop_dentro VARCHAR(10), descricao_cfop_fora VARCHAR(10),
   descricao_material VARCHAR(255), codigo_centro_custo INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.cod_uf_municipio (cod_uf INT NOT NULL, uf CHAR(2) NOT NULL);
+-- frmEntradaNFServicos: what its save writes besides the columns above, the cost accounts per warehouse (contabilizacao), the CFOP search
+ALTER TABLE almox_matriz.`entrada_servicos` ADD COLUMN IF NOT EXISTS `contrato` VARCHAR(30), ADD COLUMN IF NOT EXISTS `id_tipo_ligacao` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `base_icms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_usuario` INT, ADD COLUMN IF NOT EXISTS `nome_usuario` VARCHAR(100), ADD COLUMN IF NOT EXISTS `data_hora_usuario` DATETIME, ADD COLUMN IF NOT EXISTS `regional` INT;
+CREATE TABLE IF NOT EXISTS almox_matriz.`cfop` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, cfop VARCHAR(10), descricao VARCHAR(255));
 CREATE TABLE IF NOT EXISTS almox_matriz.`diario` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.`diario` ADD COLUMN IF NOT EXISTS `id_natureza` INT, ADD COLUMN IF NOT EXISTS `natureza` VARCHAR(50), ADD COLUMN IF NOT EXISTS `id_docto` INT, ADD COLUMN IF NOT EXISTS `data` DATE, ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(5), ADD COLUMN IF NOT EXISTS `historico` VARCHAR(255), ADD COLUMN IF NOT EXISTS `valor` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_integracao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `almox` VARCHAR(10), ADD COLUMN IF NOT EXISTS `conta_cred` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb` VARCHAR(30), ADD COLUMN IF NOT EXISTS `id_ordem` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `tipo_ordem` VARCHAR(10), ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `subordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `conta_cred1` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb1` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_imp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_imp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_imp_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_imp_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_ipi` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_ipi` VARCHAR(30), ADD COLUMN IF NOT EXISTS `valor_ipi` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_imp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_transp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_imp_transp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `conta_cred_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `regional` INT;
 CREATE TABLE IF NOT EXISTS almox_matriz.`diario_compras` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
@@ -270,7 +268,6 @@ ALTER TABLE almox_matriz.`ordem` ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), A
 CREATE TABLE IF NOT EXISTS almox_matriz.programacao_material (id INT AUTO_INCREMENT PRIMARY KEY, id_ordem INT NOT NULL, ordem VARCHAR(30), subordem VARCHAR(30),
   ano_mes INT NOT NULL, id_material INT NOT NULL, descricao VARCHAR(255), unidade VARCHAR(10), quantidade DOUBLE NOT NULL DEFAULT 0, regional INT NOT NULL,
   id_usuario INT, UNIQUE KEY (id_ordem, ano_mes, id_material, regional));
-CREATE TABLE IF NOT EXISTS almox_matriz.custo_odc (id INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.custo_odc ADD COLUMN IF NOT EXISTS data DATE, ADD COLUMN IF NOT EXISTS id_ordem INT, ADD COLUMN IF NOT EXISTS ordem VARCHAR(30),
   ADD COLUMN IF NOT EXISTS subordem VARCHAR(30), ADD COLUMN IF NOT EXISTS descr_ordem VARCHAR(255), ADD COLUMN IF NOT EXISTS valor_total DECIMAL(15,4) NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.custo_odc_det (id INT AUTO_INCREMENT PRIMARY KEY, id_custo_odc INT NOT NULL, descricao VARCHAR(255), valor DOUBLE NOT NULL DEFAULT 0);
@@ -344,7 +341,7 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento` (id INT NOT NULL AUTO_INCREM
   transp_km_ret DOUBLE NOT NULL DEFAULT 0, transp_valor_ret DOUBLE NOT NULL DEFAULT 0, custo_adm_percentual DOUBLE NOT NULL DEFAULT 0,
   custo_administrativo DOUBLE NOT NULL DEFAULT 0, custo_outro DOUBLE NOT NULL DEFAULT 0, pf_classe_consumo VARCHAR(10), pf_kw DOUBLE NOT NULL DEFAULT 0,
   pf_periodo INT NOT NULL DEFAULT 0, observacao TEXT, valor_unitario_homem_hora DOUBLE NOT NULL DEFAULT 0, id_projeto INT NULL, regional INT,
-  id_string_importacao VARCHAR(30), ref_local VARCHAR(255), arquivo_importacao VARCHAR(255), data_processamento DATE NULL);
+  id_string_importacao VARCHAR(30), arquivo_importacao VARCHAR(255), data_processamento DATE NULL);
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_det` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento INT NOT NULL, id_variavel INT, id_variavel_det INT NULL,
   id_string VARCHAR(30), descricao VARCHAR(255), almox VARCHAR(5), unidade VARCHAR(10), quantidade DOUBLE NOT NULL DEFAULT 0, quantidade_saida DOUBLE NOT NULL DEFAULT 0,
   valor_unitario DOUBLE NOT NULL DEFAULT 0, valor_total DOUBLE NOT NULL DEFAULT 0, valor_unitario_homem_hora DOUBLE NOT NULL DEFAULT 0,
@@ -376,7 +373,8 @@ CREATE DATABASE IF NOT EXISTS contab CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS contab.`ctb_lote` (cod_lote VARCHAR(6) NOT NULL PRIMARY KEY, ABERTO_FECHADO CHAR(1) NOT NULL DEFAULT 'A');
 CREATE TABLE IF NOT EXISTS contab.`diario` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_lote INT, numero_lote VARCHAR(10), descricao_lote VARCHAR(100), data DATE,
   id_origem INT, documento VARCHAR(20), item INT, conta VARCHAR(30), historico VARCHAR(255), valor DOUBLE NOT NULL DEFAULT 0, tipo CHAR(1), id_empresa INT);
-CREATE TABLE IF NOT EXISTS contab.`plano_contas` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, conta_impressao VARCHAR(30), descricao VARCHAR(150), id_empresa INT, tipo CHAR(1), grau INT);
+CREATE TABLE IF NOT EXISTS contab.`plano_contas` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, conta_impressao VARCHAR(30), conta VARCHAR(30), descricao VARCHAR(150), id_empresa INT,
+  tipo CHAR(1), grau INT, ativo TINYINT NOT NULL DEFAULT 1);
 CREATE TABLE IF NOT EXISTS contab.`ctb_diario_header` (id_header INT NOT NULL PRIMARY KEY, forma_lcto CHAR(1), nr_lote VARCHAR(10), data_lcto DATE,
   centro_custo VARCHAR(30), program_ident VARCHAR(30), cod_ident VARCHAR(10), cod_lcto_ident VARCHAR(30));
 CREATE TABLE IF NOT EXISTS contab.`ctb_diario_details` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_header INT NOT NULL, nr_conta VARCHAR(30),
@@ -385,7 +383,7 @@ CREATE TABLE IF NOT EXISTS contab.`ctb_saldos` (PERIODO DATE NOT NULL, conta VAR
 CREATE TABLE IF NOT EXISTS contab.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, `descrição` VARCHAR(150));
 -- the company's own chart when no accounting database is named (frmCadastroContabilizacao)
 CREATE TABLE IF NOT EXISTS almox_matriz.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, conta_impressao VARCHAR(30), tipo CHAR(1), grau INT);
--- financial database (named by configuration integracao.bd.financeiro): payables written from the entries (modPrincipal)
+-- financial database (named by configuration integracao.bd.financeiro): cost types, cost centres, contracts and the payables an entry exports
 CREATE DATABASE IF NOT EXISTS financeiro_melvodex CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagar (IdLancamento INT AUTO_INCREMENT PRIMARY KEY, NumeroDocumento VARCHAR(30), DataLancamento DATE,
   Contrato VARCHAR(30), id_contrato INT NULL, Fornecedor INT, Descricao VARCHAR(255), DataEmissao DATE, Tipo VARCHAR(5), ValorDocumento DOUBLE NOT NULL DEFAULT 0,
@@ -393,16 +391,19 @@ CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagar (IdLancamento INT AUTO_INCR
   chave VARCHAR(44), Difaliquota DOUBLE NOT NULL DEFAULT 0, valordif DOUBLE NOT NULL DEFAULT 0, id_origem INT, id_origemtransp INT NULL,
   origem VARCHAR(20), TipoLacto VARCHAR(5), tipo_custo INT NULL, finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME,
   DataAlteracao DATETIME);
-CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarvalor (id INT AUTO_INCREMENT PRIMARY KEY, IdChave VARCHAR(5), Custo VARCHAR(100), Sinal CHAR(1),
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarvalor (id INT AUTO_INCREMENT PRIMARY KEY, IdChave INT, Custo VARCHAR(100), Sinal CHAR(1),
   IdLancamento INT, Valor DOUBLE NOT NULL DEFAULT 0, IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.vencimentos (IdVencimentos INT AUTO_INCREMENT PRIMARY KEY, IdLancamentos INT, DataVencimento DATE,
   Documento VARCHAR(30), ValorDocumento DOUBLE NOT NULL DEFAULT 0, Tipo VARCHAR(5), ValorTotal DOUBLE NOT NULL DEFAULT 0, ValorPagar DOUBLE NOT NULL DEFAULT 0,
-  ValorSemAcres DOUBLE NOT NULL DEFAULT 0, status VARCHAR(5), finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
-CREATE TABLE IF NOT EXISTS financeiro_melvodex.centro_custo (id INT NOT NULL PRIMARY KEY, id_string VARCHAR(20), descricao VARCHAR(100));
+  ValorSemAcres DOUBLE NOT NULL DEFAULT 0, status VARCHAR(20), pago CHAR(1) NOT NULL DEFAULT 'N', finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME,
+  DataAlteracao DATETIME);
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.centro_custo (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_string VARCHAR(30), descricao VARCHAR(150), conta_impressao VARCHAR(30));
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarcentrocusto (id INT AUTO_INCREMENT PRIMARY KEY, IdCentroCusto INT, Codigo VARCHAR(20), Descricao VARCHAR(100),
   Tabela INT, IdLancamento INT, ValorCentroCusto DOUBLE NOT NULL DEFAULT 0, IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
-CREATE TABLE IF NOT EXISTS financeiro_melvodex.tipo_custo (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100), id_fornecedor INT NULL,
-  percentual DOUBLE NOT NULL DEFAULT 0);
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.tipo_custo (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100), sinal CHAR(1) NOT NULL DEFAULT '+', percentual DOUBLE NOT NULL DEFAULT 0,
+  tributo VARCHAR(20), id_fornecedor INT, historico_padrao VARCHAR(255), ativo TINYINT NOT NULL DEFAULT 1);
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.contrato (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, contrato VARCHAR(30), contratada VARCHAR(150), Valor DECIMAL(15,4) NOT NULL DEFAULT 0,
+  ValorReajustado DECIMAL(15,4) NOT NULL DEFAULT 0, valoraditivo DECIMAL(15,4) NOT NULL DEFAULT 0, Finalizado CHAR(1) NOT NULL DEFAULT 'N');
 -- the daily closing's snapshots of stock and transit, one table per day (frmFechamentoDiario, read back by frmFechamentoDiarioVoltarDia)
 CREATE DATABASE IF NOT EXISTS almox CHARACTER SET utf8;
 -- classification database (vida): types of UC and asset, UAR, modular centres, orders
@@ -417,12 +418,17 @@ CREATE TABLE IF NOT EXISTS vida.`material` (id INT NOT NULL, uc TINYINT NOT NULL
 CREATE TABLE IF NOT EXISTS vida.`cad_cm1` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm2` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm3` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
-CREATE TABLE IF NOT EXISTS vida.`cad_ordem` (id_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento_string VARCHAR(20), part_fin_cons DOUBLE NOT NULL DEFAULT 0);
+CREATE TABLE IF NOT EXISTS vida.`cad_ordem` (id_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento_string VARCHAR(20), part_fin_cons DOUBLE NOT NULL DEFAULT 0,
+  id_tipo_ordem INT NOT NULL DEFAULT 0, cod_ordem VARCHAR(20), sub_ordem VARCHAR(20), modelo_ordem VARCHAR(5), descricao VARCHAR(255), cod_conta VARCHAR(30), dt_fim DATE, acoc_dt_emissao DATE);
 -- vehicle system database (named by configuration integracao.bd.veiculos): drivers and their hourly cost, vehicles
 CREATE DATABASE IF NOT EXISTS veiculos CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS veiculos.`colaborador` (id INT NOT NULL PRIMARY KEY, nome VARCHAR(150), cpf VARCHAR(20), rg VARCHAR(20), descricao_setor VARCHAR(100), profissao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS veiculos.`colaborador_salario` (id_colaborador INT NOT NULL, ano_mes INT NOT NULL, custo_hora DOUBLE NULL);
 CREATE TABLE IF NOT EXISTS veiculos.`veiculo` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150), placa VARCHAR(10), descricao_marca VARCHAR(100), ano INT NULL, modelo VARCHAR(50));
+-- the costs an entry posts on an order (frmEntradaNFServicos' ODI and ODD)
+CREATE TABLE IF NOT EXISTS vida.`lan_custo` (id_lan_custo INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_tipo_ordem INT, cod_ordem VARCHAR(20), sub_ordem VARCHAR(20), modelo_ordem VARCHAR(5),
+  conta VARCHAR(30), titulo VARCHAR(255), valor DECIMAL(15,4) NOT NULL DEFAULT 0, compl_hp VARCHAR(255), cod_tipo_custo INT, data DATE, num_doc VARCHAR(20), importado_almox INT NOT NULL DEFAULT 0,
+  importado_veiculos INT NOT NULL DEFAULT 0, lancto_manual INT NOT NULL DEFAULT 0, data_hora_usuario DATETIME, id_usuario INT);
 -- frmSaida (cont.): the fabrication whose exit frmSaida effects (frmFabricacao)
 CREATE TABLE IF NOT EXISTS almox_matriz.fabricacao (id INT AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.fabricacao ADD COLUMN IF NOT EXISTS data_documento DATE, ADD COLUMN IF NOT EXISTS data_efetivacao DATE NULL,
