@@ -209,4 +209,54 @@ Partial Public Class FrmEditorFiscalDRM
         MsgBox("Nota Fiscal atualizada com sucesso.", MsgBoxStyle.Information)
     End Sub
 
+    'Códigos, números e chaves: só algarismos
+    Private Sub CamposNumericos_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCFOP.KeyPress, txtMaterialCFOP.KeyPress, txtNCM.KeyPress, txtNumeroNF.KeyPress, txtChaveEletronica.KeyPress, txtChaveEletronicaTransp.KeyPress, txtNrConhecimentoFrete.KeyPress, txtCodigoFornecedor.KeyPress
+        somenteInteger(e.KeyChar, DirectCast(sender, TextBox), False)
+    End Sub
+
+    Private Sub txtIsentas_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtIsentas.KeyPress
+        somenteDouble(e.KeyChar, txtIsentas, False)
+    End Sub
+
+    Private Sub txtOutras_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtOutras.KeyPress
+        somenteDouble(e.KeyChar, txtOutras, False)
+    End Sub
+
+    Private Sub txtCodigoFornecedor_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoFornecedor.KeyDown
+        If e.KeyCode = Keys.Enter And txtCodigoFornecedor.Text.Length > 0 Then
+            LocalizarFornecedor(txtCodigoFornecedor.Text)
+        ElseIf e.KeyCode = Keys.F3 Then
+            btPesquisaFornecedor.PerformClick()
+        End If
+    End Sub
+
+    'Leva o material selecionado aos campos de edição, na ordem das colunas de listMaterial (Button2 grava)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If listMaterial.SelectedItems.Count <= 0 Then
+            MsgBox("Pelo menos um Material precisa estar selecionado para continuar.", vbInformation + vbOKOnly, "Atenção")
+            Exit Sub
+        End If
+        Dim item As ListViewItem = listMaterial.SelectedItems(0)
+        Dim campos() As Control = {txtCodigoMaterial, txtDescrMaterial, txtNCM, txtCstIcms, txtMaterialCFOP, txtAliqDifal, txtValorDifal, txtAliqFECP, txtValorFECP,
+            txtAliqicmsSub, txtValorICMSSubst, txtAliqICMSMaterial, txtValorICMSUnitarioMat, cboParcela, txtAliqIPI, txtValorIPIMaterial, txtValorIsentasItemMaterial,
+            txtValorOutrasItemMaterial, txtBasePIS_COFINS, txtAliqPIS, txtValorPIS, txtAliqCofins, txtValorCofins}
+        For i As Integer = 0 To campos.Length - 1
+            campos(i).Text = item.SubItems(i).Text
+        Next
+    End Sub
+
+    Private Sub btPesquisaLocDestino_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisaLocDestino.Click
+        Dim novoFormulario As New frmPesquisaSimples
+        novoFormulario.p1FormOrigem = Me
+        novoFormulario.p2MetodoOrigem = "LocalizarCidadeDestino"
+        novoFormulario.p3Tabela = strServidorCEP & ".cidade a," & strServidorCEP & ".uf b"
+        novoFormulario.p4CriterioOpcional = "a.id_uf = b.id"
+        novoFormulario.p5OrdemListagem = "a.id"
+        novoFormulario.p6Colunas = p6Cidadenss
+        novoFormulario.p7ColunasLista = p7Cidadenss
+        novoFormulario.p8ColunasFiltro = p8Cidadenss
+        novoFormulario.p9RetornarResultado = True
+        novoFormulario.Show(Me)
+    End Sub
+
 End Class
