@@ -12,6 +12,7 @@ Partial Public Class FrmEntradaNFe
     End Sub
 
     Private Sub limpaCampos()
+        txtCodigo.Text = ""
         txtCodigoAux.Text = ""
         txtNumeroNF.Text = ""
         txtSerieNf.Text = ""
@@ -23,13 +24,21 @@ Partial Public Class FrmEntradaNFe
         txtIdUfFornecedor.Text = ""
         txtContaCredFornec.Text = ""
         txtHistoricoNF.Text = ""
+        txtMotivoCancelar.Text = ""
+        chkCancelarNF.Checked = False
         txtValorTotalNF.Text = "0,00"
+        txtValorTotalForn.Text = "0,00"
+        txtValorDesconto.Text = "0,00"
+        txtIsentas.Text = "0,00"
+        txtOutras.Text = "0,00"
         txtValorTotalMaterial.Text = "0,00"
         txtTotalVencimentoNF.Text = "0,00"
         dtpDataRecebimento.Value = Now
         dtpDataEmissao.Value = Now
         listMaterial.Items.Clear()
         lvVencimentoNF.Items.Clear()
+        lblStatus.Image = imgList.Images(0)
+        lblStatusDescr.Text = "Entrada não efetivada"
     End Sub
 
 End Class

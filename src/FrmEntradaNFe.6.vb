@@ -7,9 +7,6 @@ Partial Public Class FrmEntradaNFe
 
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
         limpaCampos()
-        txtCodigo.Text = ""
-        lblStatus.Image = imgList.Images(0)
-        lblStatusDescr.Text = "Entrada não efetivada"
     End Sub
 
     Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click

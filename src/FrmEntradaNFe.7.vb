@@ -181,7 +181,7 @@ Partial Public Class FrmEntradaNFe
         cmbConta.SelectedIndex = cmbConta.FindString(Format(rs.Fields("id_natureza").Value, "00000"))
         txtContaDebito.Text = rs.Fields("conta_deb_fornec").Value & ""
         txtFornecedorCred.Text = rs.Fields("conta_cred_fornec").Value & ""
-        If Not IsDBNull(rs.Fields("codigo_centro_custo").Value) Then SelecionarCentroCusto(rs.Fields("codigo_centro_custo").Value)
+        TxtCodigoCentroCusto.Text = rs.Fields("codigo_centro_custo").Value & ""
         If Not IsDBNull(rs.Fields("id_tipo_nota").Value) Then cmbTipoNotaFiscal.SelectedIndex = cmbTipoNotaFiscal.FindString(rs.Fields("id_tipo_nota").Value & " - ")
         txtNumeroNF.Text = rs.Fields("numero_nf").Value & ""
         txtSerieNf.Text = rs.Fields("serie_nf").Value & ""

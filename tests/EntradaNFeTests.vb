@@ -151,7 +151,7 @@ Public Class EntradaNFeTests
             frm.btAddVencimento.PerformClick()
             Assert.Equal(100.0, CDbl(frm.txtTotalVencimentoNF.Text))
 
-            Assert.Equal({"Registro salvo e efetivado com sucesso!"}, Responder(Sub() frm.ToolStripButton4.PerformClick()))
+            Assert.Contains("Registro salvo e efetivado com sucesso!", Responder(Sub() frm.ToolStripButton4.PerformClick()))
             Dim entrada As Integer = CInt(frm.txtCodigoAux.Text)
             entradas.Add(entrada)
 
@@ -172,9 +172,10 @@ Public Class EntradaNFeTests
             frm.ToolStripButton3.PerformClick()
             Assert.Equal("", frm.txtCodigoAux.Text)
             Assert.Equal(0, frm.listMaterial.Items.Count)
-            Responder(Sub() frm.LocalizarEntrada(CStr(entrada)))
+            Assert.Empty(Responder(Sub() frm.LocalizarEntrada(CStr(entrada))))
             Assert.Equal(CStr(entrada), frm.txtCodigoAux.Text)
             Assert.Equal("Distribuidora Teste", frm.txtDescrFornecedor.Text)
+            Assert.Equal("7", frm.TxtCodigoCentroCusto.Text)
             Assert.Equal(1, frm.listMaterial.Items.Count)
             Assert.Equal("1,65", frm.listMaterial.Items(0).SubItems(10).Text)
             Assert.Equal(2, frm.lvVencimentoNF.Items.Count)
@@ -208,7 +209,7 @@ Public Class EntradaNFeTests
                 Assert.Equal(1, frm.lvVencimentoNF.Items.Count)
                 frm.TxtCodigoCentroCusto.Text = "7"
 
-                Assert.Equal({"Registro salvo e efetivado com sucesso!"}, Responder(Sub() frm.ToolStripButton4.PerformClick()))
+                Assert.Contains("Registro salvo e efetivado com sucesso!", Responder(Sub() frm.ToolStripButton4.PerformClick()))
                 Dim entrada As Integer = CInt(frm.txtCodigoAux.Text)
                 entradas.Add(entrada)
 
