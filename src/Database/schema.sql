@@ -248,6 +248,10 @@ CREATE TABLE IF NOT EXISTS almox_matriz.avaliacao_fornecedor (id INT AUTO_INCREM
   quantidadeValidas INT NOT NULL DEFAULT 0);
 CREATE TABLE IF NOT EXISTS almox_matriz.avaliacao_fornecedor_ponto (id INT NOT NULL PRIMARY KEY, ruim INT, regular INT, bom INT, otimo INT,
   media_ruim DOUBLE NOT NULL DEFAULT 0, media_regular DOUBLE NOT NULL DEFAULT 0, media_bom DOUBLE NOT NULL DEFAULT 0);
+-- FrmEditorFiscalDRM: the city search of origin and destination (strServidorCEP)
+CREATE DATABASE IF NOT EXISTS cep_selteza CHARACTER SET utf8;
+CREATE TABLE IF NOT EXISTS cep_selteza.`uf` (id INT NOT NULL PRIMARY KEY, sigla CHAR(2));
+CREATE TABLE IF NOT EXISTS cep_selteza.`cidade` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150), id_uf INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.`tipo_nota` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`tipo_nota` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(100);
 CREATE TABLE IF NOT EXISTS almox_matriz.`almox` (id VARCHAR(10) NOT NULL PRIMARY KEY);
