@@ -930,7 +930,7 @@ Partial Public Class frmEntradaDRM
         dtpDataEmissao.Value = DataAtiva
         txtDtVencimentoNF.Value = DataAtiva
         For Each txt As TextBox In New TextBox() {txtValorTotalNF, txtValorDesconto, txtIsentas, txtOutras, txtTotalVencimentoNF, txtValorVencimentoNF, txtVlrCustoODC,
-                                                  txtTotalFreteFOB, txtTotalFreteCIF, txtValorFrete, txtTotalVencimentoTransp, txtValorFreteNota}
+                                                  txtTotalFreteFOB, txtTotalFreteCIF, txtValorFrete, txtTotalVencimentoTransp, txtValorFreteNota, txtvlrForn_energia, txtvlrForn_comunicacao}
             txt.Text = "0,00"
         Next
         cmbConta.Items.Clear()

@@ -13,19 +13,26 @@ Public Class EntradaDRMTests
     Private ReadOnly almox As String = "D" & New Random().Next(1000, 9999)
     Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private frm As frmEntradaDRM
+    Private ReadOnly bdVida As String
 
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
         BancoTeste.Conectar()
         modPrincipal.DataAtiva = New Date(2026, 12, 10)
         modPrincipal.intRegional = 1
+        bdVida = modPrincipal.getConfig("integracao.bd.vida", "")
         Sql("INSERT INTO almox (id, descricao) VALUES ('" & almox & "', 'Almox DRM teste')")
         Sql("INSERT INTO natureza (id, tipo, almox, movimento, regional, conta_deb, conta_cred, descricao) VALUES (" & idNatureza & ", 'Compras', '" & almox & "', 'E', 1, '1.1.3.01', '2.1.1.09', 'Compra teste')")
         Sql("INSERT INTO fornecedor (id, nome, cnpj, fornecedor, id_uf, conta_ctb) VALUES (" & id & ", 'Fornecedor DRM " & id & "', '11.222.333/0001-44', 1, 35, '2.1.1.01')")
         Sql("INSERT INTO material (id, descricao, unidade) VALUES (" & id & ", 'Cabo DRM " & id & "', 'M'), (" & id + 1 & ", 'Poste DRM " & id & "', 'UN')")
         Sql("INSERT INTO setor (id, descricao) VALUES (" & id & ", 'Setor DRM')")
         Sql("INSERT INTO centro_custo (id, descricao, id_setor) VALUES (" & id & ", 'Centro DRM', " & id & ")")
-        Sql("INSERT INTO ordem (id, ordem, subordem, tipo, descricao) VALUES (" & id & ", 'O" & id & "', 'S1', 'ODC', 'Ordem DRM')")
+        ' The order comes from the Vida database when the configuration names one, else from ordem.
+        If bdVida = "" Then
+            Sql("INSERT INTO ordem (id, ordem, subordem, tipo, descricao) VALUES (" & id & ", 'O" & id & "', 'S1', 'ODC', 'Ordem DRM')")
+        Else
+            Sql("INSERT INTO `" & bdVida & "`.cad_ordem (id_ordem, cod_ordem, sub_ordem, modelo_ordem, descricao) VALUES (" & id & ", 'O" & id & "', 'S1', 'ODC', 'Ordem DRM')")
+        End If
         Sql("INSERT INTO custo_odc (id, data, ordem, subordem, descr_ordem, valor_total) VALUES (" & id & ", '2026-12-01', 'O" & id & "', 'S1', 'Ordem DRM', 321.5)")
         Sql("INSERT INTO grupo_tensao (id, descricao) VALUES (" & id & ", 'Grupo DRM')")
         Sql("INSERT INTO pcm (id, descricao, almox, regional) VALUES (" & id & ", 'PCM DRM " & id & "', '" & almox & "', 1)")
@@ -43,6 +50,7 @@ Public Class EntradaDRMTests
             Sql("DELETE FROM " & tabela & " WHERE id = " & id)
         Next
         Sql("DELETE FROM material WHERE id IN (" & id & ", " & id + 1 & ")")
+        If bdVida <> "" Then Sql("DELETE FROM `" & bdVida & "`.cad_ordem WHERE id_ordem = " & id)
         Sql("DELETE FROM natureza WHERE id = " & idNatureza)
         Sql("DELETE FROM almox WHERE id = '" & almox & "'")
         Thread.CurrentThread.CurrentCulture = culturaAnterior
@@ -296,6 +304,25 @@ Public Class EntradaDRMTests
         Assert.Equal({"Informação requerida"}, caixas.ToArray())
         Assert.Equal("", frm.txtCodigoAux.Text)
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM entrada WHERE numero_nf = 'N" & id & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub DRMEfetivadaEnquantoAberta_NaoPerdeMateriaisEBloqueiaATela()
+        SeedDRM("N" & id)
+        Abrir()
+        frm.LocalizarEntrada(CStr(id))
+        Assert.Equal("Entrada não efetivada", frm.lblStatusDescr.Text)
+
+        ' Efetivação (another screen) takes the DRM in while this one is open.
+        Sql("UPDATE entrada SET data_entrada = '2026-12-10' WHERE id = " & id)
+        frm.TabControl1.SelectedTab = frm.TabPage3
+        Dim caixas = Responder(DialogResult.OK, Sub() frm.btExcluirTudo.PerformClick())
+
+        Assert.Single(caixas)
+        Assert.Equal(2, frm.listMaterial.Items.Count)
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM entrada_det WHERE id_entrada = " & id)))
+        Assert.Equal("Entrada efetivada", frm.lblStatusDescr.Text)
+        Assert.False(frm.btSalvar.Enabled)
     End Sub
 
 End Class
