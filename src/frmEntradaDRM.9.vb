@@ -76,6 +76,7 @@ Partial Public Class frmEntradaDRM
                 txtTipoOrdem.Text = rs.Fields("tipo_ordem").Value & ""
 
                 txtCodigo_Var.Text = IIf(Val(rs.Fields("id_pcm").Value & "") > 0, rs.Fields("id_pcm").Value & "", "")
+                btLimparPesquisarSetor_Click(btLimparPesquisarSetor, EventArgs.Empty)
                 If Val(rs.Fields("id_setor").Value & "") > 0 Then LocalizarSetor(rs.Fields("id_setor").Value)
                 If Val(rs.Fields("id_centrocusto").Value & "") > 0 Then SelectCentroCusto(rs.Fields("id_centrocusto").Value)
                 txtVlrCustoODC.Text = Format(ValorCampo(rs, "valor_custo_odc"), "Standard")
