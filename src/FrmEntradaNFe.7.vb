@@ -31,6 +31,9 @@ Partial Public Class FrmEntradaNFe
         If Numero(txtValorTotalNF.Text) <> Numero(txtValorTotalMaterial.Text) And listMaterial.Items.Count > 0 Then
             If MsgBox("O valor total da Nota Fiscal é diferente do valor total dos materiais!" & vbNewLine & vbNewLine & "Deseja continuar?", vbQuestion + vbYesNo) = vbNo Then Exit Sub
         End If
+        If Numero(txtValorTotalNF.Text) <> Numero(txtTotalVencimentoNF.Text) And lvVencimentoNF.Items.Count > 0 Then
+            If MsgBox("O valor total da Nota Fiscal é diferente do valor total dos vencimentos!" & vbNewLine & vbNewLine & "Deseja continuar?", vbQuestion + vbYesNo) = vbNo Then Exit Sub
+        End If
 
         Executar("START TRANSACTION;", True, True)
 
