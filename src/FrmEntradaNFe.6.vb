@@ -309,7 +309,7 @@ Partial Public Class FrmEntradaNFe
         End If
         calcularImpostosMaterial()
 
-        For Each linha As ListViewItem In listMaterial.Items
+        For Each linha As ListViewItem In listMaterial.Items.Cast(Of ListViewItem).ToArray()
             If Val(linha.Text) = Val(txtCodigoMaterial.Text) Then linha.Remove()
         Next
 
@@ -352,7 +352,7 @@ Partial Public Class FrmEntradaNFe
     End Sub
 
     Private Sub btDelMaterial_Click(sender As Object, e As EventArgs) Handles btDelMaterial.Click
-        For Each item As ListViewItem In listMaterial.SelectedItems
+        For Each item As ListViewItem In listMaterial.SelectedItems.Cast(Of ListViewItem).ToArray()
             item.Remove()
         Next
         frmEntradaDRM.SomaMaterial(listMaterial, txtValorTotalMaterial)
@@ -386,7 +386,7 @@ Partial Public Class FrmEntradaNFe
     End Sub
 
     Private Sub btRemoveVencimento_Click(sender As Object, e As EventArgs) Handles btRemoveVencimento.Click, lvVencimentoNF.DoubleClick
-        For Each item As ListViewItem In lvVencimentoNF.SelectedItems
+        For Each item As ListViewItem In lvVencimentoNF.SelectedItems.Cast(Of ListViewItem).ToArray()
             item.Remove()
         Next
         FrmEntradaCombustivel.SomaValorVencimentoNF(lvVencimentoNF, txtTotalVencimentoNF)

@@ -133,6 +133,12 @@ Public Class EntradaNFeTests
             frm.btAddMaterial.PerformClick()
             Assert.Equal(105.0, CDbl(frm.txtValorTotalMaterial.Text))
             frm.listMaterial.Items(1).Selected = True
+            frm.GetType().GetMethod("listMaterial_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.listMaterial, EventArgs.Empty})
+            frm.txtValorTotalItemMaterial.Text = "6,00"
+            frm.btAddMaterial.PerformClick()
+            Assert.Equal(2, frm.listMaterial.Items.Count)
+            Assert.Equal(106.0, CDbl(frm.txtValorTotalMaterial.Text))
+            frm.listMaterial.Items(1).Selected = True
             frm.btDelMaterial.PerformClick()
             Assert.Equal(1, frm.listMaterial.Items.Count)
             Assert.Equal(100.0, CDbl(frm.txtValorTotalMaterial.Text))
