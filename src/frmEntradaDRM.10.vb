@@ -1015,4 +1015,11 @@ Partial Public Class frmEntradaDRM
 
 #End Region
 
+    ' Editar Dados Fiscais: the fiscal data of the saved DRM, in FrmEditorFiscalDRM.
+    Private Sub btEditarFiscal_Click(sender As Object, e As EventArgs) Handles btEditarFiscal.Click
+        If Not IsNumeric(txtCodigoAux.Text) Then Exit Sub
+        Dim frm As New FrmEditorFiscalDRM(CInt(txtCodigoAux.Text))
+        frm.ShowDialog(Me)
+    End Sub
+
 End Class

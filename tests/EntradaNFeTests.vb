@@ -255,6 +255,30 @@ Public Class EntradaNFeTests
     End Sub
 
     <Fact>
+    Public Sub EditorFiscal_AbertoPeloEditarDadosFiscaisDaDRM()
+        InserirDrm()
+        Dim aberto As FrmEditorFiscalDRM = Nothing
+        Dim fornecedor As String = ""
+        Using drm As New frmEntradaDRM
+            drm.txtCodigoAux.Text = CStr(id)
+            Using relogio As New Windows.Forms.Timer With {.Interval = 50}
+                AddHandler relogio.Tick,
+                    Sub()
+                        aberto = Application.OpenForms.OfType(Of FrmEditorFiscalDRM)().FirstOrDefault()
+                        If aberto IsNot Nothing Then
+                            fornecedor = aberto.txtDescrFornecedor.Text
+                            aberto.Close()
+                        End If
+                    End Sub
+                relogio.Start()
+                drm.btEditarFiscal.PerformClick()
+            End Using
+        End Using
+        Assert.NotNull(aberto)
+        Assert.Equal("Distribuidora Teste", fornecedor)
+    End Sub
+
+    <Fact>
     Public Sub EditorFiscal_Salvar_GravaChaveCfopNumeroIsentasOutrasEFornecedor()
         InserirDrm()
         Using frm As New FrmEditorFiscalDRM(id)
