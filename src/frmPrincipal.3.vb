@@ -330,6 +330,12 @@ Partial Public Class frmPrincipal
         frm.Show(Me)
     End Sub
 
+    Private Sub CancelamentoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CancelamentoToolStripMenuItem1.Click
+        ' Entradas > Cancelamento: the exit's cancellation screen, for an entry.
+        Dim frm As New frmSaidaCancelamento With {.Entrada = True}
+        frm.Show(Me)
+    End Sub
+
 #Region "Cadastros: listas"
     ' Each list of Cadastros in the register of a table, given its table and columns (the code first).
     Private Sub RegionaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RegionaisToolStripMenuItem.Click

@@ -5,9 +5,12 @@ Imports Modulos.modFormatacao
 
 ''' <summary>
 ''' Cancels an effected exit through CancelarSaida, as frmFabricacaoCancelamento does for a
-''' fabrication: only on the exit's date, inside one transaction.
+''' fabrication: only on the exit's date, inside one transaction. With Entrada set (Entradas >
+''' Cancelamento), the same for an effected entry through CancelarEntrada.
 ''' </summary>
 Public Class frmSaidaCancelamento
+
+    Public Entrada As Boolean = False
 
     Private Sub frmSaidaCancelamento_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Traz a janela principal para frente
@@ -20,6 +23,12 @@ Public Class frmSaidaCancelamento
 
     Private Sub frmSaidaCancelamento_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtCodigoPrincipal.Visible = usuario.login = "admin"
+        If Entrada Then
+            Me.Text = "Cancelamento de Entrada"
+            Label1.Text = "Fornecedor:"
+            Label2.Text = "Data de Entrada:"
+            Label3.Text = "Data da DRM:"
+        End If
         txtUsuario.Text = usuario.nome
         txtDataCancelamento.Text = Format(DataAtiva, "dd/MM/yyyy")
     End Sub
@@ -39,12 +48,13 @@ Public Class frmSaidaCancelamento
         strSQL += "FROM `saida` "
         strSQL += "WHERE `id` = ? "
         strSQL += "AND `data_saida` IS NOT NULL "
+        If Entrada Then strSQL = "SELECT `nome_fornecedor` AS `descricao`, `data_drm` AS `data_requisicao`, `data_entrada` AS `data_saida` FROM `entrada` WHERE `id` = ? AND `data_entrada` IS NOT NULL"
 
         If Consultar(strSQL, New Object() {pIdSaida}, rsConsulta, True, False) Then
             If rsConsulta.RecordCount > 0 Then
                 If rsConsulta.Fields("data_saida").Value <> DataAtiva Then
-                    MsgBox("Não é possível cancelar a saída porque a data ativa é diferente da data de efetivação!" & vbCrLf & vbCrLf & _
-                           "Retorne para a data " & Format(rsConsulta.Fields("data_saida").Value, "dd/MM/yyyy") & " para poder cancelar esta saída.", MsgBoxStyle.Exclamation)
+                    MsgBox("Não é possível cancelar a " & Documento() & " porque a data ativa é diferente da data de efetivação!" & vbCrLf & vbCrLf & _
+                           "Retorne para a data " & Format(rsConsulta.Fields("data_saida").Value, "dd/MM/yyyy") & " para poder cancelar esta " & Documento() & ".", MsgBoxStyle.Exclamation)
                     LimparForm(Me)
                     txtCodigo.Select()
                     Exit Sub
@@ -63,6 +73,18 @@ Public Class frmSaidaCancelamento
         txtCodigo.SelectAll()
     End Sub
 
+    Private Function Documento() As String
+        Return If(Entrada, "entrada", "saída")
+    End Function
+
+    Private Sub Pesquisar()
+        If Entrada Then
+            PesquisaEntrada(Me, "LocalizarSaida", "`data_entrada` IS NOT NULL")
+        Else
+            PesquisaSaida(Me, "LocalizarSaida", "`data_saida` IS NOT NULL")
+        End If
+    End Sub
+
     Private Sub txtCodigo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.GotFocus
         txtCodigo.SelectAll()
     End Sub
@@ -75,7 +97,7 @@ Public Class frmSaidaCancelamento
 
         If e.KeyCode = Keys.F3 Then
             e.SuppressKeyPress = True
-            PesquisaSaida(Me, "LocalizarSaida", "`data_saida` IS NOT NULL")
+            Pesquisar()
         End If
     End Sub
 
@@ -84,7 +106,7 @@ Public Class frmSaidaCancelamento
     End Sub
 
     Private Sub btPesquisarRequisicao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisarRequisicao.Click
-        PesquisaSaida(Me, "LocalizarSaida", "`data_saida` IS NOT NULL")
+        Pesquisar()
     End Sub
 
     ''' <summary>
@@ -92,7 +114,7 @@ Public Class frmSaidaCancelamento
     ''' </summary>
     Private Sub btCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCancelar.Click
         If txtCodigoPrincipal.Text = "" Then
-            MsgBox("Por favor, selecione a saída que deseja cancelar!", MsgBoxStyle.Exclamation)
+            MsgBox("Por favor, selecione a " & Documento() & " que deseja cancelar!", MsgBoxStyle.Exclamation)
             txtCodigo.Select()
             Exit Sub
         End If
@@ -113,7 +135,7 @@ Public Class frmSaidaCancelamento
 
         Executar("START TRANSACTION;", True, True, 0)
 
-        If CancelarSaida(txtCodigoPrincipal.Text, txtDataCancelamento.Text, txtResponsavel, txtMotivo) Then
+        If If(Entrada, CancelarEntrada(txtCodigoPrincipal.Text, txtDataCancelamento.Text, txtResponsavel, txtMotivo), CancelarSaida(txtCodigoPrincipal.Text, txtDataCancelamento.Text, txtResponsavel, txtMotivo)) Then
             MsgBox("Cancelamento realizado com sucesso!", MsgBoxStyle.Information)
             Executar("COMMIT;", True, True, 0)
             LimparForm(Me)

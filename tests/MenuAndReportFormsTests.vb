@@ -48,7 +48,7 @@ Public Class MenuAndReportFormsTests
         Dim semTela As String() = {"MenuSair", "SairToolStripMenuItem", "MenuTrocarUsuário", "VerificarAtualizaçõesToolStripMenuItem",
             "GerarupdatedatNaPastaDoExecutávelToolStripMenuItem", "AtualizarEstruturaPadraoMenus",
             "OrdemDeCompraODCVidaToolStripMenuItem", "MenuCadastroContasDeUsuario",
-            "AtualizaçãoPreçoMédioToolStripMenuItem", "CancelamentoToolStripMenuItem1", "MenuCadastroPemissaoesMenu",
+            "AtualizaçãoPreçoMédioToolStripMenuItem", "MenuCadastroPemissaoesMenu",
             "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem",
             "FluxoComprasToolStripMenuItem", "btFluxoCompras"}
         ' The items joined here to a screen that stands under another name.

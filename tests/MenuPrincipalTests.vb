@@ -178,4 +178,39 @@ Public Class MenuPrincipalTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CancelamentoDeEntradaTiraOMaterialDoEstoqueEGravaOCancelamento()
+        modPrincipal.DataAtiva = New Date(2026, 12, 5)
+        Dim limpeza As String() = {"DELETE FROM cancelamento WHERE tipo = 'E' AND id_docto = 93003", "DELETE FROM entrada_det WHERE id_entrada = 93003",
+                                   "DELETE FROM entrada WHERE id = 93003", "DELETE FROM material_detalhe WHERE id = 93003"}
+        For Each comando In limpeza
+            modMySQL.Executar(comando, False, False, 0)
+        Next
+        Try
+            Assert.True(modMySQL.Executar("INSERT INTO entrada (id, data_drm, data_entrada, almox, natureza, nome_fornecedor, regional) VALUES (93003, '2026-12-01', '2026-12-05', 'ZE', 'Compras', 'Fornecedor a cancelar', 1)", False, False, 0))
+            Assert.True(modMySQL.Executar("INSERT INTO entrada_det (id_entrada, id_material, quantidade, valor_unitario, valor_total, valor_efetivo) VALUES (93003, 93003, 4, 12.5, 50, 50)", False, False, 0))
+            Assert.True(modMySQL.Executar("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (93003, 'ZE', 1, 10, 125, 12.5)", False, False, 0))
+            Using principal As New frmPrincipal
+                principal.CancelamentoToolStripMenuItem1.PerformClick()
+                Dim tela As frmSaidaCancelamento = principal.OwnedForms.OfType(Of frmSaidaCancelamento)().Single()
+                Assert.Equal("Cancelamento de Entrada", tela.Text)
+                tela.LocalizarSaida(93003)
+                Assert.Equal("Fornecedor a cancelar", tela.txtDescricao.Text)
+                tela.txtResponsavel.Text = "Responsável teste"
+                ' No reason: a message and nothing written.
+                Responder(Sub() tela.btCancelar.PerformClick(), "OK")
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM cancelamento WHERE tipo = 'E' AND id_docto = 93003")))
+                tela.txtMotivo.Text = "Entrada em duplicidade"
+                Responder(Sub() tela.btCancelar.PerformClick(), "OK")
+            End Using
+            Assert.True(IsDBNull(Valor("SELECT data_entrada FROM entrada WHERE id = 93003")))
+            Assert.Equal(6.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE id = 93003 AND almox = 'ZE'")))
+            Assert.Equal("Entrada em duplicidade", CStr(Valor("SELECT motivo FROM cancelamento WHERE tipo = 'E' AND id_docto = 93003")))
+        Finally
+            For Each comando In limpeza
+                modMySQL.Executar(comando, False, False, 0)
+            Next
+        End Try
+    End Sub
+
 End Class
