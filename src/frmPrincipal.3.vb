@@ -26,6 +26,7 @@ Partial Public Class frmPrincipal
         logo_dds = My.Resources.drarorix_logo
         icon_linkcenter = My.Resources.icone_linkcenter
         intIdSistema = getIdSistema(strPrefixoTabelas)
+        AplicaPermissoesMenu(MenuPrincipal)
         labelHostname.Text = mySqlHostName
         labelUsername.Text = usuario.nome
         labelNumeroVersao.Text = Application.ProductVersion
@@ -333,6 +334,16 @@ Partial Public Class frmPrincipal
     Private Sub CancelamentoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CancelamentoToolStripMenuItem1.Click
         ' Entradas > Cancelamento: the exit's cancellation screen, for an entry.
         Dim frm As New frmSaidaCancelamento With {.Entrada = True}
+        frm.Show(Me)
+    End Sub
+
+    Private Sub MenuCadastroContasDeUsuario_Click(sender As Object, e As EventArgs) Handles MenuCadastroContasDeUsuario.Click
+        Dim frm As New frmCadastroUsuario
+        frm.Show(Me)
+    End Sub
+
+    Private Sub MenuCadastroPemissaoesMenu_Click(sender As Object, e As EventArgs) Handles MenuCadastroPemissaoesMenu.Click
+        Dim frm As New frmCadastroPermissaoMenu
         frm.Show(Me)
     End Sub
 

@@ -66,4 +66,32 @@ Public Module modPermissaoMenu
 
     Executar(strSQL, True, True, 0)
   End Sub
+
+  ''' <summary>
+  ''' Hides the menu items that the user's menu profile may not use (selteza.perfil_menu_item, kept
+  ''' by Permissões de Menus). The administrator, and a profile with no rows, keep every item.
+  ''' </summary>
+  Public Sub AplicaPermissoesMenu(menuStrip As MenuStrip)
+    Dim rs As New ADODB.Recordset
+    Dim permitidos As New List(Of String)
+
+    If isAdministrator(usuario.id) Then Exit Sub
+    If Consultar("SELECT `name` FROM `selteza`.`perfil_menu_item` WHERE `id_perfil` = ? AND `id_sistema` = ?", New Object() {usuario.perfil_menus, intIdSistema}, rs, True, False) Then
+      While Not rs.EOF
+        permitidos.Add(rs.Fields("name").Value)
+        rs.MoveNext()
+      End While
+      rs.Close()
+    End If
+    If permitidos.Count > 0 Then AplicaPermissoesItens(menuStrip.Items, permitidos)
+  End Sub
+
+  Private Sub AplicaPermissoesItens(itens As ToolStripItemCollection, permitidos As List(Of String))
+    For Each item As ToolStripItem In itens
+      If TypeOf item Is ToolStripMenuItem Then
+        If Not permitidos.Contains(item.Name) Then item.Visible = False
+        AplicaPermissoesItens(CType(item, ToolStripMenuItem).DropDownItems, permitidos)
+      End If
+    Next
+  End Sub
 End Module

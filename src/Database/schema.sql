@@ -13,6 +13,8 @@ CREATE TABLE IF NOT EXISTS selteza.usuarios_empresas (
 CREATE TABLE IF NOT EXISTS selteza.sistemas (id INT PRIMARY KEY, nome VARCHAR(100), prefixo_tabelas VARCHAR(20));
 CREATE TABLE IF NOT EXISTS selteza.menu_sistema (
   id_sistema INT NOT NULL, id_parent INT NOT NULL, id_children INT NOT NULL, name VARCHAR(150), text VARCHAR(150));
+CREATE TABLE IF NOT EXISTS selteza.perfil_menu_item (id_perfil INT NOT NULL, id_sistema INT NOT NULL, name VARCHAR(150) NOT NULL,
+  PRIMARY KEY (id_perfil, id_sistema, name));
 CREATE TABLE IF NOT EXISTS selteza.configuracao (
   id INT AUTO_INCREMENT PRIMARY KEY, parametro VARCHAR(150) NOT NULL, valor TEXT, descricao VARCHAR(255));
 CREATE TABLE IF NOT EXISTS almox_matriz.configuracao (
