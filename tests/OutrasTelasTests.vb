@@ -89,9 +89,9 @@ Public Class OutrasTelasTests
     <Fact>
     Public Sub CancelamentoDeSaidaDevolveOMaterialEGravaOCancelamento()
         Dim idMaterial As Integer = 910000 + New Random().Next(9999)
-        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, descricao) VALUES ('2026-12-01', '2026-12-05', 'ZC', 'Normal', 1, 'Saída a cancelar')")
+        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, descricao) VALUES ('2026-12-01', '2026-12-05', 'W16C', 'Normal', 1, 'Saída a cancelar')")
         Try
-            Apagar("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (" & idMaterial & ", 'ZC', 1, 6, 75, 12.5)",
+            Apagar("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (" & idMaterial & ", 'W16C', 1, 6, 75, 12.5)",
                    "INSERT INTO saida_det (id_saida, id_material, quantidade_requisitada, quantidade_saida, valor_unitario, valor_total) VALUES (" & idSaida & ", " & idMaterial & ", 4, 4, 12.5, 50)")
             Using principal As New frmPrincipal
                 Dim tela = AbrirPeloMenu(Of frmSaidaCancelamento)(principal, "CancelamentoToolStripMenuItem")
@@ -106,7 +106,7 @@ Public Class OutrasTelasTests
                 tela.Close()
             End Using
             Assert.True(IsDBNull(Valor("SELECT data_saida FROM saida WHERE id = " & idSaida)))
-            Assert.Equal(10.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE id = " & idMaterial & " AND almox = 'ZC'")))
+            Assert.Equal(10.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE id = " & idMaterial & " AND almox = 'W16C'")))
             Assert.Equal("Saída lançada em duplicidade", CStr(Valor("SELECT motivo FROM cancelamento WHERE tipo = 'S' AND id_docto = " & idSaida)))
         Finally
             Apagar("DELETE FROM cancelamento WHERE tipo = 'S' AND id_docto = " & idSaida, "DELETE FROM saida_det WHERE id_saida = " & idSaida,
@@ -116,10 +116,10 @@ Public Class OutrasTelasTests
 
     <Fact>
     Public Sub RazaoPartindoDoSaldoAtualSomaEntradasETiraSaidas()
-        Apagar("INSERT IGNORE INTO almox (id, descricao, estocado) VALUES ('Z7', 'Almox razão teste', 1)",
-               "INSERT INTO fechamento_diario (regional, data_ativa, data_fechada, almox, saldo) VALUES (1, '2026-11-30', '2026-11-30', 'Z7', 100)",
+        Apagar("INSERT IGNORE INTO almox (id, descricao, estocado) VALUES ('W167', 'Almox razão teste', 1)",
+               "INSERT INTO fechamento_diario (regional, data_ativa, data_fechada, almox, saldo) VALUES (1, '2026-11-30', '2026-11-30', 'W167', 100)",
                "INSERT INTO diario (id_docto, data, tipo, historico, valor, almox, regional, conta_deb, conta_cred) VALUES " &
-               "(71001, '2026-12-02', 'E', 'Entrada teste', 50, 'Z7', 1, '1.1.7', '2.1.7'), (71002, '2026-12-03', 'S', 'Saída teste', 20, 'Z7', 1, '3.1.7', '1.1.7')")
+               "(71001, '2026-12-02', 'E', 'Entrada teste', 50, 'W167', 1, '1.1.7', '2.1.7'), (71002, '2026-12-03', 'S', 'Saída teste', 20, 'W167', 1, '3.1.7', '1.1.7')")
         Try
             Using principal As New frmPrincipal
                 Dim tela = AbrirPeloMenu(Of frmRazao)(principal, "RazãoToolStripMenuItem")
@@ -130,34 +130,50 @@ Public Class OutrasTelasTests
                 Assert.NotEmpty(FecharMensagens(Sub() tela.btImprimir.PerformClick()))
                 Assert.Equal(antes, Application.OpenForms.OfType(Of frmRelatorio).Count)
 
-                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf("Z7 - Almox razão teste")
+                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf("W167 - Almox razão teste")
                 tela.btImprimir.PerformClick()
                 Dim relatorio As frmRelatorio = Application.OpenForms.OfType(Of frmRelatorio).Last()
                 Dim linhas As DataTable = relatorio.cryRpt.Dados(0)
                 Assert.Equal({100.0, 150.0, 130.0}, linhas.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("saldo"))).ToArray())
                 relatorio.Close()
+            End Using
+        Finally
+            Apagar("DELETE FROM diario WHERE almox = 'W167'", "DELETE FROM fechamento_diario WHERE almox = 'W167'", "DELETE FROM almox WHERE id = 'W167'")
+        End Try
+    End Sub
 
-                Dim porConta = AbrirPeloMenu(Of frmRazaoPorConta)(principal, "RazãoPorContaToolStripMenuItem")
-                porConta.dt1.Value = New Date(2026, 12, 3)
-                porConta.dt2.Value = New Date(2026, 12, 31)
-                porConta.txtConta.Text = "1.1.7"
-                porConta.btImprimir.PerformClick()
-                relatorio = Application.OpenForms.OfType(Of frmRelatorio).Last()
-                linhas = relatorio.cryRpt.Dados(0)
+    <Fact>
+    Public Sub RazaoPorContaPartindoDoSaldoAnteriorDaConta()
+        Apagar("INSERT INTO diario (id_docto, data, tipo, historico, valor, almox, regional, conta_deb, conta_cred) VALUES " &
+               "(71101, '2026-12-02', 'E', 'Entrada teste', 50, 'W168', 1, '1.1.8', '2.1.8'), (71102, '2026-12-03', 'S', 'Saída teste', 20, 'W168', 1, '3.1.8', '1.1.8')")
+        Try
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmRazaoPorConta)(principal, "RazãoPorContaToolStripMenuItem")
+                tela.dt1.Value = New Date(2026, 12, 3)
+                tela.dt2.Value = New Date(2026, 12, 31)
+                ' No account: a message and no report.
+                Dim antes As Integer = Application.OpenForms.OfType(Of frmRelatorio).Count
+                Assert.NotEmpty(FecharMensagens(Sub() tela.btImprimir.PerformClick()))
+                Assert.Equal(antes, Application.OpenForms.OfType(Of frmRelatorio).Count)
+
+                tela.txtConta.Text = "1.1.8"
+                tela.btImprimir.PerformClick()
+                Dim relatorio As frmRelatorio = Application.OpenForms.OfType(Of frmRelatorio).Last()
+                Dim linhas As DataTable = relatorio.cryRpt.Dados(0)
                 ' 50 debited before the period, 20 credited within it.
                 Assert.Equal({50.0, 30.0}, linhas.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("saldo"))).ToArray())
                 relatorio.Close()
             End Using
         Finally
-            Apagar("DELETE FROM diario WHERE almox = 'Z7'", "DELETE FROM fechamento_diario WHERE almox = 'Z7'", "DELETE FROM almox WHERE id = 'Z7'")
+            Apagar("DELETE FROM diario WHERE almox = 'W168'")
         End Try
     End Sub
 
     <Fact>
     Public Sub EnvioParaReparoGravaUmItemPorUnidadeEImprimeOEspelho()
         Dim idMaterial As Integer = 920000 + New Random().Next(9999)
-        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, almox, natureza, id_regional, descricao) VALUES ('2026-12-01', 'ZR', 'Reparo', 1, 'Saída para reparo')")
-        Dim idReparo As Integer = Inserir("INSERT INTO reparo (data, id_saida, almox, descricao_empresa, responsavel, regional) VALUES ('2026-12-01', " & idSaida & ", 'ZR', 'Oficina teste', 'Resp. teste', 1)")
+        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, almox, natureza, id_regional, descricao) VALUES ('2026-12-01', 'W16R', 'Reparo', 1, 'Saída para reparo')")
+        Dim idReparo As Integer = Inserir("INSERT INTO reparo (data, id_saida, almox, descricao_empresa, responsavel, regional) VALUES ('2026-12-01', " & idSaida & ", 'W16R', 'Oficina teste', 'Resp. teste', 1)")
         Try
             Apagar("INSERT INTO saida_det (id_saida, id_material, descricao, unidade, quantidade_requisitada, quantidade_saida, valor_unitario, valor_total) VALUES (" & idSaida & ", " & idMaterial & ", 'Medidor teste', 'UN', 2, 2, 40, 80)")
             Using principal As New frmPrincipal
@@ -225,8 +241,8 @@ Public Class OutrasTelasTests
 
     <Fact>
     Public Sub DocumentosPendentesListaOQueFoiSalvoENaoEfetivado()
-        Dim pendente As Integer = Inserir("INSERT INTO saida (data_requisicao, almox, natureza, id_regional, descricao) VALUES ('2026-10-07', 'ZP', 'Normal', 1, 'Requisição pendente teste')")
-        Dim efetivada As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, descricao) VALUES ('2026-10-07', '2026-10-07', 'ZP', 'Normal', 1, 'Requisição efetivada teste')")
+        Dim pendente As Integer = Inserir("INSERT INTO saida (data_requisicao, almox, natureza, id_regional, descricao) VALUES ('2026-10-07', 'W16P', 'Normal', 1, 'Requisição pendente teste')")
+        Dim efetivada As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, descricao) VALUES ('2026-10-07', '2026-10-07', 'W16P', 'Normal', 1, 'Requisição efetivada teste')")
         Try
             Using principal As New frmPrincipal
                 Dim tela = AbrirPeloMenu(Of frmDocumentoPendente)(principal, "DocumentosPendentesToolStripMenuItem")
@@ -236,7 +252,7 @@ Public Class OutrasTelasTests
 
                 tela.dt2.Value = New Date(2026, 10, 7)
                 tela.btPesquisar.PerformClick()
-                Dim codigos = tela.lvDocumento.Items.Cast(Of ListViewItem).Where(Function(i) i.SubItems(3).Text = "ZP").Select(Function(i) CInt(i.SubItems(1).Text)).ToList()
+                Dim codigos = tela.lvDocumento.Items.Cast(Of ListViewItem).Where(Function(i) i.SubItems(3).Text = "W16P").Select(Function(i) CInt(i.SubItems(1).Text)).ToList()
                 Assert.Equal({pendente}, codigos)
                 tela.Close()
             End Using
@@ -248,7 +264,7 @@ Public Class OutrasTelasTests
     <Fact>
     Public Sub PesquisaDeReparoAchaOsReparosDoMaterial()
         Dim idMaterial As Integer = 930000 + New Random().Next(9999)
-        Dim idReparo As Integer = Inserir("INSERT INTO reparo (data, data_envio, id_saida, almox, descricao_empresa, regional) VALUES ('2026-12-01', '2026-12-02', 0, 'ZR', 'Oficina pesquisa', 1)")
+        Dim idReparo As Integer = Inserir("INSERT INTO reparo (data, data_envio, id_saida, almox, descricao_empresa, regional) VALUES ('2026-12-01', '2026-12-02', 0, 'W16R', 'Oficina pesquisa', 1)")
         Try
             Apagar("INSERT INTO reparo_det (id_reparo, id_sub, id_material, descricao_material, identificacao) VALUES (" & idReparo & ", 1, " & idMaterial & ", 'Trafo teste', 'TR-1'), (" & idReparo & ", 2, " & idMaterial & ", 'Trafo teste', 'TR-2')")
             Using principal As New frmPrincipal
@@ -400,48 +416,48 @@ Public Class OutrasTelasTests
 
     <Fact>
     Public Sub InventarioGravaAContagemEEncerra()
-        Dim idMaterial As Integer = PrepararInventario("ZI")
+        Dim idMaterial As Integer = PrepararInventario("W16I")
         Try
             Using principal As New frmPrincipal
                 Dim tela = AbrirPeloMenu(Of frmCadastroInventario)(principal, "LançamentoToolStripMenuItem")
-                ContarMaterial(tela, "ZI", idMaterial, "")
+                ContarMaterial(tela, "W16I", idMaterial, "")
                 ' No quantity: a message and nothing written.
                 Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
-                Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM inventario WHERE almox = 'ZI'")))
+                Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM inventario WHERE almox = 'W16I'")))
 
-                ContarMaterial(tela, "ZI", idMaterial, "8")
+                ContarMaterial(tela, "W16I", idMaterial, "8")
                 tela.btSalvar.PerformClick()
                 Assert.Equal("-2,00", tela.lvInventario.Items(0).SubItems(5).Text)
                 ResponderSim(Sub() tela.btEncerrar.PerformClick())
-                Assert.Equal(1, CInt(Valor("SELECT fechado FROM inventario WHERE almox = 'ZI' AND id_material = " & idMaterial)))
+                Assert.Equal(1, CInt(Valor("SELECT fechado FROM inventario WHERE almox = 'W16I' AND id_material = " & idMaterial)))
 
                 ' A closed count is not changed here.
-                ContarMaterial(tela, "ZI", idMaterial, "9")
+                ContarMaterial(tela, "W16I", idMaterial, "9")
                 Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
-                Assert.Equal(8.0, CDbl(Valor("SELECT quantidade FROM inventario WHERE almox = 'ZI' AND id_material = " & idMaterial)))
+                Assert.Equal(8.0, CDbl(Valor("SELECT quantidade FROM inventario WHERE almox = 'W16I' AND id_material = " & idMaterial)))
                 tela.Close()
             End Using
         Finally
-            Apagar("DELETE FROM inventario WHERE almox = 'ZI'", "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'ZI'")
+            Apagar("DELETE FROM inventario WHERE almox = 'W16I'", "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'W16I'")
         End Try
     End Sub
 
     <Fact>
     Public Sub InventarioDoAdministradorAlteraContagemEncerrada()
-        Dim idMaterial As Integer = PrepararInventario("ZJ")
-        Apagar("INSERT INTO inventario (almox, regional, data, id_material, descricao, unidade, saldo_fisico, quantidade, fechado) VALUES ('ZJ', 1, '2026-12-05', " & idMaterial & ", 'Cabo inventário', 'M', 10, 8, 1)")
+        Dim idMaterial As Integer = PrepararInventario("W16J")
+        Apagar("INSERT INTO inventario (almox, regional, data, id_material, descricao, unidade, saldo_fisico, quantidade, fechado) VALUES ('W16J', 1, '2026-12-05', " & idMaterial & ", 'Cabo inventário', 'M', 10, 8, 1)")
         Try
             Using principal As New frmPrincipal
                 Dim tela = AbrirPeloMenu(Of frmCadastroInventarioAdmin)(principal, "LançamentoAdministradorToolStripMenuItem")
-                ContarMaterial(tela, "ZJ", idMaterial, "")
+                ContarMaterial(tela, "W16J", idMaterial, "")
                 Assert.NotEmpty(FecharMensagens(Sub() tela.btSalvar.PerformClick()))
-                ContarMaterial(tela, "ZJ", idMaterial, "9")
+                ContarMaterial(tela, "W16J", idMaterial, "9")
                 tela.btSalvar.PerformClick()
                 tela.Close()
             End Using
-            Assert.Equal("9/1", CStr(Valor("SELECT CONCAT(quantidade, '/', fechado) FROM inventario WHERE almox = 'ZJ' AND id_material = " & idMaterial)))
+            Assert.Equal("9/1", CStr(Valor("SELECT CONCAT(quantidade, '/', fechado) FROM inventario WHERE almox = 'W16J' AND id_material = " & idMaterial)))
         Finally
-            Apagar("DELETE FROM inventario WHERE almox = 'ZJ'", "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'ZJ'")
+            Apagar("DELETE FROM inventario WHERE almox = 'W16J'", "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'W16J'")
         End Try
     End Sub
 
@@ -461,15 +477,15 @@ Public Class OutrasTelasTests
 
     <Fact>
     Public Sub ExportacaoDeInventarioGravaAContagemNumaPlanilha()
-        Dim idMaterial As Integer = PrepararInventario("ZK")
+        Dim idMaterial As Integer = PrepararInventario("W16K")
         Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "inventario16_" & Guid.NewGuid().ToString("N") & ".xls")
-        Apagar("INSERT INTO inventario (almox, regional, data, id_material, descricao, unidade, saldo_fisico, quantidade, fechado) VALUES ('ZK', 1, '2026-12-05', " & idMaterial & ", 'Cabo inventário', 'M', 10, 7, 1)")
+        Apagar("INSERT INTO inventario (almox, regional, data, id_material, descricao, unidade, saldo_fisico, quantidade, fechado) VALUES ('W16K', 1, '2026-12-05', " & idMaterial & ", 'Cabo inventário', 'M', 10, 7, 1)")
         Try
             Using principal As New frmPrincipal
                 Dim tela = AbrirPeloMenu(Of frmExportacaoInventario)(principal, "ExportaçõesToolStripMenuItem")
                 ' No almox chosen: a message and no file.
                 Assert.NotEmpty(FecharMensagens(Sub() tela.btExportar.PerformClick()))
-                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf("ZK - Almox inventário teste")
+                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf("W16K - Almox inventário teste")
                 Assert.Equal(1, tela.Exportar(arquivo))
                 tela.Close()
             End Using
@@ -478,15 +494,15 @@ Public Class OutrasTelasTests
             Assert.Equal("-3", linhas(1)(7))
         Finally
             IO.File.Delete(arquivo)
-            Apagar("DELETE FROM inventario WHERE almox = 'ZK'", "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'ZK'")
+            Apagar("DELETE FROM inventario WHERE almox = 'W16K'", "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'W16K'")
         End Try
     End Sub
 
     <Fact>
     Public Sub ExportacaoFisicoMensalGravaEntradasSaidasESaldo()
-        Dim idMaterial As Integer = PrepararInventario("ZF")
+        Dim idMaterial As Integer = PrepararInventario("W16F")
         Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "fisico16_" & Guid.NewGuid().ToString("N") & ".xls")
-        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional) VALUES ('2026-12-02', '2026-12-02', 'ZF', 'Normal', 1)")
+        Dim idSaida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional) VALUES ('2026-12-02', '2026-12-02', 'W16F', 'Normal', 1)")
         Try
             Apagar("INSERT INTO saida_det (id_saida, id_material, quantidade_saida, valor_total) VALUES (" & idSaida & ", " & idMaterial & ", 3, 6)")
             Using principal As New frmPrincipal
@@ -499,25 +515,25 @@ Public Class OutrasTelasTests
                 tela.Exportar(arquivo)
                 tela.Close()
             End Using
-            Dim linha = LerPlanilha(arquivo).Single(Function(l) l(0) = "ZF" AndAlso l(1) = idMaterial.ToString)
+            Dim linha = LerPlanilha(arquivo).Single(Function(l) l(0) = "W16F" AndAlso l(1) = idMaterial.ToString)
             Assert.Equal({"0", "3", "10", "20"}, linha.Skip(4).Take(4).ToArray())
         Finally
             IO.File.Delete(arquivo)
             Apagar("DELETE FROM saida_det WHERE id_saida = " & idSaida, "DELETE FROM saida WHERE id = " & idSaida,
-                   "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'ZF'")
+                   "DELETE FROM material_detalhe WHERE id = " & idMaterial, "DELETE FROM material WHERE id = " & idMaterial, "DELETE FROM almox WHERE id = 'W16F'")
         End Try
     End Sub
 
     <Fact>
     Public Sub RateioDasODDsDivideOValorPelasSaidasDeCadaOrdem()
-        Apagar("INSERT IGNORE INTO almox (id, descricao, estocado) VALUES ('ZD', 'Almox rateio teste', 1)")
-        Dim s1 As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, id_ordem, ordem, subordem, tipo_ordem) VALUES ('2026-12-02', '2026-12-02', 'ZD', 'Normal', 1, 801, 'ODD-1', '01', 'ODD')")
-        Dim s2 As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, id_ordem, ordem, subordem, tipo_ordem) VALUES ('2026-12-03', '2026-12-03', 'ZD', 'Normal', 1, 802, 'ODD-2', '01', 'ODD')")
+        Apagar("INSERT IGNORE INTO almox (id, descricao, estocado) VALUES ('W16D', 'Almox rateio teste', 1)")
+        Dim s1 As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, id_ordem, ordem, subordem, tipo_ordem) VALUES ('2026-12-02', '2026-12-02', 'W16D', 'Normal', 1, 801, 'ODD-1', '01', 'ODD')")
+        Dim s2 As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, id_ordem, ordem, subordem, tipo_ordem) VALUES ('2026-12-03', '2026-12-03', 'W16D', 'Normal', 1, 802, 'ODD-2', '01', 'ODD')")
         Try
             Apagar("INSERT INTO saida_det (id_saida, id_material, quantidade_saida, valor_total) VALUES (" & s1 & ", 1, 1, 30), (" & s2 & ", 1, 1, 10)")
             Using principal As New frmPrincipal
                 Dim tela = AbrirPeloMenu(Of frmRateioODD)(principal, "RateioDasODDsToolStripMenuItem")
-                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf("ZD - Almox rateio teste")
+                tela.cmbAlmox.SelectedIndex = tela.cmbAlmox.Items.IndexOf("W16D - Almox rateio teste")
                 ' No value to apportion: a message and nothing listed.
                 Assert.NotEmpty(FecharMensagens(Sub() tela.btCalcular.PerformClick()))
                 Assert.Equal(0, tela.lvRateio.Items.Count)
@@ -529,19 +545,19 @@ Public Class OutrasTelasTests
                 FecharMensagens(Sub() tela.btSalvar.PerformClick())
                 tela.Close()
             End Using
-            Dim idRateio As Integer = CInt(Valor("SELECT MAX(id) FROM rateio_odd WHERE almox = 'ZD'"))
+            Dim idRateio As Integer = CInt(Valor("SELECT MAX(id) FROM rateio_odd WHERE almox = 'W16D'"))
             Assert.Equal("75.00,25.00", CStr(Valor("SELECT GROUP_CONCAT(FORMAT(valor, 2) ORDER BY ordem) FROM rateio_odd_det WHERE id = " & idRateio)))
-            Assert.Equal(100.0, CDbl(Valor("SELECT SUM(valor) FROM diario WHERE tipo = 'R' AND almox = 'ZD' AND conta_deb = '3.9.9' AND id_docto = " & idRateio)))
+            Assert.Equal(100.0, CDbl(Valor("SELECT SUM(valor) FROM diario WHERE tipo = 'R' AND almox = 'W16D' AND conta_deb = '3.9.9' AND id_docto = " & idRateio)))
         Finally
-            Apagar("DELETE FROM rateio_odd_det WHERE id IN (SELECT id FROM rateio_odd WHERE almox = 'ZD')", "DELETE FROM rateio_odd WHERE almox = 'ZD'",
-                   "DELETE FROM diario WHERE almox = 'ZD'", "DELETE FROM saida_det WHERE id_saida IN (" & s1 & ", " & s2 & ")",
-                   "DELETE FROM saida WHERE id IN (" & s1 & ", " & s2 & ")", "DELETE FROM almox WHERE id = 'ZD'")
+            Apagar("DELETE FROM rateio_odd_det WHERE id IN (SELECT id FROM rateio_odd WHERE almox = 'W16D')", "DELETE FROM rateio_odd WHERE almox = 'W16D'",
+                   "DELETE FROM diario WHERE almox = 'W16D'", "DELETE FROM saida_det WHERE id_saida IN (" & s1 & ", " & s2 & ")",
+                   "DELETE FROM saida WHERE id IN (" & s1 & ", " & s2 & ")", "DELETE FROM almox WHERE id = 'W16D'")
         End Try
     End Sub
 
     <Fact>
     Public Sub CustoDeReparoSomaAoItemEGravaSeuLancamento()
-        Dim idReparo As Integer = Inserir("INSERT INTO reparo (data, data_envio, id_saida, almox, descricao_empresa, regional) VALUES ('2026-12-01', '2026-12-02', 0, 'ZR', 'Oficina custo', 1)")
+        Dim idReparo As Integer = Inserir("INSERT INTO reparo (data, data_envio, id_saida, almox, descricao_empresa, regional) VALUES ('2026-12-01', '2026-12-02', 0, 'W16R', 'Oficina custo', 1)")
         Dim idTipo As Integer = Inserir("INSERT INTO tipo_custo_reparo (descricao) VALUES ('Mão de obra teste')")
         Try
             Apagar("INSERT INTO reparo_det (id_reparo, id_sub, id_material, descricao_material, valor_unitario, quantidade_saida, valor_total) VALUES (" & idReparo & ", 1, 4711, 'Motor teste', 100, 1, 100), (" & idReparo & ", 2, 4711, 'Motor teste', 100, 1, 100)")
@@ -649,16 +665,16 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
-    ''' Two closed days of almox ZQ in 2031 with their journal, the closing rows still holding zeros.
+    ''' Two closed days of almox W16Q in 2031 with their journal, the closing rows still holding zeros.
     Private Shared Sub PrepararFechamentos()
-        Apagar("INSERT INTO fechamento_diario (regional, data_fechada, data_ativa, almox, saldo) VALUES (1, '2031-03-09', '2031-03-10', 'ZQ', 100), " &
-               "(1, '2031-03-10', '2031-03-11', 'ZQ', 130), (1, '2031-03-11', '2031-03-12', 'ZQ', 125)",
-               "INSERT INTO diario (id_docto, data, tipo, valor, almox, regional) VALUES (1, '2031-03-10', 'E', 50, 'ZQ', 1), (2, '2031-03-10', 'S', 20, 'ZQ', 1), (3, '2031-03-11', 'S', 5, 'ZQ', 1)")
+        Apagar("INSERT INTO fechamento_diario (regional, data_fechada, data_ativa, almox, saldo) VALUES (1, '2031-03-09', '2031-03-10', 'W16Q', 100), " &
+               "(1, '2031-03-10', '2031-03-11', 'W16Q', 130), (1, '2031-03-11', '2031-03-12', 'W16Q', 125)",
+               "INSERT INTO diario (id_docto, data, tipo, valor, almox, regional) VALUES (1, '2031-03-10', 'E', 50, 'W16Q', 1), (2, '2031-03-10', 'S', 20, 'W16Q', 1), (3, '2031-03-11', 'S', 5, 'W16Q', 1)")
         modPrincipal.DataAtiva = New Date(2031, 3, 12)
     End Sub
 
     Private Shared Function Movimento(dia As String) As String
-        Return CStr(Valor("SELECT CONCAT(ROUND(saldo_anterior), '/', ROUND(debito), '/', ROUND(credito)) FROM fechamento_diario WHERE almox = 'ZQ' AND data_fechada = '" & dia & "'"))
+        Return CStr(Valor("SELECT CONCAT(ROUND(saldo_anterior), '/', ROUND(debito), '/', ROUND(credito)) FROM fechamento_diario WHERE almox = 'W16Q' AND data_fechada = '" & dia & "'"))
     End Function
 
     <Fact>
@@ -680,7 +696,7 @@ Public Class OutrasTelasTests
             Assert.Equal("130/0/5", Movimento("2031-03-11"))
             Assert.Equal("0/0/0", Movimento("2031-03-10"))
         Finally
-            Apagar("DELETE FROM fechamento_diario WHERE almox = 'ZQ'", "DELETE FROM diario WHERE almox = 'ZQ'")
+            Apagar("DELETE FROM fechamento_diario WHERE almox = 'W16Q'", "DELETE FROM diario WHERE almox = 'W16Q'")
         End Try
     End Sub
 
@@ -703,7 +719,7 @@ Public Class OutrasTelasTests
             Assert.Equal("100/50/20", Movimento("2031-03-10"))
             Assert.Equal("130/0/5", Movimento("2031-03-11"))
         Finally
-            Apagar("DELETE FROM fechamento_diario WHERE almox = 'ZQ'", "DELETE FROM diario WHERE almox = 'ZQ'")
+            Apagar("DELETE FROM fechamento_diario WHERE almox = 'W16Q'", "DELETE FROM diario WHERE almox = 'W16Q'")
         End Try
     End Sub
 
