@@ -47,8 +47,8 @@ Public Class MenuAndReportFormsTests
         ' load under Mono (its Load sets a DateTimePicker's Text to a date with time).
         Dim semTela As String() = {"MenuSair", "SairToolStripMenuItem", "MenuTrocarUsuário", "VerificarAtualizaçõesToolStripMenuItem",
             "GerarupdatedatNaPastaDoExecutávelToolStripMenuItem", "AtualizarEstruturaPadraoMenus",
-            "OrdemDeCompraODCVidaToolStripMenuItem", "MenuCadastroContasDeUsuario",
-            "AtualizaçãoPreçoMédioToolStripMenuItem", "MenuCadastroPemissaoesMenu",
+            "OrdemDeCompraODCVidaToolStripMenuItem",
+            "AtualizaçãoPreçoMédioToolStripMenuItem",
             "ImportarFamíliasEMateriaisDoAlmoxwinToolStripMenuItem",
             "FluxoComprasToolStripMenuItem", "btFluxoCompras"}
         ' The items joined here to a screen that stands under another name.

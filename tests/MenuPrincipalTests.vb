@@ -213,4 +213,84 @@ Public Class MenuPrincipalTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ContaDeUsuarioGravaASenhaComoOLoginConfereEAsEmpresasQuePodeAbrir()
+        modPrincipal.intIdSistema = 1
+        modPrincipal.strPrefixoTabelas = "almox"
+        Try
+            Using principal As New frmPrincipal
+                principal.MenuCadastroContasDeUsuario.PerformClick()
+                Dim tela As frmCadastroUsuario = principal.OwnedForms.OfType(Of frmCadastroUsuario)().Single()
+                ' No login: a message and nothing written.
+                tela.txtNome.Text = "Usuário de teste"
+                tela.txtSenha.Text = "segredo"
+                Responder(Sub() tela.btSalvar.PerformClick(), "OK")
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM selteza.usuarios WHERE nome = 'Usuário de teste'")))
+
+                tela.txtLogin.Text = "teste93004"
+                tela.lstEmpresas.SetItemChecked(tela.lstEmpresas.Items.IndexOf("MATRIZ"), True)
+                Responder(Sub() tela.btSalvar.PerformClick(), "OK")
+                Dim id As Integer = CInt(Valor("SELECT id FROM selteza.usuarios WHERE login = 'teste93004'"))
+                Assert.Equal(modPrincipal.Crypt("segredo"), CStr(Valor("SELECT senha FROM selteza.usuarios WHERE id = " & id)))
+                Assert.Equal("matriz", CStr(Valor("SELECT empresa FROM selteza.usuarios_empresas WHERE id_sistema = 1 AND id_permissao = 1 AND id_usuario = " & id)))
+
+                tela.btNovo.PerformClick()
+                tela.LocalizarUsuario(CStr(id))
+                Assert.Equal("teste93004", tela.txtLogin.Text)
+                Assert.Equal({"MATRIZ"}, tela.lstEmpresas.CheckedItems.Cast(Of String).ToArray())
+                Responder(Sub() tela.btExcluir.PerformClick(), "Yes")
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM selteza.usuarios_empresas WHERE id_usuario = " & id)))
+            End Using
+        Finally
+            modMySQL.Executar("DELETE FROM selteza.usuarios_empresas WHERE id_usuario IN (SELECT id FROM selteza.usuarios WHERE login = 'teste93004')", False, False, 0)
+            modMySQL.Executar("DELETE FROM selteza.usuarios WHERE login = 'teste93004' OR nome = 'Usuário de teste'", False, False, 0)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PermissoesDeMenusEscondemDoPerfilOsItensNaoMarcados()
+        modPrincipal.intIdSistema = 1
+        modMySQL.Executar("DELETE FROM selteza.perfil_menu_item WHERE id_perfil = 93", False, False, 0)
+        modMySQL.Executar("DELETE FROM selteza.menu_sistema WHERE id_sistema = 1", False, False, 0)
+        Dim idUsuario As Integer = modPrincipal.usuario.id
+        Dim perfil As Integer = modPrincipal.usuario.perfil_menus
+        Try
+            Using principal As New frmPrincipal
+                modPermissaoMenu.GravaMenusSistema(principal.MenuPrincipal, False)
+                principal.MenuCadastroPemissaoesMenu.PerformClick()
+                Dim tela As frmCadastroPermissaoMenu = principal.OwnedForms.OfType(Of frmCadastroPermissaoMenu)().Single()
+                ' No profile: a message and nothing written.
+                Responder(Sub() tela.btSalvar.PerformClick(), "OK")
+                Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM selteza.perfil_menu_item WHERE id_perfil = 93")))
+
+                tela.txtPerfil.Text = "93"
+                Dim cadastros As TreeNode = tela.tvMenus.Nodes.Find("MenuCadastro", False).Single()
+                cadastros.Checked = True
+                cadastros.Nodes.Find("MateriaisToolStripMenuItem", False).Single().Checked = True
+                Responder(Sub() tela.btSalvar.PerformClick(), "OK")
+                Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM selteza.perfil_menu_item WHERE id_perfil = 93 AND id_sistema = 1")))
+            End Using
+
+            ' A user of profile 93 sees only those items; the administrator's profile sees them all.
+            modPrincipal.usuario.id = 1
+            For Each caso In {New With {.Perfil = 93, .Todos = False}, New With {.Perfil = 1, .Todos = True}}
+                modMySQL.Executar("UPDATE selteza.usuarios SET perfil_menu = " & caso.Perfil & " WHERE id = 1", False, False, 0)
+                modPrincipal.usuario.perfil_menus = caso.Perfil
+                Using principal As New frmPrincipal
+                    principal.Text = ""
+                    principal.Show()
+                    Assert.True(principal.MateriaisToolStripMenuItem.Available)
+                    Assert.Equal(caso.Todos, principal.FornecedorTransportadorToolStripMenuItem.Available)
+                    Assert.Equal(caso.Todos, principal.MenuRelatorios.Available)
+                End Using
+            Next
+        Finally
+            modMySQL.Executar("UPDATE selteza.usuarios SET perfil_menu = NULL WHERE id = 1", False, False, 0)
+            modPrincipal.usuario.id = idUsuario
+            modPrincipal.usuario.perfil_menus = perfil
+            modMySQL.Executar("DELETE FROM selteza.perfil_menu_item WHERE id_perfil = 93", False, False, 0)
+            modMySQL.Executar("DELETE FROM selteza.menu_sistema WHERE id_sistema = 1", False, False, 0)
+        End Try
+    End Sub
+
 End Class
