@@ -123,10 +123,10 @@ Partial Public Class frmSaidaRequisicao
     End Sub
 
     ''' <summary>
-    ''' An account chosen by the user leads on to the order.
+    ''' An account picked from the open list leads on to the order.
     ''' </summary>
     Private Sub cmbConta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbConta.SelectedIndexChanged
-        If cmbConta.Focused And cmbConta.SelectedIndex > -1 Then
+        If cmbConta.DroppedDown And cmbConta.SelectedIndex > -1 Then
             txtIdOrdem.Select()
         End If
     End Sub
