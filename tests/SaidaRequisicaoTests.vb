@@ -287,6 +287,33 @@ Public Class SaidaRequisicaoTests
     End Sub
 
     <Fact>
+    Public Sub OrdemVida_PorCodigoEPesquisa_VemParaAOrdemDoAlmox()
+        Sql("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('integracao.bd.vida', 'vida', 'RM teste')")
+        Sql("INSERT INTO vida.cad_ordem (id_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem) VALUES (" & idMat & ", 'V" & idMat & "', '02', 'Ordem Vida RM', 'ODD')")
+        Try
+            Dim frm As frmSaidaRequisicao = AbrirRM()
+            frm.btNovo.PerformClick()
+            frm.txtIdOrdemVida.Text = idMat
+            Tecla(frm.txtIdOrdemVida, Keys.Enter)
+            Assert.Equal("V" & idMat, frm.txtOrdem.Text)
+            Assert.Equal("Ordem Vida RM", frm.txtDescrOrdem.Text)
+            Dim idLocal As Integer = CInt(Valor("SELECT id FROM ordem WHERE id_vida = " & idMat))
+            Assert.Equal(Format(idLocal, "00000"), frm.txtIdOrdem.Text)
+
+            frm.btLimparPesquisarOrdem.PerformClick()
+            Assert.Equal("", frm.txtIdOrdemVida.Text)
+            Escolher(Sub() frm.btPesquisarOrdem.PerformClick(), "V" & idMat)
+            Assert.Equal(Format(idLocal, "00000"), frm.txtIdOrdem.Text)
+            Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM ordem WHERE id_vida = " & idMat)))
+            frm.Close()
+        Finally
+            Sql("DELETE FROM ordem WHERE id_vida = " & idMat)
+            Sql("DELETE FROM vida.cad_ordem WHERE id_ordem = " & idMat)
+            Sql("DELETE FROM configuracao WHERE parametro = 'integracao.bd.vida' AND valor = 'vida' AND descricao = 'RM teste'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Materiais_PorCodigoEPorLocalizar_RemovidosEExcluirTudo()
         Dim frm As frmSaidaRequisicao = NovaRMSalva()
         Dim id As Integer = CInt(frm.txtCodigoAux.Text)

@@ -262,7 +262,8 @@ CREATE TABLE IF NOT EXISTS vida.`cad_tabela` (codigo INT NOT NULL, tabela VARCHA
 CREATE TABLE IF NOT EXISTS vida.`cad_cm1` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm2` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_cm3` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
-CREATE TABLE IF NOT EXISTS vida.`cad_ordem` (id_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento_string VARCHAR(20), part_fin_cons DOUBLE NOT NULL DEFAULT 0);
+CREATE TABLE IF NOT EXISTS vida.`cad_ordem` (id_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento_string VARCHAR(20), part_fin_cons DOUBLE NOT NULL DEFAULT 0,
+  cod_ordem VARCHAR(30), sub_ordem VARCHAR(30), descricao VARCHAR(255), modelo_ordem VARCHAR(10), id_tipo_instalacao INT NULL, acoc_dt_emissao DATE NULL);
 -- vehicle system database (named by configuration integracao.bd.veiculos): drivers and their hourly cost, vehicles
 CREATE DATABASE IF NOT EXISTS veiculos CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS veiculos.`colaborador` (id INT NOT NULL PRIMARY KEY, nome VARCHAR(150), cpf VARCHAR(20), rg VARCHAR(20), descricao_setor VARCHAR(100), profissao VARCHAR(100));
