@@ -220,7 +220,9 @@ Public Class SaidaRequisicaoTests
         Assert.Equal("ODI-RM", frm.txtOrdem.Text)
         frm.btLimparPesquisarOrdem.PerformClick()
         Assert.Equal("", frm.txtOrdem.Text)
-        Escolher(Sub() frm.btPesquisarOrdem.PerformClick(), CStr(idOrdem))
+        ' (its search is the Vida one when that integration is configured: OrdemVida below)
+        frm.txtIdOrdem.Text = idOrdem
+        Tecla(frm.txtIdOrdem, Keys.Enter)
         Assert.Equal("Ordem RM teste", frm.txtDescrOrdem.Text)
 
         ' Budget on its own tab: by its code, cleared, by its search.
