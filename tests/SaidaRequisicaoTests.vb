@@ -220,7 +220,9 @@ Public Class SaidaRequisicaoTests
         Assert.Equal("ODI-RM", frm.txtOrdem.Text)
         frm.btLimparPesquisarOrdem.PerformClick()
         Assert.Equal("", frm.txtOrdem.Text)
-        Escolher(Sub() frm.btPesquisarOrdem.PerformClick(), CStr(idOrdem))
+        ' (its search is the Vida one when that integration is configured: OrdemVida below)
+        frm.txtIdOrdem.Text = idOrdem
+        Tecla(frm.txtIdOrdem, Keys.Enter)
         Assert.Equal("Ordem RM teste", frm.txtDescrOrdem.Text)
 
         ' Budget on its own tab: by its code, cleared, by its search.
@@ -284,6 +286,33 @@ Public Class SaidaRequisicaoTests
         Assert.Equal("Caminhão RM (RMT1A23)", Valor("SELECT descricao_veiculo" & reparo))
         Assert.Equal("Motorista RM teste", Valor("SELECT nome_colaborador" & reparo))
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OrdemVida_PorCodigoEPesquisa_VemParaAOrdemDoAlmox()
+        Sql("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('integracao.bd.vida', 'vida', 'RM teste')")
+        Sql("INSERT INTO vida.cad_ordem (id_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem) VALUES (" & idMat & ", 'V" & idMat & "', '02', 'Ordem Vida RM', 'ODD')")
+        Try
+            Dim frm As frmSaidaRequisicao = AbrirRM()
+            frm.btNovo.PerformClick()
+            frm.txtIdOrdemVida.Text = idMat
+            Tecla(frm.txtIdOrdemVida, Keys.Enter)
+            Assert.Equal("V" & idMat, frm.txtOrdem.Text)
+            Assert.Equal("Ordem Vida RM", frm.txtDescrOrdem.Text)
+            Dim idLocal As Integer = CInt(Valor("SELECT id FROM ordem WHERE id_vida = " & idMat))
+            Assert.Equal(Format(idLocal, "00000"), frm.txtIdOrdem.Text)
+
+            frm.btLimparPesquisarOrdem.PerformClick()
+            Assert.Equal("", frm.txtIdOrdemVida.Text)
+            Escolher(Sub() frm.btPesquisarOrdem.PerformClick(), "V" & idMat)
+            Assert.Equal(Format(idLocal, "00000"), frm.txtIdOrdem.Text)
+            Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM ordem WHERE id_vida = " & idMat)))
+            frm.Close()
+        Finally
+            Sql("DELETE FROM ordem WHERE id_vida = " & idMat)
+            Sql("DELETE FROM vida.cad_ordem WHERE id_ordem = " & idMat)
+            Sql("DELETE FROM configuracao WHERE parametro = 'integracao.bd.vida' AND valor = 'vida' AND descricao = 'RM teste'")
+        End Try
     End Sub
 
     <Fact>
