@@ -110,7 +110,7 @@ CREATE TABLE IF NOT EXISTS almox_matriz.transf_sucata (id INT AUTO_INCREMENT PRI
   id_natureza_transf INT, id_natureza_diferenca INT, regional INT, autorizado VARCHAR(100), motivo VARCHAR(255));
 -- individual control of materials (frmEntradaControleIndividual)
 CREATE TABLE IF NOT EXISTS almox_matriz.material_indiv (id INT AUTO_INCREMENT PRIMARY KEY, id_material INT, sequencia INT, id_docto INT, tipo_docto CHAR(1),
-  id_medicao INT NULL, numero_serie VARCHAR(50), numero_patrimonial VARCHAR(50), id_fabricante INT NULL, descricao_fabricante VARCHAR(150),
+  natureza VARCHAR(50), id_marca INT NULL, descricao_marca VARCHAR(150), id_medicao INT NULL, numero_serie VARCHAR(50), numero_patrimonial VARCHAR(50), id_fabricante INT NULL, descricao_fabricante VARCHAR(150),
   modelo VARCHAR(100), ultima_leitura DOUBLE NOT NULL DEFAULT 0, digitos INT NULL, id_usuario INT, data_hora_usuario DATETIME);
 CREATE TABLE IF NOT EXISTS almox_matriz.ordem_proc (id_docto INT NOT NULL, data_docto DATE NOT NULL, tipo VARCHAR(2) NOT NULL, regional INT NOT NULL);
 CREATE TABLE IF NOT EXISTS almox_matriz.diario (id INT AUTO_INCREMENT PRIMARY KEY);
@@ -328,8 +328,19 @@ CREATE DATABASE IF NOT EXISTS contab CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS contab.`ctb_lote` (cod_lote VARCHAR(6) NOT NULL PRIMARY KEY, ABERTO_FECHADO CHAR(1) NOT NULL DEFAULT 'A');
 CREATE TABLE IF NOT EXISTS contab.`diario` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_lote INT, numero_lote VARCHAR(10), descricao_lote VARCHAR(100), data DATE,
   id_origem INT, documento VARCHAR(20), item INT, conta VARCHAR(30), historico VARCHAR(255), valor DOUBLE NOT NULL DEFAULT 0, tipo CHAR(1), id_empresa INT);
-CREATE TABLE IF NOT EXISTS contab.`plano_contas` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, conta_impressao VARCHAR(30), descricao VARCHAR(150), id_empresa INT, tipo CHAR(1), grau INT);
+CREATE TABLE IF NOT EXISTS contab.`plano_contas` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, conta_impressao VARCHAR(30), descricao VARCHAR(150), id_empresa INT, tipo CHAR(1), grau INT, conta VARCHAR(30), ativo TINYINT NOT NULL DEFAULT 1);
 CREATE TABLE IF NOT EXISTS contab.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, `descrição` VARCHAR(150));
+-- the accounting database's journal, balances and settings that the entries and the daily closing write when they book at origin (modPrincipal, modContab)
+CREATE TABLE IF NOT EXISTS contab.ctb_diario_header (id_header INT NOT NULL PRIMARY KEY, forma_lcto CHAR(1), nr_lote VARCHAR(10), data_lcto DATE,
+  centro_custo VARCHAR(20), program_ident VARCHAR(20), cod_ident VARCHAR(20), cod_lcto_ident VARCHAR(30));
+CREATE TABLE IF NOT EXISTS contab.ctb_diario_details (id INT AUTO_INCREMENT PRIMARY KEY, id_header INT NOT NULL, nr_conta VARCHAR(30), desc_hp VARCHAR(255),
+  valor DOUBLE NOT NULL DEFAULT 0, tipo_lcto CHAR(1), conciliado VARCHAR(3));
+CREATE TABLE IF NOT EXISTS contab.CTB_LOG_LCTO_BALANCETE (ID INT AUTO_INCREMENT PRIMARY KEY, PERIODO DATE, DATA_ULTIMO_LCTO DATETIME, tipo VARCHAR(5));
+CREATE TABLE IF NOT EXISTS contab.ctb_saldos_temp (conta VARCHAR(30) NOT NULL, periodo VARCHAR(10) NOT NULL, saldoanterior DOUBLE NOT NULL DEFAULT 0,
+  debito DOUBLE NOT NULL DEFAULT 0, credito DOUBLE NOT NULL DEFAULT 0, saldoatual DOUBLE NOT NULL DEFAULT 0);
+CREATE TABLE IF NOT EXISTS contab.lote (id INT NOT NULL PRIMARY KEY, status CHAR(1));
+CREATE TABLE IF NOT EXISTS contab.historico_padrao (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(255), ativo TINYINT NOT NULL DEFAULT 1);
+CREATE TABLE IF NOT EXISTS contab.configuracoes (nome VARCHAR(50) NOT NULL PRIMARY KEY, valor VARCHAR(255));
 -- the company's own chart when no accounting database is named (frmCadastroContabilizacao)
 CREATE TABLE IF NOT EXISTS almox_matriz.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, conta_impressao VARCHAR(30), tipo CHAR(1), grau INT);
 -- financial database (named by configuration integracao.bd.financeiro): payables written from the entries (modPrincipal)
@@ -346,6 +357,7 @@ CREATE TABLE IF NOT EXISTS financeiro_melvodex.vencimentos (IdVencimentos INT AU
   Documento VARCHAR(30), ValorDocumento DOUBLE NOT NULL DEFAULT 0, Tipo VARCHAR(5), ValorTotal DOUBLE NOT NULL DEFAULT 0, ValorPagar DOUBLE NOT NULL DEFAULT 0,
   ValorSemAcres DOUBLE NOT NULL DEFAULT 0, status VARCHAR(5), finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.centro_custo (id INT NOT NULL PRIMARY KEY, id_string VARCHAR(20), descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.contrato (id INT NOT NULL PRIMARY KEY, contrato VARCHAR(30), contratada VARCHAR(150));
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarcentrocusto (id INT AUTO_INCREMENT PRIMARY KEY, IdCentroCusto INT, Codigo VARCHAR(20), Descricao VARCHAR(100),
   Tabela INT, IdLancamento INT, ValorCentroCusto DOUBLE NOT NULL DEFAULT 0, IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.tipo_custo (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100), id_fornecedor INT NULL,
