@@ -315,7 +315,8 @@ Public Class SchemaJobsTests
     <Fact>
     Public Sub FabricacaoCanceladaDevolveOsMateriaisEGravaOsCancelamentos()
         Dim almox As String = NovoAlmox()
-        Dim produto As Integer = NovoMaterial("Estrutura teste", "UN", almox, 3, 50)
+        ' The structure made by the fabrication is the only one in stock, so cancelling empties it.
+        Dim produto As Integer = NovoMaterial("Estrutura teste", "UN", almox, 1, 50)
         Dim insumo As Integer = NovoMaterial("Parafuso teste", "UN", almox, 3, 25)
         Executar("INSERT INTO entrada (data_entrada, almox, natureza, regional) VALUES ('2026-12-05', '" & almox & "', 'Fabricação', 1)", "")
         Dim idEntrada As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
@@ -347,7 +348,7 @@ Public Class SchemaJobsTests
         Assert.True(IsDBNull(Valor("SELECT data_efetivacao FROM fabricacao WHERE id = " & idFabricacao)))
         Assert.True(IsDBNull(Valor("SELECT data_entrada FROM entrada WHERE id = " & idEntrada)))
         Assert.True(IsDBNull(Valor("SELECT data_saida FROM saida WHERE id = " & idSaida)))
-        Assert.Equal({2.0, 100.0, 50.0}, Saldo(produto, almox))
+        Assert.Equal({0.0, 0.0, 0.0}, Saldo(produto, almox))
         Assert.Equal({5.0, 125.0, 25.0}, Saldo(insumo, almox))
         Assert.Equal("Estrutura montada errada", Valor("SELECT motivo FROM cancelamento WHERE tipo = 'E' AND id_docto = " & idEntrada))
         Assert.Equal("Encarregado", Valor("SELECT responsavel FROM cancelamento WHERE tipo = 'S' AND id_docto = " & idSaida))

@@ -1,5 +1,8 @@
 -- Almox: the databases, tables and columns the program reads and writes, in their plainest form.
 -- Loaded by .ci/run and by the README's start command. Seeds only what a start needs.
+-- The program's SQL expects MySQL's non-strict mode: a cancellation that empties a balance sets
+-- preco_medio = saldo_financeiro / saldo_fisico, a division by zero that must give 0, not an error.
+SET GLOBAL sql_mode = 'NO_ENGINE_SUBSTITUTION';
 CREATE DATABASE IF NOT EXISTS selteza CHARACTER SET utf8;
 CREATE DATABASE IF NOT EXISTS almox_matriz CHARACTER SET utf8;
 
