@@ -393,6 +393,9 @@ Public Class SchemaJobsTests
             Dim f As New frmFechamentoDiario
             FecharMensagens(Sub() f.Show(dono))
             Assert.Equal("05/12/2026", f.txtDataFechamento.Text)
+            ' Analisar checks the balances and lists the occurrences; only then may Processar close the day.
+            FecharMensagens(Sub() f.btAnalisar.PerformClick())
+            Assert.True(f.btProcessar.Enabled)
             FecharMensagens(Sub() f.btProcessar.PerformClick())
             Assert.Equal("06/12/2026", f.txtDataFechamento.Text)
             Assert.Equal(almox, CStr(UltimoRelatorio().Rows(0)("almox")))
