@@ -146,6 +146,9 @@ Public Class SchemaJobsTests
                  "DELETE FROM natureza WHERE id = " & idNatureza)
         Executar("INSERT INTO ctb_plano_contas (conta, conta_impressao, tipo, grau) VALUES ('" & conta & "', '" & conta & "', 'A', 7)",
                  "DELETE FROM ctb_plano_contas WHERE conta = '" & conta & "'")
+        ' The same account in the accounting database, read instead when integracao.bd.contab names it.
+        Executar("INSERT INTO contab.plano_contas (conta_impressao, descricao, tipo, grau) VALUES ('" & conta & "', 'Conta teste', 'A', 7)",
+                 "DELETE FROM contab.plano_contas WHERE conta_impressao = '" & conta & "'")
         limpeza.Add("DELETE FROM contabilizacao_item WHERE conta = '" & conta & "'")
         limpeza.Add("DELETE FROM contabilizacao WHERE almox = '" & almox & "'")
         Using f As New frmCadastroContabilizacao
@@ -208,11 +211,17 @@ Public Class SchemaJobsTests
         Next
     End Sub
 
+    ''' The trace rows (GravaRastreamento) whose text, stored through ENCODE, starts with inicio.
+    Private Sub DesfazerRastro(inicio As String)
+        Dim cifra As String = "ENCODE('" & Replace(inicio, "'", "''") & "', '<ENCODE_KEY>')"
+        limpeza.Add("DELETE FROM rastreamento WHERE LEFT(descricao, LENGTH(" & cifra & ")) = " & cifra)
+    End Sub
+
     ''' Undoes what a saved document leaves beside its own row: journal, procedure order, trace.
     Private Sub DesfazerDocumento(tipo As String, id As Integer, rastro As String)
         limpeza.Add("DELETE FROM diario WHERE tipo = '" & tipo & "' AND id_docto = " & id)
         limpeza.Add("DELETE FROM ordem_proc WHERE tipo = '" & tipo & "' AND id_docto = " & id)
-        limpeza.Add("DELETE FROM rastreamento WHERE descricao LIKE '" & rastro & " N.º " & Format(id, "00000") & " %'")
+        DesfazerRastro(rastro & " N.º " & Format(id, "00000") & " ")
     End Sub
 
     ''' Presses a key on a field as the user does, through the form's own KeyDown handler.
@@ -333,7 +342,8 @@ Public Class SchemaJobsTests
         Dim idFabricacao As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
         limpeza.Add("DELETE FROM fabricacao WHERE id = " & idFabricacao)
         limpeza.Add("DELETE FROM cancelamento WHERE (tipo = 'E' AND id_docto = " & idEntrada & ") OR (tipo = 'S' AND id_docto = " & idSaida & ")")
-        limpeza.Add("DELETE FROM rastreamento WHERE descricao LIKE 'Entrada N.º " & Format(idEntrada, "00000") & ",%' OR descricao LIKE 'Saída N.º " & Format(idSaida, "00000") & ",%'")
+        DesfazerRastro("Entrada N.º " & Format(idEntrada, "00000") & ",")
+        DesfazerRastro("Saída N.º " & Format(idSaida, "00000") & " ")
         Using dono As New Form
             dono.Show()
             Dim f As New frmFabricacaoCancelamento
@@ -386,7 +396,7 @@ Public Class SchemaJobsTests
             edicao.txtValor.Text = pasta
             edicao.btOk.PerformClick()
             limpeza.Add("DELETE FROM configuracao WHERE parametro = 'empresa.BackupPath' AND valor = '" & pasta & "'")
-            limpeza.Add("DELETE FROM rastreamento WHERE descricao LIKE '%" & pasta & "%'")
+            DesfazerRastro("Criado o parâmetro `empresa.BackupPath` com o valor `" & pasta & "`")
             config.Close()
             Assert.Equal(pasta, modPrincipal.getConfig("empresa.BackupPath"))
 
