@@ -352,13 +352,13 @@ CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagar (IdLancamento INT AUTO_INCR
   Contrato VARCHAR(30), id_contrato INT NULL, Fornecedor INT, Descricao VARCHAR(255), DataEmissao DATE, Tipo VARCHAR(5), ValorDocumento DOUBLE NOT NULL DEFAULT 0,
   Simples CHAR(1), TipoDocumento VARCHAR(5), serie VARCHAR(10), icms DOUBLE NOT NULL DEFAULT 0, descicms DOUBLE NOT NULL DEFAULT 0, cfop VARCHAR(10),
   chave VARCHAR(44), Difaliquota DOUBLE NOT NULL DEFAULT 0, valordif DOUBLE NOT NULL DEFAULT 0, id_origem INT, id_origemtransp INT NULL,
-  origem VARCHAR(20), TipoLacto VARCHAR(5), tipo_custo INT NULL, finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME,
+  origem VARCHAR(20), TipoLacto VARCHAR(5), tipo_custo VARCHAR(20), finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME,
   DataAlteracao DATETIME);
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarvalor (id INT AUTO_INCREMENT PRIMARY KEY, IdChave VARCHAR(5), Custo VARCHAR(100), Sinal CHAR(1),
   IdLancamento INT, Valor DOUBLE NOT NULL DEFAULT 0, IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.vencimentos (IdVencimentos INT AUTO_INCREMENT PRIMARY KEY, IdLancamentos INT, DataVencimento DATE,
   Documento VARCHAR(30), ValorDocumento DOUBLE NOT NULL DEFAULT 0, Tipo VARCHAR(5), ValorTotal DOUBLE NOT NULL DEFAULT 0, ValorPagar DOUBLE NOT NULL DEFAULT 0,
-  ValorSemAcres DOUBLE NOT NULL DEFAULT 0, status VARCHAR(5), finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
+  ValorSemAcres DOUBLE NOT NULL DEFAULT 0, status VARCHAR(20), pago CHAR(1) NOT NULL DEFAULT 'N', finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.centro_custo (id INT NOT NULL PRIMARY KEY, id_string VARCHAR(20), descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.contrato (id INT NOT NULL PRIMARY KEY, contrato VARCHAR(30), contratada VARCHAR(150));
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarcentrocusto (id INT AUTO_INCREMENT PRIMARY KEY, IdCentroCusto INT, Codigo VARCHAR(20), Descricao VARCHAR(100),
