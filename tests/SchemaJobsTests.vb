@@ -146,6 +146,9 @@ Public Class SchemaJobsTests
                  "DELETE FROM natureza WHERE id = " & idNatureza)
         Executar("INSERT INTO ctb_plano_contas (conta, conta_impressao, tipo, grau) VALUES ('" & conta & "', '" & conta & "', 'A', 7)",
                  "DELETE FROM ctb_plano_contas WHERE conta = '" & conta & "'")
+        ' The same account in the accounting database, read instead when integracao.bd.contab names it.
+        Executar("INSERT INTO contab.plano_contas (conta_impressao, descricao, tipo, grau) VALUES ('" & conta & "', 'Conta teste', 'A', 7)",
+                 "DELETE FROM contab.plano_contas WHERE conta_impressao = '" & conta & "'")
         limpeza.Add("DELETE FROM contabilizacao_item WHERE conta = '" & conta & "'")
         limpeza.Add("DELETE FROM contabilizacao WHERE almox = '" & almox & "'")
         Using f As New frmCadastroContabilizacao
@@ -208,11 +211,17 @@ Public Class SchemaJobsTests
         Next
     End Sub
 
+    ''' The trace rows (GravaRastreamento) whose text, stored through ENCODE, starts with inicio.
+    Private Sub DesfazerRastro(inicio As String)
+        Dim cifra As String = "ENCODE('" & Replace(inicio, "'", "''") & "', '<ENCODE_KEY>')"
+        limpeza.Add("DELETE FROM rastreamento WHERE LEFT(descricao, LENGTH(" & cifra & ")) = " & cifra)
+    End Sub
+
     ''' Undoes what a saved document leaves beside its own row: journal, procedure order, trace.
     Private Sub DesfazerDocumento(tipo As String, id As Integer, rastro As String)
         limpeza.Add("DELETE FROM diario WHERE tipo = '" & tipo & "' AND id_docto = " & id)
         limpeza.Add("DELETE FROM ordem_proc WHERE tipo = '" & tipo & "' AND id_docto = " & id)
-        limpeza.Add("DELETE FROM rastreamento WHERE descricao LIKE '" & rastro & " N.º " & Format(id, "00000") & " %'")
+        DesfazerRastro(rastro & " N.º " & Format(id, "00000") & " ")
     End Sub
 
     ''' Presses a key on a field as the user does, through the form's own KeyDown handler.
@@ -315,7 +324,8 @@ Public Class SchemaJobsTests
     <Fact>
     Public Sub FabricacaoCanceladaDevolveOsMateriaisEGravaOsCancelamentos()
         Dim almox As String = NovoAlmox()
-        Dim produto As Integer = NovoMaterial("Estrutura teste", "UN", almox, 3, 50)
+        ' The structure made by the fabrication is the only one in stock, so cancelling empties it.
+        Dim produto As Integer = NovoMaterial("Estrutura teste", "UN", almox, 1, 50)
         Dim insumo As Integer = NovoMaterial("Parafuso teste", "UN", almox, 3, 25)
         Executar("INSERT INTO entrada (data_entrada, almox, natureza, regional) VALUES ('2026-12-05', '" & almox & "', 'Fabricação', 1)", "")
         Dim idEntrada As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
@@ -332,7 +342,8 @@ Public Class SchemaJobsTests
         Dim idFabricacao As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
         limpeza.Add("DELETE FROM fabricacao WHERE id = " & idFabricacao)
         limpeza.Add("DELETE FROM cancelamento WHERE (tipo = 'E' AND id_docto = " & idEntrada & ") OR (tipo = 'S' AND id_docto = " & idSaida & ")")
-        limpeza.Add("DELETE FROM rastreamento WHERE descricao LIKE 'Entrada N.º " & Format(idEntrada, "00000") & ",%' OR descricao LIKE 'Saída N.º " & Format(idSaida, "00000") & ",%'")
+        DesfazerRastro("Entrada N.º " & Format(idEntrada, "00000") & ",")
+        DesfazerRastro("Saída N.º " & Format(idSaida, "00000") & " ")
         Using dono As New Form
             dono.Show()
             Dim f As New frmFabricacaoCancelamento
@@ -347,7 +358,7 @@ Public Class SchemaJobsTests
         Assert.True(IsDBNull(Valor("SELECT data_efetivacao FROM fabricacao WHERE id = " & idFabricacao)))
         Assert.True(IsDBNull(Valor("SELECT data_entrada FROM entrada WHERE id = " & idEntrada)))
         Assert.True(IsDBNull(Valor("SELECT data_saida FROM saida WHERE id = " & idSaida)))
-        Assert.Equal({2.0, 100.0, 50.0}, Saldo(produto, almox))
+        Assert.Equal({0.0, 0.0, 0.0}, Saldo(produto, almox))
         Assert.Equal({5.0, 125.0, 25.0}, Saldo(insumo, almox))
         Assert.Equal("Estrutura montada errada", Valor("SELECT motivo FROM cancelamento WHERE tipo = 'E' AND id_docto = " & idEntrada))
         Assert.Equal("Encarregado", Valor("SELECT responsavel FROM cancelamento WHERE tipo = 'S' AND id_docto = " & idSaida))
@@ -385,13 +396,16 @@ Public Class SchemaJobsTests
             edicao.txtValor.Text = pasta
             edicao.btOk.PerformClick()
             limpeza.Add("DELETE FROM configuracao WHERE parametro = 'empresa.BackupPath' AND valor = '" & pasta & "'")
-            limpeza.Add("DELETE FROM rastreamento WHERE descricao LIKE '%" & pasta & "%'")
+            DesfazerRastro("Criado o parâmetro `empresa.BackupPath` com o valor `" & pasta & "`")
             config.Close()
             Assert.Equal(pasta, modPrincipal.getConfig("empresa.BackupPath"))
 
             Dim f As New frmFechamentoDiario
             FecharMensagens(Sub() f.Show(dono))
             Assert.Equal("05/12/2026", f.txtDataFechamento.Text)
+            ' Analisar checks the balances and lists the occurrences; only then may Processar close the day.
+            FecharMensagens(Sub() f.btAnalisar.PerformClick())
+            Assert.True(f.btProcessar.Enabled)
             FecharMensagens(Sub() f.btProcessar.PerformClick())
             Assert.Equal("06/12/2026", f.txtDataFechamento.Text)
             Assert.Equal(almox, CStr(UltimoRelatorio().Rows(0)("almox")))

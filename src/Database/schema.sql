@@ -1,5 +1,8 @@
 -- Almox: the databases, tables and columns the program reads and writes, in their plainest form.
 -- Loaded by .ci/run and by the README's start command. Seeds only what a start needs.
+-- The program's SQL expects MySQL's non-strict mode: a cancellation that empties a balance sets
+-- preco_medio = saldo_financeiro / saldo_fisico, a division by zero that must give 0, not an error.
+SET GLOBAL sql_mode = 'NO_ENGINE_SUBSTITUTION';
 CREATE DATABASE IF NOT EXISTS selteza CHARACTER SET utf8;
 CREATE DATABASE IF NOT EXISTS almox_matriz CHARACTER SET utf8;
 
@@ -120,7 +123,7 @@ CREATE TABLE IF NOT EXISTS almox_matriz.transf_sucata (id INT AUTO_INCREMENT PRI
   id_natureza_transf INT, id_natureza_diferenca INT, regional INT, autorizado VARCHAR(100), motivo VARCHAR(255));
 -- individual control of materials (frmEntradaControleIndividual)
 CREATE TABLE IF NOT EXISTS almox_matriz.material_indiv (id INT AUTO_INCREMENT PRIMARY KEY, id_material INT, sequencia INT, id_docto INT, tipo_docto CHAR(1),
-  id_medicao INT NULL, numero_serie VARCHAR(50), numero_patrimonial VARCHAR(50), id_fabricante INT NULL, descricao_fabricante VARCHAR(150),
+  natureza VARCHAR(50), id_marca INT NULL, descricao_marca VARCHAR(150), id_medicao INT NULL, numero_serie VARCHAR(50), numero_patrimonial VARCHAR(50), id_fabricante INT NULL, descricao_fabricante VARCHAR(150),
   modelo VARCHAR(100), ultima_leitura DOUBLE NOT NULL DEFAULT 0, digitos INT NULL, id_usuario INT, data_hora_usuario DATETIME);
 CREATE TABLE IF NOT EXISTS almox_matriz.ordem_proc (id_docto INT NOT NULL, data_docto DATE NOT NULL, tipo VARCHAR(2) NOT NULL, regional INT NOT NULL);
 CREATE TABLE IF NOT EXISTS almox_matriz.diario (id INT AUTO_INCREMENT PRIMARY KEY);
@@ -387,6 +390,13 @@ CREATE TABLE IF NOT EXISTS contab.`ctb_diario_details` (id INT NOT NULL AUTO_INC
   desc_hp VARCHAR(255), valor DOUBLE NOT NULL DEFAULT 0, tipo_lcto CHAR(1), conciliado VARCHAR(5));
 CREATE TABLE IF NOT EXISTS contab.`ctb_saldos` (PERIODO DATE NOT NULL, conta VARCHAR(30) NOT NULL, SALDOANTERIOR DOUBLE);
 CREATE TABLE IF NOT EXISTS contab.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, `descrição` VARCHAR(150));
+-- the accounting database's journal, balances and settings that the entries and the daily closing write when they book at origin (modPrincipal, modContab)
+CREATE TABLE IF NOT EXISTS contab.CTB_LOG_LCTO_BALANCETE (ID INT AUTO_INCREMENT PRIMARY KEY, PERIODO DATE, DATA_ULTIMO_LCTO DATETIME, tipo VARCHAR(5));
+CREATE TABLE IF NOT EXISTS contab.ctb_saldos_temp (conta VARCHAR(30) NOT NULL, periodo VARCHAR(10) NOT NULL, saldoanterior DOUBLE NOT NULL DEFAULT 0,
+  debito DOUBLE NOT NULL DEFAULT 0, credito DOUBLE NOT NULL DEFAULT 0, saldoatual DOUBLE NOT NULL DEFAULT 0);
+CREATE TABLE IF NOT EXISTS contab.lote (id INT NOT NULL PRIMARY KEY, status CHAR(1));
+CREATE TABLE IF NOT EXISTS contab.historico_padrao (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(255), ativo TINYINT NOT NULL DEFAULT 1);
+CREATE TABLE IF NOT EXISTS contab.configuracoes (nome VARCHAR(50) NOT NULL PRIMARY KEY, valor VARCHAR(255));
 -- the company's own chart when no accounting database is named (frmCadastroContabilizacao)
 CREATE TABLE IF NOT EXISTS almox_matriz.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, conta_impressao VARCHAR(30), tipo CHAR(1), grau INT);
 -- financial database (named by configuration integracao.bd.financeiro): cost types, cost centres, contracts and the payables an entry exports
@@ -395,7 +405,7 @@ CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagar (IdLancamento INT AUTO_INCR
   Contrato VARCHAR(30), id_contrato INT NULL, Fornecedor INT, Descricao VARCHAR(255), DataEmissao DATE, Tipo VARCHAR(5), ValorDocumento DOUBLE NOT NULL DEFAULT 0,
   Simples CHAR(1), TipoDocumento VARCHAR(5), serie VARCHAR(10), icms DOUBLE NOT NULL DEFAULT 0, descicms DOUBLE NOT NULL DEFAULT 0, cfop VARCHAR(10),
   chave VARCHAR(44), Difaliquota DOUBLE NOT NULL DEFAULT 0, valordif DOUBLE NOT NULL DEFAULT 0, id_origem INT, id_origemtransp INT NULL,
-  origem VARCHAR(20), TipoLacto VARCHAR(5), tipo_custo INT NULL, finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME,
+  origem VARCHAR(20), TipoLacto VARCHAR(5), tipo_custo VARCHAR(20), finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME,
   DataAlteracao DATETIME);
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarvalor (id INT AUTO_INCREMENT PRIMARY KEY, IdChave INT, Custo VARCHAR(100), Sinal CHAR(1),
   IdLancamento INT, Valor DOUBLE NOT NULL DEFAULT 0, IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
