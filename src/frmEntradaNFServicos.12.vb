@@ -20,6 +20,7 @@ Partial Public Class frmEntradaNFServicos
         Next
         btSalvar.Enabled = Not bloquear
         btExcluir.Enabled = bloquear And txtCodigoAux.Text <> ""
+        btHabilitar.Enabled = bloquear And txtCodigoAux.Text <> ""
     End Sub
 
     Private Sub verificarItemImobilizado()
@@ -678,7 +679,11 @@ Partial Public Class frmEntradaNFServicos
 
     'O serviço escolhido no combo aparece nos campos e dá as contas do custo informado
     Private Sub CmbAlmox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbAlmox1.SelectedIndexChanged
-        If CmbAlmox1.SelectedIndex = -1 Then Exit Sub
+        If CmbAlmox1.SelectedIndex = -1 Then
+            TxtCodigoAlmox.Clear()
+            txtDescricaoAlmox.Clear()
+            Exit Sub
+        End If
         Dim partes() As String = CmbAlmox1.Text.Split(New Char() {"-"c}, 2)
         TxtCodigoAlmox.Text = partes(0).Trim
         txtDescricaoAlmox.Text = IIf(partes.Length > 1, partes(partes.Length - 1), "").ToString.Trim

@@ -193,6 +193,7 @@ Public Class EntradaNFServicosTests
             Assert.Equal("0,00", frm.txtValorTotalNF.Text)
             Assert.Equal("Não Exportado", frm.txtExportado.Text)
             Assert.True(frm.btSalvar.Enabled)
+            Assert.False(frm.btHabilitar.Enabled)
             Assert.True(frm.TabPage1.Enabled)
             Assert.False(frm.txtValorVencimentoNF.Enabled)
             Assert.False(frm.txtCodEspelhoODI.Enabled)
