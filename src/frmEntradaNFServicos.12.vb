@@ -369,6 +369,7 @@ Partial Public Class frmEntradaNFServicos
         ' Alíquotas de PIS e COFINS que a tela assume quando a DRS não traz as suas
         txtAliqPIS.Text = "1,65"
         txtAliqCofins.Text = "7,60"
+        btAddManual.Enabled = chkContabilManual.Checked
         abrirCampos()
     End Sub
 
@@ -407,9 +408,11 @@ Partial Public Class frmEntradaNFServicos
         Executar("START TRANSACTION;", True, True, 0)
         If Consultar("SELECT `idLancamento` FROM `" & bd_financeiro & "`.`pagar` WHERE `id_origem` = ?", New Object() {idOrigem}, rs, True, False) Then
             Do While Not rs.EOF
-                For Each tabela As String In New String() {"vencimentos` WHERE `IdLancamentos", "pagarvalor` WHERE `IdLancamento", "pagarcentrocusto` WHERE `IdLancamento", "pagar` WHERE `IdLancamento"}
-                    Executar("DELETE FROM `" & bd_financeiro & "`.`" & tabela & "` = ?", New Object() {rs.Fields("idLancamento").Value}, True, True, 0)
-                Next
+                Dim idLancamento As Object() = New Object() {rs.Fields("idLancamento").Value}
+                Executar("DELETE FROM `" & bd_financeiro & "`.`vencimentos` WHERE `IdLancamentos` = ?", idLancamento, True, True, 0)
+                Executar("DELETE FROM `" & bd_financeiro & "`.`pagarvalor` WHERE `IdLancamento` = ?", idLancamento, True, True, 0)
+                Executar("DELETE FROM `" & bd_financeiro & "`.`pagarcentrocusto` WHERE `IdLancamento` = ?", idLancamento, True, True, 0)
+                Executar("DELETE FROM `" & bd_financeiro & "`.`pagar` WHERE `IdLancamento` = ?", idLancamento, True, True, 0)
                 rs.MoveNext()
             Loop
             rs.Close()

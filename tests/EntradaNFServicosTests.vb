@@ -194,6 +194,7 @@ Public Class EntradaNFServicosTests
             Assert.Equal("Não Exportado", frm.txtExportado.Text)
             Assert.True(frm.btSalvar.Enabled)
             Assert.False(frm.btHabilitar.Enabled)
+            Assert.False(frm.btAddManual.Enabled)
             Assert.True(frm.TabPage1.Enabled)
             Assert.False(frm.txtValorVencimentoNF.Enabled)
             Assert.False(frm.txtCodEspelhoODI.Enabled)
