@@ -16,7 +16,7 @@ Public Class EntradaNFServicosTests
     Private ReadOnly almox As String = "V" & sufixo.ToString.Substring(0, 4)
     Private ReadOnly tipoNota As Integer = CInt("9" & sufixo.ToString.Substring(0, 4))
     Private ReadOnly limpeza As New List(Of String)
-    Private ReadOnly idCentroCusto, idContrato, idOrdem As Integer
+    Private ReadOnly idCentroCusto, idContrato, idOrdem, idHistorico As Integer
     Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
 
     Public Sub New()
@@ -26,6 +26,7 @@ Public Class EntradaNFServicosTests
         modPrincipal.DataAtiva = New Date(2026, 12, 1)
         Configurar("integracao.bd.financeiro", "financeiro")
         Configurar("integracao.bd.contab.planocontas", "contab")
+        Configurar("integracao.bd.contab", "contab")
         Configurar("integracao.bd.vida", "vida")
         Configurar("tamanho_campo_conta", "20")
         Sql("INSERT INTO fornecedor (id, nome, cnpj, fornecedor, id_uf, conta_ctb) VALUES (" & idFornecedor & ", 'Prestador Teste " & sufixo & "', '11.222.333/0001-44', 1, 35, '2.1.1.01.0" & sufixo & "')",
@@ -46,6 +47,8 @@ Public Class EntradaNFServicosTests
         Sql("INSERT INTO contabilizacao_item (id_contabilizacao, conta, tipo) VALUES (" & idContab1 & ", '3.1.1.01.0" & sufixo & "', 'D'), (" & idContab1 & ", '2.1.1.01.0" & sufixo & "', 'C')",
             "DELETE FROM contabilizacao_item WHERE id_contabilizacao = " & idContab1)
         Sql("INSERT INTO codigo_servico (id, codigo_servico, descricao) VALUES (" & idFornecedor & ", '7.02', 'Execução de obras')", "DELETE FROM codigo_servico WHERE id = " & idFornecedor)
+        idHistorico = idFornecedor
+        Sql("INSERT INTO contab.historico_padrao (id, descricao, ativo) VALUES (" & idHistorico & ", 'SERVIÇO DE MANUTENÇÃO', 1)", "DELETE FROM contab.historico_padrao WHERE id = " & idHistorico)
         idCentroCusto = Inserir("INSERT INTO financeiro.centro_custo (id_string, descricao) VALUES ('CC" & sufixo & "', 'Manutenção predial')", "financeiro.centro_custo")
         idContrato = Inserir("INSERT INTO financeiro.contrato (contrato, contratada, Valor) VALUES ('CT" & sufixo & "', 'Prestador Teste', 50000)", "financeiro.contrato")
         Sql("INSERT INTO material (id, descricao, unidade) VALUES (" & idFornecedor & ", 'Cimento', 'SC'), (" & idFornecedor + 1 & ", 'Areia', 'M3')",
@@ -141,7 +144,8 @@ Public Class EntradaNFServicosTests
         frm.txtNumeroDocumento.Text = "S" & sufixo
         frm.MSK_dataLancamento.Text = "02/12/2026"
         Sair(frm.MSK_dataLancamento)
-        frm.txtDescricaoHistorico.Text = "SERVIÇO DE MANUTENÇÃO"
+        frm.txtCodigoHistorico.Text = CStr(idHistorico)
+        Enter(frm.txtCodigoHistorico)
         frm.txtComplementoHistorico.Text = "PREDIAL"
         Sair(frm.txtComplementoHistorico)
         frm.TabControl1.SelectedTab = frm.TabPage4
@@ -208,6 +212,7 @@ Public Class EntradaNFServicosTests
             PreencherCabecalho(frm)
             Assert.Equal("Prestador Teste " & sufixo, frm.txtDescricaoFornecedor.Text)
             Assert.Equal("Serviços " & sufixo, frm.txtDescricaoAlmox.Text)
+            Assert.Equal("SERVIÇO DE MANUTENÇÃO S" & sufixo & " - PRESTADOR TESTE " & sufixo & " PREDIAL", frm.txtHistoricoNF.Text)
             Assert.Equal("1933", frm.txtMaterialCFOP.Text)
 
             ' código de serviço, contrato (buscado e tirado), centro de custo
@@ -288,6 +293,7 @@ Public Class EntradaNFServicosTests
             Assert.Equal(idFornecedor, CInt(Valor("SELECT codigo_servico FROM entrada_servicos WHERE id = " & id)))
             Assert.Equal(idCentroCusto, CInt(Valor("SELECT codigo_centro_custo FROM entrada_servicos WHERE id = " & id)))
             Assert.Equal("PREDIAL", Valor("SELECT complemento_historico FROM entrada_servicos WHERE id = " & id))
+            Assert.Equal(idHistorico, CInt(Valor("SELECT id_historico FROM entrada_servicos WHERE id = " & id)))
             Assert.Equal(16.5, CDbl(Valor("SELECT valor_pis FROM entrada_servicos WHERE id = " & id)))
             Assert.Equal(New Date(2026, 11, 30), CDate(Valor("SELECT data_nf FROM entrada_servicos WHERE id = " & id)))
             Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM entrada_det WHERE id_entrada = " & id)))

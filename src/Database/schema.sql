@@ -250,6 +250,7 @@ CREATE DATABASE IF NOT EXISTS contab CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS contab.`ctb_lote` (cod_lote VARCHAR(6) NOT NULL PRIMARY KEY, ABERTO_FECHADO CHAR(1) NOT NULL DEFAULT 'A');
 CREATE TABLE IF NOT EXISTS contab.`diario` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_lote INT, numero_lote VARCHAR(10), descricao_lote VARCHAR(100), data DATE,
   id_origem INT, documento VARCHAR(20), item INT, conta VARCHAR(30), historico VARCHAR(255), valor DOUBLE NOT NULL DEFAULT 0, tipo CHAR(1), id_empresa INT);
+CREATE TABLE IF NOT EXISTS contab.`historico_padrao` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(255), ativo TINYINT NOT NULL DEFAULT 1);
 CREATE TABLE IF NOT EXISTS contab.`plano_contas` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, conta_impressao VARCHAR(30), conta VARCHAR(30), descricao VARCHAR(150), id_empresa INT,
   ativo TINYINT NOT NULL DEFAULT 1);
 -- financial database (named by configuration integracao.bd.financeiro): cost types, cost centres, contracts and the payables an entry exports
