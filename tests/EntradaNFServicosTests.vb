@@ -215,7 +215,7 @@ Public Class EntradaNFServicosTests
             Assert.Equal("SERVIÇO DE MANUTENÇÃO S" & sufixo & " - PRESTADOR TESTE " & sufixo & " PREDIAL", frm.txtHistoricoNF.Text)
             Assert.Equal("1933", frm.txtMaterialCFOP.Text)
 
-            ' código de serviço, contrato (buscado e tirado), centro de custo
+            ' código de serviço, contrato (buscado, tirado e buscado de novo), centro de custo
             frm.TabControl1.SelectedTab = frm.TabPage1
             frm.txtIdCodigoServico.Text = CStr(idFornecedor)
             Enter(frm.txtIdCodigoServico)
@@ -225,6 +225,8 @@ Public Class EntradaNFServicosTests
             Assert.Equal(CStr(idContrato), frm.txtIdContrato.Text)
             frm.btExcluirContrato.PerformClick()
             Assert.Equal("", frm.txtIdContrato.Text & frm.txtNumeroContrato.Text)
+            frm.txtNumeroContrato.Text = "CT" & sufixo
+            Enter(frm.txtNumeroContrato)
             frm.TxtCodigoCentroCusto.Text = CStr(idCentroCusto)
             Enter(frm.TxtCodigoCentroCusto)
             Assert.Equal("CC" & sufixo & " - Manutenção predial", frm.txtDescricaoCentroCusto.Text)
@@ -289,6 +291,7 @@ Public Class EntradaNFServicosTests
             Assert.NotEqual("", id)
             Assert.False(frm.btSalvar.Enabled)
             Assert.Equal("S" & sufixo, Valor("SELECT numero_nf FROM entrada_servicos WHERE id = " & id))
+            Assert.Equal("CT" & sufixo, Valor("SELECT contrato FROM entrada_servicos WHERE id = " & id))
             Assert.Equal(idFornecedor, CInt(Valor("SELECT id_fornecedor FROM entrada_servicos WHERE id = " & id)))
             Assert.Equal(idFornecedor, CInt(Valor("SELECT codigo_servico FROM entrada_servicos WHERE id = " & id)))
             Assert.Equal(idCentroCusto, CInt(Valor("SELECT codigo_centro_custo FROM entrada_servicos WHERE id = " & id)))

@@ -413,6 +413,7 @@ CREATE TABLE IF NOT EXISTS financeiro_melvodex.vencimentos (IdVencimentos INT AU
   Documento VARCHAR(30), ValorDocumento DOUBLE NOT NULL DEFAULT 0, Tipo VARCHAR(5), ValorTotal DOUBLE NOT NULL DEFAULT 0, ValorPagar DOUBLE NOT NULL DEFAULT 0,
   ValorSemAcres DOUBLE NOT NULL DEFAULT 0, status VARCHAR(20), pago CHAR(1) NOT NULL DEFAULT 'N', finalizado CHAR(1) NOT NULL DEFAULT 'N', IdUsuario INT, DataInclusao DATETIME,
   DataAlteracao DATETIME);
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.vencimentosbaixa (id INT AUTO_INCREMENT PRIMARY KEY, IdLancamentos INT, valorbaixa DOUBLE NOT NULL DEFAULT 0);
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.centro_custo (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_string VARCHAR(30), descricao VARCHAR(150), conta_impressao VARCHAR(30));
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarcentrocusto (id INT AUTO_INCREMENT PRIMARY KEY, IdCentroCusto INT, Codigo VARCHAR(20), Descricao VARCHAR(100),
   Tabela INT, IdLancamento INT, ValorCentroCusto DOUBLE NOT NULL DEFAULT 0, IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
