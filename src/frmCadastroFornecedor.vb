@@ -113,13 +113,12 @@ Partial Class frmCadastroFornecedor
 
     Private Sub Salvar()
         Dim rs As New Recordset
-        Dim objCtrls() As Control = {txtRazaoSocial, cmbTipo}
-        Dim strCtrlErrado As String = TestarCampos(objCtrls, "")
         Dim novo As Boolean = Not IsNumeric(txtCodigo.Text)
         Dim codigo As Long
 
-        If strCtrlErrado <> "" Then
-            MsgBox(strCtrlErrado, vbExclamation, "Problemas ao salvar")
+        ' As TestarCampos words it (the field has no AccessibleDescription to name it by).
+        If txtRazaoSocial.Text.Trim = "" Then
+            MsgBox("O campo ""Razão Social"" não foi preenchido.", vbExclamation, "Problemas ao salvar")
             Exit Sub
         End If
 

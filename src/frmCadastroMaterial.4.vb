@@ -148,8 +148,11 @@ Partial Public Class frmCadastroMaterial
     End Sub
 
     Private Sub btSalvar_Click(sender As Object, e As EventArgs) Handles btSalvar.Click
-        Dim objCtrls() As Control = {cmbFamilia, txtDescricao, cmbUnidade}
-        Dim strCtrlErrado As String = TestarCampos(objCtrls, "")
+        ' As TestarCampos words it (these fields have no AccessibleDescription to name them by).
+        Dim strCtrlErrado As String = ""
+        If cmbFamilia.SelectedIndex < 0 Then strCtrlErrado &= "Pelo menos uma opção deve ser selecionada no campo ""Família""." & vbCrLf
+        If txtDescricao.Text.Trim = "" Then strCtrlErrado &= "O campo ""Descrição"" não foi preenchido." & vbCrLf
+        If cmbUnidade.SelectedIndex < 0 Then strCtrlErrado &= "Pelo menos uma opção deve ser selecionada no campo ""Unidade""." & vbCrLf
 
         If strCtrlErrado <> "" Then
             MsgBox(strCtrlErrado, vbExclamation, "Problemas ao salvar")
@@ -353,8 +356,9 @@ Partial Public Class frmCadastroMaterial
             MsgBox("Localize o material antes de classificá-lo.", vbExclamation)
             Exit Sub
         End If
-        Dim objCtrls() As Control = {cmbTipo, cmbFormaCadast, txtCodigoTipoUC, txtCodigoTipoBem}
+        Dim objCtrls() As Control = {cmbTipo, cmbFormaCadast, txtCodigoTipoUC}
         Dim strCtrlErrado As String = TestarCampos(objCtrls, "")
+        If txtCodigoTipoBem.Text = "" Then strCtrlErrado &= "O campo ""Tipo de Bem"" não foi preenchido." & vbCrLf
         If strCtrlErrado <> "" Then
             MsgBox(strCtrlErrado, vbExclamation, "Problemas ao salvar")
             Exit Sub

@@ -238,8 +238,7 @@ Public Class CadastrosTests
         f.cmbUnidade.SelectedIndex = f.cmbUnidade.FindStringExact("U" & sufixo)
         Dim abertas As New List(Of Form)
         Dim textos As List(Of String) = Mensagens(Sub() f.btSalvar.PerformClick(), Sub(m) abertas.Add(m))
-        Assert.Single(textos)
-        Assert.Contains("não foi preenchido", textos(0))
+        Assert.Equal({"O campo ""Descrição"" não foi preenchido." & vbCrLf}, textos.ToArray())
         Assert.Empty(abertas)
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM material WHERE id BETWEEN " & familia & "000 AND " & familia & "999")))
         f.Close()
@@ -326,9 +325,7 @@ Public Class CadastrosTests
         Dim f As New frmCadastroFornecedor
         f.Show(dono)
         f.txtCnpj.Text = "12345678000195"
-        Dim textos As List(Of String) = Mensagens(Sub() f.btSalvar.PerformClick())
-        Assert.Single(textos)
-        Assert.Contains("não foi preenchido", textos(0))
+        Assert.Equal({"O campo ""Razão Social"" não foi preenchido."}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
         Assert.Equal("", f.txtCodigo.Text)
         f.Close()
     End Sub
