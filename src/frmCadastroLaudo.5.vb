@@ -125,6 +125,8 @@ Partial Public Class frmCadastroLaudo
         SubDestino = 1
         IdSubDestino = 0
         txtQtdeSub.Value = 1
+        ' LimparForm empties the box's text along with the other text boxes; the value stays 1.
+        txtQtdeSub.Text = "1"
         txtCodigoMatOrigem.Enabled = True
         txtQuantOrigem.Enabled = True
         txtQtdeSub.Enabled = True
