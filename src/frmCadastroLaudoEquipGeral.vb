@@ -2,9 +2,9 @@ Imports ADODB
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' The deactivation report of a general equipment (EG), one asset at a time: a laudo row of its
-''' own type with its lines in laudo_det, as frmCadastroLaudo writes them, the asset's patrimonial
-''' number on the line. txtCodigoPrincipal filled means a saved report that Salvar updates.
+''' The deactivation report of a general equipment (EG): a laudo row of its own type with its
+''' lines in laudo_det, as frmCadastroLaudo writes them. txtCodigoPrincipal filled means a saved
+''' report that Salvar updates.
 ''' </summary>
 Partial Public Class frmCadastroLaudoEquipGeral
 
@@ -214,7 +214,6 @@ Partial Public Class frmCadastroLaudoEquipGeral
     Private Sub btLimparPesqMatOrigem_Click(sender As Object, e As EventArgs) Handles btLimparPesqMatOrigem.Click
         txtRegistro.Clear()
         txtDescrMatOrigem.Clear()
-        txtNumPatrimonial.Clear()
         txtQuantOrigem.Text = "0,00"
     End Sub
 
@@ -350,10 +349,10 @@ Partial Public Class frmCadastroLaudoEquipGeral
 
         Dim quantidade As Double = CDbl(txtQuantidadeDestino.Text)
         Dim valor As Double = CDbl(txtValorAvalidoDestino.Text)
-        If Executar("INSERT INTO `laudo_det` SET `id` = ?, `id_material_origem` = ?, `descr_material_origem` = ?, `num_patrimonial` = ?, `quantidade_origem` = ?, " &
+        If Executar("INSERT INTO `laudo_det` SET `id` = ?, `id_material_origem` = ?, `descr_material_origem` = ?, `quantidade_origem` = ?, " &
                     "`destino` = ?, `id_material_destino` = ?, `descr_material_destino` = ?, `unidade_destino` = ?, `quantidade_destino` = ?, `valor_destino` = ?, " &
                     "`valor_total_destino` = ?, `almox_destino` = ?",
-                    New Object() {CLng(txtCodigo.Text), CLng(txtRegistro.Text), txtDescrMatOrigem.Text, txtNumPatrimonial.Text.Trim, CDbl(txtQuantOrigem.Text),
+                    New Object() {CLng(txtCodigo.Text), CLng(txtRegistro.Text), txtDescrMatOrigem.Text, CDbl(txtQuantOrigem.Text),
                                   cmbDestino.Text, CLng(txtCodigoMatDestino.Text), txtDescrMatDestino.Text, txtUnidadeMatDestino.Text, quantidade,
                                   If(quantidade = 0, 0, valor / quantidade), valor, Strings.Left(cmbAlmoxDestino.Text, 2)}, True, True, 0) Then
             ListarMateriais()

@@ -529,8 +529,12 @@ Public Class CadastrosTests
         Dim origem, destino As Integer
         Dim almox As String = NovoAlmoxComMateriais(origem, destino)
         Dim empresa As Integer = NovoFornecedor("Empresa EG " & sufixo)
-        Dim ordem As Integer = 9300000 + New Random().Next(99999)
-        Executar("INSERT INTO ordem (id, ordem, subordem) VALUES (" & ordem & ", 'ODD-" & sufixo & "', '001')", "DELETE FROM ordem WHERE id = " & ordem)
+        ' The order search lists the code as five digits (LPAD), so the order gets a code that fits.
+        Dim ordem As Integer
+        Do
+            ordem = New Random().Next(90000, 99999)
+        Loop Until Valor("SELECT COUNT(*) FROM ordem WHERE id = " & ordem) = 0
+        Executar("INSERT INTO ordem (id, ordem, subordem) VALUES (" & ordem & ", 'ODD-" & sufixo & "', 'S" & sufixo & "')", "DELETE FROM ordem WHERE id = " & ordem)
         Executar("INSERT INTO setor (descricao) VALUES ('Setor EG " & sufixo & "')", "DELETE FROM setor WHERE descricao = 'Setor EG " & sufixo & "'")
         Dim setor As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
         Executar("INSERT INTO centro_custo (descricao, id_setor) VALUES ('Manutenção', " & setor & ")", "DELETE FROM centro_custo WHERE id_setor = " & setor)
@@ -541,9 +545,14 @@ Public Class CadastrosTests
         f.Show(dono)
         f.btNovo.PerformClick()
         f.txtDescricao.Text = "EG teste " & sufixo
-        f.txtCodigoOrdem.Text = ordem.ToString
-        Tecla(f.txtCodigoOrdem, Keys.Enter)
+        ' The ODD's code box is read-only: it comes from its search.
+        f.btPesquisarOrdem.PerformClick()
+        Dim pesquisa As frmPesquisaSimples = f.OwnedForms.OfType(Of frmPesquisaSimples)().Single()
+        pesquisa.txtPesquisa.Text = "S" & sufixo
+        pesquisa.ltResultado.Items(0).Selected = True
+        pesquisa.btSelecionar.PerformClick()
         Assert.Equal("ODD-" & sufixo, f.txtOrdem.Text)
+        Assert.Equal(ordem, CInt(f.txtCodigoOrdem.Text))
         f.txtCodigoSetor.Text = setor.ToString
         Tecla(f.txtCodigoSetor, Keys.Enter)
         Assert.Equal("Setor EG " & sufixo, f.txtDescrSetor.Text)
@@ -551,10 +560,9 @@ Public Class CadastrosTests
         f.txtCodigoEmpresa.Text = empresa.ToString
         Tecla(f.txtCodigoEmpresa, Keys.Enter)
 
-        ' The asset, its patrimonial number and its destination, included (the report saved first).
+        ' The asset and its destination, included (the report saved first).
         f.txtRegistro.Text = origem.ToString
         Tecla(f.txtRegistro, Keys.Enter)
-        f.txtNumPatrimonial.Text = "PAT-" & sufixo
         f.txtQuantOrigem.Text = "1"
         f.cmbAlmoxDestino.SelectedIndex = f.cmbAlmoxDestino.FindString(almox & " - ")
         f.txtCodigoMatDestino.Text = destino.ToString
@@ -565,7 +573,6 @@ Public Class CadastrosTests
         Dim id As Integer = CInt(f.txtCodigo.Text)
         Assert.Equal("Desativação Individual (EG)", Valor("SELECT tipo FROM laudo WHERE id = " & id))
         Assert.Equal("Setor EG " & sufixo, Valor("SELECT descricao_setor FROM laudo WHERE id = " & id))
-        Assert.Equal("PAT-" & sufixo, Valor("SELECT num_patrimonial FROM laudo_det WHERE id = " & id))
         Assert.Equal(35.5, CDbl(Valor("SELECT valor_total_destino FROM laudo_det WHERE id = " & id)))
         Assert.Equal(almox, Valor("SELECT almox_destino FROM laudo_det WHERE id = " & id))
         Assert.Equal(1, f.ltMaterial.Items.Count)

@@ -213,7 +213,7 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`laudo_det` (id_det INT NOT NULL AUTO_IN
   id_material_origem INT, descr_material_origem VARCHAR(255), unidade_origem VARCHAR(10), quantidade_origem DOUBLE NOT NULL DEFAULT 0,
   valor_origem DOUBLE NOT NULL DEFAULT 0, valor_total_origem DOUBLE NOT NULL DEFAULT 0, almox_origem VARCHAR(5), uc_origem TINYINT NOT NULL DEFAULT 0,
   destino VARCHAR(50), id_material_destino INT, descr_material_destino VARCHAR(255), unidade_destino VARCHAR(10), quantidade_destino DOUBLE NOT NULL DEFAULT 0,
-  valor_destino DOUBLE NOT NULL DEFAULT 0, valor_total_destino DOUBLE NOT NULL DEFAULT 0, almox_destino VARCHAR(5), num_patrimonial VARCHAR(30));
+  valor_destino DOUBLE NOT NULL DEFAULT 0, valor_total_destino DOUBLE NOT NULL DEFAULT 0, almox_destino VARCHAR(5));
 ALTER TABLE almox_matriz.`reparo` ADD COLUMN IF NOT EXISTS `data` DATE NULL, ADD COLUMN IF NOT EXISTS `data_envio` DATE NULL, ADD COLUMN IF NOT EXISTS `data_cancelamento` DATE NULL,
   ADD COLUMN IF NOT EXISTS `almox` VARCHAR(5), ADD COLUMN IF NOT EXISTS `tipo_ordem` VARCHAR(10);
 ALTER TABLE almox_matriz.`saida` ADD COLUMN IF NOT EXISTS `id_orcamento` INT NULL;
