@@ -3,7 +3,8 @@ Imports ADODB
 ''' <summary>
 ''' The register of a project (orcamento_projeto): its data, dates and status, and its notes
 ''' (orcamento_proj_obs: "U" typed by a user, "S" written by the system when the status changes).
-''' The status codes are those that frmOrcamentoAcompProjeto lists by.
+''' The status codes are those that frmOrcamentoAcompProjeto lists by; the dates, which the Designer
+''' leaves read-only, are set by the status buttons (start of planning, end, cancellation).
 ''' </summary>
 Partial Class frmCadastroOrcProjeto
 
@@ -92,13 +93,6 @@ Partial Class frmCadastroOrcProjeto
             MsgBox(strCtrlErrado, vbExclamation, "Problemas ao salvar")
             Return False
         End If
-        For Each data As TextBox In {txtDataInicio, txtDataConclusao, txtDataCancelamento}
-            If data.Text.Trim <> "" And Not IsDate(data.Text) Then
-                MsgBox("A data """ & data.Text & """ não é válida.", vbExclamation, "Problemas ao salvar")
-                data.Select()
-                Return False
-            End If
-        Next
 
         Dim sql As String = IIf(novo, "INSERT INTO `orcamento_projeto` SET ", "UPDATE `orcamento_projeto` SET ")
         sql &= "`protocolo` = ?, `beneficiado` = ?, `descricao` = ?, `referencia` = ?, `id_orcamento` = ?, `id_logradouro` = ?, `descricao_logradouro` = ?, "
@@ -162,7 +156,22 @@ Partial Class frmCadastroOrcProjeto
         End If
     End Sub
 
+    ''' <summary>
+    ''' The status buttons that the Designer leaves disabled are enabled for the step that follows
+    ''' the project's status: planning a pending project, finishing it, approving or rejecting the
+    ''' finished (or budgeted) one, executing the approved one.
+    ''' </summary>
+    Private Sub tsLabelStatus2_TextChanged(sender As Object, e As EventArgs) Handles tsLabelStatus2.TextChanged
+        Dim status As String = tsLabelStatus2.Text
+        btPlanejamento.Enabled = (status = "PE")
+        btFinalizar.Enabled = (status = "EP")
+        btAprovar.Enabled = (status = "PF" Or status = "OR")
+        btReprovar.Enabled = btAprovar.Enabled
+        btEmExecucao.Enabled = (status = "AP")
+    End Sub
+
     Private Sub btPlanejamento_Click(sender As Object, e As EventArgs) Handles btPlanejamento.Click
+        If txtDataInicio.Text.Trim = "" Then txtDataInicio.Text = Format(Today, "dd/MM/yyyy")
         MudarStatus("EP", "Em Planejamento")
     End Sub
 

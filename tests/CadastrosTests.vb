@@ -478,13 +478,23 @@ Public Class CadastrosTests
         f.btNovo.PerformClick()
         f.txtBeneficiado.Text = "Projeto teste " & sufixo
         f.txtDescricao.Text = "Extensão de rede"
-        f.txtDataInicio.Text = "01/12/2026"
         f.dtpDataLimite.Value = New Date(2026, 12, 20)
         Assert.Equal({"Projeto gravado com sucesso!"}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
         Dim id As Integer = CInt(f.txtCodigo.Text)
         Assert.Equal("PE", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
-        Assert.Equal(New Date(2026, 12, 1), CDate(Valor("SELECT data_inicio FROM orcamento_projeto WHERE id = " & id)))
         Assert.Equal(New Date(2026, 12, 20), CDate(Valor("SELECT data_limite FROM orcamento_projeto WHERE id = " & id)))
+        Assert.True(f.btPlanejamento.Enabled)
+        Assert.False(f.btFinalizar.Enabled)
+
+        ' Planning starts the project; finishing it ends it; each step writes its date and its note.
+        f.btPlanejamento.PerformClick()
+        Assert.Equal("EP", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
+        Assert.Equal(Today, CDate(Valor("SELECT data_inicio FROM orcamento_projeto WHERE id = " & id)))
+        Assert.True(f.btFinalizar.Enabled)
+        f.btFinalizar.PerformClick()
+        Assert.Equal("PF", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
+        Assert.Equal(Today, CDate(Valor("SELECT data_conclusao FROM orcamento_projeto WHERE id = " & id)))
+        Assert.True(f.btAprovar.Enabled)
 
         f.TabControl1.SelectedTab = f.Acompanhamento
         f.txtObs.Text = "Aguardando a vistoria"
@@ -493,34 +503,34 @@ Public Class CadastrosTests
 
         ' A cancellation with no reason is refused; an approval is written with its note.
         Assert.Equal({"Informe o motivo do cancelamento."}, Mensagens(Sub() f.btCancelar.PerformClick()).ToArray())
-        Assert.Equal("PE", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
+        Assert.Equal("PF", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
         f.btAprovar.PerformClick()
         Assert.Equal("AP", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
         Assert.Equal("AP", f.tsLabelStatus2.Text)
+        Assert.True(f.btEmExecucao.Enabled)
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM orcamento_proj_obs WHERE id_projeto = " & id & " AND tipo_obs = 'S' AND observacao = 'Status alterado para Aprovado.'")))
-        Assert.Equal(3, f.lvObs.Items.Count)
+        Assert.Equal(5, f.lvObs.Items.Count)
 
         ' Opened again as the follow-up screen opens it.
         f.Close()
         Dim g As New frmCadastroOrcProjeto
         g.Show(dono)
         g.LocalizarProjeto(id)
-        Assert.Equal("01/12/2026", g.txtDataInicio.Text)
+        Assert.Equal(Format(Today, "dd/MM/yyyy"), g.txtDataInicio.Text)
         Assert.Equal("AP", g.tsLabelStatus2.Text)
-        Assert.Equal(3, g.lvObs.Items.Count)
+        Assert.True(g.btEmExecucao.Enabled)
+        Assert.Equal(5, g.lvObs.Items.Count)
         g.Close()
     End Sub
 
     <Fact>
-    Public Sub Projeto_DataInvalida_AvisaENadaGrava()
-        limpeza.Add("DELETE FROM orcamento_projeto WHERE beneficiado = 'Projeto data " & sufixo & "'")
+    Public Sub Projeto_SemBeneficiado_AvisaENadaGrava()
+        limpeza.Add("DELETE FROM orcamento_projeto WHERE descricao = 'Projeto sem beneficiado " & sufixo & "'")
         Dim f As New frmCadastroOrcProjeto
         f.Show(dono)
-        f.txtBeneficiado.Text = "Projeto data " & sufixo
-        f.txtDescricao.Text = "Reforma"
-        f.txtDataInicio.Text = "31/02/2026"
-        Assert.Equal({"A data ""31/02/2026"" não é válida."}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
-        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM orcamento_projeto WHERE beneficiado = 'Projeto data " & sufixo & "'")))
+        f.txtDescricao.Text = "Projeto sem beneficiado " & sufixo
+        Assert.Equal({"O campo ""Nome do Beneficiado"" não foi preenchido." & vbCrLf}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM orcamento_projeto WHERE descricao = 'Projeto sem beneficiado " & sufixo & "'")))
         f.Close()
     End Sub
 
