@@ -78,9 +78,13 @@ Partial Class frmCadastroOrcProjeto
         Return Format(CDate(texto), "yyyy-MM-dd")
     End Function
 
+    ''' <summary>
+    ''' A note of the system is dated now; a user's note, on the date chosen beside it.
+    ''' </summary>
     Private Sub GravarObservacao(ByVal tipo As String, ByVal texto As String)
-        Executar("INSERT INTO `orcamento_proj_obs` (`id_projeto`, `tipo_obs`, `data`, `observacao`, `id_usuario`, `descricao_usuario`) VALUES (?, ?, NOW(), ?, ?, ?)",
-                 New Object() {CInt(txtCodigo.Text), tipo, texto, usuario.id, usuario.nome}, True, True, 0)
+        Dim data As Date = IIf(tipo = "U", txtData.Value.Date.Add(Now.TimeOfDay), Now)
+        Executar("INSERT INTO `orcamento_proj_obs` (`id_projeto`, `tipo_obs`, `data`, `observacao`, `id_usuario`, `descricao_usuario`) VALUES (?, ?, ?, ?, ?, ?)",
+                 New Object() {CInt(txtCodigo.Text), tipo, Format(data, "yyyy-MM-dd HH:mm:ss"), texto, usuario.id, usuario.nome}, True, True, 0)
         frmOrcamentoAcompProjeto.ListarObservacoes(CInt(txtCodigo.Text), lvObs)
     End Sub
 

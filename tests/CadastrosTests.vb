@@ -497,9 +497,10 @@ Public Class CadastrosTests
         Assert.True(f.btAprovar.Enabled)
 
         f.TabControl1.SelectedTab = f.Acompanhamento
+        f.txtData.Value = New Date(2026, 12, 10)
         f.txtObs.Text = "Aguardando a vistoria"
         f.btAddObs.PerformClick()
-        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM orcamento_proj_obs WHERE id_projeto = " & id & " AND tipo_obs = 'U' AND observacao = 'Aguardando a vistoria'")))
+        Assert.Equal(New Date(2026, 12, 10), CDate(Valor("SELECT DATE(data) FROM orcamento_proj_obs WHERE id_projeto = " & id & " AND tipo_obs = 'U' AND observacao = 'Aguardando a vistoria'")))
 
         ' A cancellation with no reason is refused; an approval is written with its note.
         Assert.Equal({"Informe o motivo do cancelamento."}, Mensagens(Sub() f.btCancelar.PerformClick()).ToArray())
