@@ -271,4 +271,52 @@ Partial Class frmCadastroFornecedor
 
 #End Region
 
+#Region "Contas"
+
+    ''' <summary>
+    ''' The accounts come from the accounting database's plan (plano_contas), searched as
+    ''' frmCadastroImposto searches it; with no accounting database they are not to be had.
+    ''' </summary>
+    Private Sub PesquisarConta(ByVal metodo As String)
+        If getConfig("integracao.bd.contab") = "" Then
+            MsgBox("Integração com Ctb.NET inexistente!", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Dim frm As New frmPesquisaSimples
+        frm.p0TituloJanelaPesquisa = "Pesquisar Contabil"
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = metodo
+        frm.p3Tabela = getConfig("integracao.bd.contab") & ".`plano_contas`"
+        frm.p4CriterioOpcional = "ativo=1 And grau=7"
+        frm.p5OrdemListagem = ""
+        frm.p6Colunas = p6PlanoContasCTB
+        frm.p7ColunasLista = p7PlanoContasCTB
+        frm.p8ColunasFiltro = p8PlanoContasCTB
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Public Sub LocalizarContaCTB(ByVal conta As String)
+        txtContaCTB.Text = conta
+    End Sub
+
+    Public Sub LocalizarContaAdiantamento(ByVal conta As String)
+        txtContaAdiantamento.Text = conta
+    End Sub
+
+    Private Sub btPesqConta_Click(sender As Object, e As EventArgs) Handles btPesqConta.Click
+        PesquisarConta("LocalizarContaCTB")
+    End Sub
+
+    Private Sub btPesquisaContaAdiantamento_Click(sender As Object, e As EventArgs) Handles btPesquisaContaAdiantamento.Click
+        PesquisarConta("LocalizarContaAdiantamento")
+    End Sub
+
+    Private Sub btLimparIBGE_Click(sender As Object, e As EventArgs) Handles btLimparIBGE.Click
+        txtIBGEMunicipio.Clear()
+        txtIBGEUF.Clear()
+    End Sub
+
+#End Region
+
 End Class
