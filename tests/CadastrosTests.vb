@@ -238,8 +238,7 @@ Public Class CadastrosTests
         f.cmbUnidade.SelectedIndex = f.cmbUnidade.FindStringExact("U" & sufixo)
         Dim abertas As New List(Of Form)
         Dim textos As List(Of String) = Mensagens(Sub() f.btSalvar.PerformClick(), Sub(m) abertas.Add(m))
-        Assert.Single(textos)
-        Assert.Contains("não foi preenchido", textos(0))
+        Assert.Equal({"O campo ""Descrição"" não foi preenchido." & vbCrLf}, textos.ToArray())
         Assert.Empty(abertas)
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM material WHERE id BETWEEN " & familia & "000 AND " & familia & "999")))
         f.Close()
@@ -326,9 +325,7 @@ Public Class CadastrosTests
         Dim f As New frmCadastroFornecedor
         f.Show(dono)
         f.txtCnpj.Text = "12345678000195"
-        Dim textos As List(Of String) = Mensagens(Sub() f.btSalvar.PerformClick())
-        Assert.Single(textos)
-        Assert.Contains("não foi preenchido", textos(0))
+        Assert.Equal({"O campo ""Razão Social"" não foi preenchido."}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
         Assert.Equal("", f.txtCodigo.Text)
         f.Close()
     End Sub
@@ -481,49 +478,60 @@ Public Class CadastrosTests
         f.btNovo.PerformClick()
         f.txtBeneficiado.Text = "Projeto teste " & sufixo
         f.txtDescricao.Text = "Extensão de rede"
-        f.txtDataInicio.Text = "01/12/2026"
         f.dtpDataLimite.Value = New Date(2026, 12, 20)
         Assert.Equal({"Projeto gravado com sucesso!"}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
         Dim id As Integer = CInt(f.txtCodigo.Text)
         Assert.Equal("PE", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
-        Assert.Equal(New Date(2026, 12, 1), CDate(Valor("SELECT data_inicio FROM orcamento_projeto WHERE id = " & id)))
         Assert.Equal(New Date(2026, 12, 20), CDate(Valor("SELECT data_limite FROM orcamento_projeto WHERE id = " & id)))
+        Assert.True(f.btPlanejamento.Enabled)
+        Assert.False(f.btFinalizar.Enabled)
+
+        ' Planning starts the project; finishing it ends it; each step writes its date and its note.
+        f.btPlanejamento.PerformClick()
+        Assert.Equal("EP", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
+        Assert.Equal(Today, CDate(Valor("SELECT data_inicio FROM orcamento_projeto WHERE id = " & id)))
+        Assert.True(f.btFinalizar.Enabled)
+        f.btFinalizar.PerformClick()
+        Assert.Equal("PF", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
+        Assert.Equal(Today, CDate(Valor("SELECT data_conclusao FROM orcamento_projeto WHERE id = " & id)))
+        Assert.True(f.btAprovar.Enabled)
 
         f.TabControl1.SelectedTab = f.Acompanhamento
+        f.txtData.Value = New Date(2026, 12, 10)
         f.txtObs.Text = "Aguardando a vistoria"
         f.btAddObs.PerformClick()
-        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM orcamento_proj_obs WHERE id_projeto = " & id & " AND tipo_obs = 'U' AND observacao = 'Aguardando a vistoria'")))
+        Assert.Equal(New Date(2026, 12, 10), CDate(Valor("SELECT DATE(data) FROM orcamento_proj_obs WHERE id_projeto = " & id & " AND tipo_obs = 'U' AND observacao = 'Aguardando a vistoria'")))
 
         ' A cancellation with no reason is refused; an approval is written with its note.
         Assert.Equal({"Informe o motivo do cancelamento."}, Mensagens(Sub() f.btCancelar.PerformClick()).ToArray())
-        Assert.Equal("PE", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
+        Assert.Equal("PF", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
         f.btAprovar.PerformClick()
         Assert.Equal("AP", Valor("SELECT status FROM orcamento_projeto WHERE id = " & id))
         Assert.Equal("AP", f.tsLabelStatus2.Text)
+        Assert.True(f.btEmExecucao.Enabled)
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM orcamento_proj_obs WHERE id_projeto = " & id & " AND tipo_obs = 'S' AND observacao = 'Status alterado para Aprovado.'")))
-        Assert.Equal(3, f.lvObs.Items.Count)
+        Assert.Equal(5, f.lvObs.Items.Count)
 
         ' Opened again as the follow-up screen opens it.
         f.Close()
         Dim g As New frmCadastroOrcProjeto
         g.Show(dono)
         g.LocalizarProjeto(id)
-        Assert.Equal("01/12/2026", g.txtDataInicio.Text)
+        Assert.Equal(Format(Today, "dd/MM/yyyy"), g.txtDataInicio.Text)
         Assert.Equal("AP", g.tsLabelStatus2.Text)
-        Assert.Equal(3, g.lvObs.Items.Count)
+        Assert.True(g.btEmExecucao.Enabled)
+        Assert.Equal(5, g.lvObs.Items.Count)
         g.Close()
     End Sub
 
     <Fact>
-    Public Sub Projeto_DataInvalida_AvisaENadaGrava()
-        limpeza.Add("DELETE FROM orcamento_projeto WHERE beneficiado = 'Projeto data " & sufixo & "'")
+    Public Sub Projeto_SemBeneficiado_AvisaENadaGrava()
+        limpeza.Add("DELETE FROM orcamento_projeto WHERE descricao = 'Projeto sem beneficiado " & sufixo & "'")
         Dim f As New frmCadastroOrcProjeto
         f.Show(dono)
-        f.txtBeneficiado.Text = "Projeto data " & sufixo
-        f.txtDescricao.Text = "Reforma"
-        f.txtDataInicio.Text = "31/02/2026"
-        Assert.Equal({"A data ""31/02/2026"" não é válida."}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
-        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM orcamento_projeto WHERE beneficiado = 'Projeto data " & sufixo & "'")))
+        f.txtDescricao.Text = "Projeto sem beneficiado " & sufixo
+        Assert.Equal({"O campo ""Nome do Beneficiado"" não foi preenchido." & vbCrLf}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM orcamento_projeto WHERE descricao = 'Projeto sem beneficiado " & sufixo & "'")))
         f.Close()
     End Sub
 
@@ -532,8 +540,12 @@ Public Class CadastrosTests
         Dim origem, destino As Integer
         Dim almox As String = NovoAlmoxComMateriais(origem, destino)
         Dim empresa As Integer = NovoFornecedor("Empresa EG " & sufixo)
-        Dim ordem As Integer = 9300000 + New Random().Next(99999)
-        Executar("INSERT INTO ordem (id, ordem, subordem) VALUES (" & ordem & ", 'ODD-" & sufixo & "', '001')", "DELETE FROM ordem WHERE id = " & ordem)
+        ' The order search lists the code as five digits (LPAD), so the order gets a code that fits.
+        Dim ordem As Integer
+        Do
+            ordem = New Random().Next(90000, 99999)
+        Loop Until Valor("SELECT COUNT(*) FROM ordem WHERE id = " & ordem) = 0
+        Executar("INSERT INTO ordem (id, ordem, subordem) VALUES (" & ordem & ", 'ODD-" & sufixo & "', 'S" & sufixo & "')", "DELETE FROM ordem WHERE id = " & ordem)
         Executar("INSERT INTO setor (descricao) VALUES ('Setor EG " & sufixo & "')", "DELETE FROM setor WHERE descricao = 'Setor EG " & sufixo & "'")
         Dim setor As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
         Executar("INSERT INTO centro_custo (descricao, id_setor) VALUES ('Manutenção', " & setor & ")", "DELETE FROM centro_custo WHERE id_setor = " & setor)
@@ -544,9 +556,14 @@ Public Class CadastrosTests
         f.Show(dono)
         f.btNovo.PerformClick()
         f.txtDescricao.Text = "EG teste " & sufixo
-        f.txtCodigoOrdem.Text = ordem.ToString
-        Tecla(f.txtCodigoOrdem, Keys.Enter)
+        ' The ODD's code box is read-only: it comes from its search.
+        f.btPesquisarOrdem.PerformClick()
+        Dim pesquisa As frmPesquisaSimples = f.OwnedForms.OfType(Of frmPesquisaSimples)().Single()
+        pesquisa.txtPesquisa.Text = "S" & sufixo
+        pesquisa.ltResultado.Items(0).Selected = True
+        pesquisa.btSelecionar.PerformClick()
         Assert.Equal("ODD-" & sufixo, f.txtOrdem.Text)
+        Assert.Equal(ordem, CInt(f.txtCodigoOrdem.Text))
         f.txtCodigoSetor.Text = setor.ToString
         Tecla(f.txtCodigoSetor, Keys.Enter)
         Assert.Equal("Setor EG " & sufixo, f.txtDescrSetor.Text)
@@ -554,10 +571,9 @@ Public Class CadastrosTests
         f.txtCodigoEmpresa.Text = empresa.ToString
         Tecla(f.txtCodigoEmpresa, Keys.Enter)
 
-        ' The asset, its patrimonial number and its destination, included (the report saved first).
+        ' The asset and its destination, included (the report saved first).
         f.txtRegistro.Text = origem.ToString
         Tecla(f.txtRegistro, Keys.Enter)
-        f.txtNumPatrimonial.Text = "PAT-" & sufixo
         f.txtQuantOrigem.Text = "1"
         f.cmbAlmoxDestino.SelectedIndex = f.cmbAlmoxDestino.FindString(almox & " - ")
         f.txtCodigoMatDestino.Text = destino.ToString
@@ -568,7 +584,6 @@ Public Class CadastrosTests
         Dim id As Integer = CInt(f.txtCodigo.Text)
         Assert.Equal("Desativação Individual (EG)", Valor("SELECT tipo FROM laudo WHERE id = " & id))
         Assert.Equal("Setor EG " & sufixo, Valor("SELECT descricao_setor FROM laudo WHERE id = " & id))
-        Assert.Equal("PAT-" & sufixo, Valor("SELECT num_patrimonial FROM laudo_det WHERE id = " & id))
         Assert.Equal(35.5, CDbl(Valor("SELECT valor_total_destino FROM laudo_det WHERE id = " & id)))
         Assert.Equal(almox, Valor("SELECT almox_destino FROM laudo_det WHERE id = " & id))
         Assert.Equal(1, f.ltMaterial.Items.Count)
