@@ -87,11 +87,10 @@ Public Module modPermissaoMenu
   End Sub
 
   Private Sub AplicaPermissoesItens(itens As ToolStripItemCollection, permitidos As List(Of String))
+    ' Separators are items of the menu structure too, kept or hidden as the profile has them.
     For Each item As ToolStripItem In itens
-      If TypeOf item Is ToolStripMenuItem Then
-        If Not permitidos.Contains(item.Name) Then item.Visible = False
-        AplicaPermissoesItens(CType(item, ToolStripMenuItem).DropDownItems, permitidos)
-      End If
+      If Not permitidos.Contains(item.Name) Then item.Visible = False
+      If TypeOf item Is ToolStripMenuItem Then AplicaPermissoesItens(CType(item, ToolStripMenuItem).DropDownItems, permitidos)
     Next
   End Sub
 End Module

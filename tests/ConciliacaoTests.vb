@@ -4,12 +4,23 @@ Imports System.Threading
 ''' Relatórios > Conciliação Almox x Vida x Contábil: the ledger's entries of an account, each marked
 ''' as reconciled when the almox journal (diario) holds its value, and Filtrar's two items.
 Public Class ConciliacaoTests
+    Implements IDisposable
+
+    Private ReadOnly abertas As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
 
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
         BancoTeste.Conectar()
         modPrincipal.intRegional = 1
         modPrincipal.DataAtiva = New Date(2026, 12, 5)
+    End Sub
+
+    ''' Closes the screens a test opened, the main window's default instance among them (the company
+    ''' choice shows it), so that the next test starts as the program does.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) Not abertas.Contains(x)).ToList()
+            f.Dispose()
+        Next
     End Sub
 
     Private Shared Sub Sql(texto As String)

@@ -4,11 +4,22 @@ Imports System.Threading
 ''' The main window's own jobs: the toolbar of each start mode (/m:COMPRAS, /m:PROJETOS) and the menu
 ''' items that act without a screen of their own.
 Public Class MenuPrincipalTests
+    Implements IDisposable
+
+    Private ReadOnly abertas As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
 
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
         BancoTeste.Conectar()
         modPrincipal.intRegional = 1
+    End Sub
+
+    ''' Closes the screens a test opened, the main window's default instance among them (the company
+    ''' choice shows it), so that the next test starts as the program does.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) Not abertas.Contains(x)).ToList()
+            f.Dispose()
+        Next
     End Sub
 
     ''' Runs acao, answering each message box it opens (they are modal) with the button named resposta.
