@@ -96,6 +96,25 @@ Partial Public Class frmEntradaDRM
             Loop
             rs.Close()
         End If
+
+        'O fornecedor da DRM é escolhido entre os das cotações autorizadas (ADC) do PCM
+        If Consultar("SELECT `c`.`id_fornecedor`, `c`.`nome_fornecedor`, IFNULL(`f`.`conta_ctb`, '') AS `contactb` FROM `pcm_cotacao` `c` LEFT JOIN `fornecedor` `f` ON `f`.`id` = `c`.`id_fornecedor` " &
+                     "WHERE `c`.`id_pcm` = ? AND `c`.`data_adc` <> '' ORDER BY `c`.`id`", New Object() {CInt(txtCodigo_Var.Text)}, rs, True, False) Then
+            If rs.RecordCount > 0 Then
+                Dim frm As New frmSelecionarFornecedor
+                frm.pForm = Me
+                frm.pMetodo = "SelecionarFornecedorADC"
+                frm.CarregarFornecedor(rs)
+                frm.Show(Me)
+            End If
+            rs.Close()
+        End If
+    End Sub
+
+    'Chamado por frmSelecionarFornecedor com o código e a conta contábil do fornecedor escolhido
+    Public Sub SelecionarFornecedorADC(ByVal codigo As String, ByVal contaCtb As String)
+        LocalizarFornecedor(CInt(codigo))
+        txtContaCredFornec.Text = contaCtb
     End Sub
 
 #End Region

@@ -622,6 +622,16 @@ Partial Public Class frmSaidaRequisicao
         If CDbl(txtQuantRequisitada.Text) > CDbl(txtQtdeEmEstoque.Text) Then
             InsereMaterialFaltanteList()
         End If
+        'Saída para reparo abaixo das unidades já individualizadas do reparo: as excedentes são removidas
+        Dim rs As New Recordset
+        If cmbTipo.Text = "Reparo" AndAlso Consultar("SELECT `s`.`id_reparo`, COUNT(*) AS `unidades` FROM `saida` `s`, `reparo_det` `d` WHERE `d`.`id_reparo` = `s`.`id_reparo` AND `s`.`id` = ? AND `d`.`id_material` = ? AND `d`.`quantidade_retornada` = 0 GROUP BY `s`.`id_reparo`",
+                                                     New Object() {CInt(Val(txtCodigoAux.Text)), CInt(txtCodigoMat.Text)}, rs, True, False) Then
+            If rs.RecordCount > 0 AndAlso CDbl(txtQuantRequisitada.Text) < rs("unidades").Value Then
+                Dim frm As New frmReparoRemoverMaterialIndividual(rs("id_reparo").Value, CInt(Val(txtCodigoAux.Text)), CInt(txtCodigoMat.Text), CInt(txtQuantRequisitada.Text))
+                frm.ShowDialog(Me)
+            End If
+            rs.Close()
+        End If
         InsereMaterialList()
     End Sub
 
