@@ -58,8 +58,9 @@ Public Class DialogosTests
         limpar.Add("DELETE FROM natureza WHERE almox = '" & Almox & "'")
         limpar.Add("DELETE FROM almox WHERE id = '" & Almox & "'")
         Sql("INSERT INTO almox (id, descricao) VALUES ('" & Almox & "', 'Almox diálogos')")
-        Dim idNatureza As Integer = id
-        Sql("INSERT INTO natureza (id, tipo, almox, movimento, regional, conta_deb, conta_cred, descricao) VALUES (" & idNatureza & ", 'Compras', '" & Almox & "', 'E', 1, '1.1.3.01', '2.1.1.09', 'Compra diálogos')")
+        ' The natureza takes its own id: the screens read it back as five digits.
+        Sql("INSERT INTO natureza (tipo, almox, movimento, regional, conta_deb, conta_cred, descricao) VALUES ('Compras', '" & Almox & "', 'E', 1, '1.1.3.01', '2.1.1.09', 'Compra diálogos')")
+        Dim idNatureza As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
         Sql("INSERT INTO fornecedor (id, nome, fornecedor, conta_ctb) VALUES (" & fornA & ", 'Fornecedor ADC A', 1, '2.1.1.11'), (" & fornB & ", 'Fornecedor ADC B', 1, '2.1.1.12'), (" & id + 2 & ", 'Fornecedor sem ADC', 1, '2.1.1.13')")
         Sql("INSERT INTO material (id, descricao, unidade) VALUES (" & id & ", 'Cabo ADC', 'M')")
         Sql("INSERT INTO pcm (id, descricao, almox, regional) VALUES (" & pcm & ", 'PCM ADC " & pcm & "', '" & Almox & "', 1)")
@@ -106,20 +107,21 @@ Public Class DialogosTests
         limpar.Add("DELETE FROM material WHERE id = " & id)
         limpar.Add("DELETE FROM fornecedor WHERE id = " & id)
         limpar.Add("DELETE FROM centro_custo WHERE id = " & 100 + id Mod 900 & " AND descricao = 'Oficina diálogos'")
-        limpar.Add("DELETE FROM setor WHERE id = " & id)
+        limpar.Add("DELETE FROM setor WHERE descricao = 'Setor diálogos'")
         limpar.Add("DELETE FROM natureza WHERE almox = '" & Almox & "'")
         limpar.Add("DELETE FROM almox WHERE id = '" & Almox & "'")
         Sql("INSERT INTO almox (id, descricao, mod_almox) VALUES ('" & Almox & "', 'Almox diálogos', 1)")
         Sql("INSERT INTO natureza (descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES ('Reparo diálogos', 'Reparo', '" & Almox & "', 'S', 1, '3.1.2', '1.1.3')")
-        Sql("INSERT INTO setor (id, descricao) VALUES (" & id & ", 'Setor diálogos')")
-        Sql("INSERT INTO centro_custo (id, descricao, id_setor) VALUES (" & 100 + id Mod 900 & ", 'Oficina diálogos', " & id & ")")
+        Sql("INSERT INTO setor (descricao) VALUES ('Setor diálogos')")
+        Dim idSetor As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        Sql("INSERT INTO centro_custo (id, descricao, id_setor) VALUES (" & 100 + id Mod 900 & ", 'Oficina diálogos', " & idSetor & ")")
         Sql("INSERT INTO fornecedor (id, nome, fornecedor) VALUES (" & id & ", 'Oficina de reparo', 1)")
         Sql("INSERT INTO material (id, descricao, unidade, uc) VALUES (" & id & ", 'Transformador diálogos', 'UN', 0)")
         Sql("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (" & id & ", '" & Almox & "', 1, 10, 1000, 100)")
         ' An exit to repair, not effected (as the day's rollback leaves it), whose repair already
         ' holds three identified units of the material, the third with a repair cost and its entry.
         Sql("INSERT INTO saida (data_requisicao, almox, natureza, id_natureza, id_setor, id_centro_custo, id_regional, requisitante) VALUES ('2026-12-01', '" & Almox & "', 'Reparo', " &
-            "(SELECT id FROM natureza WHERE almox = '" & Almox & "' LIMIT 1), " & id & ", " & 100 + id Mod 900 & ", 1, 'Requisitante diálogos')")
+            "(SELECT id FROM natureza WHERE almox = '" & Almox & "' LIMIT 1), " & idSetor & ", " & 100 + id Mod 900 & ", 1, 'Requisitante diálogos')")
         idSaida = CInt(Valor("SELECT LAST_INSERT_ID()"))
         Sql("INSERT INTO reparo (id_saida, id_empresa, descricao_empresa, almox, regional) VALUES (" & idSaida & ", " & id & ", 'Oficina de reparo', '" & Almox & "', 1)")
         idReparo = CInt(Valor("SELECT LAST_INSERT_ID()"))
