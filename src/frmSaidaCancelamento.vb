@@ -25,6 +25,7 @@ Public Class frmSaidaCancelamento
         txtCodigoPrincipal.Visible = usuario.login = "admin"
         If Entrada Then
             Me.Text = "Cancelamento de Entrada"
+            GroupBox1.Text = "Dados da Entrada"
             Label1.Text = "Fornecedor:"
             Label2.Text = "Data de Entrada:"
             Label3.Text = "Data da DRM:"
