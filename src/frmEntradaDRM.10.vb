@@ -178,32 +178,13 @@ Partial Public Class frmEntradaDRM
     End Sub
 
     Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
-        'Códigos das abas de energia e comunicação, carregados na primeira vez que a aba é aberta
-        If TabControl1.SelectedTab Is TabPage5 And cmbGrupoTensao.Items.Count = 0 Then
-            CarregarCodigos(cmbGrupoTensao, "grupo_tensao")
-            CarregarCodigos(cmbClasseConsumo, "classe_consumo")
-        ElseIf TabControl1.SelectedTab Is TabPage6 And cmbTipoAssinante.Items.Count = 0 Then
-            CarregarCodigos(cmbTipoAssinante, "tipo_assinante")
-            CarregarCodigos(cmbConsComunicacao, "classe_comunicacao")
-        ElseIf TabControl1.SelectedTab Is TabPage3 Then
+        ' The energy and communication tabs' lists are filled on opening (frmEntradaDRM.Listas.vb).
+        If TabControl1.SelectedTab Is TabPage3 Then
             txtCodigoMaterial.Select()
         End If
     End Sub
 
     'Itens "código - descrição", como a entrada de serviços grava (os dois primeiros caracteres são o código)
-    Private Sub CarregarCodigos(ByVal cmb As ComboBox, ByVal tabela As String)
-        Dim rs As New ADODB.Recordset
-
-        cmb.Items.Clear()
-        If Consultar("SELECT `id`, `descricao` FROM `" & tabela & "` ORDER BY `id`", rs, True, False) Then
-            Do Until rs.EOF
-                cmb.Items.Add(Format(rs.Fields("id").Value, "00") & " - " & rs.Fields("descricao").Value)
-                rs.MoveNext()
-            Loop
-            rs.Close()
-        End If
-    End Sub
-
     'PCM (natureza Compras)
     Private Sub txtCodigo_Var_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigo_Var.KeyDown
         If txtCodigo_Var.Text <> "" And e.KeyCode = Keys.Enter Then
