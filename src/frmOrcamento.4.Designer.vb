@@ -385,21 +385,25 @@ Partial Class frmOrcamento
         Me.btImprimirServTerc.Text = "Imprimir Serv Terc"
         Me.btFechar.Text = "Fechar"
         Me.cms.Items.Add(Me.ToolStripMenuItem1)
-        Me.ToolStripMenuItem1.Text = "Tool Strip Menu Item1"
+        Me.ToolStripMenuItem1.Text = "Orçamento"
         Me.cms.Items.Add(Me.ToolStripMenuItem2)
-        Me.ToolStripMenuItem2.Text = "Tool Strip Menu Item2"
+        Me.ToolStripMenuItem2.Text = "Materiais"
         Me.cms.Items.Add(Me.ToolStripMenuItem3)
-        Me.ToolStripMenuItem3.Text = "Tool Strip Menu Item3"
+        Me.ToolStripMenuItem3.Text = "Serviços de Terceiros"
         Me.cms.Items.Add(Me.ApontamentoODDToolStripMenuItem)
-        Me.ApontamentoODDToolStripMenuItem.Text = "Apontamento ODDTool Strip Menu Item"
+        Me.ApontamentoODDToolStripMenuItem.Text = "Apontamento ODD"
         Me.cmTipoMatAplicado.Items.Add(Me.UCToolStripMenuItem)
-        Me.UCToolStripMenuItem.Text = "UCTool Strip Menu Item"
+        Me.UCToolStripMenuItem.Text = "UC"
         Me.cmTipoMatAplicado.Items.Add(Me.COMToolStripMenuItem)
-        Me.COMToolStripMenuItem.Text = "COMTool Strip Menu Item"
+        Me.COMToolStripMenuItem.Text = "COM"
         Me.cmTipoMatRetirado.Items.Add(Me.ToolStripMenuItem4)
-        Me.ToolStripMenuItem4.Text = "Tool Strip Menu Item4"
+        Me.ToolStripMenuItem4.Text = "UC"
         Me.cmTipoMatRetirado.Items.Add(Me.ToolStripMenuItem5)
-        Me.ToolStripMenuItem5.Text = "Tool Strip Menu Item5"
+        Me.ToolStripMenuItem5.Text = "COM"
+        ' The print menu opens on the tool strip; the UC / COM menus on the material type fields.
+        Me.ToolStrip1.ContextMenuStrip = Me.cms
+        Me.txtTipoMatAplicado.ContextMenuStrip = Me.cmTipoMatAplicado
+        Me.txtTipoMatRetirado.ContextMenuStrip = Me.cmTipoMatRetirado
         Me.listEstruAplicada.View = System.Windows.Forms.View.Details
         Me.listEstruAplicada.FullRowSelect = True
         Me.listEstruAplicada.Size = New System.Drawing.Size(560, 160)
@@ -555,6 +559,8 @@ Partial Class frmOrcamento
         Me.ColumnHeader1.Width = 110
         Me.cmbTipoOrcamento.Items.AddRange(New Object() {"ODI", "ODS", "ODD"})
         Me.cmbLinha.Items.AddRange(New Object() {"Linha Morta", "Linha Viva"})
+        ' Classes of consumption: the first three characters are stored (pf_classe_consumo) and name the ERD values.
+        Me.cmbClasseConsumo.Items.AddRange(New Object() {"A1", "A2", "A3", "A3a", "A4", "AS", "B1", "B2R - Rural", "B2I - Irrigação", "B3", "B4"})
         Me.cmbTipoMaterialAplicado.Items.AddRange(New Object() {"OB", "ME", "MS"})
         Me.cmbTipoMaterialRetirado.Items.AddRange(New Object() {"OB", "ME", "MS"})
         Me.cmbTipoEstruturaAplicada.Items.AddRange(New Object() {"OB", "ME", "MS"})

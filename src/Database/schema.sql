@@ -362,6 +362,10 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto` (id INT NOT NULL AUT
   descricao_cancelamento VARCHAR(255), status VARCHAR(2), id_colaborador INT NULL, nome_colaborador VARCHAR(150));
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_proj_obs` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_projeto INT NOT NULL, tipo_obs CHAR(1), data DATETIME,
   observacao TEXT, id_usuario INT, descricao_usuario VARCHAR(100));
+-- archiving of a budget's papers (frmOrcamentoAcompanhamento): the areas and where each budget is kept
+CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_arquivamento_area` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(150), id_area_principal INT NULL);
+CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_arquivamento` (id_orcamento INT NOT NULL PRIMARY KEY, data DATE, id_area INT, estante VARCHAR(30),
+  prateleira VARCHAR(30), pasta VARCHAR(30), observacao TEXT, executado TINYINT NOT NULL DEFAULT 0);
 CREATE TABLE IF NOT EXISTS almox_matriz.logra_cidade (id INT AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(150), estado CHAR(2));
 CREATE TABLE IF NOT EXISTS almox_matriz.logra_bairro (id INT AUTO_INCREMENT PRIMARY KEY, id_cidade INT, descricao VARCHAR(150), descricao_cidade VARCHAR(150));
 CREATE TABLE IF NOT EXISTS almox_matriz.`logra_rua` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_cidade INT, id_bairro INT, descricao VARCHAR(150), cep VARCHAR(10),
