@@ -51,8 +51,8 @@ Partial Public Class frmOrcamentoAcompanhamento
         txtCodigoORC.Text = id
         txtCodigoOrcamentoString.Text = rs.Fields("id_string").Value & ""
         txtTipo.Text = rs.Fields("tipo").Value & ""
-        txtData.Text = IIf(IsDBNull(rs.Fields("data").Value), "", Format(rs.Fields("data").Value, "dd/MM/yyyy"))
-        txtDataProcessamento.Text = IIf(IsDBNull(rs.Fields("data_processamento").Value), "", Format(rs.Fields("data_processamento").Value, "dd/MM/yyyy"))
+        txtData.Text = If(IsDBNull(rs.Fields("data").Value), "", Format(rs.Fields("data").Value, "dd/MM/yyyy"))
+        txtDataProcessamento.Text = If(IsDBNull(rs.Fields("data_processamento").Value), "", Format(rs.Fields("data_processamento").Value, "dd/MM/yyyy"))
         txtNomeBeneficiado.Text = rs.Fields("beneficiado").Value & ""
         txtDescricaoORC.Text = rs.Fields("descricao_obra").Value & ""
         txtReferencia.Text = rs.Fields("referencia").Value & ""

@@ -278,6 +278,19 @@ Namespace ADODB
 
         ''' Runs the query and keeps its rows; returns the rows affected.
         Friend Function Carregar(ByVal cn As Connection, ByVal texto As String, Optional ByVal parametros As Parameters = Nothing) As Integer
+            ' The MariaDB ODBC driver reports no columns for a table maintenance statement (OPTIMIZE,
+            ' ANALYZE, CHECK, REPAIR) and leaves the rows the server sends unread, which stalls the
+            ' connection's next statement: these run on a connection of their own, closed at once.
+            If Regex.IsMatch(texto, "^\s*(OPTIMIZE|ANALYZE|CHECK|REPAIR)\s", RegexOptions.IgnoreCase) Then
+                Using aParte As New OdbcConnection(cn.ConnectionString)
+                    aParte.Open()
+                    aParte.ChangeDatabase(cn.Odbc.Database)
+                    Using cmd As New OdbcCommand(texto, aParte)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                End Using
+                Return 0
+            End If
             Using cmd As OdbcCommand = cn.NovoComando(texto)
                 Dim copia As New Parameters
                 If parametros IsNot Nothing Then
