@@ -33,7 +33,6 @@ Partial Public Class frmOrcamento
         ltParticFinancDetCalculo.Items.Clear()
         ltParticFinancERD.Items.Clear()
         ltParticFinancResultado.Items.Clear()
-        ConfiguraCampos(Nothing)
         TabControl1.SelectedIndex = 0
         cmbTipoOrcamento.Select()
     End Sub

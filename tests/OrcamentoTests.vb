@@ -277,7 +277,8 @@ Public Class OrcamentoTests
         frm.txtTransporteKMRetirada.Text = "20"
         frm.txtValorTransUnitRetirada.Text = "2,50"
 
-        Assert.Equal({"Orçamento processado com sucesso!"}, Mensagens(Sub() frm.btProcessar.PerformClick()))
+        Dim avisos As List(Of String) = Mensagens(Sub() frm.btProcessar.PerformClick())
+        Assert.True(avisos.SequenceEqual({"Orçamento processado com sucesso!"}), String.Join(" | ", avisos))
         Assert.Equal(50.0, CDbl(Valor("SELECT transp_valor_ret FROM orcamento WHERE id = " & id)))
         Assert.Equal(1050.0, CDbl(Valor("SELECT valor FROM orcamento_proc WHERE id_orcamento = " & id & " AND tipo = 'TOTAL'")))
         Assert.False(IsDBNull(Valor("SELECT data_processamento FROM orcamento WHERE id = " & id)))
