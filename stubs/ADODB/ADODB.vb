@@ -280,15 +280,16 @@ Namespace ADODB
         Friend Function Carregar(ByVal cn As Connection, ByVal texto As String, Optional ByVal parametros As Parameters = Nothing) As Integer
             ' The MariaDB ODBC driver reports no columns for a table maintenance statement (OPTIMIZE,
             ' ANALYZE, CHECK, REPAIR) and leaves the rows the server sends unread, which stalls the
-            ' connection's next statement: these run on a connection of their own, closed at once.
+            ' connection's next statement: after one, the connection is opened again on the same
+            ' database (the statement has already committed any open transaction, as MySQL does).
             If Regex.IsMatch(texto, "^\s*(OPTIMIZE|ANALYZE|CHECK|REPAIR)\s", RegexOptions.IgnoreCase) Then
-                Using aParte As New OdbcConnection(cn.ConnectionString)
-                    aParte.Open()
-                    aParte.ChangeDatabase(cn.Odbc.Database)
-                    Using cmd As New OdbcCommand(texto, aParte)
-                        cmd.ExecuteNonQuery()
-                    End Using
+                Dim banco As String = cn.Odbc.Database
+                Using cmd As OdbcCommand = cn.NovoComando(texto)
+                    cmd.ExecuteReader().Dispose()
                 End Using
+                cn.Odbc.Close()
+                cn.Odbc.Open()
+                If banco <> "" Then cn.Odbc.ChangeDatabase(banco)
                 Return 0
             End If
             Using cmd As OdbcCommand = cn.NovoComando(texto)
