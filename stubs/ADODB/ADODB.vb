@@ -278,6 +278,20 @@ Namespace ADODB
 
         ''' Runs the query and keeps its rows; returns the rows affected.
         Friend Function Carregar(ByVal cn As Connection, ByVal texto As String, Optional ByVal parametros As Parameters = Nothing) As Integer
+            ' The MariaDB ODBC driver reports no columns for a table maintenance statement (OPTIMIZE,
+            ' ANALYZE, CHECK, REPAIR) and leaves the rows the server sends unread, which stalls the
+            ' connection's next statement: after one, the connection is opened again on the same
+            ' database (the statement has already committed any open transaction, as MySQL does).
+            If Regex.IsMatch(texto, "^\s*(OPTIMIZE|ANALYZE|CHECK|REPAIR)\s", RegexOptions.IgnoreCase) Then
+                Dim banco As String = cn.Odbc.Database
+                Using cmd As OdbcCommand = cn.NovoComando(texto)
+                    cmd.ExecuteReader().Dispose()
+                End Using
+                cn.Odbc.Close()
+                cn.Odbc.Open()
+                If banco <> "" Then cn.Odbc.ChangeDatabase(banco)
+                Return 0
+            End If
             Using cmd As OdbcCommand = cn.NovoComando(texto)
                 Dim copia As New Parameters
                 If parametros IsNot Nothing Then
