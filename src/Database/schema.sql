@@ -18,7 +18,7 @@ CREATE TABLE IF NOT EXISTS selteza.configuracao (
 CREATE TABLE IF NOT EXISTS almox_matriz.configuracao (
   id INT AUTO_INCREMENT PRIMARY KEY, parametro VARCHAR(150) NOT NULL, valor TEXT, descricao VARCHAR(255));
 CREATE TABLE IF NOT EXISTS almox_matriz.empresa (
-  id_empresa INT PRIMARY KEY, negocio INT NOT NULL DEFAULT 0, nome VARCHAR(150), logotipo BLOB);
+  id_empresa INT PRIMARY KEY, negocio INT NOT NULL DEFAULT 0, nome VARCHAR(150), logotipo BLOB, municipio VARCHAR(100) NOT NULL DEFAULT '');
 CREATE TABLE IF NOT EXISTS almox_matriz.regional (id INT PRIMARY KEY, descricao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS almox_matriz.fechamento_diario (
   id INT AUTO_INCREMENT PRIMARY KEY, regional INT NOT NULL, data_ativa DATE NOT NULL);
