@@ -173,9 +173,9 @@ Partial Public Class FrmAvaliaFornecedor
         pesquisa.p3Tabela = "avaliacao_fornecedor"
         pesquisa.p4CriterioOpcional = ""
         pesquisa.p5OrdemListagem = "id"
-        pesquisa.p6Colunas = modPesquisa.p6AvaliaFornec
-        pesquisa.p7ColunasLista = modPesquisa.p7AvaliaFornec
-        pesquisa.p8ColunasFiltro = modPesquisa.p8AvaliaFornec
+        pesquisa.p6Colunas = modPesquisa.p6Avaliacao
+        pesquisa.p7ColunasLista = modPesquisa.p7Avaliacao
+        pesquisa.p8ColunasFiltro = modPesquisa.p8Avaliacao
         pesquisa.p9RetornarResultado = True
         pesquisa.Show(Me)
     End Sub

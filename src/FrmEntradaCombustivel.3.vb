@@ -30,6 +30,7 @@ Partial Public Class FrmEntradaCombustivel
         'Verifica o fechamento de estoque
         If Not frmEntrada.VerificarFechamento(MsgInconformidade, dtpDataRecebimento.Value) Then
             MsgBox(MsgInconformidade, MsgBoxStyle.Exclamation, "Informação requerida")
+            Executar("ROLLBACK;", True, True)
             Return
         End If
 
@@ -80,12 +81,14 @@ Partial Public Class FrmEntradaCombustivel
         End If
 
         If _continue = False Then
+            Executar("ROLLBACK;", True, True)
             Exit Sub
         End If
 
         'Verifica os campos obrigatórios das contas contábeis
         If Not VerificarContaContabil(MsgInconformidade) Then
             MsgBox(MsgInconformidade, MsgBoxStyle.Exclamation, "Informação requerida")
+            Executar("ROLLBACK;", True, True)
             Return
         End If
 

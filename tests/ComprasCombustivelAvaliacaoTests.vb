@@ -137,7 +137,7 @@ Public Class ComprasCombustivelAvaliacaoTests
                 Responder10(frm, {"rbOtimo", "rbOtimo", "rbOtimo", "rbOtimo", "rbOtimo", "rbOtimo", "rbOtimo", "rbOtimo", "rbBom", "rbNaoSeAplica"})
                 frm.txtJustificativa1.Text = "Cabos dentro da norma"
                 frm.MskAvaliacao.Text = "10/12/2026"
-                frm.txtAssinatura.Text = "Comprador"
+                frm.txtAssinatura.Text = "Comprador " & id
                 Assert.Equal({"Avaliação salva com sucesso! Resultado: Ótimo."}, Responder(Sub() frm.btSalvar.PerformClick()))
                 Dim avaliacao As Integer = CInt(Valor("SELECT id FROM avaliacao_fornecedor WHERE id_fornecedor = " & id))
                 Assert.Equal("P|" & id & "|88|9|9.78|2026-12-10|4|0", Valor("SELECT CONCAT_WS('|', tipo_avaliacao, id_pcm, pontuacao, quantidadeValidas, media, data_avaliacao, questao01, questao10) FROM avaliacao_fornecedor WHERE id = " & avaliacao))
@@ -146,7 +146,7 @@ Public Class ComprasCombustivelAvaliacaoTests
                 frm.btNovo.PerformClick()
                 frm.btPesquisar.PerformClick()
                 Dim pesquisa = frm.OwnedForms.OfType(Of frmPesquisaSimples)().Single()
-                pesquisa.txtPesquisa.Text = "Fornecedor Avaliado " & id
+                pesquisa.txtPesquisa.Text = "Comprador " & id
                 Assert.Equal(1, pesquisa.ltResultado.Items.Count)
                 pesquisa.btSelecionar.PerformClick()
                 Assert.Equal(avaliacao.ToString("00000"), frm.txtCodigoID.Text)
@@ -194,6 +194,146 @@ Public Class ComprasCombustivelAvaliacaoTests
             Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM avaliacao_fornecedor WHERE id_fornecedor = " & id)))
             Assert.Equal("", frm.txtCodigoID.Text)
         End Using
+    End Sub
+
+    ''' A configuration value for the test, given back afterwards.
+    Private Sub Configurar(parametro As String, texto As String)
+        Dim anterior As Object = Valor("SELECT valor FROM configuracao WHERE parametro = '" & parametro & "'")
+        If anterior Is Nothing Then
+            Sql("INSERT INTO configuracao (parametro, valor) VALUES ('" & parametro & "', '" & texto & "')")
+            limpeza.Add("DELETE FROM configuracao WHERE parametro = '" & parametro & "'")
+        Else
+            Sql("UPDATE configuracao SET valor = '" & texto & "' WHERE parametro = '" & parametro & "'")
+            limpeza.Add("UPDATE configuracao SET valor = '" & CStr(anterior).Replace("'", "''") & "' WHERE parametro = '" & parametro & "'")
+        End If
+    End Sub
+
+    'Mono's file dialog keeps its name box and Open button in these fields
+    Private Shared Function Campo(Of T)(dialogo As FileDialog, nome As String) As T
+        Return CType(GetType(FileDialog).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogo), T)
+    End Function
+
+    'The form as btCombustivel_Click opens it
+    Private Shared Function AbrirCombustivel() As FrmEntradaCombustivel
+        Dim frm As New FrmEntradaCombustivel
+        frm.Show()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub EntradaCombustivel_XmlImportadoCompletadoSalvo_PesquisadoEExcluido()
+        Dim almox As String = "C" & (id Mod 10000)
+        Dim numero As String = CStr(id)
+        Dim cnpj As String = "9" & id & "000181"
+        For Each tipo As Integer In {1, 2}
+            Dim afetados As Integer = 0
+            Assert.True(modMySQL.Executar("INSERT IGNORE INTO tipo_nota (id, descricao) VALUES (" & tipo & ", '" & If(tipo = 1, "NFC-e", "NF-e") & "')", False, False, afetados))
+            If afetados > 0 Then limpeza.Add("DELETE FROM tipo_nota WHERE id = " & tipo)
+        Next
+        Configurar("aliq_pis_cst", "1,65")
+        Configurar("aliq_cofins_cst", "7,6")
+        Configurar("xml.codigo.diesel", CStr(id))
+        Configurar("integracao.bd.vida", "vida")
+        Sql("INSERT INTO fornecedor (id, nome, cnpj, uf, id_uf, fornecedor, conta_ctb) VALUES (" & id & ", 'Posto Teste " & id & "', '" & Strings.Format(CLng(cnpj), "00\.000\.000\/0000\-00") & "', 'SP', 35, 1, '2101.1.01.01.01.1.001')")
+        limpeza.Add("DELETE FROM fornecedor WHERE id = " & id)
+        Sql("INSERT INTO almox (id, descricao) VALUES ('" & almox & "', 'Combustível teste')")
+        limpeza.Add("DELETE FROM almox WHERE id = '" & almox & "'")
+        Sql("INSERT INTO natureza (tipo, almox, movimento, regional, conta_deb, descricao) VALUES ('Compras', '" & almox & "', 'E', " & modPrincipal.intRegional & ", '1101.1.01.01.01.1.001', 'Compra de combustível')")
+        limpeza.Add("DELETE FROM natureza WHERE almox = '" & almox & "'")
+        Sql("INSERT INTO material (id, descricao, unidade) VALUES (" & id & ", 'Óleo diesel S10', 'L')")
+        limpeza.Add("DELETE FROM material WHERE id = " & id)
+        Sql("INSERT INTO vida.cad_ordem (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, modelo_ordem, descricao, cod_conta) VALUES (" & id & ", 3, 'ODC-" & id & "', '01', 'ODC', 'Frota', '4101')")
+        limpeza.Add("DELETE FROM vida.cad_ordem WHERE id_ordem = " & id)
+        limpeza.Add("DELETE FROM vida.lan_custo WHERE num_doc = '" & numero & "'")
+        Sql("INSERT INTO ordem (id, ordem, subordem, tipo, descricao, id_vida) VALUES (" & id & ", 'ODC-" & id & "', '01', 'ODC', 'Frota', " & id & ")")
+        limpeza.Add("DELETE FROM ordem WHERE id = " & id)
+
+        Dim chave As String = montarChaveNF("35", New Date(2026, 12, 9), cnpj, "2 - NF-e", "1", numero) & "112345678"
+        chave &= Enumerable.Range(0, 10).First(Function(d) VerificarChaveEletronica(chave & d))
+        Dim arquivo As String = Path.Combine(Path.GetTempPath(), "combustivel" & id & ".xml")
+        File.WriteAllText(arquivo,
+            "<nfeProc xmlns=""http://www.portalfiscal.inf.br/nfe""><NFe><infNFe>" &
+            "<ide><nNF>" & numero & "</nNF><serie>1</serie><dhEmi>2026-12-09T10:00:00-03:00</dhEmi></ide>" &
+            "<emit><CNPJ>" & cnpj & "</CNPJ><xNome>Posto Teste</xNome></emit>" &
+            "<dest><enderDest><UF>SP</UF></enderDest></dest>" &
+            "<det><prod><xProd>OLEO DIESEL S10</xProd><NCM>27101921</NCM><qCom>100</qCom><vUnCom>6.00</vUnCom><vProd>600.00</vProd></prod></det>" &
+            "<total><ICMSTot><vNF>600.00</vNF><vDesc>0.00</vDesc></ICMSTot></total>" &
+            "</infNFe></NFe><protNFe><infProt><chNFe>" & chave & "</chNFe><cStat>100</cStat></infProt></protNFe></nfeProc>")
+        limpeza.Add("DELETE FROM entrada_det WHERE id_entrada IN (SELECT id FROM entrada WHERE numero_nf = '" & numero & "')")
+        limpeza.Add("DELETE FROM entrada_det_nf WHERE id_entrada IN (SELECT id FROM entrada WHERE numero_nf = '" & numero & "')")
+        limpeza.Add("DELETE FROM diario WHERE id_docto IN (SELECT id FROM entrada WHERE numero_nf = '" & numero & "')")
+        limpeza.Add("DELETE FROM entrada WHERE numero_nf = '" & numero & "'")
+        Try
+            Using frm As FrmEntradaCombustivel = AbrirCombustivel()
+                ' Imported: note, supplier (by its CNPJ), the diesel line with PIS/COFINS, one due date.
+                Responder(Sub() frm.btImportarXML.PerformClick(), noModal:=
+                    Sub(f)
+                        Campo(Of ComboBox)(frm.ofd, "fileNameComboBox").Text = arquivo
+                        Campo(Of Button)(frm.ofd, "openSaveButton").PerformClick()
+                    End Sub)
+                Assert.Equal(numero, frm.txtNumeroNF.Text)
+                Assert.Equal(chave, frm.txtChaveEletronica.Text)
+                Assert.Equal("Posto Teste " & id, frm.txtDescrFornecedor.Text)
+                Assert.Equal(1, frm.listMaterial.Items.Count)
+                Assert.Equal("9,90", frm.listMaterial.Items(0).SubItems(10).Text)
+                Assert.Equal(1, frm.lvVencimentoNF.Items.Count)
+
+                ' Completed: destination, cost centre and the ODC mirror order.
+                frm.cmbAlmox.SelectedIndex = frm.cmbAlmox.FindString(almox & " - ")
+                Assert.Equal(1, frm.cmbConta.Items.Count)
+                frm.TxtCodigoCentroCusto.Text = "7"
+                frm.LocalizarOrdem(CStr(id))
+                Assert.Equal("ODC-" & id, frm.txtOrdem.Text)
+                Dim textos = Responder(Sub() frm.btSalvar.PerformClick())
+                Assert.True(textos.Contains("Registro salvo e efetivado com sucesso!"), String.Join(" | ", textos))
+                Dim entrada As Integer = CInt(frm.txtCodigoAux.Text)
+                Assert.Equal(id & "|600.0000|" & almox & "|" & id, Valor("SELECT CONCAT_WS('|', id_fornecedor, valor_nf, almox, id_ordem) FROM entrada WHERE id = " & entrada))
+                Assert.NotNull(Valor("SELECT data_entrada FROM entrada WHERE id = " & entrada))
+                Assert.Equal(id & "|9.9000", Valor("SELECT CONCAT_WS('|', id_material, valor_pis) FROM entrada_det WHERE id_entrada = " & entrada))
+                Assert.Equal(600D, CDec(Valor("SELECT SUM(valor) FROM entrada_det_nf WHERE id_entrada = " & entrada)))
+                Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM vida.lan_custo WHERE num_doc = '" & numero & "'")))
+
+                ' Found again through the search, locked as effected.
+                frm.btNovo.PerformClick()
+                Assert.Equal("", frm.txtCodigoAux.Text)
+                frm.btPesquisa.PerformClick()
+                Dim pesquisa = frm.OwnedForms.OfType(Of frmPesquisaSimples)().Single()
+                pesquisa.txtPesquisa.Text = numero
+                Assert.True(pesquisa.ltResultado.Items.Count >= 1)
+                pesquisa.ltResultado.Items.Cast(Of ListViewItem).First(Function(i) CInt(i.Text) = entrada).Selected = True
+                Assert.Empty(Responder(Sub() pesquisa.btSelecionar.PerformClick()))
+                Assert.Equal(CStr(entrada), frm.txtCodigoAux.Text)
+                Assert.Equal("Posto Teste " & id, frm.txtDescrFornecedor.Text)
+                Assert.Equal("ODC-" & id, frm.txtOrdem.Text)
+                Assert.Equal(1, frm.listMaterial.Items.Count)
+                Assert.Equal(1, frm.lvVencimentoNF.Items.Count)
+                Assert.Equal("Entrada efetivada", frm.lblStatusDescr.Text)
+                Assert.False(frm.btSalvar.Enabled)
+                Assert.True(frm.btExcluir.Enabled)
+
+                ' Deleted after the confirmation, with its lines and due dates.
+                Assert.Equal({"Deseja excluir a entrada " & Format(entrada, "00000") & "?", "Entrada excluída com sucesso!"},
+                             Responder(Sub() frm.btExcluir.PerformClick(), "Yes"))
+                Assert.Equal(0, CInt(Valor("SELECT (SELECT COUNT(*) FROM entrada WHERE id = " & entrada & ") + (SELECT COUNT(*) FROM entrada_det WHERE id_entrada = " & entrada & ") + (SELECT COUNT(*) FROM entrada_det_nf WHERE id_entrada = " & entrada & ")")))
+                Assert.Equal("", frm.txtCodigoAux.Text)
+            End Using
+        Finally
+            File.Delete(arquivo)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EntradaCombustivel_SalvarSemFornecedorENota_AvisaNadaGravaENaoDeixaTransacaoAberta()
+        Dim antes As Object = Valor("SELECT MAX(id) FROM entrada")
+        Using frm As FrmEntradaCombustivel = AbrirCombustivel()
+            Dim textos = Responder(Sub() frm.btSalvar.PerformClick())
+            Assert.Single(textos)
+            Assert.Contains("O Forncedor é obrigatório!", textos(0))
+            Assert.Contains("O numero da nota é obrigatório!", textos(0))
+            Assert.Equal("", frm.txtCodigoAux.Text)
+        End Using
+        Assert.Equal(antes, Valor("SELECT MAX(id) FROM entrada"))
+        Assert.Equal(0, CInt(Valor("SELECT @@in_transaction")))
     End Sub
 
 End Class

@@ -431,7 +431,7 @@ CREATE TABLE IF NOT EXISTS veiculos.`colaborador_salario` (id_colaborador INT NO
 CREATE TABLE IF NOT EXISTS veiculos.`veiculo` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150), placa VARCHAR(10), descricao_marca VARCHAR(100), ano INT NULL, modelo VARCHAR(50));
 -- the costs an entry posts on an order (frmEntradaNFServicos' ODI and ODD)
 CREATE TABLE IF NOT EXISTS vida.`lan_custo` (id_lan_custo INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_tipo_ordem INT, cod_ordem VARCHAR(20), sub_ordem VARCHAR(20), modelo_ordem VARCHAR(5),
-  conta VARCHAR(30), titulo VARCHAR(255), valor DECIMAL(15,4) NOT NULL DEFAULT 0, compl_hp VARCHAR(255), cod_tipo_custo INT, data DATE, num_doc VARCHAR(20), importado_almox INT NOT NULL DEFAULT 0,
+  conta VARCHAR(30), titulo VARCHAR(255), valor DECIMAL(15,4) NOT NULL DEFAULT 0, compl_hp VARCHAR(255), cod_tipo_custo INT, id_hp INT, data DATE, num_doc VARCHAR(20), importado_almox INT NOT NULL DEFAULT 0,
   importado_veiculos INT NOT NULL DEFAULT 0, lancto_manual INT NOT NULL DEFAULT 0, data_hora_usuario DATETIME, id_usuario INT);
 -- frmSaida (cont.): the fabrication whose exit frmSaida effects (frmFabricacao)
 CREATE TABLE IF NOT EXISTS almox_matriz.fabricacao (id INT AUTO_INCREMENT PRIMARY KEY);
