@@ -420,11 +420,11 @@ Partial Public Class FrmAvaliaFornecedor
     ''' <summary>
     ''' Saves the evaluation (a new one, or the one shown), scored with the points of
     ''' avaliacao_fornecedor_ponto: each answer but "Não se aplica" counts its points, the average is
-    ''' the points over the answers counted, and the result is the band of that average: below the
-    ''' Ruim average Ruim, below the Regular one Regular, below the Bom one Bom, else Ótimo.
+    ''' the points over the answers counted, and the result is the band of that average: up to the
+    ''' Ruim average ("Ruim Até") Ruim, up to the Regular one Regular, up to the Bom one Bom, else Ótimo.
     ''' </summary>
     Private Sub salvar()
-        Dim pontos As Double() = {0, Val(txtPontoRuim.Text), Val(txtPontoRegular.Text), Val(txtPontoBom.Text), Val(txtPontoOtimo.Text)}
+        Dim pontos As Double() = {0, Numero(txtPontoRuim.Text), Numero(txtPontoRegular.Text), Numero(txtPontoBom.Text), Numero(txtPontoOtimo.Text)}
         Dim pontuacao As Double = 0
         Dim quantidadeValidas As Integer = 0
         Dim media As Double = 0
@@ -442,11 +442,11 @@ Partial Public Class FrmAvaliaFornecedor
         Next
         If quantidadeValidas > 0 Then
             media = Math.Round(pontuacao / quantidadeValidas, 2)
-            If media < Val(txtRuimMedia.Text) Then
+            If media <= Numero(txtRuimMedia.Text) Then
                 resultado = "Ruim"
-            ElseIf media < Val(txtRegularMedia.Text) Then
+            ElseIf media <= Numero(txtRegularMedia.Text) Then
                 resultado = "Regular"
-            ElseIf media < Val(txtBomMedia.Text) Then
+            ElseIf media <= Numero(txtBomMedia.Text) Then
                 resultado = "Bom"
             Else
                 resultado = "Ótimo"
