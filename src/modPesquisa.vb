@@ -505,39 +505,6 @@ Module modPesquisa
     }
 
     ''' <summary>
-    ''' Campos da pesquisa: Avaliação de Fornecedor
-    ''' </summary>
-    Public p6AvaliaFornec As String(,) = {
-        {"Código", "D"},
-        {"Fornecedor", "E"},
-        {"PCM", "E"},
-        {"Nota Fiscal", "E"},
-        {"Mês/Ano", "C"},
-        {"Data", "C"},
-        {"Resultado", "E"}
-    }
-
-    Public p7AvaliaFornec As String() = {
-        "id",
-        "descricao_fornecedor",
-        "descricao_pcm",
-        "numero_nf",
-        "mes_ano",
-        "CONVERT(DATE_FORMAT(data_avaliacao,'%d/%m/%Y') USING utf8) as data_avaliacao",
-        "resultado"
-    }
-
-    Public p8AvaliaFornec As String() = {
-        "id",
-        "descricao_fornecedor",
-        "descricao_pcm",
-        "numero_nf",
-        "mes_ano",
-        "data_avaliacao",
-        "resultado"
-    }
-
-    ''' <summary>
     ''' Campos da pesquisa: Imobilizado
     ''' </summary>
     Public p6Imob As String(,) = {
