@@ -8,8 +8,9 @@ Imports ADODB
 Public Class frmFechamentoReprocMensal
 
     Private Sub frmFechamentoReprocMensal_Load(sender As Object, e As EventArgs) Handles Me.Load
-        dt1.Value = New Date(DataAtiva.Year, DataAtiva.Month, 1)
+        ' From the first day of the month of the last closed day to that day.
         dt2.Value = DataAtiva.AddDays(-1)
+        dt1.Value = New Date(dt2.Value.Year, dt2.Value.Month, 1)
     End Sub
 
     Private Sub btProcessar_Click(sender As Object, e As EventArgs) Handles btProcessar.Click

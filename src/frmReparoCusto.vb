@@ -132,8 +132,11 @@ Public Class frmReparoCusto
         Dim idCusto As Integer = CInt(lvCusto.SelectedItems(0).Text)
         Dim idReparo As Integer = CInt(txtCodigoReparo.Text)
         Executar("START TRANSACTION", True, True, 0)
-        Dim ok As Boolean = Executar("UPDATE `reparo_det` `d`, `custo_reparo` `c` SET `d`.`valor_reparo` = `d`.`valor_reparo` - `c`.`custo_reparo`, `d`.`valor_total` = (`d`.`valor_unitario` * `d`.`quantidade_saida`) + `d`.`valor_reparo` " &
-                                     "WHERE `c`.`id` = ? AND `d`.`id_reparo` = `c`.`id_reparo` AND `d`.`id_material` = `c`.`id_material` AND `d`.`id_sub` = `c`.`id_material_sub`", New Object() {idCusto}, True, True, 0)
+        ' The unit's total follows its new repair value in a statement of its own: a two-table UPDATE
+        ' does not promise to read the value its own SET just changed.
+        Dim onde As String = "WHERE `c`.`id` = ? AND `d`.`id_reparo` = `c`.`id_reparo` AND `d`.`id_material` = `c`.`id_material` AND `d`.`id_sub` = `c`.`id_material_sub`"
+        Dim ok As Boolean = Executar("UPDATE `reparo_det` `d`, `custo_reparo` `c` SET `d`.`valor_reparo` = `d`.`valor_reparo` - `c`.`custo_reparo` " & onde, New Object() {idCusto}, True, True, 0)
+        ok = ok And Executar("UPDATE `reparo_det` `d`, `custo_reparo` `c` SET `d`.`valor_total` = (`d`.`valor_unitario` * `d`.`quantidade_saida`) + `d`.`valor_reparo` " & onde, New Object() {idCusto}, True, True, 0)
         ok = ok And Executar("DELETE FROM `diario` WHERE `id_docto` = ? AND `tipo` = 'CR'", New Object() {idCusto}, True, True, 0)
         ok = ok And Executar("DELETE FROM `custo_reparo` WHERE `id` = ?", New Object() {idCusto}, True, True, 0)
         Executar(IIf(ok, "COMMIT", "ROLLBACK"), True, True, 0)

@@ -573,10 +573,16 @@ Public Class OutrasTelasTests
                 tela.lvMaterial.Items(1).Selected = True
                 tela.btAdicionar.PerformClick()
                 Assert.Equal(1, tela.lvCusto.Items.Count)
+                Assert.Equal("15/115", CStr(Valor("SELECT CONCAT(ROUND(valor_reparo), '/', ROUND(valor_total)) FROM reparo_det WHERE id_reparo = " & idReparo & " AND id_sub = 2")))
+                Assert.Equal(15.0, CDbl(Valor("SELECT d.valor FROM diario d, custo_reparo c WHERE d.tipo = 'CR' AND d.id_docto = c.id AND c.id_reparo = " & idReparo)))
+
+                ' Excluir takes the cost off the unit's repair value and total again.
+                tela.lvCusto.Items(0).Selected = True
+                ResponderSim(Sub() tela.btExcluir.PerformClick())
                 tela.Close()
             End Using
-            Assert.Equal("15/115", CStr(Valor("SELECT CONCAT(ROUND(valor_reparo), '/', ROUND(valor_total)) FROM reparo_det WHERE id_reparo = " & idReparo & " AND id_sub = 2")))
-            Assert.Equal(15.0, CDbl(Valor("SELECT d.valor FROM diario d, custo_reparo c WHERE d.tipo = 'CR' AND d.id_docto = c.id AND c.id_reparo = " & idReparo)))
+            Assert.Equal("0/100", CStr(Valor("SELECT CONCAT(ROUND(valor_reparo), '/', ROUND(valor_total)) FROM reparo_det WHERE id_reparo = " & idReparo & " AND id_sub = 2")))
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM custo_reparo WHERE id_reparo = " & idReparo)))
         Finally
             Apagar("DELETE FROM diario WHERE tipo = 'CR' AND id_docto IN (SELECT id FROM custo_reparo WHERE id_reparo = " & idReparo & ")",
                    "DELETE FROM custo_reparo WHERE id_reparo = " & idReparo, "DELETE FROM reparo_det WHERE id_reparo = " & idReparo,
