@@ -9,7 +9,9 @@ Public Class EntradaDRMTests
     Implements IDisposable
 
     Private ReadOnly id As Integer = 700000 + New Random().Next(1, 99999)
-    Private ReadOnly idNatureza As Integer = 90000 + New Random().Next(1, 9999)
+    ' Five digits, and low enough that the naturezas other tests insert after it still get five-digit
+    ' ids (frmSaidaRequisicao reads a natureza's id from the first five characters of its item).
+    Private ReadOnly idNatureza As Integer = 90000 + New Random().Next(1, 4999)
     Private ReadOnly almox As String = "D" & New Random().Next(1000, 9999)
     Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private frm As frmEntradaDRM
