@@ -67,17 +67,7 @@ Partial Public Class FrmEntradaCombustivel
 #Region "Fornecedor, contas, centro de custo e CFOP"
 
     Private Sub btPesquisaFornecedor_Click(sender As Object, e As EventArgs) Handles btPesquisaFornecedor.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarFornecedor"
-        frm.p3Tabela = "fornecedor"
-        frm.p4CriterioOpcional = "fornecedor=1"
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = p6Fornec
-        frm.p7ColunasLista = p7Fornec
-        frm.p8ColunasFiltro = p8Fornec
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisarFornecedor(Me, "LocalizarFornecedor")
     End Sub
 
     Private Sub btLimpaPesquisarFornecedor_Click(sender As Object, e As EventArgs) Handles btLimpaPesquisarFornecedor.Click
@@ -216,16 +206,7 @@ Partial Public Class FrmEntradaCombustivel
     End Sub
 
     Private Sub btPesquisarMaterial_Click(sender As Object, e As EventArgs) Handles btPesquisarMaterial.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarMaterial"
-        frm.p3Tabela = "material"
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = p6MatSimples
-        frm.p7ColunasLista = p7MatSimples
-        frm.p8ColunasFiltro = p8MatSimples
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisaMaterial(Me, "LocalizarMaterial")
     End Sub
 
     Private Sub btLimparPesquisarMaterial_Click(sender As Object, e As EventArgs) Handles btLimparPesquisarMaterial.Click

@@ -14,17 +14,7 @@ Partial Public Class FrmEntradaNFe
     End Sub
 
     Private Sub ToolStripButton8_Click(sender As Object, e As EventArgs) Handles ToolStripButton8.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarEntrada"
-        frm.p3Tabela = "entrada"
-        frm.p4CriterioOpcional = Chr(96) & "natureza" & Chr(96) & " <> 'Fabricação'"
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = p6Entrada
-        frm.p7ColunasLista = p7Entrada
-        frm.p8ColunasFiltro = p8Entrada
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisaEntrada(Me, "LocalizarEntrada", "`natureza` <> 'Fabricação'")
     End Sub
 
     Private Sub txtCodigo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigo.KeyDown
@@ -124,17 +114,7 @@ Partial Public Class FrmEntradaNFe
 #Region "Fornecedor, contas e centro de custo"
 
     Private Sub btPesquisaFornecedor_Click(sender As Object, e As EventArgs) Handles btPesquisaFornecedor.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarFornecedor"
-        frm.p3Tabela = "fornecedor"
-        frm.p4CriterioOpcional = "fornecedor=1"
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = p6Fornec
-        frm.p7ColunasLista = p7Fornec
-        frm.p8ColunasFiltro = p8Fornec
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisarFornecedor(Me, "LocalizarFornecedor")
     End Sub
 
     Private Sub txtCodigoFornecedor_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoFornecedor.KeyDown
@@ -237,16 +217,7 @@ Partial Public Class FrmEntradaNFe
     End Sub
 
     Private Sub btPesquisarMaterial_Click(sender As Object, e As EventArgs) Handles btPesquisarMaterial.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarMaterial"
-        frm.p3Tabela = "material"
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = p6MatSimples
-        frm.p7ColunasLista = p7MatSimples
-        frm.p8ColunasFiltro = p8MatSimples
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisaMaterial(Me, "LocalizarMaterial")
     End Sub
 
     Private Sub txtCodigoMaterial_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoMaterial.KeyDown

@@ -169,19 +169,7 @@ Partial Class frmCadastroFornecedor
     End Sub
 
     Private Sub btPesquisar_Click(sender As Object, e As EventArgs) Handles btPesquisar.Click
-        Dim frm As New frmPesquisaSimples
-
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarFornecedor"
-        frm.p3Tabela = "fornecedor"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "nome"
-        frm.p6Colunas = p6Fornec
-        frm.p7ColunasLista = p7Fornec
-        frm.p8ColunasFiltro = p8Fornec
-        frm.p9RetornarResultado = True
-
-        frm.Show(Me)
+        PesquisaFornecedor(Me, "LocalizarFornecedor")
     End Sub
 
     Private Sub txtCodigo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigo.KeyDown

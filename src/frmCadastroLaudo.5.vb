@@ -143,19 +143,7 @@ Partial Public Class frmCadastroLaudo
     End Sub
 
     Private Sub btPesquisar_Click(sender As Object, e As EventArgs) Handles btPesquisar.Click
-        Dim frm As New frmPesquisaSimples
-
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizaLaudo"
-        frm.p3Tabela = "laudo"
-        frm.p4CriterioOpcional = "regional=" & intRegional
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = p6Laudo
-        frm.p7ColunasLista = p7Laudo
-        frm.p8ColunasFiltro = p8Laudo
-        frm.p9RetornarResultado = True
-
-        frm.Show(Me)
+        PesquisaLaudo(Me, "LocalizaLaudo", "regional=" & intRegional)
     End Sub
 
     Private Sub btImprimir_Click(sender As Object, e As EventArgs) Handles btImprimir.Click
@@ -186,19 +174,7 @@ Partial Public Class frmCadastroLaudo
     End Sub
 
     Private Sub btPesqEmpresa_Click(sender As Object, e As EventArgs) Handles btPesqEmpresa.Click
-        Dim frm As New frmPesquisaSimples
-
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarEmpresa"
-        frm.p3Tabela = "fornecedor"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "nome"
-        frm.p6Colunas = p6Fornec
-        frm.p7ColunasLista = p7Fornec
-        frm.p8ColunasFiltro = p8Fornec
-        frm.p9RetornarResultado = True
-
-        frm.Show(Me)
+        PesquisaFornecedor(Me, "LocalizarEmpresa")
     End Sub
 
     Private Sub btLimparPesqEmpresa_Click(sender As Object, e As EventArgs) Handles btLimparPesqEmpresa.Click

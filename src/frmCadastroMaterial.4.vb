@@ -181,19 +181,7 @@ Partial Public Class frmCadastroMaterial
     End Sub
 
     Private Sub btPesquisar_Click(sender As Object, e As EventArgs) Handles btPesquisar.Click
-        Dim frm As New frmPesquisaSimples
-
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarMaterial"
-        frm.p3Tabela = "material"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = p6MatSimples
-        frm.p7ColunasLista = p7MatSimples
-        frm.p8ColunasFiltro = p8MatSimples
-        frm.p9RetornarResultado = True
-
-        frm.Show(Me)
+        PesquisaMaterial(Me, "LocalizarMaterial")
     End Sub
 
     Private Sub btRefreshCmbLocalizacao_Click(sender As Object, e As EventArgs) Handles btRefreshCmbLocalizacao.Click
@@ -427,19 +415,7 @@ Partial Public Class frmCadastroMaterial
     End Sub
 
     Private Sub btPesquisaFornecedor_Click(sender As Object, e As EventArgs) Handles btPesquisaFornecedor.Click
-        Dim frm As New frmPesquisaSimples
-
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarFornecedor"
-        frm.p3Tabela = "fornecedor"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "nome"
-        frm.p6Colunas = p6Fornec
-        frm.p7ColunasLista = p7Fornec
-        frm.p8ColunasFiltro = p8Fornec
-        frm.p9RetornarResultado = True
-
-        frm.Show(Me)
+        PesquisaFornecedor(Me, "LocalizarFornecedor")
     End Sub
 
     Private Sub btLimpaPesquisarFornecedor_Click(sender As Object, e As EventArgs) Handles btLimpaPesquisarFornecedor.Click

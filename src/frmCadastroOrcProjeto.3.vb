@@ -55,19 +55,7 @@ Partial Class frmCadastroOrcProjeto
     End Sub
 
     Private Sub btPesquisar_Click(sender As Object, e As EventArgs) Handles btPesquisar.Click
-        Dim frm As New frmPesquisaSimples
-
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarProjeto"
-        frm.p3Tabela = "orcamento_projeto"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = p6Projeto
-        frm.p7ColunasLista = p7Projeto
-        frm.p8ColunasFiltro = p8Projeto
-        frm.p9RetornarResultado = True
-
-        frm.Show(Me)
+        PesquisaProjeto(Me, "LocalizarProjeto")
     End Sub
 
     ''' <summary>

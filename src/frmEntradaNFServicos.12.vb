@@ -917,17 +917,7 @@ Partial Public Class frmEntradaNFServicos
     End Sub
 
     Private Sub btPesquisarMaterial_Click(sender As Object, e As EventArgs) Handles btPesquisarMaterial.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarMaterial"
-        frm.p3Tabela = "material"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = p6MatSimples
-        frm.p7ColunasLista = p7MatSimples
-        frm.p8ColunasFiltro = p8MatSimples
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisaMaterial(Me, "LocalizarMaterial")
     End Sub
 
     'Código digitado e ainda não procurado: procura ao sair da pesquisa
