@@ -170,16 +170,7 @@ Partial Public Class FrmEntradaNFe
     End Sub
 
     Private Sub btPesquisarCentroCusto_Click(sender As Object, e As EventArgs) Handles btPesquisarCentroCusto.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "SelecionarCentroCusto"
-        frm.p3Tabela = "`" & getConfig("integracao.bd.financeiro", "") & "`.`centro_custo`"
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = New String(,) {{"Id", "D"}, {"Código", "E"}, {"Descrição", "E"}}
-        frm.p7ColunasLista = New String() {"id", "id_string", "descricao"}
-        frm.p8ColunasFiltro = New String() {"id_string", "descricao"}
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisaCentroCusto(Me, "SelecionarCentroCusto")
     End Sub
 
     Private Sub TxtCodigoCentroCusto_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtCodigoCentroCusto.KeyDown

@@ -774,17 +774,7 @@ Partial Public Class frmEntradaNFServicos
     End Sub
 
     Private Sub btPesquisarCentroCusto_Click(sender As Object, e As EventArgs) Handles btPesquisarCentroCusto.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarCentroCusto"
-        frm.p3Tabela = "`" & getConfig("integracao.bd.financeiro", "") & "`.`centro_custo`"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = centroCustoP6
-        frm.p7ColunasLista = centroCustoP7
-        frm.p8ColunasFiltro = centroCustoP8
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisaCentroCusto(Me, "LocalizarCentroCusto")
     End Sub
 
     Private Sub TxtCodigoCentroCusto_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtCodigoCentroCusto.KeyDown

@@ -95,6 +95,22 @@ Module modEntradaCompras
     End Sub
 
     ''' <summary>
+    ''' Pesquisa dos centros de custo do financeiro; o escolhido volta a pMetodo da tela que chamou.
+    ''' </summary>
+    Public Sub PesquisaCentroCusto(ByVal pForm As Form, ByVal pMetodo As String)
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = pForm
+        frm.p2MetodoOrigem = pMetodo
+        frm.p3Tabela = "`" & getConfig("integracao.bd.financeiro", "") & "`.`centro_custo`"
+        frm.p5OrdemListagem = "id"
+        frm.p6Colunas = centroCustoP6
+        frm.p7ColunasLista = centroCustoP7
+        frm.p8ColunasFiltro = centroCustoP8
+        frm.p9RetornarResultado = True
+        frm.Show(pForm)
+    End Sub
+
+    ''' <summary>
     ''' Contrato do financeiro nos três campos da tela (id, número, contratada); vazios quando não há.
     ''' </summary>
     Public Sub LocalizarContrato(ByVal codigo As Integer, ByVal txtId As TextBox, ByVal txtNumero As TextBox, ByVal txtDescricao As TextBox)
