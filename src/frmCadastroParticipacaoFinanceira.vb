@@ -128,24 +128,24 @@ Public Class frmCadastroParticipacaoFinanceira
             txtA4Irriga.Enabled = False
             txtA4Rural.Enabled = False
 
-            txtA1.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A1", ""), ",", "."))
-            txtA2.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A2", ""), ",", "."))
-            txtA3.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A3", ""), ",", "."))
-            txtA3a.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A3A", ""), ",", "."))
-            txtA4.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A4", ""), ",", "."))
-            txtTensaoAS.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_AS", ""), ",", "."))
+            txtA1.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A1", ""), ",", "."))
+            txtA2.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A2", ""), ",", "."))
+            txtA3.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A3", ""), ",", "."))
+            txtA3a.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A3A", ""), ",", "."))
+            txtA4.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_A4", ""), ",", "."))
+            txtTensaoAS.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_AS", ""), ",", "."))
 
-            txtB1.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_1", ""), ",", "."))
-            txtB2Rural.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_2R", ""), ",", "."))
-            txtB2Irriga.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_2I", ""), ",", "."))
-            txtB3.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_3", ""), ",", "."))
-            txtB4Dist.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_4", ""), ",", "."))
-            txtWACC.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_WACC", ""), ",", "."))
+            txtB1.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_1", ""), ",", "."))
+            txtB2Rural.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_2R", ""), ",", "."))
+            txtB2Irriga.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_2I", ""), ",", "."))
+            txtB3.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_3", ""), ",", "."))
+            txtB4Dist.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_4", ""), ",", "."))
+            txtWACC.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TUSD_Fio_B_WACC", ""), ",", "."))
 
-            txtParcelaB.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.ParcelaB", ""), ",", "."))
-            txtTaxaDepre.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.TaxaDepreciacao", ""), ",", "."))
-            txtOperacaoManutencao.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.OperacaoEManutencao", ""), ",", "."))
-            txtCargaTrib.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.CargaTributaria", ""), ",", "."))
+            txtParcelaB.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.ParcelaB", ""), ",", "."))
+            txtTaxaDepre.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.TaxaDepreciacao", ""), ",", "."))
+            txtOperacaoManutencao.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.OperacaoEManutencao", ""), ",", "."))
+            txtCargaTrib.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.CargaTributaria", ""), ",", "."))
 
         Else
             ' Manual also locks the rate fields, because this mode neither loads nor saves them.
@@ -159,18 +159,18 @@ Public Class frmCadastroParticipacaoFinanceira
             txtCargaTrib.Enabled = False
             txtParcelaB.Enabled = False
 
-            txtA1.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a1", ""), ",", "."))
-            txtA2.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a2", ""), ",", "."))
-            txtA3.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a3", ""), ",", "."))
-            txtA3a.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a3a", ""), ",", "."))
-            txtA4.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a4", ""), ",", "."))
-            txtTensaoAS.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.as", ""), ",", "."))
+            txtA1.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a1", ""), ",", "."))
+            txtA2.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a2", ""), ",", "."))
+            txtA3.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a3", ""), ",", "."))
+            txtA3a.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a3a", ""), ",", "."))
+            txtA4.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.a4", ""), ",", "."))
+            txtTensaoAS.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.as", ""), ",", "."))
 
-            txtB1.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b1", ""), ",", "."))
-            txtB2Rural.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b2Rural", ""), ",", "."))
-            txtB2Irriga.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b2Irrig", ""), ",", "."))
-            txtB3.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b3", ""), ",", "."))
-            txtB4Dist.Text = Convert.ToDouble(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b4", ""), ",", "."))
+            txtB1.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b1", ""), ",", "."))
+            txtB2Rural.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b2Rural", ""), ",", "."))
+            txtB2Irriga.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b2Irrig", ""), ",", "."))
+            txtB3.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b3", ""), ",", "."))
+            txtB4Dist.Text = Val(Replace(modPrincipal.getConfig("orcamento.valor.erd.pronto.b4", ""), ",", "."))
         End If
     End Sub
 
