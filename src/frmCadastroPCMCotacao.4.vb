@@ -95,6 +95,12 @@ Partial Public Class frmCadastroPCMCotacao
 
     End Sub
 
+    'Cancelar Preço Material: the price being typed is dropped, the item stays as saved
+    Private Sub btCancelarPrecoMat_Click(sender As Object, e As EventArgs) Handles btCancelarPrecoMat.Click
+        Call LimparAbaMateriais()
+        txtItem.Focus()
+    End Sub
+
     Private Sub LimparAbaCotação()
         txtCodigoFornecedor.Text = ""
         txtNomeFornecedor.Text = ""

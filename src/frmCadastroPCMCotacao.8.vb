@@ -13,6 +13,18 @@ Partial Public Class frmCadastroPCMCotacao
         Limpar()
     End Sub
 
+    ''' <summary>
+    ''' Saves the quote on screen; the PCM is then loaded again, its quotes listed as saved (as
+    ''' btAtualizarQtd leaves them), to be picked in the list to change or remove.
+    ''' </summary>
+    Private Sub btSalvar_Click(sender As Object, e As EventArgs) Handles btSalvar.Click
+        If Salvar() Then LocalizarPCM(CInt(txtCodigoPCM.Text))
+    End Sub
+
+    Private Sub btExcluir_Click(sender As Object, e As EventArgs) Handles btExcluir.Click
+        DelFornecTransp()
+    End Sub
+
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
         Me.Close()
     End Sub
