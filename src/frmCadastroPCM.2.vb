@@ -525,6 +525,43 @@ Partial Public Class frmCadastroPCM
 
     End Sub
 
+    Private Sub btPesquisaRM_Click(sender As Object, e As EventArgs) Handles btPesquisaRM.Click
+        txtCodigoRM_KeyDown(txtCodigoRM, New KeyEventArgs(Keys.F3))
+    End Sub
+
+    Private Sub btLimparPesqRM_Click(sender As Object, e As EventArgs) Handles btLimparPesqRM.Click
+        txtCodigoRM.Text = ""
+        txtDescrRM.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' The company's orders (ordem), whose id the PCM keeps in id_ordem.
+    ''' </summary>
+    Private Sub btLocalizarOrdem_Click(sender As Object, e As EventArgs) Handles btLocalizarOrdem.Click
+        Dim frmPesq As New frmPesquisaSimples
+        frmPesq.p1FormOrigem = Me
+        frmPesq.p2MetodoOrigem = "LocalizarOrdemPCM"
+        frmPesq.p3Tabela = "ordem"
+        frmPesq.p4CriterioOpcional = ""
+        frmPesq.p5OrdemListagem = "id"
+        frmPesq.p6Colunas = p6Ordem
+        frmPesq.p7ColunasLista = p7Ordem
+        frmPesq.p8ColunasFiltro = p8Ordem
+        frmPesq.p9RetornarResultado = True
+        frmPesq.Show(Me)
+    End Sub
+
+    Private Sub btLimparOrdem_Click(sender As Object, e As EventArgs) Handles btLimparOrdem.Click
+        txtCodigoOrdem.Text = ""
+        txtOrdem.Text = ""
+        txtSubordem.Text = ""
+    End Sub
+
+    Private Sub btCadMateriais_Click(sender As Object, e As EventArgs) Handles btCadMateriais.Click
+        Dim frm As New frmCadastroMaterial
+        frm.Show(Me)
+    End Sub
+
     Private Sub txtCodigoRM_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodigoRM.KeyPress
         somenteInteger(e.KeyChar, txtCodigoRM, False)
 

@@ -19,6 +19,10 @@ Partial Public Class frmCadastroPCM
         If txtCodigoPCM.Text <> "" Then Excluir()
     End Sub
 
+    Private Sub btPesquisar_Click(sender As Object, e As EventArgs) Handles btPesquisar.Click
+        txtCodigoPCM_KeyDown(txtCodigoPCM, New KeyEventArgs(Keys.F3))
+    End Sub
+
     Private Sub btImprimir_Click(sender As Object, e As EventArgs) Handles btImprimir.Click
         Imp()
     End Sub
@@ -124,7 +128,7 @@ Partial Public Class frmCadastroPCM
     ''' <summary>
     ''' Order number and sub-order of an order (table ordem), shown beside its id.
     ''' </summary>
-    Private Sub LocalizarOrdemPCM(ByVal id_ordem As Double)
+    Public Sub LocalizarOrdemPCM(ByVal id_ordem As Double)
         Dim rs As New Recordset
         txtCodigoOrdem.Text = ""
         txtOrdem.Text = ""
@@ -138,6 +142,16 @@ Partial Public Class frmCadastroPCM
             End If
             rs.Close()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Todos / Nenhum: every item of the list checked or unchecked, the total following.
+    ''' </summary>
+    Private Sub llMarcar_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llMarcarTodos.LinkClicked, llMarcarNenhum.LinkClicked
+        For Each lst As ListViewItem In listMaterial.Items
+            lst.Checked = (sender Is llMarcarTodos)
+        Next
+        SomarQuantidades()
     End Sub
 
     Public Sub LocalizarPCM(ByVal codigo As String)
