@@ -207,10 +207,12 @@ Partial Public Class frmCadOrdem_vida
         ' "Beneficiado:".
         lblBeneficiado.Text = IIf(Len(getConfig("orcamento.aparencia.beneficiado", "")) = 0, "Beneficiado:", getConfig("orcamento.aparencia.beneficiado", ""))
 
-        cbxTipo.SelectedIndex = 0
-        cmbTensao.SelectedIndex = 0
-        cbxOrigem_recursos.SelectedIndex = 0
-        cmbClassificacao.SelectedIndex = 0
+        ' The first item of each list, where the layout gives the list items (it leaves the ODI ones
+        ' empty, and these keep no selection).
+        If cbxTipo.Items.Count > 0 Then cbxTipo.SelectedIndex = 0
+        If cmbTensao.Items.Count > 0 Then cmbTensao.SelectedIndex = 0
+        If cbxOrigem_recursos.Items.Count > 0 Then cbxOrigem_recursos.SelectedIndex = 0
+        If cmbClassificacao.Items.Count > 0 Then cmbClassificacao.SelectedIndex = 0
         If gstrModeloOrdem = "ODI" Then
 
             ' The setting must parse as a number. A value of 0 or more selects that item and locks
@@ -225,8 +227,8 @@ Partial Public Class frmCadOrdem_vida
             End If
             cbxTipoObra.SelectedIndex = -1
         Else
-            cmbClasse_tensao.SelectedIndex = 0
-            cbxTipoObra.SelectedIndex = 0
+            If cmbClasse_tensao.Items.Count > 0 Then cmbClasse_tensao.SelectedIndex = 0
+            If cbxTipoObra.Items.Count > 0 Then cbxTipoObra.SelectedIndex = 0
         End If
 
         gbxValoresODD.Visible = False

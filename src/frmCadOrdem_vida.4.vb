@@ -24,8 +24,8 @@ Partial Public Class frmCadOrdem_vida
             With lrec
                 If .RecordCount > 0 Then
 
-                    txtId_ordem.Text = Formatar( _
-                        IIf(String.IsNullOrEmpty(.Fields("id_ordem").Value.ToString), "", .Fields("id_ordem").Value.ToString), "######", True)
+                    ' Six digits at least, and every digit of a longer id (Salvar and Excluir act on it).
+                    txtId_ordem.Text = Format(.Fields("id_ordem").Value, "000000")
 
                     txtId_tipo_ordem.Text = _
                         IIf(String.IsNullOrEmpty(.Fields("id_tipo_ordem").Value.ToString), "", .Fields("id_tipo_ordem").Value.ToString)
@@ -81,7 +81,7 @@ Partial Public Class frmCadOrdem_vida
                     cmbClasse_tensao.SelectedIndex = cmbClasse_tensao.FindString( _
                         IIf(String.IsNullOrEmpty(.Fields("classe_tensao").Value.ToString), " ", .Fields("classe_tensao").Value.ToString))
 
-                    If cmbClasse_tensao.SelectedIndex = -1 Then
+                    If cmbClasse_tensao.SelectedIndex = -1 And cmbClasse_tensao.Items.Count > 0 Then
                         cmbClasse_tensao.SelectedIndex = 0
                     End If
 
@@ -90,7 +90,7 @@ Partial Public Class frmCadOrdem_vida
                     cmbClassificacao.SelectedIndex = cmbClassificacao.FindString( _
                         Strings.Left(IIf(String.IsNullOrEmpty(.Fields("classificacao").Value.ToString), "", .Fields("classificacao").Value.ToString), 1))
 
-                    If cmbClassificacao.SelectedIndex = -1 Then
+                    If cmbClassificacao.SelectedIndex = -1 And cmbClassificacao.Items.Count > 0 Then
                         cmbClassificacao.SelectedIndex = 0
                     End If
 

@@ -130,11 +130,10 @@ Partial Public Class frmCadOrdem_vida
 
     Private Sub frmCadOrdem_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' ExecutarKeyDown and the Enter below are the form's own shortcuts, so the form sees keys first.
-        ' (LimparCamposLocal is not called here: IniciarValores selects the first entry of cbxTipo,
-        ' cmbTensao, cbxOrigem_recursos, cmbClassificacao, cmbClasse_tensao and cbxTipoObra, lists
-        ' that the Designer leaves empty, and would fail.)
+        ' The form opens as Novo leaves it.
         Me.KeyPreview = True
         MostrarControlesOrdem()
+        LimparCamposLocal()
     End Sub
 
     Private Sub frmCadOrdem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
