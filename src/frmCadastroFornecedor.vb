@@ -300,6 +300,58 @@ Partial Class frmCadastroFornecedor
         PesquisarConta("LocalizarContaAdiantamento")
     End Sub
 
+    ''' <summary>
+    ''' IBGE: the city picked among the CEP database's cities gives its code and its state's.
+    ''' </summary>
+    Private Sub btIBGE_Click(sender As Object, e As EventArgs) Handles btIBGE.Click
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarIBGE"
+        frm.p3Tabela = strServidorCEP & ".cidade a," & strServidorCEP & ".uf b"
+        frm.p4CriterioOpcional = "a.id_uf = b.id"
+        frm.p5OrdemListagem = "a.id"
+        frm.p6Colunas = p6Cidadenss
+        frm.p7ColunasLista = p7Cidadenss
+        frm.p8ColunasFiltro = p8Cidadenss
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Public Sub LocalizarIBGE(ByVal codigo As Double)
+        Dim rs As New Recordset
+
+        If Consultar("SELECT `id`, `id_uf` FROM " & strServidorCEP & ".`cidade` WHERE `id` = ?", New Object() {codigo}, rs, True, False) Then
+            If rs.RecordCount > 0 Then
+                txtIBGEMunicipio.Text = rs.Fields("id").Value & ""
+                txtIBGEUF.Text = rs.Fields("id_uf").Value & ""
+            End If
+            rs.Close()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' REINF: the nature of income from the fiscal database (natureza_rendimento), whose id the
+    ''' entries of services read back from nat_operacao_reinf4020.
+    ''' </summary>
+    Private Sub btPesquisaReinf_Click(sender As Object, e As EventArgs) Handles btPesquisaReinf.Click
+        base_fiscal = getConfig("integracao.bd.fiscal", "")
+        If base_fiscal = "" Then
+            MsgBox("Integração com o Fiscal inexistente!", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarReinf"
+        frm.p3Tabela = "`" & base_fiscal & "`.`natureza_rendimento`"
+        frm.p5OrdemListagem = "`id`"
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Public Sub LocalizarReinf(ByVal id As Integer)
+        txtCodigoReinf.Text = id
+    End Sub
+
     Private Sub btLimparIBGE_Click(sender As Object, e As EventArgs) Handles btLimparIBGE.Click
         txtIBGEMunicipio.Clear()
         txtIBGEUF.Clear()
