@@ -3,9 +3,7 @@
 ' Load, the data handed to SetDataSource (an ADODB recordset, a DataSet or a DataTable, copied into a
 ' DataTable when handed, as the real engine copies it), the subreports' data, the parameter values
 ' and the print/export options. It lays that data out as a plain listing (Listagem.vb), which the
-' viewer shows, Export/ExportToDisk write (PDF or Excel) and PrintToPrinter prints.
-Imports System.Drawing
-Imports System.Drawing.Printing
+' viewer shows, Export/ExportToDisk write (PDF or Excel) and PrintToPrinter prints into a file.
 Imports CrystalDecisions.Shared
 
 Namespace CrystalDecisions.CrystalReports.Engine
@@ -106,39 +104,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End Select
         End Sub
 
-        ''' <summary>Prints the listing on the default printer; startPageN = endPageN = 0 prints every page.</summary>
+        ''' <summary>This machine has no printer: the printout is the report written as the PDF export
+        ''' writes it, every page, into the folder Impressao beside the program, one file a print, named
+        ''' after the report and the moment it was printed.</summary>
         Public Sub PrintToPrinter(nCopies As Integer, collated As Boolean, startPageN As Integer, endPageN As Integer)
-            Dim folhas As List(Of List(Of String)) = Paginas()
-            Dim primeira As Integer = If(startPageN > 0, startPageN, 1)
-            Dim ultima As Integer = If(endPageN > 0, Math.Min(endPageN, folhas.Count), folhas.Count)
-            Using doc As New PrintDocument
-                doc.DocumentName = _nome
-                If PrintOptions.PrinterName <> "" Then doc.PrinterSettings.PrinterName = PrintOptions.PrinterName
-                doc.PrinterSettings.Copies = CShort(Math.Max(1, nCopies))
-                doc.PrinterSettings.Collate = collated
-                doc.DefaultPageSettings.Landscape = (PrintOptions.PaperOrientation = PaperOrientation.Landscape)
-                For Each tamanho As System.Drawing.Printing.PaperSize In doc.PrinterSettings.PaperSizes
-                    If (PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4 AndAlso tamanho.Kind = PaperKind.A4) OrElse
-                       (PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperLetter AndAlso tamanho.Kind = PaperKind.Letter) Then
-                        doc.DefaultPageSettings.PaperSize = tamanho
-                        Exit For
-                    End If
-                Next
-                Dim atual As Integer = primeira
-                Dim fonte As New Font(FontFamily.GenericMonospace, 8)
-                AddHandler doc.PrintPage,
-                    Sub(sender As Object, e As PrintPageEventArgs)
-                        Dim y As Single = e.MarginBounds.Top
-                        For Each linha As String In folhas(atual - 1)
-                            e.Graphics.DrawString(linha, fonte, Brushes.Black, e.MarginBounds.Left, y)
-                            y += fonte.GetHeight(e.Graphics)
-                        Next
-                        atual += 1
-                        e.HasMorePages = (atual <= ultima)
-                    End Sub
-                If primeira <= ultima Then doc.Print()
-                fonte.Dispose()
-            End Using
+            Dim pasta As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Impressao")
+            IO.Directory.CreateDirectory(pasta)
+            Listagem.GravarPdf(Me, IO.Path.Combine(pasta, If(_nome = "", "Relatorio", _nome) & " " & Now.ToString("yyyyMMdd HHmmss fff") & ".pdf"))
         End Sub
 
         Public Sub Close()
@@ -152,8 +124,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
     End Class
 
-    ''' <summary>The report's subreports by name. The .rpt isn't read, so a name is known once the
-    ''' program hands data to it.</summary>
+    ''' <summary>The report's subreports by name or by position. The .rpt isn't read, so a subreport
+    ''' is known once the program asks for it: by name, under that name; by a position not yet held,
+    ''' as the next ones in order, named by their number.</summary>
     Public Class Subreports
         Implements IEnumerable(Of ReportDocument)
 
@@ -177,6 +150,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         Default Public ReadOnly Property Item(index As Integer) As ReportDocument
             Get
+                While _lista.Count <= index
+                    _lista.Add(New ReportDocument("Sub-relatório " & (_lista.Count + 1).ToString))
+                End While
                 Return _lista(index)
             End Get
         End Property
@@ -203,7 +179,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
     Public Class PrintOptions
         Public Property PaperOrientation As PaperOrientation = PaperOrientation.DefaultPaperOrientation
         Public Property PaperSize As CrystalDecisions.Shared.PaperSize = CrystalDecisions.Shared.PaperSize.DefaultPaperSize
-        Public Property PrinterName As String = ""
     End Class
 
     Public Class ReportDefinition

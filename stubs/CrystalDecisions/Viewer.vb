@@ -101,13 +101,9 @@ Namespace CrystalDecisions.Windows.Forms
             IrPara(_abas.TabPages.Count)
         End Sub
 
-        ''' <summary>Asks for a printer, then prints every page.</summary>
+        ''' <summary>Prints every page, as PrintToPrinter does (there is no printer to choose here).</summary>
         Public Sub PrintReport()
             If Relatorio Is Nothing Then Exit Sub
-            Using dialogo As New PrintDialog
-                If dialogo.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
-                Relatorio.PrintOptions.PrinterName = dialogo.PrinterSettings.PrinterName
-            End Using
             Relatorio.PrintToPrinter(1, False, 0, 0)
         End Sub
 
