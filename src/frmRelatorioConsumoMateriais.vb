@@ -169,6 +169,9 @@ Public Class frmRelatorioConsumoMateriais
             rst.Close()
         End If
 
+        MostrarRelatorio(Me, "SELECT * FROM `tmp_rel_matconsumido_det` WHERE `id_usuario` = ? ORDER BY `anomes`, `id_material`, `subordem`", New List(Of Object) From {usuario.id},
+                         "repConsumoMateriais", "Consumo de Materiais - Família " & cmbFamilia.Text & " - " & Format(dtpDataInicial.Value, "dd/MM/yyyy") & " a " & Format(dtpDataFinal.Value, "dd/MM/yyyy"),
+                         "Não existem movimentações desse tipo no período informado.")
     End Sub
 
 End Class
