@@ -272,17 +272,20 @@ Partial Public Class frmPrincipal
 
     Private Sub EntradasPorComprasDANFEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EntradasPorComprasDANFEToolStripMenuItem.Click
         ' Unlike the other screens, the exports open modally and without an owner, so the main
-        ' window is blocked until the export closes. The string argument selects what
-        ' FrmExportacaoCompras exports. This item passes "DANFE".
-        Dim frmX As New FrmExportacaoCompras("DANFE")
-        frmX.ShowDialog()
+        ' window is blocked until the export closes. A window shown modally is only hidden when it
+        ' closes: it is disposed here, not left to the finalizer thread at the program's exit. The
+        ' string argument selects what FrmExportacaoCompras exports. This item passes "DANFE".
+        Using frmX As New FrmExportacaoCompras("DANFE")
+            frmX.ShowDialog()
+        End Using
     End Sub
 
     Private Sub EntradasPorComprasDANFEToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EntradasPorComprasDANFEToolStripMenuItem1.Click
         ' This opens the same export form as the DANFE item, but with "SERVICO". The menu item's
         ' name does not reflect what it exports.
-        Dim frmX As New FrmExportacaoCompras("SERVICO")
-        frmX.ShowDialog()
+        Using frmX As New FrmExportacaoCompras("SERVICO")
+            frmX.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btAvaliacao_Click(sender As Object, e As EventArgs) Handles btAvaliacao.Click
@@ -302,8 +305,9 @@ Partial Public Class frmPrincipal
 
     Private Sub EntradasPorComprasDANFEAnalíticaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EntradasPorComprasDANFEAnalíticaToolStripMenuItem.Click
         ' "DANFE_ANALITICA" is a third mode of the same export form.
-        Dim frmX As New FrmExportacaoCompras("DANFE_ANALITICA")
-        frmX.ShowDialog()
+        Using frmX As New FrmExportacaoCompras("DANFE_ANALITICA")
+            frmX.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btMaterialImposto_Click(sender As Object, e As EventArgs) Handles btMaterialImposto.Click
