@@ -278,18 +278,26 @@ Namespace ADODB
 
         ''' Runs the query and keeps its rows; returns the rows affected.
         Friend Function Carregar(ByVal cn As Connection, ByVal texto As String, Optional ByVal parametros As Parameters = Nothing) As Integer
-            ' The MariaDB ODBC driver reports no columns for a table maintenance statement (OPTIMIZE,
-            ' ANALYZE, CHECK, REPAIR) and leaves the rows the server sends unread, which stalls the
-            ' connection's next statement: after one, the connection is opened again on the same
-            ' database (the statement has already committed any open transaction, as MySQL does).
-            If Regex.IsMatch(texto, "^\s*(OPTIMIZE|ANALYZE|CHECK|REPAIR)\s", RegexOptions.IgnoreCase) Then
-                Dim banco As String = cn.Odbc.Database
-                Using cmd As OdbcCommand = cn.NovoComando(texto)
-                    cmd.ExecuteReader().Dispose()
+            ' The MariaDB ODBC driver reports no columns for OPTIMIZE and REPAIR and leaves the rows
+            ' the server sends unread, which breaks the connection for its next statement. They run on
+            ' a connection of their own (USE'd on this one's database), once this one has committed as
+            ' the statement itself would; this one is never closed and reopened, which lost its session
+            ' and, at times, its database (ChangeDatabase failing with ERROR [HY001]).
+            If Regex.IsMatch(texto, "^\s*(OPTIMIZE|REPAIR)\s", RegexOptions.IgnoreCase) Then
+                Dim banco As Object
+                Using cmd As OdbcCommand = cn.NovoComando("SELECT DATABASE()")
+                    banco = cmd.ExecuteScalar()
+                    cmd.CommandText = "COMMIT"
+                    cmd.ExecuteNonQuery()
                 End Using
-                cn.Odbc.Close()
-                cn.Odbc.Open()
-                If banco <> "" Then cn.Odbc.ChangeDatabase(banco)
+                Using aParte As New OdbcConnection(cn.ConnectionString)
+                    aParte.Open()
+                    Using cmd As New OdbcCommand("USE `" & banco.ToString() & "`", aParte)
+                        If Not IsDBNull(banco) Then cmd.ExecuteNonQuery()
+                        cmd.CommandText = texto
+                        cmd.ExecuteReader().Dispose()
+                    End Using
+                End Using
                 Return 0
             End If
             Using cmd As OdbcCommand = cn.NovoComando(texto)
