@@ -296,7 +296,7 @@ Partial Public Class frmOrcamento
 
         If listServTerceirosAplicado.Items.Count > 0 Then
             For Each ItemLista In listServTerceirosAplicado.Items
-                TotalizadorAplicado += Convert.ToDouble(ItemLista.SubItems(3).Text)
+                TotalizadorAplicado += Convert.ToDouble(ItemLista.SubItems(4).Text)
             Next
             txtValorTotalServTerceirosAplicado.Text = Format(TotalizadorAplicado, "Standard")
         Else
@@ -305,7 +305,7 @@ Partial Public Class frmOrcamento
 
         If listServTerceirosRetirado.Items.Count > 0 Then
             For Each ItemLista In listServTerceirosRetirado.Items
-                TotalizadorRetirado += Convert.ToDouble(ItemLista.SubItems(3).Text)
+                TotalizadorRetirado += Convert.ToDouble(ItemLista.SubItems(4).Text)
             Next
             txtValorTotalServTerceirosRetirado.Text = Format(TotalizadorRetirado, "Standard")
         Else

@@ -78,6 +78,8 @@ Public Class frmOrcamentoAcompProjeto
         End If
 
         FillDataGrid(mSql, dgProjeto)
+        ' Mono's grid makes no column for the BLOB img_prazo: P is added to hold the deadline images below.
+        If Not dgProjeto.Columns.Contains("P") Then dgProjeto.Columns.Insert(0, New DataGridViewImageColumn With {.Name = "P", .HeaderText = "P"})
         lblStatus.Text = dgProjeto.Rows.Count & " registro(s) encontrado(s)."
 
         ' The P column comes back from the query as img_prazo and is overwritten here. The indexes
