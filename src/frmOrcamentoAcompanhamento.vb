@@ -91,7 +91,60 @@ Partial Public Class frmOrcamentoAcompanhamento
             rs.Close()
         End If
 
+        ListarMateriais(id)
         LocalizarArquivamento(id)
+    End Sub
+
+    ''' <summary>
+    ''' The budgeted materials of each side (applied MA, removed MR: loose and of the structures), as
+    ''' the structure tabs list them, beside what the budget's issued requisitions (saida.id_orcamento)
+    ''' moved: what left the stock (applied, and the rest still available), what a return brought back
+    ''' (removed), and the regional's stock. Applied materials that left without being budgeted are
+    ''' listed apart.
+    ''' </summary>
+    Private Sub ListarMateriais(ByVal id As Integer)
+        Dim rs As New Recordset
+        Dim saidas As String = "FROM `saida` `s`, `saida_det` `sd` WHERE `sd`.`id_saida` = `s`.`id` AND `s`.`id_orcamento` = `d`.`id_orcamento` AND `s`.`data_saida` IS NOT NULL AND `sd`.`id_material` = `d`.`id_variavel`"
+        Dim estoque As String = "(SELECT COALESCE(SUM(`saldo_fisico`), 0) FROM `material_detalhe` WHERE `id` = {0} AND `regional` = ?) AS `estoque`"
+        For Each lado As String In {"MA", "MR"}
+            If Consultar("SELECT `d`.`id_variavel`, MAX(`d`.`uc`) AS `uc`, `d`.`descricao`, `d`.`unidade`, SUM(`d`.`quantidade`) AS `orcada`, " &
+                         "(SELECT COALESCE(SUM(`sd`.`quantidade_saida`), 0) " & saidas & ") AS `saida`, (SELECT COALESCE(SUM(`sd`.`quantidade_devolvida`), 0) " & saidas & ") AS `devolvida`, " &
+                         String.Format(estoque, "`d`.`id_variavel`") & " FROM `orcamento_det` `d` WHERE `d`.`id_orcamento` = ? AND LEFT(`d`.`tipo`, 2) = ? GROUP BY `d`.`id_variavel` ORDER BY `d`.`id_variavel`",
+                         New Object() {intRegional, id, lado}, rs, True, False) Then
+                Do While Not rs.EOF
+                    Dim item As ListViewItem = IIf(lado = "MA", lvMateriaisAplicadosOrcados, lvMateriaisRetiradosOrcados).Items.Add(Format(rs.Fields("id_variavel").Value, "00000"))
+                    item.SubItems.Add(IIf(Val(rs.Fields("uc").Value & "") = 1, "UC", "COM"))
+                    item.SubItems.Add(rs.Fields("descricao").Value & "")
+                    item.SubItems.Add(rs.Fields("unidade").Value & "")
+                    item.SubItems.Add(Format(rs.Fields("orcada").Value, "Standard"))
+                    If lado = "MA" Then
+                        item.SubItems.Add(Format(rs.Fields("saida").Value, "Standard"))
+                        item.SubItems.Add(Format(CDbl(rs.Fields("orcada").Value) - CDbl(rs.Fields("saida").Value), "Standard"))
+                    Else
+                        item.SubItems.Add(Format(rs.Fields("devolvida").Value, "Standard"))
+                    End If
+                    item.SubItems.Add(Format(rs.Fields("estoque").Value, "Standard"))
+                    rs.MoveNext()
+                Loop
+                rs.Close()
+            End If
+        Next
+
+        If Consultar("SELECT `sd`.`id_material`, MAX(`sd`.`uc`) AS `uc`, `sd`.`descricao`, `sd`.`unidade`, SUM(`sd`.`quantidade_saida`) AS `saida`, " & String.Format(estoque, "`sd`.`id_material`") & " " &
+                     "FROM `saida` `s`, `saida_det` `sd` WHERE `sd`.`id_saida` = `s`.`id` AND `s`.`id_orcamento` = ? AND `s`.`data_saida` IS NOT NULL " &
+                     "AND `sd`.`id_material` NOT IN (SELECT `id_variavel` FROM `orcamento_det` WHERE `id_orcamento` = ? AND LEFT(`tipo`, 2) = 'MA') GROUP BY `sd`.`id_material` ORDER BY `sd`.`id_material`",
+                     New Object() {intRegional, id, id}, rs, True, False) Then
+            Do While Not rs.EOF
+                Dim item As ListViewItem = lvMateriaisAplicadosNaoOrcados.Items.Add(Format(rs.Fields("id_material").Value, "00000"))
+                item.SubItems.Add(IIf(Val(rs.Fields("uc").Value & "") = 1, "UC", "COM"))
+                item.SubItems.Add(rs.Fields("descricao").Value & "")
+                item.SubItems.Add(rs.Fields("unidade").Value & "")
+                item.SubItems.Add(Format(rs.Fields("saida").Value, "Standard"))
+                item.SubItems.Add(Format(rs.Fields("estoque").Value, "Standard"))
+                rs.MoveNext()
+            Loop
+            rs.Close()
+        End If
     End Sub
 
     ''' <summary>The materials of the selected structure (MAE for applied, MRE for removed), all points.</summary>
