@@ -46,6 +46,8 @@ Partial Class frmCadastroOrcProjeto
         rs.Close()
 
         frmOrcamentoAcompProjeto.ListarObservacoes(codigo, lvObs)
+        ListarItens("orcamento_proj_condutor", ltCondutor)
+        ListarItens("orcamento_proj_equip", ltEquip)
     End Sub
 
 End Class

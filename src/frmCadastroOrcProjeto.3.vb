@@ -9,6 +9,13 @@ Imports ADODB
 Partial Class frmCadastroOrcProjeto
 
     Private Sub frmCadastroOrcProjeto_Load(sender As Object, e As EventArgs) Handles Me.Load
+        strBD_LinkCenter = getConfig("integracao.bd.linkcenter", "")
+        btImportarOS.Enabled = (strBD_LinkCenter <> "")
+        btAtObra_Click(sender, e)
+        btAtSistema_Click(sender, e)
+        btAtModulo_Click(sender, e)
+        btAtRede_Click(sender, e)
+        btAtMotivo_Click(sender, e)
         Limpar()
     End Sub
 
@@ -125,7 +132,9 @@ Partial Class frmCadastroOrcProjeto
         If Not IsNumeric(txtCodigo.Text) Then Exit Sub
         If MsgBox("Tem certeza de que deseja excluir o projeto " & txtCodigo.Text & "?", vbQuestion + vbYesNo) = vbYes Then
             If Executar("DELETE FROM `orcamento_projeto` WHERE `id` = ?", New Object() {CInt(txtCodigo.Text)}, True, True, 0) Then
-                Executar("DELETE FROM `orcamento_proj_obs` WHERE `id_projeto` = ?", New Object() {CInt(txtCodigo.Text)}, True, True, 0)
+                For Each tabela As String In {"orcamento_proj_obs", "orcamento_proj_condutor", "orcamento_proj_equip"}
+                    Executar("DELETE FROM `" & tabela & "` WHERE `id_projeto` = ?", New Object() {CInt(txtCodigo.Text)}, True, True, 0)
+                Next
                 Limpar()
             End If
         End If

@@ -16,6 +16,7 @@ Partial Public Class frmOrcamento
     ''' </summary>
     Private Sub Novo()
         LimparForm(Me)
+        pbCroqui.Image = Nothing
         For Each rb As RadioButton In {rbRecursoProprio, rbRecursoTerceiro, rbRecursoProprioTerceiro, rbParticpFinanc, rbParticpFinancProprio}
             rb.Checked = False
         Next

@@ -367,6 +367,13 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_projeto` (id INT NOT NULL AUT
   descricao_cancelamento VARCHAR(255), status VARCHAR(2), id_colaborador INT NULL, nome_colaborador VARCHAR(150));
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_proj_obs` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_projeto INT NOT NULL, tipo_obs CHAR(1), data DATETIME,
   observacao TEXT, id_usuario INT, descricao_usuario VARCHAR(100));
+-- a project's conductors (metres by voltage) and other equipment (frmCadastroOrcProjeto), a budget's sketches (frmOrcamento)
+CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_proj_condutor` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_projeto INT NOT NULL, id_material INT,
+  descricao VARCHAR(255), quantidade DOUBLE NOT NULL DEFAULT 0, tensao VARCHAR(5));
+CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_proj_equip` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_projeto INT NOT NULL, id_material INT,
+  descricao VARCHAR(255), quantidade DOUBLE NOT NULL DEFAULT 0);
+CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_croqui` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento INT NOT NULL, descricao VARCHAR(255),
+  imagem MEDIUMBLOB NULL);
 -- archiving of a budget's papers (frmOrcamentoAcompanhamento): the areas and where each budget is kept
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_arquivamento_area` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(150), id_area_principal INT NULL);
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento_arquivamento` (id_orcamento INT NOT NULL PRIMARY KEY, data DATE, id_area INT, estante VARCHAR(30),
