@@ -196,6 +196,7 @@ Partial Public Class OrcamentoTests
         frm.btAtMotivo.PerformClick()
         Assert.Contains("Motivo " & sufixo, frm.cmbTipoMotivo.Items.Cast(Of String))
         frm.LocalizarProjeto(id)
+        Assert.Equal(-1, frm.cmbTipoObra.SelectedIndex)
 
         frm.TabControl1.SelectedTab = frm.Condutores
         frm.btPesqCond.PerformClick()
