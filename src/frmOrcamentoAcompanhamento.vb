@@ -97,10 +97,10 @@ Partial Public Class frmOrcamentoAcompanhamento
 
     ''' <summary>
     ''' The budgeted materials of each side (applied MA, removed MR: loose and of the structures), as
-    ''' the structure tabs list them, beside what the budget's issued requisitions (saida.id_orcamento)
-    ''' moved: what left the stock (applied, and the rest still available), what a return brought back
-    ''' (removed), and the regional's stock. Applied materials that left without being budgeted are
-    ''' listed apart.
+    ''' the structure tabs list them; the applied ones beside what the budget's issued requisitions
+    ''' (saida.id_orcamento) took from the stock, the rest still available and the regional's stock,
+    ''' and apart those that left without being budgeted. The Designer hides the removed side's
+    ''' other columns.
     ''' </summary>
     Private Sub ListarMateriais(ByVal id As Integer)
         Dim rs As New Recordset
@@ -108,7 +108,7 @@ Partial Public Class frmOrcamentoAcompanhamento
         Dim estoque As String = "(SELECT COALESCE(SUM(`saldo_fisico`), 0) FROM `material_detalhe` WHERE `id` = {0} AND `regional` = ?) AS `estoque`"
         For Each lado As String In {"MA", "MR"}
             If Consultar("SELECT `d`.`id_variavel`, MAX(`d`.`uc`) AS `uc`, `d`.`descricao`, `d`.`unidade`, SUM(`d`.`quantidade`) AS `orcada`, " &
-                         "(SELECT COALESCE(SUM(`sd`.`quantidade_saida`), 0) " & saidas & ") AS `saida`, (SELECT COALESCE(SUM(`sd`.`quantidade_devolvida`), 0) " & saidas & ") AS `devolvida`, " &
+                         "(SELECT COALESCE(SUM(`sd`.`quantidade_saida`), 0) " & saidas & ") AS `saida`, " &
                          String.Format(estoque, "`d`.`id_variavel`") & " FROM `orcamento_det` `d` WHERE `d`.`id_orcamento` = ? AND LEFT(`d`.`tipo`, 2) = ? GROUP BY `d`.`id_variavel` ORDER BY `d`.`id_variavel`",
                          New Object() {intRegional, id, lado}, rs, True, False) Then
                 Do While Not rs.EOF
@@ -120,10 +120,8 @@ Partial Public Class frmOrcamentoAcompanhamento
                     If lado = "MA" Then
                         item.SubItems.Add(Format(rs.Fields("saida").Value, "Standard"))
                         item.SubItems.Add(Format(CDbl(rs.Fields("orcada").Value) - CDbl(rs.Fields("saida").Value), "Standard"))
-                    Else
-                        item.SubItems.Add(Format(rs.Fields("devolvida").Value, "Standard"))
+                        item.SubItems.Add(Format(rs.Fields("estoque").Value, "Standard"))
                     End If
-                    item.SubItems.Add(Format(rs.Fields("estoque").Value, "Standard"))
                     rs.MoveNext()
                 Loop
                 rs.Close()

@@ -84,8 +84,8 @@ Partial Public Class OrcamentoTests
         Sql("INSERT INTO saida (id_orcamento, data_saida, descricao) VALUES (" & id & ", CURDATE(), 'Saida " & sufixo & "')")
         Dim saida As Integer = CInt(Valor("SELECT MAX(id) FROM saida WHERE descricao = 'Saida " & sufixo & "'"))
         limpeza.Add("DELETE FROM saida WHERE id = " & saida)
-        Sql("INSERT INTO saida_det (id_saida, id_material, descricao, unidade, quantidade_saida, quantidade_devolvida, uc) VALUES (" & saida & ", " & idMaterial & ", 'Poste', 'PC', 3, 1, 1), " &
-            "(" & saida & ", " & idMaterial + 5 & ", 'Isolador', 'PC', 8, 0, 0)", "DELETE FROM saida_det WHERE id_saida = " & saida)
+        Sql("INSERT INTO saida_det (id_saida, id_material, descricao, unidade, quantidade_saida, uc) VALUES (" & saida & ", " & idMaterial & ", 'Poste', 'PC', 3, 1), " &
+            "(" & saida & ", " & idMaterial + 5 & ", 'Isolador', 'PC', 8, 0)", "DELETE FROM saida_det WHERE id_saida = " & saida)
 
         Dim acomp As New frmOrcamentoAcompanhamento
         acomp.Show()
@@ -94,7 +94,7 @@ Partial Public Class OrcamentoTests
         Assert.Equal({Format(idMaterial, "00000"), "UC", "Poste DT " & sufixo, "PC", "4,00", "3,00", "1,00", "9,00"}, aplicados(0))
         Assert.Equal({Format(idMaterial + 1, "00000"), "COM", "Cruzeta", "PC", "6,00", "0,00", "6,00", "0,00"}, aplicados(1))
         Dim retirado As ListViewItem = acomp.lvMateriaisRetiradosOrcados.Items.Cast(Of ListViewItem).Single()
-        Assert.Equal({"2,00", "1,00", "9,00"}, {retirado.SubItems(4).Text, retirado.SubItems(5).Text, retirado.SubItems(6).Text})
+        Assert.Equal({Format(idMaterial, "00000"), "2,00"}, {retirado.Text, retirado.SubItems(4).Text})
         Dim naoOrcado As ListViewItem = acomp.lvMateriaisAplicadosNaoOrcados.Items.Cast(Of ListViewItem).Single()
         Assert.Equal({Format(idMaterial + 5, "00000"), "Isolador", "8,00"}, {naoOrcado.Text, naoOrcado.SubItems(2).Text, naoOrcado.SubItems(4).Text})
     End Sub
