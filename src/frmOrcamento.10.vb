@@ -75,7 +75,7 @@ Partial Public Class frmOrcamento
     ''' <summary>The sketch in a window of its own, as large as the screen allows.</summary>
     Private Sub btZoomCroqui_Click(sender As Object, e As EventArgs) Handles btZoomCroqui.Click
         If pbCroqui.Image Is Nothing Then Exit Sub
-        Dim frm As New Form With {.Text = "Croqui " & txtDescrCroqui.Text, .WindowState = FormWindowState.Maximized}
+        Dim frm As New Form With {.Text = "Croqui " & txtDescrCroqui.Text, .StartPosition = FormStartPosition.Manual, .Bounds = Screen.FromControl(Me).WorkingArea}
         frm.Controls.Add(New PictureBox With {.Image = pbCroqui.Image, .Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom})
         frm.Show(Me)
     End Sub
