@@ -29,12 +29,12 @@ Partial Class frmCadastroOrcProjeto
         txtDescrLogradouro.Text = rs.Fields("descricao_logradouro").Value & ""
         txtCodigoBairro.Text = rs.Fields("id_bairro").Value & ""
         txtDescricaoBairro.Text = rs.Fields("descricao_bairro").Value & ""
-        cmbTipoObra.SelectedIndex = cmbTipoObra.FindString(rs.Fields("tipo_obra").Value & "")
-        cmbTipoSistema.SelectedIndex = cmbTipoSistema.FindString(rs.Fields("tipo_sistema").Value & "")
-        cmbTipoModulo.SelectedIndex = cmbTipoModulo.FindString(rs.Fields("tipo_modulo").Value & "")
-        cmbTipoRede.SelectedIndex = cmbTipoRede.FindString(rs.Fields("tipo_rede").Value & "")
-        cmbTipoMotivo.SelectedIndex = cmbTipoMotivo.FindString(rs.Fields("tipo_motivo").Value & "")
-        cmbPrioridade.SelectedIndex = cmbPrioridade.FindString(rs.Fields("prioridade").Value & "")
+        cmbTipoObra.SelectedIndex = cmbTipoObra.FindStringExact(rs.Fields("tipo_obra").Value & "")
+        cmbTipoSistema.SelectedIndex = cmbTipoSistema.FindStringExact(rs.Fields("tipo_sistema").Value & "")
+        cmbTipoModulo.SelectedIndex = cmbTipoModulo.FindStringExact(rs.Fields("tipo_modulo").Value & "")
+        cmbTipoRede.SelectedIndex = cmbTipoRede.FindStringExact(rs.Fields("tipo_rede").Value & "")
+        cmbTipoMotivo.SelectedIndex = cmbTipoMotivo.FindStringExact(rs.Fields("tipo_motivo").Value & "")
+        cmbPrioridade.SelectedIndex = cmbPrioridade.FindStringExact(rs.Fields("prioridade").Value & "")
         If Not IsDBNull(rs.Fields("data_limite").Value) Then dtpDataLimite.Value = rs.Fields("data_limite").Value
         txtDataInicio.Text = If(IsDBNull(rs.Fields("data_inicio").Value), "", Format(rs.Fields("data_inicio").Value, "dd/MM/yyyy"))
         txtDataConclusao.Text = If(IsDBNull(rs.Fields("data_conclusao").Value), "", Format(rs.Fields("data_conclusao").Value, "dd/MM/yyyy"))
@@ -46,6 +46,8 @@ Partial Class frmCadastroOrcProjeto
         rs.Close()
 
         frmOrcamentoAcompProjeto.ListarObservacoes(codigo, lvObs)
+        ListarItens("orcamento_proj_condutor", ltCondutor)
+        ListarItens("orcamento_proj_equip", ltEquip)
     End Sub
 
 End Class
