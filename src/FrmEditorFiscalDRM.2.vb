@@ -29,9 +29,7 @@ Partial Public Class FrmEditorFiscalDRM
     ''' <summary>
     ''' Fechar editor fiscal
     ''' </summary>
-    Private Sub btFechar_Click(ByVal sender As System.Object, _
-                               ByVal e As System.EventArgs) Handles _
-        btFechar.Click
+    Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
 
         Me.Close()
     End Sub

@@ -39,18 +39,4 @@ Partial Public Class FrmEditorFiscalDRM
         LocalizarCidade(codigo, txtLocDestino, txtLocDestinoDescr)
     End Sub
 
-    Private Sub LocalizarCidade(ByVal codigo As Double, ByVal txtCodigoCidade As TextBox, ByVal txtDescricaoCidade As TextBox)
-        Dim rst As New ADODB.Recordset
-
-        txtCodigoCidade.Text = ""
-        txtDescricaoCidade.Text = ""
-        If Consultar("SELECT a.id, concat(a.descricao,'-', b.sigla) AS cidade FROM " & strServidorCEP & ".cidade a, " & strServidorCEP & ".uf b WHERE a.id_uf = b.id AND a.id = ?", New Object() {codigo}, rst, True, False) Then
-            If rst.RecordCount > 0 Then
-                txtCodigoCidade.Text = rst.Fields("id").Value
-                txtDescricaoCidade.Text = rst.Fields("cidade").Value & ""
-            End If
-            rst.Close()
-        End If
-    End Sub
-
 End Class

@@ -224,6 +224,7 @@ Partial Public Class FrmEntradaCombustivel
                         For Each node As XmlNode In nodesItens
                             Dim desMaterial As String = node.SelectSingleNode("nfe:prod/nfe:xProd", namespaces).InnerText
                             quantidade = node.SelectSingleNode("nfe:prod/nfe:qCom", namespaces).InnerText
+                            quantidade = Replace(quantidade, ".", ",")
                             valorUnitario = node.SelectSingleNode("nfe:prod/nfe:vUnCom", namespaces).InnerText
                             valorUnitario = Replace(valorUnitario, ".", ",")
                             NCM = node.SelectSingleNode("nfe:prod/nfe:NCM", namespaces).InnerText

@@ -13,20 +13,37 @@ Partial Public Class FrmEntradaCombustivel
         btExcluir.Enabled = False
     End Sub
 
-    'Exclui a entrada localizada, com os seus materiais e vencimentos
     Private Sub btExcluir_Click(sender As Object, e As EventArgs) Handles btExcluir.Click
         If Not IsNumeric(txtCodigoAux.Text) Then Exit Sub
-        If MsgBox("Deseja excluir a entrada " & txtCodigo.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            For Each tabela As String In {"entrada_det", "entrada_det_nf"}
-                Executar("DELETE FROM `" & tabela & "` WHERE `id_entrada` = ?", New Object() {CInt(txtCodigoAux.Text)}, True, True, 0)
-            Next
-            If Executar("DELETE FROM `entrada` WHERE `id` = ?", New Object() {CInt(txtCodigoAux.Text)}, True, True, 0) Then
-                GravaRastreamento("DRM N.º: " & txtCodigo.Text & " excluída na Data Ativa: " & Format(DataAtiva, "dd/MM/yyyy"))
-                btNovo.PerformClick()
-                MsgBox("Entrada excluída com sucesso!", MsgBoxStyle.Information)
-            End If
-        End If
+        If ExcluirEntrada(CInt(txtCodigoAux.Text), txtCodigo.Text) Then btNovo.PerformClick()
     End Sub
+
+    'Exclui a entrada (também a da FrmEntradaNFe), com os seus materiais, vencimentos, lançamentos no diário e
+    'custos lançados no Vida (id_odc_vida), depois da confirmação
+    Friend Shared Function ExcluirEntrada(ByVal id As Integer, ByVal codigo As String) As Boolean
+        Dim rs As New ADODB.Recordset
+        If MsgBox("Deseja excluir a entrada " & codigo & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Return False
+
+        If Consultar("SELECT `id_odc_vida` FROM `entrada` WHERE `id` = ? AND `id_odc_vida` <> ''", New Object() {id}, rs, True, False) Then
+            If rs.RecordCount > 0 Then
+                For Each id_lan_custo As String In CStr(rs.Fields("id_odc_vida").Value).Split(","c)
+                    Executar("DELETE FROM `" & getConfig("integracao.bd.vida", "") & "`.`lan_custo` WHERE `id_lan_custo` = ?", New Object() {CInt(id_lan_custo)}, True, True, 0)
+                Next
+            End If
+            rs.Close()
+        End If
+        For Each tabela As String In {"diario", "diario_compras"}
+            Executar("DELETE FROM `" & tabela & "` WHERE `id_docto` = ? AND `tipo` = 'E'", New Object() {id}, True, True, 0)
+        Next
+        For Each tabela As String In {"entrada_det", "entrada_det_nf"}
+            Executar("DELETE FROM `" & tabela & "` WHERE `id_entrada` = ?", New Object() {id}, True, True, 0)
+        Next
+        If Not Executar("DELETE FROM `entrada` WHERE `id` = ?", New Object() {id}, True, True, 0) Then Return False
+
+        GravaRastreamento("DRM N.º: " & codigo & " excluída na Data Ativa: " & Format(DataAtiva, "dd/MM/yyyy"))
+        MsgBox("Entrada excluída com sucesso!", MsgBoxStyle.Information)
+        Return True
+    End Function
 
     'Estorno contábil da entrada, como na DRM
     Private Sub btEstorno_Click(sender As Object, e As EventArgs) Handles btEstorno.Click
@@ -98,26 +115,12 @@ Partial Public Class FrmEntradaCombustivel
         txtDescricaoCentroCusto.Text = ""
     End Sub
 
-    Private Sub PesquisarCFOP(ByVal metodo As String)
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = metodo
-        frm.p3Tabela = "cfop"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "cfop"
-        frm.p6Colunas = cfopPesqP6
-        frm.p7ColunasLista = cfopPesqP7
-        frm.p8ColunasFiltro = cfopPesqP8
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
-    End Sub
-
     Private Sub btPesquisaCfopNota_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopNota.Click
-        PesquisarCFOP("LocalizarCFOPNota")
+        PesquisaCFOP(Me, "LocalizarCFOPNota")
     End Sub
 
     Private Sub btPesquisaCfopMateriais_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopMateriais.Click
-        PesquisarCFOP("LocalizarCFOPMaterial")
+        PesquisaCFOP(Me, "LocalizarCFOPMaterial")
     End Sub
 
     'Chamados pela pesquisa de CFOP (id, cfop)
@@ -270,15 +273,8 @@ Partial Public Class FrmEntradaCombustivel
         frmEntradaDRM.SomaMaterial(listMaterial, txtValorTotalMaterial)
     End Sub
 
-    Private Sub labelSelTodas_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles labelSelTodas.LinkClicked
-        For Each item As ListViewItem In listMaterial.Items
-            item.Selected = True
-        Next
-        listMaterial.Select()
-    End Sub
-
-    Private Sub labelSelNenhuma_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles labelSelNenhuma.LinkClicked
-        listMaterial.SelectedItems.Clear()
+    Private Sub labelSel_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles labelSelTodas.LinkClicked, labelSelNenhuma.LinkClicked
+        SelecionarItens(listMaterial, sender Is labelSelTodas)
     End Sub
 
     'Rateia o diferencial de alíquota e o FECP nos itens gravados, na proporção do valor de cada um (como na DRM)

@@ -11,7 +11,7 @@ Partial Public Class FrmEntradaNFe
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub importarNota()
+    Private Sub importarNota(Optional ByVal caminho As String = "")
 
         Dim dateTimeSave As New frmAguarde
 
@@ -121,9 +121,10 @@ Partial Public Class FrmEntradaNFe
             ofd.Title = "Selecione o arquivo XML da NFe"
             ofd.Filter = "Arquivos XML (*.xml)|*.xml"
 
-            If ofd.ShowDialog() = DialogResult.OK Then
+            'O arquivo escolhido em Selecionar XML, ou no diálogo
+            If caminho <> "" OrElse ofd.ShowDialog() = DialogResult.OK Then
 
-                pathXml = ofd.FileName
+                pathXml = IIf(caminho <> "", caminho, ofd.FileName)
 
                 myXmlDocument.Load(pathXml)
 
@@ -287,6 +288,7 @@ Partial Public Class FrmEntradaNFe
 
 
                             quantidadeE = detNodes.SelectSingleNode("nfe:prod/nfe:qCom", nsmgr).InnerText
+                            quantidadeE = Replace(quantidadeE, ".", ",")
                             valorUnitarioE = detNodes.SelectSingleNode("nfe:prod/nfe:vUnCom", nsmgr).InnerText
                             valorUnitarioE = Replace(valorUnitarioE, ".", ",")
                             ncm = detNodes.SelectSingleNode("nfe:prod/nfe:NCM", nsmgr).InnerText

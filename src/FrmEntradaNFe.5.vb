@@ -39,6 +39,8 @@ Partial Public Class FrmEntradaNFe
         lvVencimentoNF.Items.Clear()
         lblStatus.Image = imgList.Images(0)
         lblStatusDescr.Text = "Entrada não efetivada"
+        ToolStripButton6.Enabled = False
+        btHabilitar.Enabled = False
     End Sub
 
 End Class

@@ -17,6 +17,34 @@ Partial Public Class FrmEntradaNFe
         PesquisaEntrada(Me, "LocalizarEntrada", "`natureza` <> 'Fabricação'")
     End Sub
 
+    'Excluir e Estorno de NF da entrada localizada: os da entrada de combustível e da DRM
+    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
+        If Not IsNumeric(txtCodigoAux.Text) Then Exit Sub
+        If FrmEntradaCombustivel.ExcluirEntrada(CInt(txtCodigoAux.Text), txtCodigo.Text) Then limpaCampos()
+    End Sub
+
+    Private Sub btHabilitar_Click(sender As Object, e As EventArgs) Handles btHabilitar.Click
+        If Not IsNumeric(txtCodigoAux.Text) Then Exit Sub
+        If Not frmEntradaDRM.EstornarNF(CLng(txtCodigoAux.Text), CLng(txtCodigoAux.Text)) Then Exit Sub
+        lblStatus.Image = imgList.Images(0)
+        lblStatusDescr.Text = "Entrada não efetivada"
+        btHabilitar.Enabled = False
+    End Sub
+
+    'Selecionar XML: um dos XML de NFe de uma pasta, importado como pelo XML NFe
+    Private Sub btSelecionarXML_Click(sender As Object, e As EventArgs) Handles btSelecionarXML.Click
+        Dim frm As New FrmSelecionarCombustivelXML
+        If frm.ShowDialog(Me) = DialogResult.OK Then
+            limpaCampos()
+            importarNota(frm.CaminhoXML)
+        End If
+    End Sub
+
+    'Listar XML: as entradas importadas de um XML de NFe (com a sua chave eletrônica)
+    Private Sub BtLista_Click(sender As Object, e As EventArgs) Handles BtLista.Click
+        PesquisaEntrada(Me, "LocalizarEntrada", "CHAR_LENGTH(`chave_eletronica_nf`) = 44")
+    End Sub
+
     Private Sub txtCodigo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigo.KeyDown
         If txtCodigo.Text <> "" And e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
@@ -186,6 +214,40 @@ Partial Public Class FrmEntradaNFe
         txtDescricaoCentroCusto.Text = ""
     End Sub
 
+    'Centro de custo SR (preenche.centro.custo.automatico)
+    Public Sub LocalizarCentroCustoSR(ByVal codigo As Integer)
+        LocalizarCentroCusto(codigo, txtIDCentroCustoSR, txtCentroCustoSR)
+        txtCodigoCCustoSR.Text = txtIDCentroCustoSR.Text
+    End Sub
+
+    Private Sub btPesquisaCentroCustoSR_Click(sender As Object, e As EventArgs) Handles btPesquisaCentroCustoSR.Click
+        PesquisaCentroCusto(Me, "LocalizarCentroCustoSR")
+    End Sub
+
+    Private Sub btExcluirCentroCustoSR_Click(sender As Object, e As EventArgs) Handles btExcluirCentroCustoSR.Click
+        txtIDCentroCustoSR.Text = ""
+        txtCentroCustoSR.Text = ""
+        txtCodigoCCustoSR.Text = ""
+    End Sub
+
+    'CFOP da nota e dos materiais
+    Private Sub btPesquisaCfopNota_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopNota.Click
+        PesquisaCFOP(Me, "LocalizarCFOPNota")
+    End Sub
+
+    Private Sub btPesquisaCfopMateriais_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopMateriais.Click
+        PesquisaCFOP(Me, "LocalizarCFOPMaterial")
+    End Sub
+
+    Public Sub LocalizarCFOPNota(ByVal id As Integer, ByVal cfop As String)
+        txtCFOP.Text = cfop
+        txtMaterialCFOP.Text = cfop
+    End Sub
+
+    Public Sub LocalizarCFOPMaterial(ByVal id As Integer, ByVal cfop As String)
+        txtMaterialCFOP.Text = cfop
+    End Sub
+
 #End Region
 
 #Region "Materiais"
@@ -323,6 +385,10 @@ Partial Public Class FrmEntradaNFe
     Private Sub btExcluirTudo_Click(sender As Object, e As EventArgs) Handles btExcluirTudo.Click
         listMaterial.Items.Clear()
         frmEntradaDRM.SomaMaterial(listMaterial, txtValorTotalMaterial)
+    End Sub
+
+    Private Sub labelSel_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles labelSelTodas.LinkClicked, labelSelNenhuma.LinkClicked
+        SelecionarItens(listMaterial, sender Is labelSelTodas)
     End Sub
 
 #End Region

@@ -66,6 +66,8 @@ Partial Public Class FrmEntradaNFe
         MsgBox("Registro salvo e efetivado com sucesso!", MsgBoxStyle.Information)
         lblStatus.Image = imgList.Images(1)
         lblStatusDescr.Text = "Entrada efetivada"
+        ToolStripButton6.Enabled = True
+        btHabilitar.Enabled = Not chkCancelarNF.Checked
     End Sub
 
     'Todos os campos obrigatórios numa só mensagem
@@ -205,6 +207,8 @@ Partial Public Class FrmEntradaNFe
             lblStatus.Image = imgList.Images(1)
             lblStatusDescr.Text = "Entrada efetivada"
         End If
+        ToolStripButton6.Enabled = True
+        btHabilitar.Enabled = Not IsDBNull(rs.Fields("data_entrada").Value)
         rs.Close()
 
         If Consultar("SELECT * FROM `entrada_det` WHERE `id_entrada` = ? ORDER BY `id`", New Object() {id_entrada}, rs, True, False) Then

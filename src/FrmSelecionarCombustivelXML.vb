@@ -48,7 +48,7 @@ Public Class FrmSelecionarCombustivelXML
         Next
     End Sub
 
-    Private Shared Function TextoNo(ByVal no As XmlNode, ByVal caminho As String, ByVal namespaces As XmlNamespaceManager) As String
+    Friend Shared Function TextoNo(ByVal no As XmlNode, ByVal caminho As String, ByVal namespaces As XmlNamespaceManager) As String
         Dim achado As XmlNode = no.SelectSingleNode(caminho, namespaces)
         If achado Is Nothing Then Return ""
         Return achado.InnerText

@@ -552,7 +552,7 @@ Partial Public Class frmEntradaDRM
     End Sub
 
     'Vencimentos da nota
-    Private Sub btAddVencimento_Click(sender As Object, e As EventArgs) Handles btAddVencimento.Click
+    Private Sub btAddVencimento_Click(sender As Object, e As EventArgs) Handles btAddVencimento.Click, btVencAutomatico.Click
         If DrmEfetivada() Then Exit Sub
 
         If Not IsNumeric(txtValorVencimentoNF.Text) OrElse CDbl(txtValorVencimentoNF.Text) <= 0 Then
@@ -560,11 +560,33 @@ Partial Public Class frmEntradaDRM
             Exit Sub
         End If
 
+        'Em parcelas (btVencAutomatico), como na entrada de serviços: a primeira na data escolhida, cada outra o
+        'intervalo de dias depois, todas com o valor informado e o número da nota seguido do da parcela
+        If sender Is btVencAutomatico Then
+            For a As Integer = 1 To CInt(Val(txtVencParcelas.Text))
+                addVencimentoNF(txtDtVencimentoNF.Value.AddDays((a - 1) * Val(txtVencIntervalo.Text)), txtNumeroNFVenc.Text & " " & a, CDbl(txtValorVencimentoNF.Text))
+            Next
+        Else
+            addVencimentoNF(txtDtVencimentoNF.Value, txtNumeroNFVenc.Text, CDbl(txtValorVencimentoNF.Text))
+        End If
+    End Sub
+
+    Private Sub addVencimentoNF(ByVal data As Date, ByVal numero As String, ByVal valor As Double)
         lsVencimentoNF = lvVencimentoNF.Items.Add(CStr(lvVencimentoNF.Items.Count + 1))
-        lsVencimentoNF.SubItems.Add(Format(txtDtVencimentoNF.Value, "dd/MM/yyyy"))
-        lsVencimentoNF.SubItems.Add(txtNumeroNFVenc.Text)
-        lsVencimentoNF.SubItems.Add(Format(CDbl(txtValorVencimentoNF.Text), "Standard"))
+        lsVencimentoNF.SubItems.Add(Format(data, "dd/MM/yyyy"))
+        lsVencimentoNF.SubItems.Add(numero)
+        lsVencimentoNF.SubItems.Add(Format(valor, "Standard"))
         SomaValorVencimentoNF()
+    End Sub
+
+    'Os vencimentos da nota são os dos dados financeiros marcados, como na FrmEntradaNFe
+    Private Sub chkVencimentoNF_CheckedChanged(sender As Object, e As EventArgs) Handles chkVencimentoNF.CheckedChanged
+        GroupBox7.Enabled = chkVencimentoNF.Checked
+    End Sub
+
+    'Parcelas e intervalo informados habilitam o vencimento em parcelas
+    Private Sub txtVencParcelas_TextChanged(sender As Object, e As EventArgs) Handles txtVencParcelas.TextChanged, txtVencIntervalo.TextChanged
+        btVencAutomatico.Enabled = Val(txtVencParcelas.Text) > 0 And txtVencIntervalo.Text <> ""
     End Sub
 
     Private Sub btRemoveVencimento_Click(sender As Object, e As EventArgs) Handles btRemoveVencimento.Click
@@ -786,15 +808,8 @@ Partial Public Class frmEntradaDRM
         RemoveMaterial()
     End Sub
 
-    Private Sub labelSelTodas_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles labelSelTodas.LinkClicked
-        For Each item As ListViewItem In listMaterial.Items
-            item.Selected = True
-        Next
-        listMaterial.Select()
-    End Sub
-
-    Private Sub labelSelNenhuma_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles labelSelNenhuma.LinkClicked
-        listMaterial.SelectedItems.Clear()
+    Private Sub labelSel_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles labelSelTodas.LinkClicked, labelSelNenhuma.LinkClicked
+        SelecionarItens(listMaterial, sender Is labelSelTodas)
     End Sub
 
     'Material dos campos de edição na lista; gravado em entrada_det se a DRM já está gravada
@@ -935,6 +950,13 @@ Partial Public Class frmEntradaDRM
         Next
         cmbConta.Items.Clear()
         cmbCentroCusto.Items.Clear()
+        bDuplicar = False
+        StatusNaoEfetivada()
+        TabControl1.SelectedIndex = 0
+        txtCodigo.Select()
+    End Sub
+
+    Private Sub StatusNaoEfetivada()
         lblStatus.Image = imgList.Images(0)
         lblStatusDescr.Text = "Entrada não efetivada"
         BloqueiaCampos(False)
@@ -942,8 +964,6 @@ Partial Public Class frmEntradaDRM
         btExcluir.Enabled = False
         btHabilitar.Enabled = False
         btPesqInutilizacao.Enabled = False
-        TabControl1.SelectedIndex = 0
-        txtCodigo.Select()
     End Sub
 
     'Os campos que a gravação pede (como na DRM de combustível)

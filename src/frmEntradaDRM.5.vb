@@ -371,6 +371,24 @@ Partial Public Class frmEntradaDRM
     End Sub
 
     Private Sub btHabilitar_Click(sender As Object, e As EventArgs) Handles btHabilitar.Click
+        If Not EstornarNF(CLng(txtCodigo.Text), CLng(txtCodigoAux.Text)) Then Exit Sub
+
+        BloqueiaCampos(False)
+
+        lblStatus.Image = imgList.Images(0)
+        lblStatusDescr.Text = "Entrada não efetivada"
+        btExcluir.Enabled = True
+        btHabilitar.Enabled = False
+        btEstornoContabil.Enabled = False
+        btPesqInutilizacao.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Estorno de NF (também o da FrmEntradaNFe): a entrada deixa de estar efetivada, e o seu diário de
+    ''' compras, as contas a pagar do financeiro e os custos lançados no Vida são apagados. Falso quando
+    ''' o usuário desiste, quando um vencimento já está aprovado ou quando algo falha.
+    ''' </summary>
+    Friend Shared Function EstornarNF(ByVal idEntrada As Long, ByVal idOrigem As Long) As Boolean
 
         Dim strSQL As String
         Dim AXrs As New Recordset
@@ -380,35 +398,30 @@ Partial Public Class frmEntradaDRM
         Dim CD_F As String = modPrincipal.getConfig("integracao.bd.financeiro", "")
         Dim BD_VIDA As String = modPrincipal.getConfig("integracao.bd.vida", "")
         Dim ID_LAN_CUSTO_STR As String
-        Dim idEntrada As Long
-        Dim idOrigem As Long
 
         Try
             ' Answering No leaves everything untouched.
             If MsgBox("    Deseja estornar essa entrada? " & vbNewLine & vbNewLine & "Atenção, esse processo é irreversível.", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
-                Exit Sub
+                Exit Function
             End If
-
-            idEntrada = CLng(txtCodigo.Text)
-            idOrigem = CLng(txtCodigoAux.Text)
 
             ' The approval check runs before the transaction opens, so a refusal changes nothing.
             ' The message shows the ids of the approved installment found.
-            If verificarAprovado(CD_F, id_Vencimento, id_lancamento) = True Then
+            If verificarAprovado(CD_F, idEntrada, id_Vencimento, id_lancamento) = True Then
                 msg = "Não é possivel realizar o estorno dessa DRM." & vbCrLf
                 msg &= "O Status dessa DRM for igual a Aprovado." & vbCrLf
                 msg &= "Ou se estiver já pago no Financeiro" & vbCrLf
                 msg &= "ID Lançamento = " & id_lancamento & vbCrLf
                 msg &= "ID Vencimento = " & id_Vencimento & vbCrLf
                 MsgBox(msg, MsgBoxStyle.Information, "Aviso")
-                Exit Sub
+                Exit Function
             End If
 
             ' Only an exception reaches the ROLLBACK below. A False return from Executar does not
             ' stop the following steps.
             modMySQL.Executar("START TRANSACTION;", True, True, 0)
 
-            ' Every step that follows uses the ids read from txtCodigo and txtCodigoAux.
+            ' Every step that follows uses the ids given (the DRM's txtCodigo and txtCodigoAux).
             modMySQL.Executar("UPDATE `entrada` Set `data_entrada` = NULL WHERE `id` = " & idEntrada, True, True, 0)
 
             modMySQL.Executar("DELETE FROM `diario_compras` WHERE `id_docto` = " & idEntrada, True, True, 0)
@@ -445,39 +458,29 @@ Partial Public Class frmEntradaDRM
                 AXrs.Close()
             End If
 
-            ' The form is unlocked and set to the not-effective status before COMMIT. An exception
-            ' after this point still leaves the controls unlocked.
-            BloqueiaCampos(False)
-
-            lblStatus.Image = imgList.Images(0)
-            lblStatusDescr.Text = "Entrada não efetivada"
-            btExcluir.Enabled = True
-            btHabilitar.Enabled = False
-            btEstornoContabil.Enabled = False
-            btPesqInutilizacao.Enabled = False
-
             modMySQL.Executar("COMMIT;", True, True, 0)
+            Return True
         Catch ex As Exception
             MsgBox("Problema ao inutiliar a DRM : " & ex.Message & " ", MsgBoxStyle.Critical)
             modMySQL.Executar("ROLLBACK;", True, True, 0)
         End Try
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Returns True at the first installment whose status is Aprovado, taking them in IdVencimentos
     ''' order. The ByRef ids then hold that installment. With no match they hold the last row read,
     ''' and with no rows they stay unchanged. A NULL status counts as not approved.
     ''' </summary>
-    Private Function verificarAprovado(base_financeiro As String, ByRef id_Vencimento As Integer, ByRef id_lancamento As Integer) As Boolean
+    Private Shared Function verificarAprovado(base_financeiro As String, idEntrada As Long, ByRef id_Vencimento As Integer, ByRef id_lancamento As Integer) As Boolean
         Dim strSQL As String
         Dim AXrs As New Recordset
 
         strSQL = "SELECT `b`.`IdVencimentos`, `b`.`status`, `b`.`IdLancamentos` " & vbNewLine
         strSQL &= "FROM " & base_financeiro & ".pagar `a` " & vbNewLine
         strSQL &= "INNER JOIN " & base_financeiro & ".vencimentos `b` on (`a`.`IdLancamento` = `b`.`IdLancamentos`) " & vbNewLine
-        ' The payables are matched on txtCodigo here, while the reversal deletes by txtCodigoAux.
-        strSQL &= "WHERE `a`.`id_origem` = " & CLng(txtCodigo.Text) & " ORDER BY `b`.`IdVencimentos` "
+        ' The payables are matched on txtCodigo (idEntrada) here, while the reversal deletes by txtCodigoAux.
+        strSQL &= "WHERE `a`.`id_origem` = " & idEntrada & " ORDER BY `b`.`IdVencimentos` "
 
         verificarAprovado = False
         If modMySQL.Consultar(strSQL, AXrs, True, False) = True Then

@@ -574,6 +574,7 @@ Partial Public Class frmEntradaDRM
         sSQL &= "`id_setor` = ?, " & vbNewLine
         sSQL &= "`id_centrocusto` = ?, " & vbNewLine
         sSQL &= "`valor_custo_odc` = ?, " & vbNewLine
+        sSQL &= "`id_origem` = ?, `descr_origem` = ?, `id_destino` = ?, `descr_destino` = ?, " & vbNewLine
         sSQL &= "`regional` = ? " & vbNewLine
         valores.AddRange(New Object() {dtpDataRecebimento.Value.Date, usuario.id, almox, cmbNatureza.Text, Val(Strings.Left(cmbConta.Text, 5)),
                                        txtContaDebito.Text, txtContaCredito.Text, txtContaCredFornec.Text, Val(txtCodigoFornecedor.Text), txtDescrFornecedor.Text,
@@ -582,7 +583,8 @@ Partial Public Class frmEntradaDRM
                                        txtHistoricoNF.Text.Trim, tipo_nota, descr_nota, Val(TxtCodigoCentroCusto.Text), Val(txtCodigoOrdem.Text),
                                        txtOrdem.Text, txtSubOrdem.Text, txtTipoOrdem.Text, IIf(chkCIAP.Checked, 1, 0), IIf(chkSimplesNacionalNota.Checked, 1, 0),
                                        IIf(ChkApenasTransp.Checked, 1, 0), IIf(chkCancelarNF.Checked, 1, 0), txtMotivoCancelar.Text,
-                                       Val(txtCodigo_Var.Text), Val(txtCodigoSetor.Text), Val(Strings.Left(cmbCentroCusto.Text, 3)), Numero(txtVlrCustoODC.Text), intRegional})
+                                       Val(txtCodigo_Var.Text), Val(txtCodigoSetor.Text), Val(Strings.Left(cmbCentroCusto.Text, 3)), Numero(txtVlrCustoODC.Text),
+                                       Val(txtLocOrigem.Text), txtLocOrigemDescr.Text, Val(txtLocDestino.Text), txtLocDestinoDescr.Text, intRegional})
         If Not novo Then
             sSQL &= "WHERE `id` = ?"
             valores.Add(id_entrada)

@@ -539,6 +539,12 @@ Partial Public Class frmEntradaNFServicos
         PesquisarHistorico(Me, "LocalizarHistorico", "ativo=1")
     End Sub
 
+    Private Sub btLimparHistorico_Click(sender As Object, e As EventArgs) Handles btLimparHistorico.Click
+        txtCodigoHistorico.Clear()
+        txtDescricaoHistorico.Clear()
+        txtHistoricoNF.Clear()
+    End Sub
+
     Private Sub txtCodigoHistorico_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoHistorico.KeyDown
         If e.KeyCode = Keys.Enter And IsNumeric(txtCodigoHistorico.Text) Then LocalizarHistorico(CDbl(txtCodigoHistorico.Text))
     End Sub
@@ -574,17 +580,7 @@ Partial Public Class frmEntradaNFServicos
     End Sub
 
     Private Sub btPesquisaCFOP_Click(sender As Object, e As EventArgs) Handles btPesquisaCFOP.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarCFOP"
-        frm.p3Tabela = "cfop"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "cfop"
-        frm.p6Colunas = cfopPesqP6
-        frm.p7ColunasLista = cfopPesqP7
-        frm.p8ColunasFiltro = cfopPesqP8
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisaCFOP(Me, "LocalizarCFOP")
     End Sub
 
     Public Sub LocalizarCFOP(ByVal id As Integer, ByVal cfop As String)
@@ -731,6 +727,12 @@ Partial Public Class frmEntradaNFServicos
         frm.Show(Me)
     End Sub
 
+    Private Sub btlimparCodigoServico_Click(sender As Object, e As EventArgs) Handles btlimparCodigoServico.Click
+        txtIdCodigoServico.Clear()
+        txtCodigoServico.Clear()
+        txtDescricaoCodigoServico.Clear()
+    End Sub
+
     Private Sub txtIdCodigoServico_KeyDown(sender As Object, e As KeyEventArgs) Handles txtIdCodigoServico.KeyDown
         If e.KeyCode = Keys.Enter And IsNumeric(txtIdCodigoServico.Text) Then LocalizarCodigoServico(CInt(txtIdCodigoServico.Text))
     End Sub
@@ -797,17 +799,7 @@ Partial Public Class frmEntradaNFServicos
     End Sub
 
     Private Sub btPesquisaCentroCustoSR_Click(sender As Object, e As EventArgs) Handles btPesquisaCentroCustoSR.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarCentroCustoSR"
-        frm.p3Tabela = "`" & getConfig("integracao.bd.financeiro", "") & "`.`centro_custo`"
-        frm.p4CriterioOpcional = ""
-        frm.p5OrdemListagem = "id"
-        frm.p6Colunas = centroCustoSRP6
-        frm.p7ColunasLista = centroCustoSRP7
-        frm.p8ColunasFiltro = centroCustoSRP8
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisaCentroCusto(Me, "LocalizarCentroCustoSR")
     End Sub
 
     Private Sub txtIDCentroCustoSR_KeyDown(sender As Object, e As KeyEventArgs) Handles txtIDCentroCustoSR.KeyDown
@@ -829,39 +821,12 @@ Partial Public Class frmEntradaNFServicos
         LocalizarCidade(codigo, txtLocDestino, txtLocDestinoDescr)
     End Sub
 
-    Private Sub LocalizarCidade(ByVal codigo As Double, ByVal txtCodigoCidade As TextBox, ByVal txtDescricaoCidade As TextBox)
-        Dim rst As New ADODB.Recordset
-        txtCodigoCidade.Text = ""
-        txtDescricaoCidade.Text = ""
-        If Consultar("SELECT a.id, concat(a.descricao,'-', b.sigla) AS cidade FROM " & strServidorCEP & ".cidade a, " & strServidorCEP & ".uf b WHERE a.id_uf = b.id AND a.id = ?", New Object() {codigo}, rst, True, False) Then
-            If rst.RecordCount > 0 Then
-                txtCodigoCidade.Text = rst.Fields("id").Value
-                txtDescricaoCidade.Text = rst.Fields("cidade").Value & ""
-            End If
-            rst.Close()
-        End If
-    End Sub
-
-    Private Sub PesquisarCidade(ByVal metodo As String)
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = metodo
-        frm.p3Tabela = strServidorCEP & ".cidade a," & strServidorCEP & ".uf b"
-        frm.p4CriterioOpcional = "a.id_uf = b.id"
-        frm.p5OrdemListagem = "a.id"
-        frm.p6Colunas = p6Cidadenss
-        frm.p7ColunasLista = p7Cidadenss
-        frm.p8ColunasFiltro = p8Cidadenss
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
-    End Sub
-
     Private Sub btPesquisaLocOrigem_Click(sender As Object, e As EventArgs) Handles btPesquisaLocOrigem.Click
-        PesquisarCidade("LocalizarCidadeOrigem")
+        PesquisaCidade(Me, "LocalizarCidadeOrigem")
     End Sub
 
     Private Sub btPesquisaLocDestino_Click(sender As Object, e As EventArgs) Handles btPesquisaLocDestino.Click
-        PesquisarCidade("LocalizarCidadeDestino")
+        PesquisaCidade(Me, "LocalizarCidadeDestino")
     End Sub
 
     Private Sub btLocOrigemDel_Click(sender As Object, e As EventArgs) Handles btLocOrigemDel.Click

@@ -211,7 +211,7 @@ Partial Public Class frmEntradaNFServicos
 
     End Sub
 
-    Public Sub PesquisarHistorico(ByVal pFormOrigem As Form, ByVal pMetodoOrigem As String, Optional ByVal pCriterioOpcional As String = "")
+    Public Shared Sub PesquisarHistorico(ByVal pFormOrigem As Form, ByVal pMetodoOrigem As String, Optional ByVal pCriterioOpcional As String = "")
 
         Dim frm As New frmPesquisaSimples
 

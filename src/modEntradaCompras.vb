@@ -111,6 +111,56 @@ Module modEntradaCompras
     End Sub
 
     ''' <summary>
+    ''' Pesquisa dos CFOP; o escolhido (id, cfop) volta a pMetodo da tela que chamou.
+    ''' </summary>
+    Public Sub PesquisaCFOP(ByVal pForm As Form, ByVal pMetodo As String)
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = pForm
+        frm.p2MetodoOrigem = pMetodo
+        frm.p3Tabela = "cfop"
+        frm.p5OrdemListagem = "cfop"
+        frm.p6Colunas = cfopPesqP6
+        frm.p7ColunasLista = cfopPesqP7
+        frm.p8ColunasFiltro = cfopPesqP8
+        frm.p9RetornarResultado = True
+        frm.Show(pForm)
+    End Sub
+
+    ''' <summary>
+    ''' Cidade (strServidorCEP) nas caixas de código e descrição ("cidade-UF"); vazias quando não há.
+    ''' </summary>
+    Public Sub LocalizarCidade(ByVal codigo As Double, ByVal txtCodigoCidade As TextBox, ByVal txtDescricaoCidade As TextBox)
+        Dim rst As New ADODB.Recordset
+
+        txtCodigoCidade.Text = ""
+        txtDescricaoCidade.Text = ""
+        If Consultar("SELECT a.id, concat(a.descricao,'-', b.sigla) AS cidade FROM " & strServidorCEP & ".cidade a, " & strServidorCEP & ".uf b WHERE a.id_uf = b.id AND a.id = ?", New Object() {codigo}, rst, True, False) Then
+            If rst.RecordCount > 0 Then
+                txtCodigoCidade.Text = rst.Fields("id").Value
+                txtDescricaoCidade.Text = rst.Fields("cidade").Value & ""
+            End If
+            rst.Close()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Pesquisa das cidades; a escolhida volta a pMetodo da tela que chamou.
+    ''' </summary>
+    Public Sub PesquisaCidade(ByVal pForm As Form, ByVal pMetodo As String)
+        Dim frm As New frmPesquisaSimples
+        frm.p1FormOrigem = pForm
+        frm.p2MetodoOrigem = pMetodo
+        frm.p3Tabela = strServidorCEP & ".cidade a," & strServidorCEP & ".uf b"
+        frm.p4CriterioOpcional = "a.id_uf = b.id"
+        frm.p5OrdemListagem = "a.id"
+        frm.p6Colunas = p6Cidadenss
+        frm.p7ColunasLista = p7Cidadenss
+        frm.p8ColunasFiltro = p8Cidadenss
+        frm.p9RetornarResultado = True
+        frm.Show(pForm)
+    End Sub
+
+    ''' <summary>
     ''' Contrato do financeiro nos três campos da tela (id, número, contratada); vazios quando não há.
     ''' </summary>
     Public Sub LocalizarContrato(ByVal codigo As Integer, ByVal txtId As TextBox, ByVal txtNumero As TextBox, ByVal txtDescricao As TextBox)
@@ -127,6 +177,14 @@ Module modEntradaCompras
             End If
             rs.Close()
         End If
+    End Sub
+
+    'Todos / Nenhum das listas de materiais
+    Public Sub SelecionarItens(ByVal lista As ListView, ByVal todos As Boolean)
+        For Each item As ListViewItem In lista.Items
+            item.Selected = todos
+        Next
+        lista.Select()
     End Sub
 
     'Valor numérico do texto (vírgula decimal); vazio vale zero
