@@ -580,7 +580,7 @@ Partial Public Class frmEntradaDRM
                                        txtContaDebito.Text, txtContaCredito.Text, txtContaCredFornec.Text, Val(txtCodigoFornecedor.Text), txtDescrFornecedor.Text,
                                        txtNumeroNF.Text.Trim, txtSerieNf.Text, txtChaveEletronica.Text, dtpDataEmissao.Value.Date, Val(txtCFOP.Text),
                                        Numero(txtValorTotalNF.Text), Numero(txtTotalVencimentoNF.Text), Numero(txtValorDesconto.Text), Numero(txtIsentas.Text), Numero(txtOutras.Text),
-                                       txtHistoricoNF.Text.Trim, tipo_nota, descr_nota, Val(TxtCodigoCentroCusto.Text), Val(txtCodigoOrdem.Text),
+                                       txtHistoricoNF.Text.Trim, tipo_nota, descr_nota, Val(IIf(preencheCentroCusto = "S", txtIDCentroCustoSR.Text, TxtCodigoCentroCusto.Text)), Val(txtCodigoOrdem.Text),
                                        txtOrdem.Text, txtSubOrdem.Text, txtTipoOrdem.Text, IIf(chkCIAP.Checked, 1, 0), IIf(chkSimplesNacionalNota.Checked, 1, 0),
                                        IIf(ChkApenasTransp.Checked, 1, 0), IIf(chkCancelarNF.Checked, 1, 0), txtMotivoCancelar.Text,
                                        Val(txtCodigo_Var.Text), Val(txtCodigoSetor.Text), Val(Strings.Left(cmbCentroCusto.Text, 3)), Numero(txtVlrCustoODC.Text),
@@ -713,6 +713,15 @@ Partial Public Class frmEntradaDRM
     Private Sub frmEntradaDRM_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Os destinos (almoxarifados), como na entrada de NF-e.
         frmEntradaNFServicos.CarregaAlmox(cmbAlmox, 1, 1)
+
+        ' Um dos dois centros de custo, o SR quando preenche.centro.custo.automatico (como na entrada de NF-e)
+        preencheCentroCusto = getConfig("preenche.centro.custo.automatico", "")
+        For Each ctl As Control In New Control() {TxtCodigoCentroCusto, btPesquisarCentroCusto, btApagarCentroCusto, txtDescricaoCentroCusto}
+            ctl.Visible = (preencheCentroCusto <> "S")
+        Next
+        For Each ctl As Control In New Control() {txtIDCentroCustoSR, btPesquisaCentroCustoSR, btExcluirCentroCustoSR, txtCentroCustoSR}
+            ctl.Visible = (preencheCentroCusto = "S")
+        Next
     End Sub
 
 End Class

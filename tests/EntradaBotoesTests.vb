@@ -277,13 +277,9 @@ Public Class EntradaBotoesTests
 
         Clicar(frm.btPesquisarCentroCusto)
         Escolher(frm, "Centro botões", CStr(ids(1)))
-        Clicar(frm.btPesquisaCentroCustoSR)
-        Escolher(frm, "Centro botões", CStr(ids(1)))
         Assert.Equal({CStr(ids(1)), "CB" & id & " - Centro botões"}, {frm.TxtCodigoCentroCusto.Text, frm.txtDescricaoCentroCusto.Text})
-        Assert.Equal({CStr(ids(1)), "CB" & id & " - Centro botões", CStr(ids(1))}, {frm.txtIDCentroCustoSR.Text, frm.txtCentroCustoSR.Text, frm.txtCodigoCCustoSR.Text})
         Clicar(frm.btApagarCentroCusto)
-        Clicar(frm.btExcluirCentroCustoSR)
-        Assert.Equal({"", "", "", "", ""}, {frm.TxtCodigoCentroCusto.Text, frm.txtDescricaoCentroCusto.Text, frm.txtIDCentroCustoSR.Text, frm.txtCentroCustoSR.Text, frm.txtCodigoCCustoSR.Text})
+        Assert.Equal({"", ""}, {frm.TxtCodigoCentroCusto.Text, frm.txtDescricaoCentroCusto.Text})
 
         frm.txtMaterialCFOP.Text = ""
         Clicar(frm.btPesquisaCfopNota)
@@ -298,6 +294,16 @@ Public Class EntradaBotoesTests
         Assert.Equal({Format(id, "00000"), "COMPRA DE MATERIAL 55 - FORNECEDOR X"}, {frm.txtCodigoHistorico.Text, frm.txtHistoricoNF.Text})
         Clicar(frm.btLimparHistorico)
         Assert.Equal({"", ""}, {frm.txtCodigoHistorico.Text, frm.txtHistoricoNF.Text})
+
+        ' The SR cost centre takes the normal one's place when preenche.centro.custo.automatico is S.
+        Configurar("preenche.centro.custo.automatico", "S")
+        frm = AbrirDRM()
+        Assert.False(frm.btPesquisarCentroCusto.Visible)
+        Clicar(frm.btPesquisaCentroCustoSR)
+        Escolher(frm, "Centro botões", CStr(ids(1)))
+        Assert.Equal({CStr(ids(1)), "CB" & id & " - Centro botões", CStr(ids(1))}, {frm.txtIDCentroCustoSR.Text, frm.txtCentroCustoSR.Text, frm.txtCodigoCCustoSR.Text})
+        Clicar(frm.btExcluirCentroCustoSR)
+        Assert.Equal({"", "", ""}, {frm.txtIDCentroCustoSR.Text, frm.txtCentroCustoSR.Text, frm.txtCodigoCCustoSR.Text})
     End Sub
 
     <Fact>
