@@ -115,12 +115,8 @@ Partial Public Class FrmEntradaCombustivel
         txtDescricaoCentroCusto.Text = ""
     End Sub
 
-    Private Sub btPesquisaCfopNota_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopNota.Click
-        PesquisaCFOP(Me, "LocalizarCFOPNota")
-    End Sub
-
-    Private Sub btPesquisaCfopMateriais_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopMateriais.Click
-        PesquisaCFOP(Me, "LocalizarCFOPMaterial")
+    Private Sub btPesquisaCfop_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopNota.Click, btPesquisaCfopMateriais.Click
+        PesquisaCFOP(Me, IIf(sender Is btPesquisaCfopNota, "LocalizarCFOPNota", "LocalizarCFOPMaterial"))
     End Sub
 
     'Chamados pela pesquisa de CFOP (id, cfop)

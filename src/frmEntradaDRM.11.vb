@@ -160,12 +160,8 @@ Partial Public Class frmEntradaDRM
     End Sub
 
     'CFOP da nota e dos materiais
-    Private Sub btPesquisaCfopNota_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopNota.Click
-        PesquisaCFOP(Me, "LocalizarCFOPNota")
-    End Sub
-
-    Private Sub btPesquisaCfopMateriais_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopMateriais.Click
-        PesquisaCFOP(Me, "LocalizarCFOPMaterial")
+    Private Sub btPesquisaCfop_Click(sender As Object, e As EventArgs) Handles btPesquisaCfopNota.Click, btPesquisaCfopMateriais.Click
+        PesquisaCFOP(Me, IIf(sender Is btPesquisaCfopNota, "LocalizarCFOPNota", "LocalizarCFOPMaterial"))
     End Sub
 
     Public Sub LocalizarCFOPNota(ByVal id As Integer, ByVal cfop As String)
