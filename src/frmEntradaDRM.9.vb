@@ -574,15 +574,17 @@ Partial Public Class frmEntradaDRM
         sSQL &= "`id_setor` = ?, " & vbNewLine
         sSQL &= "`id_centrocusto` = ?, " & vbNewLine
         sSQL &= "`valor_custo_odc` = ?, " & vbNewLine
+        sSQL &= "`id_origem` = ?, `descr_origem` = ?, `id_destino` = ?, `descr_destino` = ?, " & vbNewLine
         sSQL &= "`regional` = ? " & vbNewLine
         valores.AddRange(New Object() {dtpDataRecebimento.Value.Date, usuario.id, almox, cmbNatureza.Text, Val(Strings.Left(cmbConta.Text, 5)),
                                        txtContaDebito.Text, txtContaCredito.Text, txtContaCredFornec.Text, Val(txtCodigoFornecedor.Text), txtDescrFornecedor.Text,
                                        txtNumeroNF.Text.Trim, txtSerieNf.Text, txtChaveEletronica.Text, dtpDataEmissao.Value.Date, Val(txtCFOP.Text),
                                        Numero(txtValorTotalNF.Text), Numero(txtTotalVencimentoNF.Text), Numero(txtValorDesconto.Text), Numero(txtIsentas.Text), Numero(txtOutras.Text),
-                                       txtHistoricoNF.Text.Trim, tipo_nota, descr_nota, Val(TxtCodigoCentroCusto.Text), Val(txtCodigoOrdem.Text),
+                                       txtHistoricoNF.Text.Trim, tipo_nota, descr_nota, Val(IIf(preencheCentroCusto = "S", txtIDCentroCustoSR.Text, TxtCodigoCentroCusto.Text)), Val(txtCodigoOrdem.Text),
                                        txtOrdem.Text, txtSubOrdem.Text, txtTipoOrdem.Text, IIf(chkCIAP.Checked, 1, 0), IIf(chkSimplesNacionalNota.Checked, 1, 0),
                                        IIf(ChkApenasTransp.Checked, 1, 0), IIf(chkCancelarNF.Checked, 1, 0), txtMotivoCancelar.Text,
-                                       Val(txtCodigo_Var.Text), Val(txtCodigoSetor.Text), Val(Strings.Left(cmbCentroCusto.Text, 3)), Numero(txtVlrCustoODC.Text), intRegional})
+                                       Val(txtCodigo_Var.Text), Val(txtCodigoSetor.Text), Val(Strings.Left(cmbCentroCusto.Text, 3)), Numero(txtVlrCustoODC.Text),
+                                       Val(txtLocOrigem.Text), txtLocOrigemDescr.Text, Val(txtLocDestino.Text), txtLocDestinoDescr.Text, intRegional})
         If Not novo Then
             sSQL &= "WHERE `id` = ?"
             valores.Add(id_entrada)
@@ -711,6 +713,15 @@ Partial Public Class frmEntradaDRM
     Private Sub frmEntradaDRM_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Os destinos (almoxarifados), como na entrada de NF-e.
         frmEntradaNFServicos.CarregaAlmox(cmbAlmox, 1, 1)
+
+        ' Um dos dois centros de custo, o SR quando preenche.centro.custo.automatico (como na entrada de NF-e)
+        preencheCentroCusto = getConfig("preenche.centro.custo.automatico", "")
+        For Each ctl As Control In New Control() {TxtCodigoCentroCusto, btPesquisarCentroCusto, btApagarCentroCusto, txtDescricaoCentroCusto}
+            ctl.Visible = (preencheCentroCusto <> "S")
+        Next
+        For Each ctl As Control In New Control() {txtIDCentroCustoSR, btPesquisaCentroCustoSR, btExcluirCentroCustoSR, txtCentroCustoSR}
+            ctl.Visible = (preencheCentroCusto = "S")
+        Next
     End Sub
 
 End Class
