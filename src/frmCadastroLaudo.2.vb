@@ -260,7 +260,8 @@ Partial Public Class frmCadastroLaudo
 
     ''' <summary>
     ''' This returns the id of an existing ODD order with this ordem/subordem. When no such order
-    ''' exists, it inserts one linked to txtCodigoOrdem and returns the new id. It returns "0" when
+    ''' exists, it inserts one (an ODD, so that the next call finds it) linked to txtCodigoOrdem
+    ''' and returns the new id. It returns "0" when
     ''' the query fails or the id is null.
     ''' </summary>
     Private Function TrataOrdemVida(ByVal ordem As String, ByVal subordem As String) As String
@@ -275,7 +276,7 @@ Partial Public Class frmCadastroLaudo
                     Return rsOrdemServico.Fields("id").Value
                 End If
             Else
-                strSql = "insert into ordem set ordem='" & SetStringMySql(ordem, False) & "', subordem='" & SetStringMySql(subordem, False) & "', id_vida='" & SetStringMySql(Me.txtCodigoOrdem.Text, False) & "'"
+                strSql = "insert into ordem set ordem='" & SetStringMySql(ordem, False) & "', subordem='" & SetStringMySql(subordem, False) & "', tipo='ODD', id_vida='" & SetStringMySql(Me.txtCodigoOrdem.Text, False) & "'"
                 Executar(strSql, True, True, 0)
                 TrataOrdemVida = getLastInsertID("ordem")
             End If

@@ -122,6 +122,7 @@ Partial Public Class frmCadastroLaudo
         txtCodigoReparo.Text = ""
         btEfetivarReparo.Enabled = False
         btCancelarEfetivacao.Enabled = False
+        cmbCentroCusto.Items.Clear()
         SubDestino = 1
         IdSubDestino = 0
         txtQtdeSub.Value = 1
@@ -132,6 +133,10 @@ Partial Public Class frmCadastroLaudo
         txtQtdeSub.Enabled = True
         DestravarCampos(True)
         txtData.Select()
+    End Sub
+
+    Private Sub frmCadastroLaudo_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Limpar()
     End Sub
 
     Private Sub btNovo_Click(sender As Object, e As EventArgs) Handles btNovo.Click
@@ -279,6 +284,114 @@ Partial Public Class frmCadastroLaudo
             cmbAlmoxDestino.Enabled = True
             cmbDestino.Enabled = True
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The ODD picked in its search: LocalizaDescrOrdemSub reads it from Vida when
+    ''' integracao.bd.vida is set, and TrataOrdemVida then finds or makes the almox's own order,
+    ''' whose id the laudo keeps beside the Vida one; else it is the almox's own order.
+    ''' </summary>
+    Public Sub LocalizarOrdem(ByVal codigo As Double)
+        Dim ordem As String = "", subordem As String = "", origem As String = "A"
+
+        LocalizaDescrOrdemSub(codigo, ordem, subordem, , origem)
+        btLimparPesqOrdem.PerformClick()
+        If ordem = "" Then
+            MsgBox("Ordem não cadastrada!", vbExclamation)
+            Exit Sub
+        End If
+        txtCodigoOrdem.Text = Format(codigo, "00000")
+        txtOrdem.Text = ordem
+        txtSubOrdem.Text = subordem
+        If origem = "V" Then
+            txtCodigoOrdemVida.Text = txtCodigoOrdem.Text
+            txtCodigoOrdem.Text = Format(CDbl(TrataOrdemVida(ordem, subordem)), "00000")
+        End If
+    End Sub
+
+    Private Sub btPesquisarOrdem_Click(sender As Object, e As EventArgs) Handles btPesquisarOrdem.Click
+        PesquisaOrdem(Me, "LocalizarOrdem", IIf(getConfig("integracao.bd.vida", "") <> "", "`modelo_ordem` = 'ODD'", ""))
+    End Sub
+
+    Private Sub btLimparPesqOrdem_Click(sender As Object, e As EventArgs) Handles btLimparPesqOrdem.Click
+        txtCodigoOrdem.Clear()
+        txtCodigoOrdemVida.Clear()
+        txtOrdem.Clear()
+        txtSubOrdem.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' The setor and its cost centres, as LocalizaLaudo loads them.
+    ''' </summary>
+    Public Sub LocalizarSetor(ByVal codigo As Double)
+        txtDescrSetor.Text = GetValorCampoTabela("descricao", "setor", "id = " & codigo, "") & ""
+        If txtDescrSetor.Text = "" Then
+            MsgBox("Setor não cadastrado!", vbExclamation)
+            btLimparPesqSetor.PerformClick()
+            Exit Sub
+        End If
+        txtCodigoSetor.Text = Format(codigo, "000")
+        CarregaCmbCentroCusto(cmbCentroCusto, CInt(codigo))
+        cmbCentroCusto.Select()
+    End Sub
+
+    Private Sub btPesqSetor_Click(sender As Object, e As EventArgs) Handles btPesqSetor.Click
+        PesquisaSetor(Me, "LocalizarSetor")
+    End Sub
+
+    Private Sub btLimparPesqSetor_Click(sender As Object, e As EventArgs) Handles btLimparPesqSetor.Click
+        txtCodigoSetor.Clear()
+        txtDescrSetor.Clear()
+        cmbCentroCusto.Items.Clear()
+        txtCodigoSetor.Select()
+    End Sub
+
+    Private Sub txtCodigoSetor_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoSetor.KeyDown
+        If e.KeyCode = Keys.Enter And IsNumeric(txtCodigoSetor.Text) Then
+            e.SuppressKeyPress = True
+            LocalizarSetor(CDbl(txtCodigoSetor.Text))
+        ElseIf e.KeyCode = Keys.F3 Then
+            btPesqSetor.PerformClick()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The commercial service order (OS) picked in its search (p6OS), from the commercial system's
+    ''' database that integracao.bd.linkcenter names: its number, the consumer's zone/book/account
+    ''' and the requester's name.
+    ''' </summary>
+    Public Sub LocalizarOS(cod As String, protocolo As String, data As String, zlc As String, nomesol As String)
+        txtCodigoOS.Text = cod
+        txtCodigoConsumidor.Text = zlc
+        txtNomeConsumidor.Text = nomesol
+    End Sub
+
+    Private Sub btPesqOS_Click(sender As Object, e As EventArgs) Handles btPesqOS.Click
+        Dim bd As String = getConfig("integracao.bd.linkcenter", "")
+        If bd = "" Then Exit Sub
+
+        Dim frm As New frmPesquisaSimples
+        frm.p0TituloJanelaPesquisa = "Pesquisar OS"
+        frm.p1FormOrigem = Me
+        frm.p2MetodoOrigem = "LocalizarOS"
+        frm.p3Tabela = "`" & bd & "`.`os`"
+        frm.p5OrdemListagem = "`cod` DESC"
+        frm.p6Colunas = p6OS
+        frm.p7ColunasLista = p7OS
+        frm.p8ColunasFiltro = p8OS
+        frm.p9RetornarResultado = True
+        frm.Show(Me)
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        txtCodigoOS.Clear()
+        txtCodigoConsumidor.Clear()
+        txtNomeConsumidor.Clear()
+        txtCodigoOS.Select()
+    End Sub
+
+    Private Sub btEfetivarReparo_Click(sender As Object, e As EventArgs) Handles btEfetivarReparo.Click
+        EfetivarLaudoReparo()
     End Sub
 
 End Class

@@ -51,6 +51,7 @@ Partial Public Class frmCadastroLaudoEquipGeral
         txtQuantOrigem.Text = "0,00"
         txtQuantidadeDestino.Text = "0,00"
         txtValorAvalidoDestino.Text = "0,00"
+        btSalvarVida.Enabled = False
         txtCodigoOrdem.Select()
     End Sub
 
@@ -301,6 +302,29 @@ Partial Public Class frmCadastroLaudoEquipGeral
         If Salvar() Then MsgBox("Laudo gravado com sucesso!", vbInformation)
     End Sub
 
+    ''' <summary>
+    ''' Saves the report, then records its assets in Vida (integracao.bd.vida) as deactivated on its
+    ''' ODD, one row per line; saving again replaces them.
+    ''' </summary>
+    Private Sub btSalvarVida_Click(sender As Object, e As EventArgs) Handles btSalvarVida.Click
+        Dim bdVida As String = getConfig("integracao.bd.vida", "")
+
+        If bdVida = "" Then
+            MsgBox("Não foram encontradas parametrizações para o sistema Vida.NET.", MsgBoxStyle.Information, "Integração Vida.NET")
+            Exit Sub
+        End If
+        If Not Salvar() Then Exit Sub
+
+        Dim tabela As String = "`" & bdVida.Replace("`", "``") & "`.`desativacao_eg`"
+        Dim id As Long = CLng(txtCodigo.Text)
+        Executar("DELETE FROM " & tabela & " WHERE `id_laudo` = ?", New Object() {id}, True, True, 0)
+        If Executar("INSERT INTO " & tabela & " (`id_laudo`, `data`, `cod_ordem`, `sub_ordem`, `registro`, `descricao`, `quantidade`, `valor_avaliado`, `destino`, `id_usuario`, `data_hora_usuario`) " &
+                    "SELECT `l`.`id`, `l`.`data`, `l`.`ordem`, `l`.`subordem`, `d`.`id_material_origem`, `d`.`descr_material_origem`, `d`.`quantidade_origem`, `d`.`valor_total_destino`, `d`.`destino`, ?, NOW() " &
+                    "FROM `laudo` `l`, `laudo_det` `d` WHERE `d`.`id` = `l`.`id` AND `l`.`id` = ?", New Object() {usuario.id, id}, True, True, 0) Then
+            MsgBox("Laudo gravado no Vida com sucesso!", vbInformation)
+        End If
+    End Sub
+
     Private Sub ListarMateriais()
         Dim rs As New Recordset
         ltMaterial.Items.Clear()
@@ -320,6 +344,7 @@ Partial Public Class frmCadastroLaudoEquipGeral
             Loop
             rs.Close()
         End If
+        btSalvarVida.Enabled = ltMaterial.Items.Count > 0
     End Sub
 
     Private Sub btIncluirMat_Click(sender As Object, e As EventArgs) Handles btIncluirMat.Click

@@ -32,17 +32,18 @@ Public Class frmTransferenciaEntreAlmox
 
         ' Faz os cálculos.
         Nova_Quantidade = CDbl(txtSaldoFisicoDestino.Text) + CDbl(txtQtdeTransferir.Text)
-        ' Example: destination 10 at 2,00 and origin 5 at 4,00, with 5 transferred, give
-        ' Nova_Quantidade 15 and Novo_Preco_Medio (20 + 20) / 15 = 2,6667. With Double operands a
-        ' zero Nova_Quantidade yields Infinity or NaN instead of an error.
-        Novo_Preco_Medio = ((CDbl(txtPrecoMedioDestino.Text) * CDbl(txtSaldoFisicoDestino.Text)) + (CDbl(txtPrecoMedioOrigem.Text) * CDbl(txtSaldoFisicoOrigem.Text))) / Nova_Quantidade
+        ' Only the quantity transferred comes in at the origin's price, as the destination's
+        ' balance update values it. Example: destination 6 at 20,00 and origin 12 at 30,00, with 4
+        ' transferred, give Nova_Quantidade 10 and Novo_Preco_Medio (120 + 120) / 10 = 24,00. With
+        ' Double operands a zero Nova_Quantidade yields Infinity or NaN instead of an error.
+        Novo_Preco_Medio = ((CDbl(txtPrecoMedioDestino.Text) * CDbl(txtSaldoFisicoDestino.Text)) + (CDbl(txtPrecoMedioOrigem.Text) * CDbl(txtQtdeTransferir.Text))) / Nova_Quantidade
 
         ' O Preço Médio agregado é o preço médio considerando o não consumo do valor inserido nos cálculos, apenas é agregado para o atendimento no
         ' item específico. Se o material de destino tem saldo (saldo fisico > 0), significa que já existe um preço médio, neste caso será necessário
         ' "limpar" o valor inserido e efetuado o cálculo com o intuito de pegar o novo preço médio que será levado para o material de origem.
         ' Se não houver saldo, então apenas atribur o valor calculado para o Novo Preço Médio.
         If preco_medio_zero = False And CDbl(txtSaldoFisicoDestino.Text) > 0 Then
-            ' Continuing the example, Preco_Medio_Agregado is 2,6667 - 2,00 = 0,6667.
+            ' Continuing the example, Preco_Medio_Agregado is 24,00 - 20,00 = 4,00.
             Preco_Medio_Agregado = Novo_Preco_Medio - CDbl(txtPrecoMedioDestino.Text)
         Else
             Preco_Medio_Agregado = Novo_Preco_Medio

@@ -359,7 +359,11 @@ Public Class CadastrosTests
         f.cmbTipoLaudo.SelectedIndex = 1
         f.txtDescricao.Text = "Laudo teste " & sufixo
         f.txtResponsavel.Text = "Eng. Teste"
-        f.txtCodigoSetor.Text = "1"
+        Executar("INSERT INTO setor (descricao) VALUES ('Setor laudo " & sufixo & "')", "DELETE FROM setor WHERE descricao = 'Setor laudo " & sufixo & "'")
+        Dim setor As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        Executar("INSERT INTO centro_custo (descricao, id_setor) VALUES ('Oficina', " & setor & ")", "DELETE FROM centro_custo WHERE id_setor = " & setor)
+        f.txtCodigoSetor.Text = setor.ToString
+        Tecla(f.txtCodigoSetor, Keys.Enter)
         f.cmbCentroCusto.SelectedIndex = 0
         f.txtCodigoEmpresa.Text = empresa.ToString
         Tecla(f.txtCodigoEmpresa, Keys.Enter)

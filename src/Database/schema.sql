@@ -442,6 +442,11 @@ CREATE TABLE IF NOT EXISTS vida.`cad_cm3` (id INT NOT NULL PRIMARY KEY, descrica
 CREATE TABLE IF NOT EXISTS vida.`cad_ordem` (id_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento_string VARCHAR(20), part_fin_cons DOUBLE NOT NULL DEFAULT 0,
   id_tipo_ordem INT NOT NULL DEFAULT 0, cod_ordem VARCHAR(30), sub_ordem VARCHAR(30), modelo_ordem VARCHAR(10), descricao VARCHAR(255), cod_conta VARCHAR(30), dt_fim DATE,
   id_tipo_instalacao INT NULL, acoc_dt_emissao DATE NULL);
+-- the types of order, with their account (frmCadastroLaudo's order search, frmCadOrdem_vida)
+CREATE TABLE IF NOT EXISTS vida.`cad_tipo_ordem` (id_tipo_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, cod_tipo_ordem VARCHAR(10), modelo_ordem VARCHAR(10), descricao VARCHAR(150), cod_conta VARCHAR(30));
+-- the assets an EG laudo deactivates on its ODD (frmCadastroLaudoEquipGeral's Salvar Vida)
+CREATE TABLE IF NOT EXISTS vida.`desativacao_eg` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_laudo INT NOT NULL, data DATE, cod_ordem VARCHAR(30), sub_ordem VARCHAR(30),
+  registro INT, descricao VARCHAR(255), quantidade DOUBLE NOT NULL DEFAULT 0, valor_avaliado DOUBLE NOT NULL DEFAULT 0, destino VARCHAR(50), id_usuario INT, data_hora_usuario DATETIME);
 -- vehicle system database (named by configuration integracao.bd.veiculos): drivers and their hourly cost, vehicles
 CREATE DATABASE IF NOT EXISTS veiculos CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS veiculos.`colaborador` (id INT NOT NULL PRIMARY KEY, nome VARCHAR(150), cpf VARCHAR(20), rg VARCHAR(20), descricao_setor VARCHAR(100), profissao VARCHAR(100));

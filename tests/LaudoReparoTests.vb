@@ -1,0 +1,334 @@
+Imports ADODB
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+
+''' Laudos, repair and transfers as Movimentações opens them: the laudo's ODD, setor and repair,
+''' the EG laudo's Salvar Vida, the transfer's average, the repair's round trip. The Vida jobs read
+''' the company's integracao.bd.vida setting ('vida'), which the schema's seed holds.
+Public Class LaudoReparoTests
+    Implements IDisposable
+
+    Private ReadOnly sufixo As Integer = New Random().Next(100000, 999999)
+    Private ReadOnly limpeza As New List(Of String)
+    Private ReadOnly dono As New Form
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        BancoTeste.Conectar()
+        modPrincipal.intRegional = 1
+        modPrincipal.DataAtiva = New Date(2026, 12, 5)
+        modPrincipal.usuario.id = 1
+        modPrincipal.usuario.nome = "Usuário laudo"
+        dono.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For i As Integer = limpeza.Count - 1 To 0 Step -1
+            modMySQL.Executar(limpeza(i), False, False, 0)
+        Next
+        dono.Close()
+    End Sub
+
+    Private Shared Function Valor(sql As String) As Object
+        Dim rs As New Recordset
+        Assert.True(modMySQL.Consultar(sql, rs, False), sql)
+        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+    End Function
+
+    Private Function Inserir(sql As String, desfazer As String) As Integer
+        Assert.True(modMySQL.Executar(sql, False, False, 0), sql)
+        If desfazer <> "" Then limpeza.Add(desfazer)
+        Return CInt(Valor("SELECT LAST_INSERT_ID()"))
+    End Function
+
+    ''' Runs acao while message boxes are answered with OK; responder handles the other modal
+    ''' forms that open (posted). Returns the boxes' texts.
+    Private Shared Function Mensagens(acao As Action, Optional responder As Action(Of Form) = Nothing) As List(Of String)
+        Dim textos As New List(Of String)
+        Dim vistas As New HashSet(Of Form)
+        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If f.GetType().Name = "MessageBoxForm" Then
+                            If vistas.Add(f) Then
+                                textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                Dim b As Button = f.Controls.OfType(Of Button).First()
+                                f.BeginInvoke(New Action(AddressOf b.PerformClick))
+                            End If
+                        ElseIf f.Modal AndAlso responder IsNot Nothing AndAlso vistas.Add(f) Then
+                            Dim modal As Form = f
+                            f.BeginInvoke(New Action(Sub() responder(modal)))
+                        End If
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+        Return textos
+    End Function
+
+    Private Shared Sub Tecla(controle As Control, tecla As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {New KeyEventArgs(tecla)})
+    End Sub
+
+    Private Shared Sub Clicar(controle As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
+    End Sub
+
+    ''' Picks the first row that texto filters in the search the form opened last.
+    Private Shared Sub Escolher(f As Form, texto As String)
+        Dim pesquisa As frmPesquisaSimples = f.OwnedForms.OfType(Of frmPesquisaSimples)().Last()
+        pesquisa.txtPesquisa.Text = texto
+        pesquisa.ltResultado.Items(0).Selected = True
+        pesquisa.btSelecionar.PerformClick()
+    End Sub
+
+    ''' A setor with two cost centres; returns its id.
+    Private Function NovoSetor() As Integer
+        Dim setor As Integer = Inserir("INSERT INTO setor (descricao) VALUES ('Setor laudo " & sufixo & "')", "")
+        limpeza.Add("DELETE FROM setor WHERE id = " & setor)
+        Inserir("INSERT INTO centro_custo (descricao, id_setor) VALUES ('Oficina " & sufixo & "', " & setor & "), ('Pátio', " & setor & ")", "DELETE FROM centro_custo WHERE id_setor = " & setor)
+        Return setor
+    End Function
+
+    ''' A material (classified in Vida) with an average price in a warehouse of its own; returns
+    ''' the warehouse.
+    Private Function NovoMaterial(ByRef id As Integer) As String
+        Dim almox As String
+        Do
+            almox = "L" & Chr(65 + New Random().Next(26))
+        Loop Until CInt(Valor("SELECT COUNT(*) FROM almox WHERE id = '" & almox & "'")) = 0
+        Inserir("INSERT INTO almox (id, descricao, estocado) VALUES ('" & almox & "', 'Almox laudo', 1)", "DELETE FROM almox WHERE id = '" & almox & "'")
+        id = 9300000 + New Random().Next(99999)
+        Inserir("INSERT INTO material (id, descricao, unidade, uc) VALUES (" & id & ", 'Religador " & sufixo & "', 'UN', 1)", "DELETE FROM material WHERE id = " & id)
+        Inserir("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, preco_medio, saldo_financeiro) VALUES (" & id & ", '" & almox & "', 1, 10, 50, 500)", "DELETE FROM material_detalhe WHERE id = " & id)
+        Inserir("INSERT INTO vida.material (id, uc, forma_cadast, tipo_uc, tipo_bem) VALUES (" & id & ", 1, 'I', 1, 1)", "DELETE FROM vida.material WHERE id = " & id)
+        Return almox
+    End Function
+
+    Private Function NovaEmpresa() As Integer
+        Dim id As Integer = 8100000 + New Random().Next(99999)
+        Inserir("INSERT INTO fornecedor (id, nome, tipo) VALUES (" & id & ", 'Empresa laudo " & sufixo & "', 'F')", "DELETE FROM fornecedor WHERE id = " & id)
+        Return id
+    End Function
+
+    ''' A laudo opened from the menu, its header filled (a setor through Enter, its first cost centre).
+    Private Function NovoLaudo(tipo As Integer, setor As Integer) As frmCadastroLaudo
+        Dim f As New frmCadastroLaudo
+        f.Show(dono)
+        limpeza.Add("DELETE FROM laudo_det WHERE id IN (SELECT id FROM laudo WHERE descricao = 'Laudo " & sufixo & "')")
+        limpeza.Add("DELETE FROM laudo WHERE descricao = 'Laudo " & sufixo & "'")
+        f.cmbTipoLaudo.SelectedIndex = tipo
+        f.txtDescricao.Text = "Laudo " & sufixo
+        f.txtResponsavel.Text = "Eng. Laudo"
+        f.txtCodigoEmpresa.Text = NovaEmpresa().ToString
+        Tecla(f.txtCodigoEmpresa, Keys.Enter)
+        If setor > 0 Then
+            f.txtCodigoSetor.Text = setor.ToString
+            Tecla(f.txtCodigoSetor, Keys.Enter)
+            f.cmbCentroCusto.SelectedIndex = 0
+        End If
+        Return f
+    End Function
+
+    ''' A line: quantidade of the material, to itself in the same warehouse.
+    Private Shared Sub IncluirLinha(f As frmCadastroLaudo, almox As String, material As Integer, quantidade As String)
+        f.cmbAlmoxOrigem.SelectedIndex = f.cmbAlmoxOrigem.FindString(almox & " - ")
+        f.txtCodigoMatOrigem.Text = material.ToString
+        Tecla(f.txtCodigoMatOrigem, Keys.Enter)
+        f.txtQuantOrigem.Text = quantidade
+        f.cmbDestino.SelectedIndex = 0
+        f.cmbAlmoxDestino.SelectedIndex = f.cmbAlmoxDestino.FindString(almox & " - ")
+        f.txtCodigoMatDestino.Text = material.ToString
+        Tecla(f.txtCodigoMatDestino, Keys.Enter)
+        f.btIncluirMat.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub LaudoDesativacao_ODDDoVidaPesquisadaSalvoEImpresso()
+        Dim material As Integer
+        Dim almox As String = NovoMaterial(material)
+        Dim setor As Integer = NovoSetor()
+        Dim idVida As Integer = Inserir("INSERT INTO vida.cad_ordem (cod_ordem, sub_ordem, modelo_ordem, descricao) VALUES ('ODD-" & sufixo & "', 'D" & sufixo & "', 'ODD', 'Desativação teste')",
+                                        "DELETE FROM ordem WHERE ordem = 'ODD-" & sufixo & "'")
+        limpeza.Add("DELETE FROM vida.cad_ordem WHERE id_ordem = " & idVida)
+
+        Dim f As frmCadastroLaudo = NovoLaudo(0, setor)
+        Assert.True(f.cmbAlmoxOrigem.Items.Count > 0)
+        f.btPesquisarOrdem.PerformClick()
+        Escolher(f, "D" & sufixo)
+        Assert.Equal("ODD-" & sufixo, f.txtOrdem.Text)
+        Assert.Equal("D" & sufixo, f.txtSubOrdem.Text)
+        Assert.Equal(idVida, CInt(f.txtCodigoOrdemVida.Text))
+        Dim idOrdem As Integer = CInt(f.txtCodigoOrdem.Text)
+        Assert.Equal(idVida, CInt(Valor("SELECT id_vida FROM ordem WHERE id = " & idOrdem)))
+        ' The same Vida order found again keeps the almox's order made the first time.
+        f.btLimparPesqOrdem.PerformClick()
+        f.LocalizarOrdem(idVida)
+        Assert.Equal(idOrdem, CInt(f.txtCodigoOrdem.Text))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM ordem WHERE ordem = 'ODD-" & sufixo & "'")))
+
+        Assert.Equal({"Laudo gravado com sucesso!"}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Dim id As Integer = CInt(f.txtCodigo.Text)
+        Assert.Equal(idOrdem, CInt(Valor("SELECT id_ordem FROM laudo WHERE id = " & id)))
+        Assert.Equal(idVida, CInt(Valor("SELECT id_ordem_vida FROM laudo WHERE id = " & id)))
+        Assert.Equal("D" & sufixo, Valor("SELECT subordem FROM laudo WHERE id = " & id))
+
+        IncluirLinha(f, almox, material, "1")
+        f.btImprimir.PerformClick()
+        Dim rel As frmRelatorio = f.OwnedForms.OfType(Of frmRelatorio)().Single()
+        Assert.Equal("ODD-" & sufixo, rel.cryRpt.Dados(0).Rows(0)("ordem"))
+        Assert.Equal(2, rel.cryRpt.Subreports("repLaudo_det.rpt").Dados(0).Rows.Count)
+        rel.Close()
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LaudoRecuperacao_SetorPesquisadoComSeusCentrosDeCusto()
+        Dim setor As Integer = NovoSetor()
+        Dim f As frmCadastroLaudo = NovoLaudo(1, 0)
+        Assert.Equal(0, f.cmbCentroCusto.Items.Count)
+        f.btPesqSetor.PerformClick()
+        Escolher(f, "Setor laudo " & sufixo)
+        Assert.Equal("Setor laudo " & sufixo, f.txtDescrSetor.Text)
+        Assert.Equal(2, f.cmbCentroCusto.Items.Count)
+        f.cmbCentroCusto.SelectedIndex = f.cmbCentroCusto.FindString(Format(CInt(Valor("SELECT MIN(id) FROM centro_custo WHERE id_setor = " & setor)), "000"))
+        Assert.Equal({"Laudo gravado com sucesso!"}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Dim id As Integer = CInt(f.txtCodigo.Text)
+        Assert.Equal(Format(setor, "000"), Valor("SELECT id_setor FROM laudo WHERE id = " & id))
+        Assert.Equal("Setor laudo " & sufixo, Valor("SELECT descricao_setor FROM laudo WHERE id = " & id))
+        Assert.Equal("Oficina " & sufixo, Valor("SELECT descricao_centro_custo FROM laudo WHERE id = " & id))
+
+        ' An unknown setor empties the setor and its list.
+        f.txtCodigoSetor.Text = "999999"
+        Assert.Equal({"Setor não cadastrado!"}, Mensagens(Sub() Tecla(f.txtCodigoSetor, Keys.Enter)).ToArray())
+        Assert.Equal("", f.txtDescrSetor.Text)
+        Assert.Equal(0, f.cmbCentroCusto.Items.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LaudoReparo_EfetivarEnviaOsMateriaisIdentificados()
+        Dim material As Integer
+        Dim almox As String = NovoMaterial(material)
+        Dim f As frmCadastroLaudo = NovoLaudo(1, NovoSetor())
+        f.cmbEnviadoPara.SelectedIndex = 1
+        f.cmbAlmoxOrigem.SelectedIndex = f.cmbAlmoxOrigem.FindString(almox & " - ")
+        Assert.Equal({"Laudo gravado com sucesso!"}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Dim id As Integer = CInt(f.txtCodigo.Text)
+        Dim reparo As Integer = CInt(f.txtCodigoReparo.Text)
+        limpeza.Add("DELETE FROM reparo WHERE id = " & reparo)
+        limpeza.Add("DELETE FROM reparo_det WHERE id_reparo = " & reparo)
+        limpeza.Add("DELETE FROM material_transito WHERE id_docto_reparo = " & reparo)
+        limpeza.Add("DELETE FROM ordem_proc WHERE tipo = 'LR' AND id_docto = " & id)
+        IncluirLinha(f, almox, material, "2")
+        Assert.True(f.btEfetivarReparo.Enabled)
+
+        ' The identification of each unit sent, then the dialog closed.
+        Dim identificar As Action(Of Form) =
+            Sub(dialogo)
+                Dim ident As frmSaidaIndividualizacao = DirectCast(dialogo, frmSaidaIndividualizacao)
+                For Each numero As String In {"SN-1", "SN-2"}
+                    Dim item As ListViewItem = ident.lvMaterial.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(5).Text = "")
+                    item.Selected = True
+                    Clicar(ident.lvMaterial)
+                    ident.txtIdentificacao.Text = numero
+                    ident.btSalvar.PerformClick()
+                Next
+                ident.Close()
+            End Sub
+        Assert.Empty(Mensagens(Sub() f.btEfetivarReparo.PerformClick(), identificar))
+
+        Assert.Equal(New Date(2026, 12, 5), CDate(Valor("SELECT data_envio FROM reparo WHERE id = " & reparo)))
+        Assert.Equal("SN-1,SN-2", Valor("SELECT GROUP_CONCAT(identificacao ORDER BY id_sub) FROM reparo_det WHERE id_reparo = " & reparo & " AND id_material = " & material))
+        Assert.Equal("I", Valor("SELECT MIN(forma_imobil) FROM reparo_det WHERE id_reparo = " & reparo))
+        Assert.Equal(2.0, CDbl(Valor("SELECT saldo_fisico FROM material_transito WHERE almox = 'MR' AND id_docto_reparo = " & reparo)))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM ordem_proc WHERE tipo = 'LR' AND id_docto = " & id)))
+        Assert.False(f.btEfetivarReparo.Enabled)
+        Assert.True(f.btCancelarEfetivacao.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LaudoEquipGeral_SalvarVidaGravaOsBensNaODD()
+        Dim material As Integer
+        Dim almox As String = NovoMaterial(material)
+        Dim setor As Integer = NovoSetor()
+        Dim ordem As Integer = Inserir("INSERT INTO ordem (ordem, subordem, tipo) VALUES ('ODD-" & sufixo & "', 'EG" & sufixo & "', 'ODD')", "")
+        limpeza.Add("DELETE FROM ordem WHERE id = " & ordem)
+        limpeza.Add("DELETE FROM vida.desativacao_eg WHERE id_laudo IN (SELECT id FROM laudo WHERE descricao = 'EG " & sufixo & "')")
+        limpeza.Add("DELETE FROM laudo_det WHERE id IN (SELECT id FROM laudo WHERE descricao = 'EG " & sufixo & "')")
+        limpeza.Add("DELETE FROM laudo WHERE descricao = 'EG " & sufixo & "'")
+
+        Dim f As New frmCadastroLaudoEquipGeral
+        f.Show(dono)
+        Assert.False(f.btSalvarVida.Enabled)
+        f.txtDescricao.Text = "EG " & sufixo
+        f.LocalizarOrdem(ordem)
+        f.txtCodigoSetor.Text = setor.ToString
+        Tecla(f.txtCodigoSetor, Keys.Enter)
+        f.cmbCentroCusto.SelectedIndex = 0
+        f.txtCodigoEmpresa.Text = NovaEmpresa().ToString
+        Tecla(f.txtCodigoEmpresa, Keys.Enter)
+        f.txtRegistro.Text = material.ToString
+        Tecla(f.txtRegistro, Keys.Enter)
+        f.txtQuantOrigem.Text = "1"
+        f.cmbAlmoxDestino.SelectedIndex = f.cmbAlmoxDestino.FindString(almox & " - ")
+        f.txtCodigoMatDestino.Text = material.ToString
+        Tecla(f.txtCodigoMatDestino, Keys.Enter)
+        f.txtQuantidadeDestino.Text = "1"
+        f.txtValorAvalidoDestino.Text = "42,50"
+        f.btIncluirMat.PerformClick()
+        Assert.True(f.btSalvarVida.Enabled)
+
+        Assert.Equal({"Laudo gravado no Vida com sucesso!"}, Mensagens(Sub() f.btSalvarVida.PerformClick()).ToArray())
+        Dim id As Integer = CInt(f.txtCodigo.Text)
+        ' Saved again, its rows are replaced.
+        Mensagens(Sub() f.btSalvarVida.PerformClick())
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM vida.desativacao_eg WHERE id_laudo = " & id)))
+        Assert.Equal(material, CInt(Valor("SELECT registro FROM vida.desativacao_eg WHERE id_laudo = " & id)))
+        Assert.Equal("EG" & sufixo, Valor("SELECT sub_ordem FROM vida.desativacao_eg WHERE id_laudo = " & id))
+        Assert.Equal(42.5, CDbl(Valor("SELECT valor_avaliado FROM vida.desativacao_eg WHERE id_laudo = " & id)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TransferenciaEntreAlmox_DocumentoComOPrecoMedioDaQuantidadeTransferida()
+        Dim id As Integer = 9400000 + New Random().Next(99999)
+        Inserir("INSERT INTO material (id, descricao, unidade) VALUES (" & id & ", 'Cruzeta " & sufixo & "', 'UN')", "DELETE FROM material WHERE id = " & id)
+        Inserir("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, preco_medio, saldo_financeiro) VALUES (" & id & ", 'OB', 1, 12, 30, 360), (" & id & ", 'ME', 1, 6, 20, 120)",
+                "DELETE FROM material_detalhe WHERE id = " & id)
+        Inserir("INSERT INTO natureza (descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES ('Transf " & sufixo & "', 'Entre Almox', 'OB', 'T', 1, '1.1.2', '1.1.1')",
+                "DELETE FROM natureza WHERE descricao = 'Transf " & sufixo & "'")
+        For Each a As String() In {New String() {"OB", "Obras"}, New String() {"ME", "Manutenção"}}
+            If CInt(Valor("SELECT COUNT(*) FROM almox WHERE id = '" & a(0) & "'")) = 0 Then
+                Inserir("INSERT INTO almox (id, descricao, estocado) VALUES ('" & a(0) & "', '" & a(1) & "', 1)", "DELETE FROM almox WHERE id = '" & a(0) & "'")
+            End If
+        Next
+        limpeza.Add("DELETE FROM diario WHERE tipo = 'TA' AND id_docto IN (SELECT id FROM transf_almox WHERE id_origem = " & id & ")")
+        limpeza.Add("DELETE FROM ordem_proc WHERE tipo = 'TA' AND id_docto IN (SELECT id FROM transf_almox WHERE id_origem = " & id & ")")
+        limpeza.Add("DELETE FROM transf_almox WHERE id_origem = " & id)
+
+        Dim f As New frmTransferenciaEntreAlmox
+        f.Show(dono)
+        f.cmbAlmox.SelectedItem = "OB - Obras"
+        f.txtCodigoOrigem.Text = id.ToString
+        Tecla(f.txtCodigoOrigem, Keys.Enter)
+        f.txtQtdeTransferir.Text = "4"
+        Mensagens(Sub() f.btSalvar.PerformClick())
+
+        ' ME: 6 at 20,00 receiving 4 at 30,00 gives 10 at 24,00, on the balance and on the document.
+        Assert.Equal(240.0, CDbl(Valor("SELECT saldo_financeiro FROM material_detalhe WHERE almox = 'ME' AND id = " & id)))
+        Dim rel As frmRelatorio = f.OwnedForms.OfType(Of frmRelatorio)().Single()
+        Dim doc As DataRow = rel.cryRpt.Dados(0).Rows(0)
+        Assert.Equal(10.0, CDbl(doc("nova_quantidade_destino")))
+        Assert.Equal(24.0, Math.Round(CDbl(doc("novo_preco_medio")), 4))
+        Assert.Equal(4.0, Math.Round(CDbl(doc("preco_medio_agregado")), 4))
+        rel.Close()
+        f.Close()
+    End Sub
+
+End Class
