@@ -91,14 +91,15 @@ Partial Public Class frmReparoRetorno
         Dim ReProcessar As Boolean = False
         Dim sql As String = ""
 
+        ' Both tables hold an id: the line's own (id_det) is the one each grid row keeps (Column13).
         If tipo = "E" Then
-            sql = "SELECT * "
+            sql = "SELECT *, `reparo_det`.`id` AS `id_det` "
             sql &= "FROM `reparo`, `reparo_det` "
             sql &= "WHERE `reparo`.`id` = `reparo_det`.`id_reparo` "
             sql &= "AND `reparo`.`id` = " & pId & " "
             sql &= "ORDER BY `id_material`, `id_sub` "
         Else
-            sql = "SELECT * "
+            sql = "SELECT *, `reparo_det`.`id` AS `id_det` "
             sql &= "FROM `reparo`, `reparo_det` "
             sql &= "WHERE `reparo`.`id` = `reparo_det`.`id_reparo` "
             sql &= "AND `reparo`.`id_saida` = " & pId & " "
@@ -238,7 +239,7 @@ Partial Public Class frmReparoRetorno
                                            rsLocalizar.Fields("quantidade_retornada").Value, _
                                            IIf(idEntrada = "Nova", "", idEntrada), _
                                            IIf(idEntrada = "Nova", "", IIf(IsDBNull(dataAtual), "", Format(dataAtual, "dd/MM/yyyy"))), _
-                                           rsLocalizar.Fields("id").Value)
+                                           rsLocalizar.Fields("id_det").Value)
 
                         ' Only lines with nothing returned yet stay editable, and only their entry
                         ' numbers go into entradasExistentes. The Contains check matters because
@@ -280,7 +281,7 @@ Partial Public Class frmReparoRetorno
                                            rsLocalizar.Fields("quantidade_retornada").Value, _
                                            IIf(idEntrada = "Nova", "", idEntrada), _
                                            IIf(idEntrada = "Nova", "", IIf(IsDBNull(dataAtual), "", Format(dataAtual, "dd/MM/yyyy"))), _
-                                           rsLocalizar.Fields("id").Value)
+                                           rsLocalizar.Fields("id_det").Value)
 
                         If rsLocalizar.Fields("quantidade_retornada").Value = 0 Then
                             DataGridView1.Rows(DataGridView1.RowCount - 1).DefaultCellStyle.ForeColor = Color.Black

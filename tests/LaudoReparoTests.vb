@@ -43,9 +43,9 @@ Public Class LaudoReparoTests
         Return CInt(Valor("SELECT LAST_INSERT_ID()"))
     End Function
 
-    ''' Runs acao while message boxes are answered with OK; responder handles the other modal
+    ''' Runs acao while message boxes are answered (botao, or their first button); responder handles the other modal
     ''' forms that open (posted). Returns the boxes' texts.
-    Private Shared Function Mensagens(acao As Action, Optional responder As Action(Of Form) = Nothing) As List(Of String)
+    Private Shared Function Mensagens(acao As Action, Optional responder As Action(Of Form) = Nothing, Optional botao As String = "OK") As List(Of String)
         Dim textos As New List(Of String)
         Dim vistas As New HashSet(Of Form)
         Using relogio As New Windows.Forms.Timer With {.Interval = 50}
@@ -55,7 +55,8 @@ Public Class LaudoReparoTests
                         If f.GetType().Name = "MessageBoxForm" Then
                             If vistas.Add(f) Then
                                 textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                Dim b As Button = f.Controls.OfType(Of Button).First()
+                                Dim b As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.Text = botao)
+                                If b Is Nothing Then b = f.Controls.OfType(Of Button).First()
                                 f.BeginInvoke(New Action(AddressOf b.PerformClick))
                             End If
                         ElseIf f.Modal AndAlso responder IsNot Nothing AndAlso vistas.Add(f) Then
@@ -76,6 +77,20 @@ Public Class LaudoReparoTests
 
     Private Shared Sub Clicar(controle As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
+    End Sub
+
+    ''' In the identification of a repair's units, unit k (its sequence) takes numeros(k - 1) where
+    ''' given; then the dialog is closed.
+    Private Shared Sub Identificar(dialogo As Form, ParamArray numeros() As String)
+        Dim ident As frmSaidaIndividualizacao = DirectCast(dialogo, frmSaidaIndividualizacao)
+        For k As Integer = 1 To numeros.Length
+            If numeros(k - 1) Is Nothing Then Continue For
+            ident.lvMaterial.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = CStr(k)).Selected = True
+            Clicar(ident.lvMaterial)
+            ident.txtIdentificacao.Text = numeros(k - 1)
+            ident.btSalvar.PerformClick()
+        Next
+        ident.Close()
     End Sub
 
     ''' Picks the first row that texto filters in the search the form opened last.
@@ -228,19 +243,7 @@ Public Class LaudoReparoTests
         Assert.True(f.btEfetivarReparo.Enabled)
 
         ' The identification of each unit sent, then the dialog closed.
-        Dim identificar As Action(Of Form) =
-            Sub(dialogo)
-                Dim ident As frmSaidaIndividualizacao = DirectCast(dialogo, frmSaidaIndividualizacao)
-                For Each numero As String In {"SN-1", "SN-2"}
-                    Dim item As ListViewItem = ident.lvMaterial.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(5).Text = "")
-                    item.Selected = True
-                    Clicar(ident.lvMaterial)
-                    ident.txtIdentificacao.Text = numero
-                    ident.btSalvar.PerformClick()
-                Next
-                ident.Close()
-            End Sub
-        Assert.Empty(Mensagens(Sub() f.btEfetivarReparo.PerformClick(), identificar))
+        Assert.Empty(Mensagens(Sub() f.btEfetivarReparo.PerformClick(), Sub(d) Identificar(d, "SN-1", "SN-2")))
 
         Assert.Equal(New Date(2026, 12, 5), CDate(Valor("SELECT data_envio FROM reparo WHERE id = " & reparo)))
         Assert.Equal("SN-1,SN-2", Valor("SELECT GROUP_CONCAT(identificacao ORDER BY id_sub) FROM reparo_det WHERE id_reparo = " & reparo & " AND id_material = " & material))
@@ -329,6 +332,108 @@ Public Class LaudoReparoTests
         Assert.Equal(4.0, Math.Round(CDbl(doc("preco_medio_agregado")), 4))
         rel.Close()
         f.Close()
+    End Sub
+
+    ''' A natureza of its own with an id of three digits (the return reads the id from its list's
+    ''' first three characters).
+    Private Function NovaNatureza(tipo As String, almox As String, movimento As String) As Integer
+        Dim id As Integer
+        Do
+            id = New Random().Next(700, 999)
+        Loop Until CInt(Valor("SELECT COUNT(*) FROM natureza WHERE id = " & id)) = 0
+        Inserir("INSERT INTO natureza (id, descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES (" & id & ", '" & tipo & " " & sufixo & "', '" & tipo & "', '" & almox & "', '" & movimento & "', 1, '1.1.5.01', '1.1.9.01')",
+                "DELETE FROM natureza WHERE id = " & id)
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub Reparo_EnviadoIdentificadoAlteradoERetornadoAoEstoqueEASucata()
+        Dim material As Integer
+        Dim almox As String = NovoMaterial(material)
+        Dim sucata As Integer = material + 1
+        Inserir("INSERT INTO material (id, descricao, unidade) VALUES (" & sucata & ", 'Sucata " & sufixo & "', 'KG')", "DELETE FROM material WHERE id = " & sucata)
+        Inserir("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, preco_medio, saldo_financeiro) VALUES (" & sucata & ", 'MS', 1, 0, 3, 0)", "DELETE FROM material_detalhe WHERE id = " & sucata)
+        For Each a As String() In {New String() {"OB", "Obras"}, New String() {"MS", "Sucata"}}
+            If CInt(Valor("SELECT COUNT(*) FROM almox WHERE id = '" & a(0) & "'")) = 0 Then
+                Inserir("INSERT INTO almox (id, descricao, estocado) VALUES ('" & a(0) & "', '" & a(1) & "', 1)", "DELETE FROM almox WHERE id = '" & a(0) & "'")
+            End If
+        Next
+        NovaNatureza("Reparo", "OB", "E")
+        ' The entry's optional extra accounting (its question) is off.
+        Inserir("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('contabilizacao.extra', 'N', 'teste')", "DELETE FROM configuracao WHERE parametro = 'contabilizacao.extra'")
+        NovaNatureza("Reparo", "MS", "E")
+        Dim empresa As Integer = NovaEmpresa()
+        Dim setor As Integer = NovoSetor()
+        ' The repair exit, effected, as frmSaidaRequisicao leaves it.
+        Dim saida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional) VALUES ('2026-12-04', '2026-12-04', '" & almox & "', 'Reparo', 1)", "")
+        limpeza.Add("DELETE FROM saida WHERE id = " & saida)
+        Inserir("INSERT INTO saida_det (id_saida, id_material, descricao, unidade, quantidade_requisitada, quantidade_saida, valor_unitario, valor_total) VALUES (" & saida & ", " & material & ", 'Religador " & sufixo & "', 'UN', 2, 2, 50, 100)",
+                "DELETE FROM saida_det WHERE id_saida = " & saida)
+        Dim reparo As Integer = Inserir("INSERT INTO reparo (data, id_saida, almox, observacao, id_empresa, descricao_empresa, responsavel, id_setor, id_centro_custo, regional) VALUES ('2026-12-04', " & saida & ", '" & almox & "', 'EPR " & sufixo & "', " &
+                                        empresa & ", 'Empresa laudo " & sufixo & "', 'Eng. Reparo', " & setor & ", (SELECT MIN(id) FROM centro_custo WHERE id_setor = " & setor & "), 1)", "")
+        limpeza.Add("DELETE FROM reparo WHERE id = " & reparo)
+        limpeza.Add("DELETE FROM reparo_det WHERE id_reparo = " & reparo)
+        limpeza.Add("DELETE FROM material_transito WHERE id_docto_reparo = " & reparo)
+        limpeza.Add("DELETE FROM entrada_det WHERE id_entrada IN (SELECT id FROM entrada WHERE id_reparo = " & reparo & ")")
+        limpeza.Add("DELETE FROM diario WHERE id_docto IN (SELECT id FROM entrada WHERE id_reparo = " & reparo & ")")
+        limpeza.Add("DELETE FROM entrada WHERE id_reparo = " & reparo)
+        limpeza.Add("DELETE FROM material_detalhe WHERE almox = 'OB' AND id = " & material)
+
+        ' Envio para Reparo: sent, each unit identified.
+        Dim envio As New frmReparoEnvio
+        envio.Show(dono)
+        envio.txtCodigo.Text = reparo.ToString
+        Tecla(envio.txtCodigo, Keys.Enter)
+        Assert.Equal(1, envio.lvMaterial.Items.Count)
+        Mensagens(Sub() envio.btEnviar.PerformClick())
+        Identificar(envio.OwnedForms.OfType(Of frmSaidaIndividualizacao)().Single(), "SN-1", "SN-2")
+        Assert.Equal(2, envio.lvMaterial.Items.Count)
+        Assert.Equal("I", Valor("SELECT MIN(forma_imobil) FROM reparo_det WHERE id_reparo = " & reparo))
+        envio.Close()
+
+        ' Cadastros > Alterar Identificação de Materiais de EPR: the second unit renamed.
+        Dim alterar As New frmReparoEnvioAlterarIndividualizacao
+        alterar.Show(dono)
+        alterar.txtCodigoEPR.Text = reparo.ToString
+        Tecla(alterar.txtCodigoEPR, Keys.Enter)
+        Assert.Equal("EPR " & sufixo, alterar.txtDescricaoEPR.Text)
+        Mensagens(Sub() alterar.btAlterar.PerformClick(), Sub(d) Identificar(d, Nothing, "SN-2B"))
+        Assert.Equal("SN-1,SN-2B", Valor("SELECT GROUP_CONCAT(identificacao ORDER BY id_sub) FROM reparo_det WHERE id_reparo = " & reparo))
+        alterar.Close()
+
+        ' Retorno de Reparo: the first unit back to stock (OB).
+        Dim retorno As New frmReparoRetorno
+        retorno.Show(dono)
+        retorno.txtCodigo.Text = reparo.ToString
+        Tecla(retorno.txtCodigo, Keys.Enter)
+        Assert.Equal(2, retorno.DataGridView1.Rows.Count)
+        retorno.DataGridView1.Rows(1).Cells(0).Value = False
+        retorno.txtNumNF.Text = "R" & sufixo
+        Mensagens(Sub() retorno.btEfetivar.PerformClick(), Nothing, "Yes")
+        Assert.Equal(1.0, CDbl(Valor("SELECT quantidade_retornada FROM reparo_det WHERE id_reparo = " & reparo & " AND id_sub = 1")))
+        Dim entrada As Integer = CInt(Valor("SELECT id_entrada FROM reparo_det WHERE id_reparo = " & reparo & " AND id_sub = 1"))
+        Assert.Equal("OB", Valor("SELECT almox FROM entrada WHERE id = " & entrada))
+        Assert.Equal(1.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE almox = 'OB' AND id = " & material)))
+
+        ' ... and the second to scrap (MS), as 4 kg of the scrap material.
+        retorno.rbDestinoSucata.Checked = True
+        Clicar(retorno.rbDestinoSucata)
+        Dim paraSucata As Action(Of Form) =
+            Sub(d)
+                Dim s As frmReparoRetornoSucata = DirectCast(d, frmReparoRetornoSucata)
+                s.ListView1.Items(0).Selected = True
+                s.txtCodigoDestino.Text = sucata.ToString
+                Tecla(s.txtCodigoDestino, Keys.Enter)
+                s.txtQtdeDestino.Text = "4"
+                s.btConfirmarMaterialDestino.PerformClick()
+                s.btConfirmar.PerformClick()
+            End Sub
+        Mensagens(Sub() retorno.btEfetivar.PerformClick(), paraSucata, "Yes")
+        Assert.Equal(1.0, CDbl(Valor("SELECT quantidade_retornada FROM reparo_det WHERE id_reparo = " & reparo & " AND id_sub = 2")))
+        Dim entradaSucata As Integer = CInt(Valor("SELECT id_entrada FROM reparo_det WHERE id_reparo = " & reparo & " AND id_sub = 2"))
+        Assert.Equal("MS", Valor("SELECT almox FROM entrada WHERE id = " & entradaSucata))
+        Assert.Equal(4.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE almox = 'MS' AND id = " & sucata)))
+        retorno.Close()
     End Sub
 
 End Class
