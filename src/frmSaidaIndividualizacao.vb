@@ -131,11 +131,11 @@ Public Class frmSaidaIndividualizacao
                 Me.txtIdentificacao.Text = res.Fields("identificacao").Value & ""
 
                 ' Any value other than "M" or "I", including Null, falls to the last branch.
-                If res.Fields("forma_imobil").Value = "M" Then
+                If res.Fields("forma_imobil").Value & "" = "M" Then
 
                     Me.txtFormaImob.Text = "MASSA"
 
-                ElseIf res.Fields("forma_imobil").Value = "I" Then
+                ElseIf res.Fields("forma_imobil").Value & "" = "I" Then
 
                     Me.txtFormaImob.Text = "INDIVIDUAL"
 

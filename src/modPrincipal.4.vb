@@ -421,7 +421,7 @@ Partial Module modPrincipal
             If rs.RecordCount > 0 Then
                 While Not rs.EOF
                     'Busca a descricao de id_tipo_uc
-                    If rs.Fields("id_tipo_uc").Value > 0 Then
+                    If Not IsDBNull(rs.Fields("id_tipo_uc").Value) AndAlso rs.Fields("id_tipo_uc").Value > 0 Then
                         sql = "SELECT `descricao` "
                         sql = sql & "FROM `vida`.`cad_tipo_uc` "
                         sql = sql & "WHERE `cod_tipo_uc` = " & rs.Fields("id_tipo_uc").Value & " "

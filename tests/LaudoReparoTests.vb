@@ -5,7 +5,8 @@ Imports System.Threading
 
 ''' Laudos, repair and transfers as Movimentações opens them: the laudo's ODD, setor and repair,
 ''' the EG laudo's Salvar Vida, the transfer's average, the repair's round trip. The Vida jobs read
-''' the company's integracao.bd.vida setting ('vida'), which the schema's seed holds.
+''' the company's integracao.bd.vida setting ('vida'), which the schema's seed holds; the return of
+''' a repair reads reparo.data_prazo.
 Public Class LaudoReparoTests
     Implements IDisposable
 
@@ -21,6 +22,11 @@ Public Class LaudoReparoTests
         modPrincipal.usuario.id = 1
         modPrincipal.usuario.nome = "Usuário laudo"
         dono.Show()
+        ' The Vida setting the schema's seed holds, set for the test where it is missing.
+        If CInt(Valor("SELECT COUNT(*) FROM configuracao WHERE parametro = 'integracao.bd.vida' AND valor = 'vida'")) = 0 Then
+            Inserir("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('integracao.bd.vida', 'vida', 'Laudo teste')",
+                    "DELETE FROM configuracao WHERE parametro = 'integracao.bd.vida' AND descricao = 'Laudo teste'")
+        End If
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -105,7 +111,12 @@ Public Class LaudoReparoTests
     Private Function NovoSetor() As Integer
         Dim setor As Integer = Inserir("INSERT INTO setor (descricao) VALUES ('Setor laudo " & sufixo & "')", "")
         limpeza.Add("DELETE FROM setor WHERE id = " & setor)
-        Inserir("INSERT INTO centro_custo (descricao, id_setor) VALUES ('Oficina " & sufixo & "', " & setor & "), ('Pátio', " & setor & ")", "DELETE FROM centro_custo WHERE id_setor = " & setor)
+        ' Ids of three digits: the laudo reads the cost centre's id from its list's first three characters.
+        Dim cc As Integer
+        Do
+            cc = New Random().Next(100, 998)
+        Loop Until CInt(Valor("SELECT COUNT(*) FROM centro_custo WHERE id IN (" & cc & ", " & cc + 1 & ")")) = 0
+        Inserir("INSERT INTO centro_custo (id, descricao, id_setor) VALUES (" & cc & ", 'Oficina " & sufixo & "', " & setor & "), (" & cc + 1 & ", 'Pátio', " & setor & ")", "DELETE FROM centro_custo WHERE id_setor = " & setor)
         Return setor
     End Function
 
@@ -322,6 +333,7 @@ Public Class LaudoReparoTests
         Tecla(f.txtCodigoOrigem, Keys.Enter)
         f.txtQtdeTransferir.Text = "4"
         Mensagens(Sub() f.btSalvar.PerformClick())
+        Rastro("Transferência entre Almox N.º " & Format(CInt(Valor("SELECT MAX(id) FROM transf_almox WHERE id_origem = " & id)), "00000") & " ")
 
         ' ME: 6 at 20,00 receiving 4 at 30,00 gives 10 at 24,00, on the balance and on the document.
         Assert.Equal(240.0, CDbl(Valor("SELECT saldo_financeiro FROM material_detalhe WHERE almox = 'ME' AND id = " & id)))
@@ -332,6 +344,12 @@ Public Class LaudoReparoTests
         Assert.Equal(4.0, Math.Round(CDbl(doc("preco_medio_agregado")), 4))
         rel.Close()
         f.Close()
+    End Sub
+
+    ''' The trace rows (GravaRastreamento, stored through ENCODE) that start with inicio.
+    Private Sub Rastro(inicio As String)
+        Dim cifra As String = "ENCODE('" & inicio & "', '<ENCODE_KEY>')"
+        limpeza.Add("DELETE FROM rastreamento WHERE LEFT(descricao, LENGTH(" & cifra & ")) = " & cifra)
     End Sub
 
     ''' A natureza of its own with an id of three digits (the return reads the id from its list's
@@ -374,9 +392,12 @@ Public Class LaudoReparoTests
         limpeza.Add("DELETE FROM reparo WHERE id = " & reparo)
         limpeza.Add("DELETE FROM reparo_det WHERE id_reparo = " & reparo)
         limpeza.Add("DELETE FROM material_transito WHERE id_docto_reparo = " & reparo)
-        limpeza.Add("DELETE FROM entrada_det WHERE id_entrada IN (SELECT id FROM entrada WHERE id_reparo = " & reparo & ")")
-        limpeza.Add("DELETE FROM diario WHERE id_docto IN (SELECT id FROM entrada WHERE id_reparo = " & reparo & ")")
+        ' The entries the return makes, with what their effecting writes beside them.
         limpeza.Add("DELETE FROM entrada WHERE id_reparo = " & reparo)
+        For Each tabela As String In {"entrada_det WHERE id_entrada", "diario WHERE tipo IN ('E', 'L', 'LR') AND id_docto", "diario_compras WHERE id_docto", "ordem_proc WHERE tipo = 'E' AND id_docto"}
+            limpeza.Add("DELETE FROM " & tabela & " IN (SELECT id FROM entrada WHERE id_reparo = " & reparo & ")")
+        Next
+        Rastro("Reparo N.º " & Format(reparo, "00000") & " enviado")
         limpeza.Add("DELETE FROM material_detalhe WHERE almox = 'OB' AND id = " & material)
 
         ' Envio para Reparo: sent, each unit identified.
@@ -433,6 +454,8 @@ Public Class LaudoReparoTests
         Dim entradaSucata As Integer = CInt(Valor("SELECT id_entrada FROM reparo_det WHERE id_reparo = " & reparo & " AND id_sub = 2"))
         Assert.Equal("MS", Valor("SELECT almox FROM entrada WHERE id = " & entradaSucata))
         Assert.Equal(4.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE almox = 'MS' AND id = " & sucata)))
+        Rastro("Entrada N.º " & entrada & " efetivada")
+        Rastro("Entrada N.º " & entradaSucata & " efetivada")
         retorno.Close()
     End Sub
 
