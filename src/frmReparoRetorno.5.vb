@@ -219,6 +219,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                                             strSQL += "AND `id_sub` = " & DataGridViewRow.Cells("Column3").Value & " "
 
                                             Executar(strSQL, True, True, 0)
+                                            If rbDestinoSucata.Checked Then BaixarTransitoSucata(DataGridViewRow.Cells("Column13").Value, idEntradaExistente)
                                         End If
                                     Next
                                 Else
@@ -351,6 +352,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                                     strSQL += "WHERE `id` = " & DataGridViewRow.Cells("Column13").Value & " "
 
                                     Executar(strSQL, True, True, 0)
+                                    If rbDestinoSucata.Checked Then BaixarTransitoSucata(DataGridViewRow.Cells("Column13").Value, id_entrada)
                                 End If
                             Next
                         Else
@@ -412,6 +414,20 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
         If Reprocessamento = False Then
             LocalizarReparo(CInt(txtCodigoAux.Text), Microsoft.VisualBasic.Left(cmbTipo.Text, 1), False, False)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A unit returned as scrap comes in as the scrap material, so its entry leaves the repair's
+    ''' transit (almox MR) of the unit's own material as it was: this lowers that row by the unit
+    ''' and its share of the value, as an entry of the material itself does, and drops it when none
+    ''' is left.
+    ''' </summary>
+    Private Sub BaixarTransitoSucata(ByVal idReparoDet As Object, ByVal idEntrada As Integer)
+        Executar("UPDATE `material_transito` SET `data_retorno` = ?, `id_docto_entrada` = ?, `saldo_financeiro` = `saldo_financeiro` - `saldo_financeiro` / `saldo_fisico`, " &
+                 "`saldo_fisico` = `saldo_fisico` - 1 WHERE `almox` = 'MR' AND (`id`, `id_docto_reparo`) = (SELECT `id_material`, `id_reparo` FROM `reparo_det` WHERE `id` = ?)",
+                 New Object() {DataAtiva.Date, idEntrada, CLng(idReparoDet)}, True, True, 0)
+        Executar("DELETE FROM `material_transito` WHERE `almox` = 'MR' AND `saldo_fisico` <= 0 AND `id_docto_reparo` = (SELECT `id_reparo` FROM `reparo_det` WHERE `id` = ?)",
+                 New Object() {CLng(idReparoDet)}, True, True, 0)
     End Sub
 
     Private Shared Function TextoSql(ByVal valor As String) As String

@@ -145,8 +145,8 @@ Public Class LaudoReparoTests
     Private Function NovoLaudo(tipo As Integer, setor As Integer) As frmCadastroLaudo
         Dim f As New frmCadastroLaudo
         f.Show(dono)
-        limpeza.Add("DELETE FROM laudo_det WHERE id IN (SELECT id FROM laudo WHERE descricao = 'Laudo " & sufixo & "')")
         limpeza.Add("DELETE FROM laudo WHERE descricao = 'Laudo " & sufixo & "'")
+        limpeza.Add("DELETE FROM laudo_det WHERE id IN (SELECT id FROM laudo WHERE descricao = 'Laudo " & sufixo & "')")
         f.cmbTipoLaudo.SelectedIndex = tipo
         f.txtDescricao.Text = "Laudo " & sufixo
         f.txtResponsavel.Text = "Eng. Laudo"
@@ -273,9 +273,9 @@ Public Class LaudoReparoTests
         Dim setor As Integer = NovoSetor()
         Dim ordem As Integer = Inserir("INSERT INTO ordem (ordem, subordem, tipo) VALUES ('ODD-" & sufixo & "', 'EG" & sufixo & "', 'ODD')", "")
         limpeza.Add("DELETE FROM ordem WHERE id = " & ordem)
-        limpeza.Add("DELETE FROM vida.desativacao_eg WHERE id_laudo IN (SELECT id FROM laudo WHERE descricao = 'EG " & sufixo & "')")
-        limpeza.Add("DELETE FROM laudo_det WHERE id IN (SELECT id FROM laudo WHERE descricao = 'EG " & sufixo & "')")
         limpeza.Add("DELETE FROM laudo WHERE descricao = 'EG " & sufixo & "'")
+        limpeza.Add("DELETE FROM laudo_det WHERE id IN (SELECT id FROM laudo WHERE descricao = 'EG " & sufixo & "')")
+        limpeza.Add("DELETE FROM vida.desativacao_eg WHERE id_laudo IN (SELECT id FROM laudo WHERE descricao = 'EG " & sufixo & "')")
 
         Dim f As New frmCadastroLaudoEquipGeral
         f.Show(dono)
@@ -435,6 +435,7 @@ Public Class LaudoReparoTests
         Dim entrada As Integer = CInt(Valor("SELECT id_entrada FROM reparo_det WHERE id_reparo = " & reparo & " AND id_sub = 1"))
         Assert.Equal("OB", Valor("SELECT almox FROM entrada WHERE id = " & entrada))
         Assert.Equal(1.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE almox = 'OB' AND id = " & material)))
+        Assert.Equal(1.0, CDbl(Valor("SELECT saldo_fisico FROM material_transito WHERE almox = 'MR' AND id_docto_reparo = " & reparo)))
 
         ' ... and the second to scrap (MS), as 4 kg of the scrap material.
         retorno.rbDestinoSucata.Checked = True
@@ -454,6 +455,8 @@ Public Class LaudoReparoTests
         Dim entradaSucata As Integer = CInt(Valor("SELECT id_entrada FROM reparo_det WHERE id_reparo = " & reparo & " AND id_sub = 2"))
         Assert.Equal("MS", Valor("SELECT almox FROM entrada WHERE id = " & entradaSucata))
         Assert.Equal(4.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE almox = 'MS' AND id = " & sucata)))
+        ' Nothing of the repair is left in transit.
+        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM material_transito WHERE almox = 'MR' AND id_docto_reparo = " & reparo)))
         Rastro("Entrada N.º " & entrada & " efetivada")
         Rastro("Entrada N.º " & entradaSucata & " efetivada")
         retorno.Close()
