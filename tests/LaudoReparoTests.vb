@@ -462,4 +462,28 @@ Public Class LaudoReparoTests
         retorno.Close()
     End Sub
 
+    <Fact>
+    Public Sub AlterarIdentificacao_UnidadeSemClassificacaoDoVida()
+        Dim reparo As Integer = Inserir("INSERT INTO reparo (data, data_envio, id_saida, observacao, regional) VALUES ('2026-12-04', '2026-12-04', 0, 'EPR sem classe " & sufixo & "', 1)", "")
+        limpeza.Add("DELETE FROM reparo WHERE id = " & reparo)
+        Inserir("INSERT INTO reparo_det (id_reparo, id_sub, id_material, descricao_material, quantidade_saida) VALUES (" & reparo & ", 1, 9499999, 'Chave sem classe', 1)", "DELETE FROM reparo_det WHERE id_reparo = " & reparo)
+
+        Dim alterar As New frmReparoEnvioAlterarIndividualizacao
+        alterar.Show(dono)
+        alterar.txtCodigoEPR.Text = reparo.ToString
+        Tecla(alterar.txtCodigoEPR, Keys.Enter)
+        Dim forma As String = ""
+        Mensagens(Sub() alterar.btAlterar.PerformClick(),
+                  Sub(d)
+                      Dim ident As frmSaidaIndividualizacao = DirectCast(d, frmSaidaIndividualizacao)
+                      ident.lvMaterial.Items(0).Selected = True
+                      Clicar(ident.lvMaterial)
+                      forma = ident.txtFormaImob.Text
+                      Identificar(d, "SN-X")
+                  End Sub)
+        Assert.Equal("<Não possui class. 367/09>", forma)
+        Assert.Equal("SN-X", Valor("SELECT identificacao FROM reparo_det WHERE id_reparo = " & reparo))
+        alterar.Close()
+    End Sub
+
 End Class
