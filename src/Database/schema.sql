@@ -465,10 +465,14 @@ ALTER TABLE vida.`cad_ordem` ADD COLUMN IF NOT EXISTS dt_inicio DATE NULL, ADD C
   ADD COLUMN IF NOT EXISTS uniao_est_mun DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS doacoes_subvencoes DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS pee DOUBLE NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS pesq_desenv DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS universalizacao DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS outros DOUBLE NOT NULL DEFAULT 0,
   ADD COLUMN IF NOT EXISTS total_part_doacoes DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS total_custos DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS contabilizar TINYINT NOT NULL DEFAULT 1;
+-- the types of order, with their account (frmCadastroLaudo's order search, frmCadOrdem_vida)
 CREATE TABLE IF NOT EXISTS vida.`cad_tipo_ordem` (id_tipo_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, cod_tipo_ordem VARCHAR(20), descricao VARCHAR(150), cod_conta VARCHAR(30), modelo_ordem VARCHAR(10));
 CREATE TABLE IF NOT EXISTS vida.`cad_item_orc` (id_item_orc INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_contrato_concessao` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(150));
 CREATE TABLE IF NOT EXISTS vida.`cad_classificacao` (id_classificacao INT NOT NULL AUTO_INCREMENT PRIMARY KEY, cod_ordem VARCHAR(20), sub_ordem VARCHAR(20), modelo_ordem VARCHAR(5));
+-- the assets an EG laudo deactivates on its ODD (frmCadastroLaudoEquipGeral's Salvar Vida)
+CREATE TABLE IF NOT EXISTS vida.`desativacao_eg` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_laudo INT NOT NULL, data DATE, cod_ordem VARCHAR(30), sub_ordem VARCHAR(30),
+  registro INT, descricao VARCHAR(255), quantidade DOUBLE NOT NULL DEFAULT 0, valor_avaliado DOUBLE NOT NULL DEFAULT 0, destino VARCHAR(50), id_usuario INT, data_hora_usuario DATETIME);
 -- vehicle system database (named by configuration integracao.bd.veiculos): drivers and their hourly cost, vehicles
 CREATE DATABASE IF NOT EXISTS veiculos CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS veiculos.`colaborador` (id INT NOT NULL PRIMARY KEY, nome VARCHAR(150), cpf VARCHAR(20), rg VARCHAR(20), descricao_setor VARCHAR(100), profissao VARCHAR(100));
