@@ -46,6 +46,19 @@ INSERT INTO almox_matriz.fechamento_diario (regional, data_ativa)
   SELECT 1, '2026-12-01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM almox_matriz.fechamento_diario);
 INSERT INTO almox_matriz.configuracao (parametro, valor, descricao)
   SELECT 'modo.Sistema', '0', 'Modo do sistema' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM almox_matriz.configuracao WHERE parametro = 'modo.Sistema');
+-- seed: the settings the jobs read, the integrations pointed at this schema's own databases
+INSERT INTO almox_matriz.configuracao (parametro, valor, descricao) SELECT s.p, s.v, s.d FROM (
+  SELECT 'integracao.bd.contab' p, 'contab' v, 'Banco da contabilidade' d UNION ALL
+  SELECT 'integracao.bd.contab.planocontas', 'contab', 'Banco do plano de contas' UNION ALL
+  SELECT 'integracao.bd.financeiro', 'financeiro_melvodex', 'Banco do financeiro' UNION ALL
+  SELECT 'integracao.bd.vida', 'vida', 'Banco do Vida.NET' UNION ALL
+  SELECT 'integracao.bd.veiculos', 'veiculos', 'Banco do sistema de veículos' UNION ALL
+  SELECT 'tamanho_campo_conta', '21', 'Tamanho da conta contábil (máscara 0000.0.00.00.00.0.000)' UNION ALL
+  SELECT 'pula.lancto.financeiro', 'N', 'Pular o lançamento no financeiro (S/N)' UNION ALL
+  SELECT 'dia.venc.tributo', '20', 'Dia de vencimento dos tributos retidos' UNION ALL
+  SELECT 'espelho.classe_tensao.indice', '-1', 'Classe de tensão da ODI (-1: à escolha)' UNION ALL
+  SELECT 'ano_mes', '202612', 'Mês aberto dos custos de veículos (aaaamm)') s
+  WHERE NOT EXISTS (SELECT 1 FROM almox_matriz.configuracao c WHERE c.parametro = s.p);
 
 -- frmSaida, frmRazao, reparo
 CREATE TABLE IF NOT EXISTS almox_matriz.almox (id VARCHAR(5) PRIMARY KEY);
@@ -203,8 +216,10 @@ ALTER TABLE almox_matriz.custo_reparo ADD COLUMN IF NOT EXISTS id_reparo INT, AD
 -- Each table is created with its key, then the columns these screens read and write are added if missing.
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`entrada` ADD COLUMN IF NOT EXISTS `data_drm` DATE, ADD COLUMN IF NOT EXISTS `data_entrada` DATE, ADD COLUMN IF NOT EXISTS `data_cancelamento` DATE, ADD COLUMN IF NOT EXISTS `data_nf` DATE, ADD COLUMN IF NOT EXISTS `id_usuario_drm` INT, ADD COLUMN IF NOT EXISTS `id_usuario_entrada` INT, ADD COLUMN IF NOT EXISTS `almox` VARCHAR(10), ADD COLUMN IF NOT EXISTS `id_natureza` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `natureza` VARCHAR(50), ADD COLUMN IF NOT EXISTS `conta_deb` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_fornec` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_fornec` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_difal` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_difal` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_imp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_imp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_fecp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_fecp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_ipi` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_ipi` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_transp_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_transp_icms` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_transp_difal` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_transp_difal` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_transp_fecp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_transp_fecp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_deb_imp_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `conta_cred_imp_transp` VARCHAR(30), ADD COLUMN IF NOT EXISTS `contab_manual` VARCHAR(1), ADD COLUMN IF NOT EXISTS `id_ordem` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `ordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `subordem` VARCHAR(20), ADD COLUMN IF NOT EXISTS `tipo_ordem` VARCHAR(10), ADD COLUMN IF NOT EXISTS `regional` INT, ADD COLUMN IF NOT EXISTS `numero_nf` VARCHAR(20), ADD COLUMN IF NOT EXISTS `serie_nf` VARCHAR(10), ADD COLUMN IF NOT EXISTS `chave_eletronica_nf` VARCHAR(44), ADD COLUMN IF NOT EXISTS `id_fornecedor` INT, ADD COLUMN IF NOT EXISTS `nome_fornecedor` VARCHAR(150), ADD COLUMN IF NOT EXISTS `cfop` INT, ADD COLUMN IF NOT EXISTS `valor_nf` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_total_financeiro` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `desconto` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_transp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_destino` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_frete` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_imp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_isentas` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_outras` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `base_icms` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_icms` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `aliquota_icms` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `base_icms_dif` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliquota_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms_substituicao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `vlr_fecp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_custo_odc` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_homem_hora_fabricacao` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `historico_nf` TEXT, ADD COLUMN IF NOT EXISTS `id_tipo_nota` VARCHAR(5), ADD COLUMN IF NOT EXISTS `descr_nota` VARCHAR(100), ADD COLUMN IF NOT EXISTS `codigo_centro_custo` INT, ADD COLUMN IF NOT EXISTS `flag_cancelar_nf` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `obs` TEXT, ADD COLUMN IF NOT EXISTS `ciap` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `simples_nacional` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `apenas_transporte` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_origem` INT, ADD COLUMN IF NOT EXISTS `descr_origem` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_destino` INT, ADD COLUMN IF NOT EXISTS `descr_destino` VARCHAR(100), ADD COLUMN IF NOT EXISTS `id_odc_vida` VARCHAR(255), ADD COLUMN IF NOT EXISTS `item_imobilizado` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `espelhoODI` VARCHAR(20), ADD COLUMN IF NOT EXISTS `chk_info_manual` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_saida` INT, ADD COLUMN IF NOT EXISTS `id_laudo` INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_pcm` INT, ADD COLUMN IF NOT EXISTS `id_setor` INT, ADD COLUMN IF NOT EXISTS `id_centrocusto` INT, ADD COLUMN IF NOT EXISTS `id_reparo` INT;
+ALTER TABLE almox_matriz.`entrada` ADD COLUMN IF NOT EXISTS `contrato` VARCHAR(30), ADD COLUMN IF NOT EXISTS `id_contrato` INT NULL;
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada_det` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.`entrada_det` ADD COLUMN IF NOT EXISTS `id_entrada` INT NOT NULL, ADD COLUMN IF NOT EXISTS `id_material` INT NOT NULL, ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255), ADD COLUMN IF NOT EXISTS `unidade` VARCHAR(10), ADD COLUMN IF NOT EXISTS `quantidade` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_unitario` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_total` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_efetivo` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_total_semimposto` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_reparo` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `desconto_item` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `ipi` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliq_IPI` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `AliqDifal` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `ValorDifal` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `AliqFECP` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `ValorFECP` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliqICMS_ST` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `ValorICMSSubst` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliquota_icms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `icms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `parcela_icms` INT, ADD COLUMN IF NOT EXISTS `valor_isentas` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_outras` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_base_pis_cofins` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliq_pis` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliq_cofins` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_pis` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_cofins` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `cst_icms` VARCHAR(5), ADD COLUMN IF NOT EXISTS `ncm_material` VARCHAR(10), ADD COLUMN IF NOT EXISTS `cfop` INT, ADD COLUMN IF NOT EXISTS `base_difal` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `base_fecp` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `base_icms_subst` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `base_icms` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `nao_contabilizar_icms` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `aliquota_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `valor_icms_dif` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `saldo_fisico_anterior` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `preco_medio_anterior` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `saldo_financeiro_anterior` DECIMAL(15,4) NOT NULL DEFAULT 0;
+ALTER TABLE almox_matriz.`entrada_det` ADD COLUMN IF NOT EXISTS `ipi_base_calc_icms` TINYINT NOT NULL DEFAULT 0;
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada_det_nf` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE almox_matriz.`entrada_det_nf` ADD COLUMN IF NOT EXISTS `id_entrada` INT NOT NULL, ADD COLUMN IF NOT EXISTS `numero_nf` VARCHAR(30), ADD COLUMN IF NOT EXISTS `data_vencimento` DATE, ADD COLUMN IF NOT EXISTS `valor` DECIMAL(15,4) NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(1);
 CREATE TABLE IF NOT EXISTS almox_matriz.`entrada_det_transp` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
@@ -339,7 +354,7 @@ CREATE TABLE IF NOT EXISTS almox_matriz.`laudo_det` (id_det INT NOT NULL AUTO_IN
   destino VARCHAR(50), id_material_destino INT, descr_material_destino VARCHAR(255), unidade_destino VARCHAR(10), quantidade_destino DOUBLE NOT NULL DEFAULT 0,
   valor_destino DOUBLE NOT NULL DEFAULT 0, valor_total_destino DOUBLE NOT NULL DEFAULT 0, almox_destino VARCHAR(5));
 ALTER TABLE almox_matriz.`reparo` ADD COLUMN IF NOT EXISTS `data` DATE NULL, ADD COLUMN IF NOT EXISTS `data_envio` DATE NULL, ADD COLUMN IF NOT EXISTS `data_cancelamento` DATE NULL,
-  ADD COLUMN IF NOT EXISTS `almox` VARCHAR(5), ADD COLUMN IF NOT EXISTS `tipo_ordem` VARCHAR(10);
+  ADD COLUMN IF NOT EXISTS `almox` VARCHAR(5), ADD COLUMN IF NOT EXISTS `tipo_ordem` VARCHAR(10), ADD COLUMN IF NOT EXISTS `data_prazo` DATE NULL;
 ALTER TABLE almox_matriz.`saida` ADD COLUMN IF NOT EXISTS `id_orcamento` INT NULL;
 CREATE TABLE IF NOT EXISTS almox_matriz.`orcamento` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_anual INT, id_string VARCHAR(20), tipo VARCHAR(5), data DATE,
   beneficiado VARCHAR(150), descricao_obra VARCHAR(255), referencia VARCHAR(255), ref_local VARCHAR(255), id_logradouro INT NOT NULL DEFAULT 0, id_logradouro_integracao INT NOT NULL DEFAULT 0,
@@ -401,6 +416,8 @@ CREATE TABLE IF NOT EXISTS contab.ctb_saldos_temp (conta VARCHAR(30) NOT NULL, p
 CREATE TABLE IF NOT EXISTS contab.lote (id INT NOT NULL PRIMARY KEY, status CHAR(1));
 CREATE TABLE IF NOT EXISTS contab.historico_padrao (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(255), ativo TINYINT NOT NULL DEFAULT 1);
 CREATE TABLE IF NOT EXISTS contab.configuracoes (nome VARCHAR(50) NOT NULL PRIMARY KEY, valor VARCHAR(255));
+-- the accounting's open month (aaaamm), the month of the seed's active date: Retornar fechamento anterior compares with it
+INSERT IGNORE INTO contab.configuracoes (nome, valor) VALUES ('ano_mes', '202612');
 -- the company's own chart when no accounting database is named (frmCadastroContabilizacao)
 CREATE TABLE IF NOT EXISTS almox_matriz.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, conta_impressao VARCHAR(30), tipo CHAR(1), grau INT);
 -- financial database (named by configuration integracao.bd.financeiro): cost types, cost centres, contracts and the payables an entry exports
@@ -421,8 +438,8 @@ CREATE TABLE IF NOT EXISTS financeiro_melvodex.vencimentosbaixa (id INT AUTO_INC
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.centro_custo (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_string VARCHAR(30), descricao VARCHAR(150), conta_impressao VARCHAR(30));
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagarcentrocusto (id INT AUTO_INCREMENT PRIMARY KEY, IdCentroCusto INT, Codigo VARCHAR(20), Descricao VARCHAR(100),
   Tabela INT, IdLancamento INT, ValorCentroCusto DOUBLE NOT NULL DEFAULT 0, IdUsuario INT, DataInclusao DATETIME, DataAlteracao DATETIME);
-CREATE TABLE IF NOT EXISTS financeiro_melvodex.tipo_custo (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100), sinal CHAR(1) NOT NULL DEFAULT '+', percentual DOUBLE NOT NULL DEFAULT 0,
-  tributo VARCHAR(20), id_fornecedor INT, historico_padrao VARCHAR(255), ativo TINYINT NOT NULL DEFAULT 1);
+CREATE TABLE IF NOT EXISTS financeiro_melvodex.tipo_custo (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), sinal CHAR(1) NOT NULL DEFAULT '+', percentual DOUBLE NOT NULL DEFAULT 0,
+  tributo VARCHAR(20), id_fornecedor INT NOT NULL DEFAULT 0, historico_padrao VARCHAR(255), ativo TINYINT NOT NULL DEFAULT 1);
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.contrato (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, contrato VARCHAR(30), contratada VARCHAR(150), Valor DECIMAL(15,4) NOT NULL DEFAULT 0,
   ValorReajustado DECIMAL(15,4) NOT NULL DEFAULT 0, valoraditivo DECIMAL(15,4) NOT NULL DEFAULT 0, Finalizado CHAR(1) NOT NULL DEFAULT 'N');
 -- the daily closing's snapshots of stock and transit, one table per day (frmFechamentoDiario, read back by frmFechamentoDiarioVoltarDia)
@@ -442,11 +459,52 @@ CREATE TABLE IF NOT EXISTS vida.`cad_cm3` (id INT NOT NULL PRIMARY KEY, descrica
 CREATE TABLE IF NOT EXISTS vida.`cad_ordem` (id_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento_string VARCHAR(20), part_fin_cons DOUBLE NOT NULL DEFAULT 0,
   id_tipo_ordem INT NOT NULL DEFAULT 0, cod_ordem VARCHAR(30), sub_ordem VARCHAR(30), modelo_ordem VARCHAR(10), descricao VARCHAR(255), cod_conta VARCHAR(30), dt_fim DATE,
   id_tipo_instalacao INT NULL, acoc_dt_emissao DATE NULL);
+ALTER TABLE vida.`cad_ordem` ADD COLUMN IF NOT EXISTS dt_inicio DATE NULL, ADD COLUMN IF NOT EXISTS dt_soli DATE NULL, ADD COLUMN IF NOT EXISTS item_orc INT NULL,
+  ADD COLUMN IF NOT EXISTS id_tipo_ordem_relacionada INT NULL, ADD COLUMN IF NOT EXISTS sub_ordem_relacionada VARCHAR(30), ADD COLUMN IF NOT EXISTS tensao VARCHAR(30),
+  ADD COLUMN IF NOT EXISTS tipo_obra VARCHAR(50), ADD COLUMN IF NOT EXISTS classe_tensao VARCHAR(50), ADD COLUMN IF NOT EXISTS classificacao VARCHAR(50),
+  ADD COLUMN IF NOT EXISTS id_orcamento INT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS tipo CHAR(2), ADD COLUMN IF NOT EXISTS motivo VARCHAR(255),
+  ADD COLUMN IF NOT EXISTS beneficiado VARCHAR(150), ADD COLUMN IF NOT EXISTS endereco VARCHAR(255), ADD COLUMN IF NOT EXISTS entidade VARCHAR(150),
+  ADD COLUMN IF NOT EXISTS cod_engenheiro VARCHAR(20), ADD COLUMN IF NOT EXISTS descr_detalhada TEXT, ADD COLUMN IF NOT EXISTS origem_recursos INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS tipo_compra VARCHAR(50), ADD COLUMN IF NOT EXISTS id_contrato INT NULL, ADD COLUMN IF NOT EXISTS perc_financiado DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS id_programa INT NULL, ADD COLUMN IF NOT EXISTS id_contrato_concessao INT NULL, ADD COLUMN IF NOT EXISTS cm1 INT NULL, ADD COLUMN IF NOT EXISTS cm2 INT NULL,
+  ADD COLUMN IF NOT EXISTS cm3 INT NULL, ADD COLUMN IF NOT EXISTS centro_custo VARCHAR(100), ADD COLUMN IF NOT EXISTS material DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS pessoal DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS serv_terceiros DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS transporte DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS administracao DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS outros_custos DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS joa DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS material_desat DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS enc_financeiro DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS uniao_est_mun DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS doacoes_subvencoes DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS pee DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS pesq_desenv DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS universalizacao DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS outros DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS total_part_doacoes DOUBLE NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS total_custos DOUBLE NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS contabilizar TINYINT NOT NULL DEFAULT 1;
+-- frmCadOrdem_vida's lookups: order types, programmes, budget items, contracts, engineers, concessions, installation types, classifications
+CREATE TABLE IF NOT EXISTS vida.`cad_tipo_ordem` (id_tipo_ordem INT NOT NULL PRIMARY KEY, cod_tipo_ordem VARCHAR(10), descricao VARCHAR(150), cod_conta VARCHAR(30));
+CREATE TABLE IF NOT EXISTS vida.`cad_programa` (id_programa INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS vida.`cad_item_orc` (id_item_orc INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS vida.`cad_contrato` (id_contrato INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS vida.`cad_engenheiro` (cod_engenheiro VARCHAR(20) NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS vida.`cad_contrato_concessao` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS vida.`cad_tipo_instalacao` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150));
+CREATE TABLE IF NOT EXISTS vida.`cad_classificacao` (id_classificacao INT NOT NULL AUTO_INCREMENT PRIMARY KEY, cod_ordem VARCHAR(30), sub_ordem VARCHAR(30), modelo_ordem VARCHAR(10));
 -- vehicle system database (named by configuration integracao.bd.veiculos): drivers and their hourly cost, vehicles
 CREATE DATABASE IF NOT EXISTS veiculos CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS veiculos.`colaborador` (id INT NOT NULL PRIMARY KEY, nome VARCHAR(150), cpf VARCHAR(20), rg VARCHAR(20), descricao_setor VARCHAR(100), profissao VARCHAR(100));
 CREATE TABLE IF NOT EXISTS veiculos.`colaborador_salario` (id_colaborador INT NOT NULL, ano_mes INT NOT NULL, custo_hora DOUBLE NULL);
 CREATE TABLE IF NOT EXISTS veiculos.`veiculo` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150), placa VARCHAR(10), descricao_marca VARCHAR(100), ano INT NULL, modelo VARCHAR(50));
+ALTER TABLE veiculos.`veiculo` ADD COLUMN IF NOT EXISTS km DOUBLE NOT NULL DEFAULT 0;
+-- the vehicles' costs (DRM > Lançamento de Custos, frmLancamentoCusto; > Lançamento de Combustível, frmCustoCombustivel), their products, fuel requisitions
+-- and the vehicle system's open month (configuracoes 'ano_mes': no cost is posted before it)
+CREATE TABLE IF NOT EXISTS veiculos.`tipo_custo` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100));
+CREATE TABLE IF NOT EXISTS veiculos.`custo_outros` (id INT NOT NULL, data DATE, id_tipo_custo INT, descricao_tipo_custo VARCHAR(150), valor DOUBLE NOT NULL DEFAULT 0,
+  id_veiculo INT, descricao_veiculo VARCHAR(200), observacoes TEXT, id_usuario INT, nome_usuario VARCHAR(100), data_usuario DATETIME, KEY (id));
+CREATE TABLE IF NOT EXISTS veiculos.`produto` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150), unidade VARCHAR(10));
+CREATE TABLE IF NOT EXISTS veiculos.`custo_outros_det` (id_custo INT NOT NULL, id_produto INT NOT NULL, descricao_produto VARCHAR(150), unidade_produto VARCHAR(10),
+  quantidade_produto DOUBLE NOT NULL DEFAULT 0, valor_unitario_produto DOUBLE NOT NULL DEFAULT 0, valor_total_produto DOUBLE NOT NULL DEFAULT 0, PRIMARY KEY (id_custo, id_produto));
+CREATE TABLE IF NOT EXISTS veiculos.`requisicao` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, data DATE, indicativo VARCHAR(30), placa VARCHAR(10), id_veiculo INT,
+  descricao_veiculo VARCHAR(150), descricao_requisitante VARCHAR(150), descricao_motorista VARCHAR(150), data_baixa DATE NULL, data_cancelamento DATE NULL);
+CREATE TABLE IF NOT EXISTS veiculos.`custo_combustivel` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, data DATE, id_veiculo INT, descricao_veiculo VARCHAR(150), placa VARCHAR(10),
+  km DOUBLE NOT NULL DEFAULT 0, km_rodado DOUBLE NOT NULL DEFAULT 0, quantidade DOUBLE NOT NULL DEFAULT 0, valor_unitario DOUBLE NOT NULL DEFAULT 0,
+  valor_total DOUBLE NOT NULL DEFAULT 0, media_km_litro DOUBLE NULL, media_km_reais DOUBLE NULL, id_requisicao INT NULL, id_fornecedor INT NULL,
+  descricao_fornecedor VARCHAR(150), id_usuario INT, nome_usuario VARCHAR(100), data_usuario DATETIME);
+CREATE TABLE IF NOT EXISTS veiculos.`configuracoes` (nome VARCHAR(50) NOT NULL PRIMARY KEY, valor VARCHAR(255));
+INSERT IGNORE INTO veiculos.`configuracoes` (nome, valor) VALUES ('ano_mes', '202612');
 -- the costs an entry posts on an order (frmEntradaNFServicos' ODI and ODD)
 CREATE TABLE IF NOT EXISTS vida.`lan_custo` (id_lan_custo INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_tipo_ordem INT, cod_ordem VARCHAR(20), sub_ordem VARCHAR(20), modelo_ordem VARCHAR(5),
   conta VARCHAR(30), titulo VARCHAR(255), valor DECIMAL(15,4) NOT NULL DEFAULT 0, compl_hp VARCHAR(255), cod_tipo_custo INT, id_hp INT, data DATE, num_doc VARCHAR(20), importado_almox INT NOT NULL DEFAULT 0,
@@ -476,6 +534,7 @@ ALTER TABLE almox_matriz.empresa ADD COLUMN IF NOT EXISTS uf CHAR(2) NULL;
 CREATE TABLE IF NOT EXISTS almox_matriz.plano_contas (id INT AUTO_INCREMENT PRIMARY KEY, almox VARCHAR(30), conta VARCHAR(30), regional INT,
   reduzida VARCHAR(30));
 CREATE TABLE IF NOT EXISTS almox_matriz.familia (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(100), controle_individual TINYINT NOT NULL DEFAULT 0);
+ALTER TABLE almox_matriz.familia ADD COLUMN IF NOT EXISTS saldo_fisico TINYINT NOT NULL DEFAULT 0;
 -- lists kept by Cadastros (frmCadastroTabela) that no other code reads: code and description
 CREATE TABLE IF NOT EXISTS almox_matriz.`familia_subordem` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100), id_familia INT, subordem VARCHAR(30));
 CREATE TABLE IF NOT EXISTS almox_matriz.`marca` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(100));
