@@ -22,6 +22,7 @@ Public Class IntegracoesTests
         modPrincipal.usuario.id = 1
         modPrincipal.usuario.login = "almox"
         modPrincipal.usuario.nome = "Usuário Almox"
+        modPrincipal.mySqlDataBase = "almox_matriz"
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -153,6 +154,163 @@ Public Class IntegracoesTests
             Assert.Equal(1, tela.lv.Items.Count)
             tela.lv.Items(0).Selected = True
             Assert.Equal("232,00", tela.txtValorTotal.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RetornoDeReparoCarregaAEPRComSeuPrazo()
+        Sql("INSERT INTO reparo (id, data, data_envio, data_prazo, id_saida, almox, id_empresa, descricao_empresa, regional) VALUES (" & id & ", '2026-12-01', '2026-12-02', '2026-12-20', 0, 'MR', 1, 'Oficina teste', 1)",
+            "DELETE FROM reparo WHERE id = " & id)
+        Sql("INSERT INTO reparo_det (id_reparo, id_sub, id_material, descricao_material, unidade, valor_unitario, valor_total, quantidade_saida) VALUES (" & id & ", 1, " & id & ", 'Medidor', 'UN', 80, 80, 1)",
+            "DELETE FROM reparo_det WHERE id_reparo = " & id)
+        Using principal As New frmPrincipal
+            Dim tela = PeloMenu(Of frmReparoRetorno)(principal, "MenuMovimentacoes_Reparo_RetornoReparo")
+            tela.txtCodigo.Text = CStr(id)
+            Enter(tela.txtCodigo)
+            Assert.Equal("20/12/2026", tela.txtDataPrazo.Text)
+            Assert.Equal("Oficina teste", tela.txtDescrFornecedor.Text)
+            Assert.Equal(1, tela.DataGridView1.Rows.Count)
+            Assert.True(tela.btEfetivar.Enabled)
+            tela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportacaoSeniorErpGravaONotaEOsItensNoArquivo()
+        Dim pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "senior" & id)
+        IO.Directory.CreateDirectory(pasta)
+        Sql("INSERT INTO fornecedor (id, nome, cnpj, uf) VALUES (" & id & ", 'Fornecedor Sênior', '11.222.333/0001-44', 'MG')", "DELETE FROM fornecedor WHERE id = " & id)
+        Sql("INSERT INTO material (id, descricao, unidade, codigo_ncm) VALUES (" & id & ", 'Cabo', 'M', '85444900')", "DELETE FROM material WHERE id = " & id)
+        Sql("INSERT INTO entrada (id, data_entrada, data_nf, almox, natureza, numero_nf, serie_nf, chave_eletronica_nf, id_fornecedor, nome_fornecedor, valor_nf, regional) VALUES (" &
+            id & ", '2026-12-05', '2026-12-04', '03', 'Compras', '777', '1', '31261211222333000144550010000007771000007770', " & id & ", 'Fornecedor Sênior', 130, 1)", "DELETE FROM entrada WHERE id = " & id)
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, icms, ipi, ipi_base_calc_icms, cst_icms) VALUES (" &
+            id & ", " & id & ", 'Cabo', 'M', 10, 12, 120, 10, 5, 1, '000')", "DELETE FROM entrada_det WHERE id_entrada = " & id)
+        Using principal As New frmPrincipal
+            Dim tela = PeloMenu(Of frmExportacaoNotaFiscalSeniorErp)(principal, "MenuExportacaoNfSeniorErp")
+            tela.txtCodigoFornecedor.Text = CStr(id)
+            Mensagens(Sub() tela.btListar.PerformClick())
+            Assert.Equal(1, tela.lvNf.CheckedItems.Count)
+            tela.FolderBrowserDialog1.SelectedPath = pasta
+            Dim textos As New List(Of String)
+            Using relogio As New Windows.Forms.Timer With {.Interval = 50}
+                AddHandler relogio.Tick,
+                    Sub()
+                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                            If f.GetType().Name = "MessageBoxForm" Then
+                                textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                f.Close()
+                            ElseIf f.Modal AndAlso f.AcceptButton IsNot Nothing Then
+                                f.AcceptButton.PerformClick()
+                            End If
+                        Next
+                    End Sub
+                relogio.Start()
+                tela.btProcessar.PerformClick()
+            End Using
+            Assert.Equal({"Arquivo exportado com sucesso!"}, textos)
+            Dim linhas As String() = IO.File.ReadAllLines(IO.Path.Combine(pasta, "NF_2026-12-01_2026-12-31_.TXT"))
+            ' The header sums the IPI of the items whose IPI counts in the ICMS base; the item adds its ICMS to its value.
+            Assert.Contains("|777|777|05/12/2026|04/12/2026|", linhas(0))
+            Assert.Contains("|1|1,00|5,00|", linhas(0))
+            Assert.StartsWith("2|" & id & "|||85444900|0|12,00|||M|10,00|", linhas(1))
+            Assert.Contains("|130,00|5,00|", linhas(1))
+            tela.Close()
+        End Using
+        IO.Directory.Delete(pasta, True)
+    End Sub
+
+    <Fact>
+    Public Sub OrdemDeCompraVidaAbreComAIntegracaoDoVida()
+        Using principal As New frmPrincipal
+            Dim tela As frmCadOrdem_vida = Nothing
+            Assert.Empty(Mensagens(Sub() tela = PeloMenu(Of frmCadOrdem_vida)(principal, "OrdemDeCompraODCVidaToolStripMenuItem")))
+            Assert.True(tela.Visible)
+            tela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RetornarFechamentoAnteriorVoltaOEstoqueEADataDoDia()
+        ' A regional of its own, so that only its balances and closings go back.
+        modPrincipal.intRegional = 90 + id Mod 9
+        modPrincipal.strNomeEmpresa = "matriz"
+        modPrincipal.DataAtiva = New Date(2026, 12, 10)
+        Dim foto As String = "material_matriz_" & modPrincipal.intRegional & "_20261205"
+        Sql("CREATE TABLE almox.`" & foto & "` LIKE material_detalhe", "DROP TABLE IF EXISTS almox.`" & foto & "`")
+        Sql("INSERT INTO almox.`" & foto & "` (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (" & id & ", 'OB', " & modPrincipal.intRegional & ", 5, 50, 10)")
+        Sql("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (" & id & ", 'OB', " & modPrincipal.intRegional & ", 8, 80, 10)",
+            "DELETE FROM material_detalhe WHERE regional = " & modPrincipal.intRegional)
+        Sql("INSERT INTO fechamento_diario (regional, data_ativa) VALUES (" & modPrincipal.intRegional & ", '2026-12-10')", "DELETE FROM fechamento_diario WHERE regional = " & modPrincipal.intRegional)
+        Using principal As New frmPrincipal
+            Dim tela = PeloMenu(Of frmFechamentoDiarioVoltarDia)(principal, "RetornarFechamentoAnteriorToolStripMenuItem1")
+            tela.txtMesAno.Value = New Date(2026, 12, 1)
+            tela.btPesquisar.PerformClick()
+            Assert.Equal("05/12/2026", tela.listDia.Items(0).SubItems(1).Text)
+            tela.listDia.Items(0).Selected = True
+            ' The day is in the accounting's open month (contab.configuracoes 'ano_mes'): no warning of a closed month.
+            Dim textos = Mensagens(Sub() tela.btProcessar.PerformClick())
+            Assert.DoesNotContain(textos, Function(t) t.StartsWith("A data selecionada já foi fechada"))
+            Assert.Contains(textos, Function(t) t.StartsWith("Retorno concluído com sucesso!"))
+            Assert.Equal(5.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE id = " & id & " AND regional = " & modPrincipal.intRegional)))
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM fechamento_diario WHERE regional = " & modPrincipal.intRegional)))
+            Assert.Equal(New Date(2026, 12, 5), modPrincipal.DataAtiva)
+            tela.Close()
+        End Using
+    End Sub
+
+    ''' A supplier, a purchase natureza, the accounts of the chart (contab) and a local order that
+    ''' points at its order in Vida: what a DRM of Compras rests on.
+    Private Sub PrepararCompra(almox As String)
+        Sql("INSERT INTO fornecedor (id, nome, cnpj, fornecedor, uf) VALUES (" & id & ", 'Fornecedor " & id & "', '11.222.333/0001-44', 1, 'MG')", "DELETE FROM fornecedor WHERE id = " & id)
+        Sql("INSERT INTO almox (id, descricao) VALUES ('" & almox & "', 'Almox teste')", "DELETE FROM almox WHERE id = '" & almox & "'")
+        Sql("INSERT INTO natureza (id, tipo, almox, movimento, regional, conta_deb, conta_cred, descricao, preco_medio) VALUES (" & id & ", 'Compras', '" & almox & "', 'E', 1, '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', 'Compra teste', 1)",
+            "DELETE FROM natureza WHERE id = " & id)
+        Sql("INSERT INTO material (id, descricao, unidade) VALUES (" & id & ", 'Cabo " & id & "', 'M')", "DELETE FROM material WHERE id = " & id)
+        limpeza.Add("DELETE FROM material_detalhe WHERE id = " & id)
+        Sql("INSERT INTO contab.plano_contas (conta_impressao, conta, descricao, id_empresa, ativo) VALUES ('1101.1.01.01.01.1.001', '1101.1.01.01.01.1.001', 'Estoque', 1, 1), ('2101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', 'Fornecedores', 1, 1)",
+            "DELETE FROM contab.plano_contas WHERE conta IN ('1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001')")
+        Sql("INSERT INTO vida.cad_ordem (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, modelo_ordem, descricao, cod_conta) VALUES (" & id & ", 3, 'OC" & id & "', '01', 'ODC', 'Obra teste', '1.3.2.01')",
+            "DELETE FROM vida.cad_ordem WHERE id_ordem = " & id)
+        Sql("INSERT INTO ordem (id, ordem, subordem, tipo, descricao, id_vida) VALUES (" & id & ", 'OC" & id & "', '01', 'ODC', 'Obra teste', " & id & ")", "DELETE FROM ordem WHERE id = " & id)
+        limpeza.Add("DELETE FROM vida.lan_custo WHERE cod_ordem = 'OC" & id & "'")
+        For Each tabela As String In {"pagarvalor", "pagarcentrocusto"}
+            limpeza.Add("DELETE FROM financeiro_melvodex." & tabela & " WHERE IdLancamento IN (SELECT IdLancamento FROM financeiro_melvodex.pagar WHERE id_origem = " & id & ")")
+        Next
+        limpeza.Add("DELETE FROM financeiro_melvodex.vencimentos WHERE IdLancamentos IN (SELECT IdLancamento FROM financeiro_melvodex.pagar WHERE id_origem = " & id & ")")
+        limpeza.Add("DELETE FROM financeiro_melvodex.pagar WHERE id_origem = " & id)
+        limpeza.Add("DELETE FROM diario WHERE id_docto = " & id)
+        limpeza.Add("DELETE FROM diario_compras WHERE id_docto = " & id)
+    End Sub
+
+    <Fact>
+    Public Sub DRMEfetivadaNaEntradaGravaEstoqueDiarioContasAPagarECustosDoVida()
+        Dim almox As String = "W" & id Mod 1000
+        PrepararCompra(almox)
+        Sql("INSERT INTO entrada (id, data_drm, data_nf, almox, natureza, id_natureza, numero_nf, serie_nf, id_fornecedor, nome_fornecedor, valor_nf, regional, historico_nf, " &
+            "conta_deb, conta_cred, conta_deb_fornec, conta_cred_fornec, id_ordem, ordem, subordem, tipo_ordem, contrato) VALUES (" & id & ", '2026-12-08', '2026-12-07', '" & almox & "', 'Compras', " & id &
+            ", 'NF" & id & "', '1', " & id & ", 'Fornecedor " & id & "', 150, 1, 'Compra de cabos', '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', " &
+            id & ", 'OC" & id & "', '01', 'ODC', 'CT-1')", "DELETE FROM entrada WHERE id = " & id)
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, valor_total_semimposto) VALUES (" & id & ", " & id & ", 'Cabo', 'M', 10, 15, 150, 150)",
+            "DELETE FROM entrada_det WHERE id_entrada = " & id)
+        Sql("INSERT INTO entrada_det_nf (id_entrada, numero_nf, data_vencimento, valor) VALUES (" & id & ", 'NF" & id & "', '2027-01-10', 150)", "DELETE FROM entrada_det_nf WHERE id_entrada = " & id)
+        ' The warehouse mode the main window sets on opening (its default instance is the one read).
+        Global.Almox.My.MyProject.Forms.frmPrincipal.almox_compras_projeto = "almox"
+        Using principal As New frmPrincipal
+            Dim tela = PeloMenu(Of frmEntrada)(principal, "EntradaToolStripMenuItem")
+            tela.txtCodigo.Text = CStr(id)
+            Enter(tela.txtCodigo)
+            tela.dtpDataEntrada.Value = New Date(2026, 12, 10)
+            Mensagens(Sub() tela.btEfetivar.PerformClick())
+            Assert.Equal(New Date(2026, 12, 10), CDate(Valor("SELECT data_entrada FROM entrada WHERE id = " & id)))
+            Assert.Equal(10.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE id = " & id & " AND almox = '" & almox & "'")))
+            Assert.Equal(150.0, CDbl(Valor("SELECT valor FROM diario WHERE tipo = 'E' AND id_docto = " & id)))
+            Assert.Equal("CT-1", Valor("SELECT Contrato FROM financeiro_melvodex.pagar WHERE id_origem = " & id))
+            Assert.Equal(150.0, CDbl(Valor("SELECT ValorDocumento FROM financeiro_melvodex.pagar WHERE id_origem = " & id)))
+            Assert.Equal(New Date(2027, 1, 10), CDate(Valor("SELECT v.DataVencimento FROM financeiro_melvodex.vencimentos v, financeiro_melvodex.pagar p WHERE v.IdLancamentos = p.IdLancamento AND p.id_origem = " & id)))
+            ' The order's costs in Vida: the value net of taxes (10) and the document's (9), both linked to the entry.
+            Assert.Equal("150,0000 150,0000", String.Join(" ", {10, 9}.Select(Function(c) CStr(Valor("SELECT valor FROM vida.lan_custo WHERE cod_ordem = 'OC" & id & "' AND num_doc = 'NF" & id & "' AND cod_tipo_custo = " & c)))))
+            Assert.Equal(CStr(Valor("SELECT GROUP_CONCAT(id_lan_custo ORDER BY id_lan_custo) FROM vida.lan_custo WHERE cod_ordem = 'OC" & id & "'")), Valor("SELECT id_odc_vida FROM entrada WHERE id = " & id))
+            tela.Close()
         End Using
     End Sub
 
