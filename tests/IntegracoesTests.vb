@@ -314,4 +314,48 @@ Public Class IntegracoesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DRMLSalvaComVencimentoGravaAContaAPagar()
+        Dim almox As String = "W" & id Mod 1000
+        PrepararCompra(almox)
+        Sql("UPDATE fornecedor SET cod_almox = '" & almox & "', id_uf = 31, conta_ctb = '2101.1.01.01.01.1.001' WHERE id = " & id)
+        Sql("INSERT IGNORE INTO tipo_nota (id, descricao) VALUES (2, 'NF-e')")
+        limpeza.Add("DELETE FROM entrada_det WHERE id_entrada IN (SELECT id FROM entrada WHERE id_fornecedor = " & id & ")")
+        limpeza.Add("DELETE FROM entrada_det_nf WHERE id_entrada IN (SELECT id FROM entrada WHERE id_fornecedor = " & id & ")")
+        limpeza.Add("DELETE FROM diario WHERE id_docto IN (SELECT id FROM entrada WHERE id_fornecedor = " & id & ")")
+        limpeza.Add("DELETE FROM entrada WHERE id_fornecedor = " & id)
+        Using frm As New FrmEntradaNFe
+            frm.Show()
+            frm.txtNumeroNF.Text = "NF" & id
+            frm.txtSerieNf.Text = "1"
+            frm.txtCFOP.Text = "1253"
+            frm.cmbTipoNotaFiscal.SelectedIndex = frm.cmbTipoNotaFiscal.FindString("2 - ")
+            frm.LocalizarFornecedor(id)
+            frm.dtpDataEmissao.Value = New Date(2026, 12, 9)
+            frm.dtpDataRecebimento.Value = New Date(2026, 12, 10)
+            frm.TxtCodigoCentroCusto.Text = "7"
+            frm.txtChaveEletronica.Text = ""
+            frm.txtValorTotalNF.Text = "100,00"
+            frm.TabControl1.SelectedTab = frm.TabPage3
+            frm.LocalizarMaterial(CStr(id))
+            frm.txtQtdeMaterial.Text = "10"
+            frm.txtValorUnitMaterial.Text = "10,00"
+            frm.txtValorTotalItemMaterial.Text = "100,00"
+            frm.btAddMaterial.PerformClick()
+            frm.TabControl1.SelectedTab = frm.TabPage4
+            frm.chkVencimentoNF.Checked = True
+            frm.txtDtVencimentoNF.Value = New Date(2027, 1, 15)
+            frm.txtValorVencimentoNF.Text = "100,00"
+            frm.btAddVencimento.PerformClick()
+            Assert.Contains("Registro salvo e efetivado com sucesso!", Mensagens(Sub() frm.ToolStripButton4.PerformClick()))
+            Dim entrada As String = frm.txtCodigoAux.Text
+            limpeza.Add("DELETE FROM financeiro_melvodex.vencimentos WHERE IdLancamentos IN (SELECT IdLancamento FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada & ")")
+            limpeza.Add("DELETE FROM financeiro_melvodex.pagarvalor WHERE IdLancamento IN (SELECT IdLancamento FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada & ")")
+            limpeza.Add("DELETE FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada)
+            Assert.Equal(id & "|100", Valor("SELECT CONCAT_WS('|', Fornecedor, ValorDocumento) FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada))
+            Assert.Equal(100.0, CDbl(Valor("SELECT v.Valor FROM financeiro_melvodex.pagarvalor v, financeiro_melvodex.pagar p WHERE v.IdLancamento = p.IdLancamento AND p.id_origem = " & entrada)))
+            Assert.Equal(New Date(2027, 1, 15), CDate(Valor("SELECT v.DataVencimento FROM financeiro_melvodex.vencimentos v, financeiro_melvodex.pagar p WHERE v.IdLancamentos = p.IdLancamento AND p.id_origem = " & entrada)))
+        End Using
+    End Sub
+
 End Class
