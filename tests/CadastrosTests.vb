@@ -44,9 +44,11 @@ Public Class CadastrosTests
     End Sub
 
     Private Sub Configurar(parametro As String, valor As String)
-        modMySQL.Executar("DELETE FROM configuracao WHERE parametro = '" & parametro & "'", False, False, 0)
+        ' The schema's own setting is set aside and put back afterwards.
+        modMySQL.Executar("UPDATE configuracao SET parametro = '" & parametro & "#' WHERE parametro = '" & parametro & "'", False, False, 0)
         Executar("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('" & parametro & "', '" & valor & "', 'teste')",
                  "DELETE FROM configuracao WHERE parametro = '" & parametro & "'")
+        limpeza.Add("UPDATE configuracao SET parametro = '" & parametro & "' WHERE parametro = '" & parametro & "#'")
     End Sub
 
     ''' Runs acao while message boxes are answered as they open (botao, or OK where the box has no

@@ -267,6 +267,11 @@ Public Class ComprasCombustivelAvaliacaoTests
         limpeza.Add("DELETE FROM entrada_det_nf WHERE id_entrada IN (SELECT id FROM entrada WHERE numero_nf = '" & numero & "')")
         limpeza.Add("DELETE FROM diario WHERE id_docto IN (SELECT id FROM entrada WHERE numero_nf = '" & numero & "')")
         limpeza.Add("DELETE FROM entrada WHERE numero_nf = '" & numero & "'")
+        ' The payable the save exports to the financial database (integracao.bd.financeiro); run in reverse, after its lines.
+        limpeza.Add("DELETE FROM financeiro_melvodex.pagar WHERE NumeroDocumento = '" & numero & "'")
+        For Each tabela As String In {"vencimentos v JOIN financeiro_melvodex.pagar p ON v.IdLancamentos", "pagarvalor v JOIN financeiro_melvodex.pagar p ON v.IdLancamento", "pagarcentrocusto v JOIN financeiro_melvodex.pagar p ON v.IdLancamento"}
+            limpeza.Add("DELETE v FROM financeiro_melvodex." & tabela & " = p.IdLancamento WHERE p.NumeroDocumento = '" & numero & "'")
+        Next
         Try
             Using frm As FrmEntradaCombustivel = AbrirCombustivel()
                 ' Imported: note, supplier (by its CNPJ), the diesel line with PIS/COFINS, one due date.

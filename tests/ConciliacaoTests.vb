@@ -34,7 +34,7 @@ Public Class ConciliacaoTests
             "DELETE FROM contab.ctb_diario_header WHERE id_header IN (91901, 91902)",
             "DELETE FROM diario WHERE id_docto = 91901 AND tipo = 'ZC'",
             "DELETE FROM plano_contas WHERE almox = 'ZC'",
-            "DELETE FROM configuracao WHERE parametro = 'integracao.bd.contab'"}
+            "DELETE FROM configuracao WHERE parametro = 'integracao.bd.contab' AND descricao = 'teste'"}
         For Each comando In limpeza
             modMySQL.Executar(comando, False, False, 0)
         Next

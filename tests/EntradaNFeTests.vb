@@ -37,6 +37,11 @@ Public Class EntradaNFeTests
                 Sql("DELETE FROM " & tabela & " WHERE id_entrada = " & entrada)
             Next
             Sql("DELETE FROM diario WHERE id_docto = " & entrada)
+            ' The payable the save exports to the financial database (integracao.bd.financeiro).
+            For Each tabela As String In {"vencimentos v JOIN financeiro_melvodex.pagar p ON v.IdLancamentos", "pagarvalor v JOIN financeiro_melvodex.pagar p ON v.IdLancamento", "pagarcentrocusto v JOIN financeiro_melvodex.pagar p ON v.IdLancamento"}
+                Sql("DELETE v FROM financeiro_melvodex." & tabela & " = p.IdLancamento WHERE p.id_origem = " & entrada)
+            Next
+            Sql("DELETE FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada)
             Sql("DELETE FROM entrada WHERE id = " & entrada)
         Next
         Sql("DELETE FROM config_xml_drml WHERE id_material = " & id)

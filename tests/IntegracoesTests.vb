@@ -38,6 +38,15 @@ Public Class IntegracoesTests
         If desfazer <> "" Then limpeza.Add(desfazer)
     End Sub
 
+    ''' Inserts a row of a table that numbers its rows (the id is left to the table, so that the
+    ''' numbers other tests read keep their length) and returns its number; chave names the key
+    ''' for the row's removal when the test ends.
+    Private Function Inserir(comando As String, tabela As String, Optional chave As String = "id") As Integer
+        Sql(comando)
+        Inserir = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        limpeza.Add("DELETE FROM " & tabela & " WHERE " & chave & " = " & Inserir)
+    End Function
+
     Private Shared Function Valor(consulta As String) As Object
         Dim rs As New Recordset
         Assert.True(modMySQL.Consultar(consulta, rs, False), consulta)
@@ -91,7 +100,10 @@ Public Class IntegracoesTests
             Dim tela = PeloMenu(Of frmCadastroTabela)(principal, "CustosToolStripMenuItem")
             Dim campos = tela.GroupBox1.Controls.OfType(Of TextBox).ToList()
             campos(1).Text = descricao
-            Assert.Equal({"Registro gravado com sucesso!"}, Mensagens(Sub() tela.btSalvar.PerformClick()))
+            Dim textos = Mensagens(Sub() tela.btSalvar.PerformClick())
+            Assert.True(textos.SequenceEqual({"Registro gravado com sucesso!"}), String.Join(vbLf, textos))
+            ' The table numbers the new cost type.
+            Assert.True(CLng(campos(0).Text) > 0)
             Assert.Equal(CLng(campos(0).Text), CLng(Valor("SELECT id FROM financeiro_melvodex.tipo_custo WHERE descricao = '" & descricao & "'")))
             tela.Close()
         End Using
@@ -129,15 +141,14 @@ Public Class IntegracoesTests
     <Fact>
     Public Sub LancamentoDeCombustivelGravaEListaOAbastecimento()
         Sql("INSERT INTO veiculos.veiculo (id, descricao, placa, km) VALUES (" & id & ", 'Caminhão', 'ABC1D23', 45000)", "DELETE FROM veiculos.veiculo WHERE id = " & id)
-        Sql("INSERT INTO veiculos.requisicao (id, data, id_veiculo, descricao_requisitante, descricao_motorista) VALUES (" & id & ", '2026-12-09', " & id & ", 'Setor de obras', 'João')",
-            "DELETE FROM veiculos.requisicao WHERE id = " & id)
+        Dim requisicao As Integer = Inserir("INSERT INTO veiculos.requisicao (data, id_veiculo, descricao_requisitante, descricao_motorista) VALUES ('2026-12-09', " & id & ", 'Setor de obras', 'João')", "veiculos.requisicao")
         limpeza.Add("DELETE FROM veiculos.custo_combustivel WHERE id_veiculo = " & id)
         Using drm As New frmEntradaDRM
             drm.Show()
             drm.TabControl1.SelectedTab = drm.TabPage7
             drm.txtLancCombVeic.PerformClick()
             Dim tela = drm.OwnedForms.OfType(Of frmCustoCombustivel).Single()
-            tela.txtCodigoRequisicao.Text = CStr(id)
+            tela.txtCodigoRequisicao.Text = CStr(requisicao)
             Enter(tela.txtCodigoRequisicao)
             Assert.Equal("João", tela.txtMotorista.Text)
             Assert.Equal("45000", tela.txtKmAtual.Text)
@@ -148,8 +159,8 @@ Public Class IntegracoesTests
             tela.txtValorUnitario.Text = "5,80"
             tela.txtValorTotal.Text = "232,00"
             Assert.Empty(Mensagens(Sub() tela.btAdd.PerformClick()))
-            Assert.Equal(8.0, CDbl(Valor("SELECT media_km_litro FROM veiculos.custo_combustivel WHERE id_veiculo = " & id & " AND id_requisicao = " & id)))
-            Assert.Equal(New Date(2026, 12, 10), CDate(Valor("SELECT data_baixa FROM veiculos.requisicao WHERE id = " & id)))
+            Assert.Equal(8.0, CDbl(Valor("SELECT media_km_litro FROM veiculos.custo_combustivel WHERE id_veiculo = " & id & " AND id_requisicao = " & requisicao)))
+            Assert.Equal(New Date(2026, 12, 10), CDate(Valor("SELECT data_baixa FROM veiculos.requisicao WHERE id = " & requisicao)))
             ' The entry listed for the vehicle loads again when chosen.
             Assert.Equal(1, tela.lv.Items.Count)
             tela.lv.Items(0).Selected = True
@@ -159,13 +170,12 @@ Public Class IntegracoesTests
 
     <Fact>
     Public Sub RetornoDeReparoCarregaAEPRComSeuPrazo()
-        Sql("INSERT INTO reparo (id, data, data_envio, data_prazo, id_saida, almox, id_empresa, descricao_empresa, regional) VALUES (" & id & ", '2026-12-01', '2026-12-02', '2026-12-20', 0, 'MR', 1, 'Oficina teste', 1)",
-            "DELETE FROM reparo WHERE id = " & id)
-        Sql("INSERT INTO reparo_det (id_reparo, id_sub, id_material, descricao_material, unidade, valor_unitario, valor_total, quantidade_saida) VALUES (" & id & ", 1, " & id & ", 'Medidor', 'UN', 80, 80, 1)",
-            "DELETE FROM reparo_det WHERE id_reparo = " & id)
+        Dim reparo As Integer = Inserir("INSERT INTO reparo (data, data_envio, data_prazo, id_saida, almox, id_empresa, descricao_empresa, regional) VALUES ('2026-12-01', '2026-12-02', '2026-12-20', 0, 'MR', 1, 'Oficina teste', 1)", "reparo")
+        Sql("INSERT INTO reparo_det (id_reparo, id_sub, id_material, descricao_material, unidade, valor_unitario, valor_total, quantidade_saida) VALUES (" & reparo & ", 1, " & id & ", 'Medidor', 'UN', 80, 80, 1)",
+            "DELETE FROM reparo_det WHERE id_reparo = " & reparo)
         Using principal As New frmPrincipal
             Dim tela = PeloMenu(Of frmReparoRetorno)(principal, "MenuMovimentacoes_Reparo_RetornoReparo")
-            tela.txtCodigo.Text = CStr(id)
+            tela.txtCodigo.Text = CStr(reparo)
             Enter(tela.txtCodigo)
             Assert.Equal("20/12/2026", tela.txtDataPrazo.Text)
             Assert.Equal("Oficina teste", tela.txtDescrFornecedor.Text)
@@ -181,10 +191,10 @@ Public Class IntegracoesTests
         IO.Directory.CreateDirectory(pasta)
         Sql("INSERT INTO fornecedor (id, nome, cnpj, uf) VALUES (" & id & ", 'Fornecedor Sênior', '11.222.333/0001-44', 'MG')", "DELETE FROM fornecedor WHERE id = " & id)
         Sql("INSERT INTO material (id, descricao, unidade, codigo_ncm) VALUES (" & id & ", 'Cabo', 'M', '85444900')", "DELETE FROM material WHERE id = " & id)
-        Sql("INSERT INTO entrada (id, data_entrada, data_nf, almox, natureza, numero_nf, serie_nf, chave_eletronica_nf, id_fornecedor, nome_fornecedor, valor_nf, regional) VALUES (" &
-            id & ", '2026-12-05', '2026-12-04', '03', 'Compras', '777', '1', '31261211222333000144550010000007771000007770', " & id & ", 'Fornecedor Sênior', 130, 1)", "DELETE FROM entrada WHERE id = " & id)
+        Dim entrada As Integer = Inserir("INSERT INTO entrada (data_entrada, data_nf, almox, natureza, numero_nf, serie_nf, chave_eletronica_nf, id_fornecedor, nome_fornecedor, valor_nf, regional) VALUES (" &
+            "'2026-12-05', '2026-12-04', '03', 'Compras', '777', '1', '31261211222333000144550010000007771000007770', " & id & ", 'Fornecedor Sênior', 130, 1)", "entrada")
         Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, icms, ipi, ipi_base_calc_icms, cst_icms) VALUES (" &
-            id & ", " & id & ", 'Cabo', 'M', 10, 12, 120, 10, 5, 1, '000')", "DELETE FROM entrada_det WHERE id_entrada = " & id)
+            entrada & ", " & id & ", 'Cabo', 'M', 10, 12, 120, 10, 5, 1, '000')", "DELETE FROM entrada_det WHERE id_entrada = " & entrada)
         Using principal As New frmPrincipal
             Dim tela = PeloMenu(Of frmExportacaoNotaFiscalSeniorErp)(principal, "MenuExportacaoNfSeniorErp")
             tela.txtCodigoFornecedor.Text = CStr(id)
@@ -259,57 +269,66 @@ Public Class IntegracoesTests
     End Sub
 
     ''' A supplier, a purchase natureza, the accounts of the chart (contab) and a local order that
-    ''' points at its order in Vida: what a DRM of Compras rests on.
-    Private Sub PrepararCompra(almox As String)
-        Sql("INSERT INTO fornecedor (id, nome, cnpj, fornecedor, uf) VALUES (" & id & ", 'Fornecedor " & id & "', '11.222.333/0001-44', 1, 'MG')", "DELETE FROM fornecedor WHERE id = " & id)
+    ''' points at its order in Vida: what a DRM of Compras rests on. Returns the natureza and the order.
+    Private Function PrepararCompra(almox As String) As Integer()
+        Sql("INSERT INTO fornecedor (id, nome, cnpj, fornecedor, uf, id_uf, cod_almox, conta_ctb) VALUES (" & id & ", 'Fornecedor " & id & "', '11.222.333/0001-44', 1, 'MG', 31, '" & almox & "', '2101.1.01.01.01.1.001')",
+            "DELETE FROM fornecedor WHERE id = " & id)
         Sql("INSERT INTO almox (id, descricao) VALUES ('" & almox & "', 'Almox teste')", "DELETE FROM almox WHERE id = '" & almox & "'")
-        Sql("INSERT INTO natureza (id, tipo, almox, movimento, regional, conta_deb, conta_cred, descricao, preco_medio) VALUES (" & id & ", 'Compras', '" & almox & "', 'E', 1, '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', 'Compra teste', 1)",
-            "DELETE FROM natureza WHERE id = " & id)
+        Dim natureza As Integer = Inserir("INSERT INTO natureza (tipo, almox, movimento, regional, conta_deb, conta_cred, descricao, preco_medio) VALUES ('Compras', '" & almox & "', 'E', 1, '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', 'Compra teste', 1)", "natureza")
         Sql("INSERT INTO material (id, descricao, unidade) VALUES (" & id & ", 'Cabo " & id & "', 'M')", "DELETE FROM material WHERE id = " & id)
         limpeza.Add("DELETE FROM material_detalhe WHERE id = " & id)
         Sql("INSERT INTO contab.plano_contas (conta_impressao, conta, descricao, id_empresa, ativo) VALUES ('1101.1.01.01.01.1.001', '1101.1.01.01.01.1.001', 'Estoque', 1, 1), ('2101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', 'Fornecedores', 1, 1)",
             "DELETE FROM contab.plano_contas WHERE conta IN ('1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001')")
-        Sql("INSERT INTO vida.cad_ordem (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, modelo_ordem, descricao, cod_conta) VALUES (" & id & ", 3, 'OC" & id & "', '01', 'ODC', 'Obra teste', '1.3.2.01')",
-            "DELETE FROM vida.cad_ordem WHERE id_ordem = " & id)
-        Sql("INSERT INTO ordem (id, ordem, subordem, tipo, descricao, id_vida) VALUES (" & id & ", 'OC" & id & "', '01', 'ODC', 'Obra teste', " & id & ")", "DELETE FROM ordem WHERE id = " & id)
+        Dim ordemVida As Integer = Inserir("INSERT INTO vida.cad_ordem (id_tipo_ordem, cod_ordem, sub_ordem, modelo_ordem, descricao, cod_conta) VALUES (3, 'OC" & id & "', '01', 'ODC', 'Obra teste', '1.3.2.01')", "vida.cad_ordem", "id_ordem")
+        Dim ordem As Integer = Inserir("INSERT INTO ordem (ordem, subordem, tipo, descricao, id_vida) VALUES ('OC" & id & "', '01', 'ODC', 'Obra teste', " & ordemVida & ")", "ordem")
         limpeza.Add("DELETE FROM vida.lan_custo WHERE cod_ordem = 'OC" & id & "'")
-        For Each tabela As String In {"pagarvalor", "pagarcentrocusto"}
-            limpeza.Add("DELETE FROM financeiro_melvodex." & tabela & " WHERE IdLancamento IN (SELECT IdLancamento FROM financeiro_melvodex.pagar WHERE id_origem = " & id & ")")
+        limpeza.Add("DELETE FROM diario WHERE almox = '" & almox & "'")
+        limpeza.Add("DELETE FROM diario_compras WHERE almox = '" & almox & "'")
+        ' (Run in reverse: the entries and payables go after their lines.)
+        limpeza.Add("DELETE FROM entrada WHERE id_fornecedor = " & id)
+        For Each tabela As String In {"entrada_det", "entrada_det_nf"}
+            limpeza.Add("DELETE FROM " & tabela & " WHERE id_entrada IN (SELECT id FROM entrada WHERE id_fornecedor = " & id & ")")
         Next
-        limpeza.Add("DELETE FROM financeiro_melvodex.vencimentos WHERE IdLancamentos IN (SELECT IdLancamento FROM financeiro_melvodex.pagar WHERE id_origem = " & id & ")")
-        limpeza.Add("DELETE FROM financeiro_melvodex.pagar WHERE id_origem = " & id)
-        limpeza.Add("DELETE FROM diario WHERE id_docto = " & id)
-        limpeza.Add("DELETE FROM diario_compras WHERE id_docto = " & id)
+        limpeza.Add("DELETE FROM ordem_proc WHERE tipo = 'E' AND id_docto IN (SELECT id FROM entrada WHERE id_fornecedor = " & id & ")")
+        RemoverContasAPagar("p.Fornecedor = " & id)
+        Return {natureza, ordem}
+    End Function
+
+    ''' The payables (and their values, due dates and cost centres) that the test's entries export.
+    Private Sub RemoverContasAPagar(criterio As String)
+        limpeza.Add("DELETE p FROM financeiro_melvodex.pagar p WHERE " & criterio)
+        For Each tabela As String In {"vencimentos v JOIN financeiro_melvodex.pagar p ON v.IdLancamentos", "pagarvalor v JOIN financeiro_melvodex.pagar p ON v.IdLancamento", "pagarcentrocusto v JOIN financeiro_melvodex.pagar p ON v.IdLancamento"}
+            limpeza.Add("DELETE v FROM financeiro_melvodex." & tabela & " = p.IdLancamento WHERE " & criterio)
+        Next
     End Sub
 
     <Fact>
     Public Sub DRMEfetivadaNaEntradaGravaEstoqueDiarioContasAPagarECustosDoVida()
         Dim almox As String = "W" & id Mod 1000
-        PrepararCompra(almox)
-        Sql("INSERT INTO entrada (id, data_drm, data_nf, almox, natureza, id_natureza, numero_nf, serie_nf, id_fornecedor, nome_fornecedor, valor_nf, regional, historico_nf, " &
-            "conta_deb, conta_cred, conta_deb_fornec, conta_cred_fornec, id_ordem, ordem, subordem, tipo_ordem, contrato) VALUES (" & id & ", '2026-12-08', '2026-12-07', '" & almox & "', 'Compras', " & id &
+        Dim compra As Integer() = PrepararCompra(almox)
+        Sql("INSERT INTO entrada (data_drm, data_nf, almox, natureza, id_natureza, numero_nf, serie_nf, id_fornecedor, nome_fornecedor, valor_nf, regional, historico_nf, " &
+            "conta_deb, conta_cred, conta_deb_fornec, conta_cred_fornec, id_ordem, ordem, subordem, tipo_ordem, contrato) VALUES ('2026-12-08', '2026-12-07', '" & almox & "', 'Compras', " & compra(0) &
             ", 'NF" & id & "', '1', " & id & ", 'Fornecedor " & id & "', 150, 1, 'Compra de cabos', '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', " &
-            id & ", 'OC" & id & "', '01', 'ODC', 'CT-1')", "DELETE FROM entrada WHERE id = " & id)
-        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, valor_total_semimposto) VALUES (" & id & ", " & id & ", 'Cabo', 'M', 10, 15, 150, 150)",
-            "DELETE FROM entrada_det WHERE id_entrada = " & id)
-        Sql("INSERT INTO entrada_det_nf (id_entrada, numero_nf, data_vencimento, valor) VALUES (" & id & ", 'NF" & id & "', '2027-01-10', 150)", "DELETE FROM entrada_det_nf WHERE id_entrada = " & id)
+            compra(1) & ", 'OC" & id & "', '01', 'ODC', 'CT-1')")
+        Dim entrada As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, valor_total_semimposto) VALUES (" & entrada & ", " & id & ", 'Cabo', 'M', 10, 15, 150, 150)")
+        Sql("INSERT INTO entrada_det_nf (id_entrada, numero_nf, data_vencimento, valor) VALUES (" & entrada & ", 'NF" & id & "', '2027-01-10', 150)")
         ' The warehouse mode the main window sets on opening (its default instance is the one read).
         Global.Almox.My.MyProject.Forms.frmPrincipal.almox_compras_projeto = "almox"
         Using principal As New frmPrincipal
             Dim tela = PeloMenu(Of frmEntrada)(principal, "EntradaToolStripMenuItem")
-            tela.txtCodigo.Text = CStr(id)
+            tela.txtCodigo.Text = CStr(entrada)
             Enter(tela.txtCodigo)
             tela.dtpDataEntrada.Value = New Date(2026, 12, 10)
             Mensagens(Sub() tela.btEfetivar.PerformClick())
-            Assert.Equal(New Date(2026, 12, 10), CDate(Valor("SELECT data_entrada FROM entrada WHERE id = " & id)))
+            Assert.Equal(New Date(2026, 12, 10), CDate(Valor("SELECT data_entrada FROM entrada WHERE id = " & entrada)))
             Assert.Equal(10.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE id = " & id & " AND almox = '" & almox & "'")))
-            Assert.Equal(150.0, CDbl(Valor("SELECT valor FROM diario WHERE tipo = 'E' AND id_docto = " & id)))
-            Assert.Equal("CT-1", Valor("SELECT Contrato FROM financeiro_melvodex.pagar WHERE id_origem = " & id))
-            Assert.Equal(150.0, CDbl(Valor("SELECT ValorDocumento FROM financeiro_melvodex.pagar WHERE id_origem = " & id)))
-            Assert.Equal(New Date(2027, 1, 10), CDate(Valor("SELECT v.DataVencimento FROM financeiro_melvodex.vencimentos v, financeiro_melvodex.pagar p WHERE v.IdLancamentos = p.IdLancamento AND p.id_origem = " & id)))
+            Assert.Equal(150.0, CDbl(Valor("SELECT valor FROM diario WHERE tipo = 'E' AND id_docto = " & entrada)))
+            Assert.Equal("CT-1|150", Valor("SELECT CONCAT_WS('|', Contrato, ValorDocumento) FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada))
+            Assert.Equal(New Date(2027, 1, 10), CDate(Valor("SELECT v.DataVencimento FROM financeiro_melvodex.vencimentos v, financeiro_melvodex.pagar p WHERE v.IdLancamentos = p.IdLancamento AND p.id_origem = " & entrada)))
             ' The order's costs in Vida: the value net of taxes (10) and the document's (9), both linked to the entry.
             Assert.Equal("150,0000 150,0000", String.Join(" ", {10, 9}.Select(Function(c) CStr(Valor("SELECT valor FROM vida.lan_custo WHERE cod_ordem = 'OC" & id & "' AND num_doc = 'NF" & id & "' AND cod_tipo_custo = " & c)))))
-            Assert.Equal(CStr(Valor("SELECT GROUP_CONCAT(id_lan_custo ORDER BY id_lan_custo) FROM vida.lan_custo WHERE cod_ordem = 'OC" & id & "'")), Valor("SELECT id_odc_vida FROM entrada WHERE id = " & id))
+            Assert.Equal(CStr(Valor("SELECT GROUP_CONCAT(id_lan_custo ORDER BY id_lan_custo) FROM vida.lan_custo WHERE cod_ordem = 'OC" & id & "'")), Valor("SELECT id_odc_vida FROM entrada WHERE id = " & entrada))
             tela.Close()
         End Using
     End Sub
@@ -318,18 +337,13 @@ Public Class IntegracoesTests
     Public Sub DRMLSalvaComVencimentoGravaAContaAPagar()
         Dim almox As String = "W" & id Mod 1000
         PrepararCompra(almox)
-        Sql("UPDATE fornecedor SET cod_almox = '" & almox & "', id_uf = 31, conta_ctb = '2101.1.01.01.01.1.001' WHERE id = " & id)
-        Sql("INSERT IGNORE INTO tipo_nota (id, descricao) VALUES (2, 'NF-e')")
-        limpeza.Add("DELETE FROM entrada_det WHERE id_entrada IN (SELECT id FROM entrada WHERE id_fornecedor = " & id & ")")
-        limpeza.Add("DELETE FROM entrada_det_nf WHERE id_entrada IN (SELECT id FROM entrada WHERE id_fornecedor = " & id & ")")
-        limpeza.Add("DELETE FROM diario WHERE id_docto IN (SELECT id FROM entrada WHERE id_fornecedor = " & id & ")")
-        limpeza.Add("DELETE FROM entrada WHERE id_fornecedor = " & id)
+        Sql("INSERT INTO tipo_nota (id, descricao) VALUES (" & id & ", 'NF-e')", "DELETE FROM tipo_nota WHERE id = " & id)
         Using frm As New FrmEntradaNFe
             frm.Show()
             frm.txtNumeroNF.Text = "NF" & id
             frm.txtSerieNf.Text = "1"
             frm.txtCFOP.Text = "1253"
-            frm.cmbTipoNotaFiscal.SelectedIndex = frm.cmbTipoNotaFiscal.FindString("2 - ")
+            frm.cmbTipoNotaFiscal.SelectedIndex = frm.cmbTipoNotaFiscal.FindString(id & " - ")
             frm.LocalizarFornecedor(id)
             frm.dtpDataEmissao.Value = New Date(2026, 12, 9)
             frm.dtpDataRecebimento.Value = New Date(2026, 12, 10)
@@ -349,12 +363,90 @@ Public Class IntegracoesTests
             frm.btAddVencimento.PerformClick()
             Assert.Contains("Registro salvo e efetivado com sucesso!", Mensagens(Sub() frm.ToolStripButton4.PerformClick()))
             Dim entrada As String = frm.txtCodigoAux.Text
-            limpeza.Add("DELETE FROM financeiro_melvodex.vencimentos WHERE IdLancamentos IN (SELECT IdLancamento FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada & ")")
-            limpeza.Add("DELETE FROM financeiro_melvodex.pagarvalor WHERE IdLancamento IN (SELECT IdLancamento FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada & ")")
-            limpeza.Add("DELETE FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada)
             Assert.Equal(id & "|100", Valor("SELECT CONCAT_WS('|', Fornecedor, ValorDocumento) FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada))
             Assert.Equal(100.0, CDbl(Valor("SELECT v.Valor FROM financeiro_melvodex.pagarvalor v, financeiro_melvodex.pagar p WHERE v.IdLancamento = p.IdLancamento AND p.id_origem = " & entrada)))
             Assert.Equal(New Date(2027, 1, 15), CDate(Valor("SELECT v.DataVencimento FROM financeiro_melvodex.vencimentos v, financeiro_melvodex.pagar p WHERE v.IdLancamentos = p.IdLancamento AND p.id_origem = " & entrada)))
+        End Using
+    End Sub
+
+    ''' The user leaves a field (LostFocus, Leave).
+    Private Shared Sub Sair(campo As Control)
+        For Each evento As String In {"OnLostFocus", "OnLeave"}
+            GetType(Control).GetMethod(evento, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(campo, {EventArgs.Empty})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ServicoComRetencaoDeUmCustoSemFornecedorGravaAsContasAPagarEODiario()
+        Dim almox As String = "V" & id Mod 10000
+        Dim contas As String() = {"3.1.1.01." & id, "2.1.1.01." & id, "2.1.4.01." & id}
+        Sql("INSERT INTO fornecedor (id, nome, cnpj, fornecedor, id_uf, conta_ctb) VALUES (" & id & ", 'Prestador " & id & "', '11.222.333/0001-44', 1, 31, '" & contas(1) & "')", "DELETE FROM fornecedor WHERE id = " & id)
+        Sql("INSERT INTO tipo_nota (id, descricao) VALUES (" & id & ", 'Nota de serviço')", "DELETE FROM tipo_nota WHERE id = " & id)
+        Sql("INSERT INTO almox (id, descricao, estocado, mod_serv) VALUES ('" & almox & "', 'Serviços " & id & "', 0, 1)", "DELETE FROM almox WHERE id = '" & almox & "'")
+        Sql("INSERT INTO contab.historico_padrao (id, descricao, ativo) VALUES (" & id & ", 'SERVIÇO', 1)", "DELETE FROM contab.historico_padrao WHERE id = " & id)
+        For Each conta As String In contas
+            Sql("INSERT INTO contab.plano_contas (conta_impressao, conta, descricao, ativo) VALUES ('" & conta & "', '" & conta & "', 'Conta teste', 1)", "DELETE FROM contab.plano_contas WHERE conta = '" & conta & "'")
+        Next
+        If Valor("SELECT id FROM financeiro_melvodex.tipo_custo WHERE id = 1") Is Nothing Then
+            Sql("INSERT INTO financeiro_melvodex.tipo_custo (id, descricao) VALUES (1, 'VALOR DOCUMENTO')", "DELETE FROM financeiro_melvodex.tipo_custo WHERE id = 1")
+        End If
+        ' A cost type as Cadastros > Custos registers it: no supplier of its own.
+        Sql("INSERT INTO financeiro_melvodex.tipo_custo (descricao, sinal, percentual) VALUES ('ISS " & id & "', '-', 5)", "DELETE FROM financeiro_melvodex.tipo_custo WHERE descricao = 'ISS " & id & "'")
+        Dim idIss As Integer = CInt(Valor("SELECT id FROM financeiro_melvodex.tipo_custo WHERE descricao = 'ISS " & id & "'"))
+        Sql("INSERT INTO contabilizacao (almox, id_custo, desc_custo) VALUES ('" & almox & "', 1, 'VALOR DOCUMENTO')", "DELETE FROM contabilizacao WHERE almox = '" & almox & "'")
+        Sql("INSERT INTO contabilizacao_item (id_contabilizacao, conta, tipo) SELECT id, '" & contas(0) & "', 'D' FROM contabilizacao WHERE almox = '" & almox & "' UNION ALL SELECT id, '" & contas(1) & "', 'C' FROM contabilizacao WHERE almox = '" & almox & "'",
+            "DELETE FROM contabilizacao_item WHERE conta IN ('" & contas(0) & "', '" & contas(1) & "')")
+        limpeza.Add("DELETE FROM entrada_servicos WHERE id_fornecedor = " & id)
+        For Each tabela As String In {"entrada_det_custo", "entrada_det_nf"}
+            limpeza.Add("DELETE FROM " & tabela & " WHERE id_entrada IN (SELECT id FROM entrada_servicos WHERE id_fornecedor = " & id & ")")
+        Next
+        limpeza.Add("DELETE FROM diario WHERE id_docto IN (SELECT id FROM entrada_servicos WHERE id_fornecedor = " & id & ")")
+        RemoverContasAPagar("p.id_origem IN (SELECT id FROM entrada_servicos WHERE id_fornecedor = " & id & ")")
+        Using frm As New frmEntradaNFServicos
+            frm.Show()
+            frm.TabControl1.SelectedTab = frm.TabPage1
+            frm.txtCodigoFornecedor.Text = CStr(id)
+            Enter(frm.txtCodigoFornecedor)
+            frm.TxtCodigoAlmox.Text = almox
+            Enter(frm.TxtCodigoAlmox)
+            frm.txtNumeroDocumento.Text = "S" & id
+            frm.MSK_dataLancamento.Text = "02/12/2026"
+            Sair(frm.MSK_dataLancamento)
+            frm.txtCodigoHistorico.Text = CStr(id)
+            Enter(frm.txtCodigoHistorico)
+            frm.TabControl1.SelectedTab = frm.TabPage4
+            frm.txtNumeroNF.Text = "S" & id
+            frm.txtSerieNf.Text = "1"
+            frm.MskDataEmissao.Text = "30/11/2026"
+            Sair(frm.MskDataEmissao)
+            frm.txtCFOP.Text = "1933"
+            Sair(frm.txtCFOP)
+            frm.cmbTipoNotaFiscal.SelectedItem = id & " - Nota de serviço"
+            frm.TabControl1.SelectedTab = frm.TabPage1
+            frm.txtCodCusto.Text = "1"
+            Enter(frm.txtCodCusto)
+            frm.LocalizarAlmox(almox)
+            frm.cmbContaCusto.SelectedIndex = 0
+            frm.cmbContaCusto_D.SelectedIndex = 0
+            frm.txtValorCusto.Text = "1.000,00"
+            Sair(frm.txtValorCusto)
+            frm.btAddCusto.PerformClick()
+            frm.TabControl1.SelectedTab = frm.TabPage7
+            frm.txtValorBaseRetencao.Text = "1.000,00"
+            frm.txtCodCustoRetencao.Text = CStr(idIss)
+            Enter(frm.txtCodCustoRetencao)
+            frm.LocalizarContaDebitoRetencao(contas(1))
+            frm.LocalizarContaCreditoRetencao(contas(2))
+            frm.btIncluirRetencao.PerformClick()
+            Dim textos = Mensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.True(textos.SequenceEqual({"Salvo com Sucesso!"}), String.Join(vbLf, textos))
+            Dim entrada As String = frm.txtCodigoAux.Text
+            ' The document's payable to the provider and the tax's, with no supplier of its own, due on the configured day of the next month.
+            Assert.Equal(id & "|950", Valor("SELECT CONCAT_WS('|', Fornecedor, ValorDocumento) FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada & " AND tipo_custo IS NULL"))
+            Assert.Equal("0|50", Valor("SELECT CONCAT_WS('|', Fornecedor, ValorDocumento) FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada & " AND tipo_custo = '" & idIss & "'"))
+            Assert.Equal(New Date(2026, 12, 21), CDate(Valor("SELECT v.DataVencimento FROM financeiro_melvodex.vencimentos v, financeiro_melvodex.pagar p WHERE v.IdLancamentos = p.IdLancamento AND p.id_origem = " & entrada & " AND p.tipo_custo = '" & idIss & "'")))
+            Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM financeiro_melvodex.pagarvalor v, financeiro_melvodex.pagar p WHERE v.IdLancamento = p.IdLancamento AND p.id_origem = " & entrada & " AND p.tipo_custo = '" & idIss & "'")))
+            Assert.NotEqual(0L, CLng(Valor("SELECT COUNT(*) FROM diario WHERE id_docto = " & entrada)))
         End Using
     End Sub
 

@@ -38,9 +38,11 @@ Public Class OtherFormsTests
     End Function
 
     Private Sub Configurar(parametro As String, valor As String)
-        modMySQL.Executar("DELETE FROM configuracao WHERE parametro = '" & parametro & "'", False, False, 0)
+        ' The schema's own setting is set aside and put back afterwards.
+        modMySQL.Executar("UPDATE configuracao SET parametro = '" & parametro & "#' WHERE parametro = '" & parametro & "'", False, False, 0)
         modMySQL.Executar("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('" & parametro & "', '" & valor & "', 'teste')", False, False, 0)
         limpeza.Add("DELETE FROM configuracao WHERE parametro = '" & parametro & "'")
+        limpeza.Add("UPDATE configuracao SET parametro = '" & parametro & "' WHERE parametro = '" & parametro & "#'")
     End Sub
 
     ''' Closes the message boxes that open while acao runs (they are modal) and returns their texts.
