@@ -211,7 +211,7 @@ Public Class frmManutencao
         Dim rs As New ADODB.Recordset
 
         strSQL = "SELECT `id_ordem`, `acoc_dt_emissao` "
-        strSQL = strSQL & "FROM `vida_selritra`.`cad_ordem` "
+        strSQL = strSQL & "FROM `" & getConfig("integracao.bd.vida", "") & "`.`cad_ordem` "
         strSQL = strSQL & "WHERE `modelo_ordem` = '" & EscaparSQL(pTipoOrdem) & "' "
         strSQL = strSQL & "AND `id_orcamento_string` = '" & EscaparSQL(pIdOrcamentoString) & "' "
         strSQL = strSQL & "AND `acoc_dt_emissao` IS NOT NULL "

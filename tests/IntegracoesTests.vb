@@ -450,4 +450,36 @@ Public Class IntegracoesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MaterialClassificadoNoVidaEnviadoAReparoTemAsUnidadesIdentificadas()
+        Sql("INSERT INTO material (id, descricao, unidade) VALUES (" & id & ", 'Medidor " & id & "', 'UN')", "DELETE FROM material WHERE id = " & id)
+        ' Its classification as Cadastros > Materiais writes it in Vida: individual (I), not in mass (M).
+        Sql("INSERT INTO vida.material (id, uc, forma_cadast, tipo_uc, tipo_bem) VALUES (" & id & ", 1, 'I', 0, 0)", "DELETE FROM vida.material WHERE id = " & id)
+        Dim saida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional, descricao) VALUES ('2026-12-01', '2026-12-05', 'MR', 'Reparo', 1, 'Saída para reparo')", "saida")
+        Sql("INSERT INTO saida_det (id_saida, id_material, descricao, unidade, quantidade_requisitada, quantidade_saida, valor_unitario, valor_total) VALUES (" & saida & ", " & id & ", 'Medidor', 'UN', 2, 2, 40, 80)",
+            "DELETE FROM saida_det WHERE id_saida = " & saida)
+        Dim reparo As Integer = Inserir("INSERT INTO reparo (data, id_saida, almox, descricao_empresa, responsavel, regional) VALUES ('2026-12-01', " & saida & ", 'MR', 'Oficina teste', 'Resp. teste', 1)", "reparo")
+        limpeza.Add("DELETE FROM reparo_det WHERE id_reparo = " & reparo)
+        limpeza.Add("DELETE FROM material_transito WHERE id_docto_reparo = " & reparo)
+        Using principal As New frmPrincipal
+            Dim envio = PeloMenu(Of frmReparoEnvio)(principal, "MenuMovimentacoes_Reparo_EnvioReparo")
+            envio.LocalizarReparo(reparo)
+            envio.btEnviar.PerformClick()
+            Dim identificacao As frmSaidaIndividualizacao = Application.OpenForms.OfType(Of frmSaidaIndividualizacao).Last()
+            Assert.Equal(2, identificacao.lvMaterial.Items.Count)
+            For Each n As Integer In {1, 2}
+                ' The next unit still without identification, as the user picks it.
+                identificacao.lvMaterial.SelectedItems.Clear()
+                identificacao.lvMaterial.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(5).Text = "").Selected = True
+                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(identificacao.lvMaterial, {EventArgs.Empty})
+                Assert.Equal("INDIVIDUAL", identificacao.txtFormaImob.Text)
+                identificacao.txtIdentificacao.Text = "MED-" & n
+                Assert.Empty(Mensagens(Sub() identificacao.btSalvar.PerformClick()))
+            Next
+            Assert.Equal("I MED-1 I MED-2", CStr(Valor("SELECT GROUP_CONCAT(forma_imobil, ' ', identificacao ORDER BY id_sub SEPARATOR ' ') FROM reparo_det WHERE id_reparo = " & reparo)))
+            identificacao.Close()
+            envio.Close()
+        End Using
+    End Sub
+
 End Class

@@ -420,7 +420,8 @@ CREATE TABLE IF NOT EXISTS contab.configuracoes (nome VARCHAR(50) NOT NULL PRIMA
 INSERT IGNORE INTO contab.configuracoes (nome, valor) VALUES ('ano_mes', '202612');
 -- the company's own chart when no accounting database is named (frmCadastroContabilizacao)
 CREATE TABLE IF NOT EXISTS almox_matriz.ctb_plano_contas (conta VARCHAR(30) NOT NULL PRIMARY KEY, conta_impressao VARCHAR(30), tipo CHAR(1), grau INT);
--- financial database (named by configuration integracao.bd.financeiro): cost types, cost centres, contracts and the payables an entry exports
+-- financial database (named by configuration integracao.bd.financeiro): cost types, cost centres, contracts and the payables an entry exports;
+-- a cost type is numbered by the table as Cadastros > Custos registers it, and one with no supplier of its own has its withheld tax paid to supplier 0
 CREATE DATABASE IF NOT EXISTS financeiro_melvodex CHARACTER SET utf8;
 CREATE TABLE IF NOT EXISTS financeiro_melvodex.pagar (IdLancamento INT AUTO_INCREMENT PRIMARY KEY, NumeroDocumento VARCHAR(30), DataLancamento DATE,
   Contrato VARCHAR(30), id_contrato INT NULL, Fornecedor INT, Descricao VARCHAR(255), DataEmissao DATE, Tipo VARCHAR(5), ValorDocumento DOUBLE NOT NULL DEFAULT 0,
@@ -459,6 +460,7 @@ CREATE TABLE IF NOT EXISTS vida.`cad_cm3` (id INT NOT NULL PRIMARY KEY, descrica
 CREATE TABLE IF NOT EXISTS vida.`cad_ordem` (id_ordem INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_orcamento_string VARCHAR(20), part_fin_cons DOUBLE NOT NULL DEFAULT 0,
   id_tipo_ordem INT NOT NULL DEFAULT 0, cod_ordem VARCHAR(30), sub_ordem VARCHAR(30), modelo_ordem VARCHAR(10), descricao VARCHAR(255), cod_conta VARCHAR(30), dt_fim DATE,
   id_tipo_instalacao INT NULL, acoc_dt_emissao DATE NULL);
+-- the order's fields as frmCadOrdem_vida reads them (BuscaDados)
 ALTER TABLE vida.`cad_ordem` ADD COLUMN IF NOT EXISTS dt_inicio DATE NULL, ADD COLUMN IF NOT EXISTS dt_soli DATE NULL, ADD COLUMN IF NOT EXISTS item_orc INT NULL,
   ADD COLUMN IF NOT EXISTS id_tipo_ordem_relacionada INT NULL, ADD COLUMN IF NOT EXISTS sub_ordem_relacionada VARCHAR(30), ADD COLUMN IF NOT EXISTS tensao VARCHAR(30),
   ADD COLUMN IF NOT EXISTS tipo_obra VARCHAR(50), ADD COLUMN IF NOT EXISTS classe_tensao VARCHAR(50), ADD COLUMN IF NOT EXISTS classificacao VARCHAR(50),
