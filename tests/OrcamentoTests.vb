@@ -66,8 +66,8 @@ Public Class OrcamentoTests
         Dim anterior As Object = Valor("SELECT MAX(valor) FROM configuracao WHERE parametro = '" & parametro & "'")
         modMySQL.Executar("DELETE FROM configuracao WHERE parametro = '" & parametro & "'", False, False, 0)
         Sql("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('" & parametro & "', '" & valorConfig & "', 'teste')")
-        limpeza.Add("DELETE FROM configuracao WHERE parametro = '" & parametro & "'")
         If Not IsDBNull(anterior) Then limpeza.Add("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('" & parametro & "', '" & anterior & "', '')")
+        limpeza.Add("DELETE FROM configuracao WHERE parametro = '" & parametro & "'")
     End Sub
 
     Private Shared Function Valor(consulta As String) As Object
