@@ -304,17 +304,7 @@ Partial Class frmCadastroFornecedor
     ''' IBGE: the city picked among the CEP database's cities gives its code and its state's.
     ''' </summary>
     Private Sub btIBGE_Click(sender As Object, e As EventArgs) Handles btIBGE.Click
-        Dim frm As New frmPesquisaSimples
-        frm.p1FormOrigem = Me
-        frm.p2MetodoOrigem = "LocalizarIBGE"
-        frm.p3Tabela = strServidorCEP & ".cidade a," & strServidorCEP & ".uf b"
-        frm.p4CriterioOpcional = "a.id_uf = b.id"
-        frm.p5OrdemListagem = "a.id"
-        frm.p6Colunas = p6Cidadenss
-        frm.p7ColunasLista = p7Cidadenss
-        frm.p8ColunasFiltro = p8Cidadenss
-        frm.p9RetornarResultado = True
-        frm.Show(Me)
+        PesquisaCidade(Me, "LocalizarIBGE")
     End Sub
 
     Public Sub LocalizarIBGE(ByVal codigo As Double)
