@@ -180,19 +180,7 @@ Partial Public Class FrmEntradaCombustivel
 
     'Chamado pela pesquisa de materiais
     Public Sub LocalizarMaterial(ByVal codigo As String)
-        Dim rs As New ADODB.Recordset
-        If Not IsNumeric(codigo) Then Exit Sub
-        If Consultar("SELECT `id`, `descricao`, `unidade` FROM `material` WHERE `id` = ?", New Object() {CInt(codigo)}, rs, True, False) Then
-            If rs.RecordCount > 0 Then
-                txtCodigoMaterial.Text = Format(rs.Fields("id").Value, "00000")
-                txtDescrMaterial.Text = rs.Fields("descricao").Value & ""
-                txtUnidade.Text = rs.Fields("unidade").Value & ""
-                If txtMaterialCFOP.Text = "" Then txtMaterialCFOP.Text = txtCFOP.Text
-            Else
-                MsgBox("Material não encontrado!", MsgBoxStyle.Exclamation)
-            End If
-            rs.Close()
-        End If
+        LocalizarMaterialEntrada(codigo, txtCodigoMaterial, txtDescrMaterial, txtUnidade, txtMaterialCFOP, txtCFOP)
     End Sub
 
     Private Sub btPesquisarMaterial_Click(sender As Object, e As EventArgs) Handles btPesquisarMaterial.Click

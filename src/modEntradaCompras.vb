@@ -144,6 +144,27 @@ Module modEntradaCompras
     End Sub
 
     ''' <summary>
+    ''' Material pelo código nos campos da tela de entrada (FrmEntradaNFe, FrmEntradaCombustivel); o CFOP do
+    ''' material vem o da nota quando vazio.
+    ''' </summary>
+    Public Sub LocalizarMaterialEntrada(ByVal codigo As String, ByVal txtCodigoMaterial As TextBox, ByVal txtDescrMaterial As TextBox,
+                                        ByVal txtUnidade As TextBox, ByVal txtMaterialCFOP As TextBox, ByVal txtCFOP As TextBox)
+        Dim rs As New ADODB.Recordset
+        If Not IsNumeric(codigo) Then Exit Sub
+        If Consultar("SELECT `id`, `descricao`, `unidade` FROM `material` WHERE `id` = ?", New Object() {CInt(codigo)}, rs, True, False) Then
+            If rs.RecordCount > 0 Then
+                txtCodigoMaterial.Text = Format(rs.Fields("id").Value, "00000")
+                txtDescrMaterial.Text = rs.Fields("descricao").Value & ""
+                txtUnidade.Text = rs.Fields("unidade").Value & ""
+                If txtMaterialCFOP.Text = "" Then txtMaterialCFOP.Text = txtCFOP.Text
+            Else
+                MsgBox("Material não encontrado!", MsgBoxStyle.Exclamation)
+            End If
+            rs.Close()
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Pesquisa das cidades; a escolhida volta a pMetodo da tela que chamou.
     ''' </summary>
     Public Sub PesquisaCidade(ByVal pForm As Form, ByVal pMetodo As String)
