@@ -1,7 +1,8 @@
 ' Part of the Crystal Reports stand-in: lays a ReportDocument's kept data out as a plain text listing
 ' (title, parameter values, then each data table as aligned columns: the main report's first, then
-' each subreport's), cuts it into pages, and writes it as a PDF (written here, Courier text) or as an
-' .xls sheet (through NPOI, the served spreadsheet package).
+' each subreport's), cuts it into pages, and writes it as a PDF (written here, Courier text, smaller
+' on a page whose widest line passes the paper's width) or as an .xls sheet (through NPOI, the served
+' spreadsheet package).
 Imports System.IO
 Imports System.Text
 Imports CrystalDecisions.CrystalReports.Engine
@@ -160,7 +161,6 @@ Namespace CrystalDecisions
         ''' <summary>A plain PDF 1.4: one Courier text page per listing page.</summary>
         Friend Sub GravarPdf(rpt As ReportDocument, caminho As String)
             Dim tamanho As Drawing.SizeF = Pagina(rpt.PrintOptions.PaperOrientation)
-            Dim colunas As Integer = ColunasPorPagina(rpt.PrintOptions.PaperOrientation)
             Dim paginas As List(Of List(Of String)) = rpt.Paginas()
             Dim latin1 As Encoding = Encoding.GetEncoding(28591)
             Dim objetos As New List(Of Byte())
@@ -175,9 +175,11 @@ Namespace CrystalDecisions
             objetos.Add(latin1.GetBytes("<< /Type /Font /Subtype /Type1 /BaseFont /Courier /Encoding /WinAnsiEncoding >>"))
             For i As Integer = 0 To paginas.Count - 1
                 Dim conteudo As New StringBuilder
-                conteudo.Append("BT /F1 " & TamanhoFonte & " Tf " & Entrelinha & " TL " & Margem & " " & (tamanho.Height - Margem - TamanhoFonte).ToString(Globalization.CultureInfo.InvariantCulture) & " Td" & vbLf)
+                ' A page whose widest line passes the paper's width prints in a smaller font that fits it whole.
+                Dim largura As Integer = paginas(i).Select(Function(l) l.Length).DefaultIfEmpty(0).Max()
+                Dim fonte As Double = Math.Min(TamanhoFonte, (tamanho.Width - 2 * Margem) / (Math.Max(1, largura) * 0.6))
+                conteudo.Append("BT /F1 " & fonte.ToString("0.###", Globalization.CultureInfo.InvariantCulture) & " Tf " & Entrelinha & " TL " & Margem & " " & (tamanho.Height - Margem - TamanhoFonte).ToString(Globalization.CultureInfo.InvariantCulture) & " Td" & vbLf)
                 For Each linha As String In paginas(i)
-                    If linha.Length > colunas Then linha = linha.Substring(0, colunas)
                     conteudo.Append("(" & linha.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)") & ") Tj T*" & vbLf)
                 Next
                 conteudo.Append("ET")
