@@ -115,6 +115,13 @@ Namespace ADODB
             If State <> ObjectStateEnum.adStateOpen Then Throw New InvalidOperationException("Operation is not allowed when the object is closed.")
             Return New OdbcCommand(sql, Odbc)
         End Function
+
+        ''' Adds a value to the command. Mono's ODBC provider writes a Decimal as text in the thread's
+        ''' culture ("12,5" under pt-BR, read by the server as 12): it goes as invariant text, exact.
+        Friend Shared Sub Parametro(ByVal cmd As OdbcCommand, ByVal valor As Object)
+            If TypeOf valor Is Decimal Then valor = CDec(valor).ToString(System.Globalization.CultureInfo.InvariantCulture)
+            cmd.Parameters.AddWithValue("p" & cmd.Parameters.Count, valor)
+        End Sub
     End Class
 
     Public Enum ParameterDirectionEnum
@@ -304,7 +311,7 @@ Namespace ADODB
                 Dim copia As New Parameters
                 If parametros IsNot Nothing Then
                     For Each p As Parameter In parametros
-                        cmd.Parameters.AddWithValue("p" & cmd.Parameters.Count, If(p.Value, DBNull.Value))
+                        Connection.Parametro(cmd, If(p.Value, DBNull.Value))
                         copia.Append(p)
                     Next
                 End If
@@ -502,7 +509,7 @@ Namespace ADODB
                 Dim colunas As New List(Of String)
                 For Each i As Integer In alteradas
                     colunas.Add("`" & Dados.Columns(i).ColumnName & "`")
-                    cmd.Parameters.AddWithValue("p" & cmd.Parameters.Count, linha(i))
+                    Connection.Parametro(cmd, linha(i))
                 Next
                 If linhaNova Then
                     cmd.CommandText = "INSERT INTO " & tabela & " (" & String.Join(", ", colunas.ToArray()) & ") VALUES (" & String.Join(", ", colunas.ConvertAll(Function(c) "?").ToArray()) & ")"
@@ -514,7 +521,7 @@ Namespace ADODB
                             condicoes.Add("`" & Dados.Columns(i).ColumnName & "` IS NULL")
                         Else
                             condicoes.Add("`" & Dados.Columns(i).ColumnName & "` = ?")
-                            cmd.Parameters.AddWithValue("p" & cmd.Parameters.Count, original)
+                            Connection.Parametro(cmd, original)
                         End If
                     Next
                     cmd.CommandText = "UPDATE " & tabela & " SET " & String.Join(", ", colunas.ConvertAll(Function(c) c & " = ?").ToArray()) & " WHERE " & String.Join(" AND ", condicoes.ToArray()) & " LIMIT 1"
