@@ -713,6 +713,7 @@ Partial Public Class frmEntradaDRM
     Private Sub frmEntradaDRM_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Os destinos (almoxarifados), como na entrada de NF-e.
         frmEntradaNFServicos.CarregaAlmox(cmbAlmox, 1, 1)
+        FrmEditorFiscalDRM.carregarTipoNota(cmbTipoNotaFiscal)
 
         ' Um dos dois centros de custo, o SR quando preenche.centro.custo.automatico (como na entrada de NF-e)
         preencheCentroCusto = getConfig("preenche.centro.custo.automatico", "")

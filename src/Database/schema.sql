@@ -274,6 +274,8 @@ CREATE TABLE IF NOT EXISTS cep_selteza.`uf` (id INT NOT NULL PRIMARY KEY, sigla 
 CREATE TABLE IF NOT EXISTS cep_selteza.`cidade` (id INT NOT NULL PRIMARY KEY, descricao VARCHAR(150), id_uf INT);
 CREATE TABLE IF NOT EXISTS almox_matriz.`tipo_nota` (id INT NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`tipo_nota` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(100);
+-- The note types whose ids 1-7 the key checks take for the models 65, 55, 57, 22, 66, 67, 62 (validaCamposChaveEletronica, montarChaveNF)
+INSERT IGNORE INTO almox_matriz.`tipo_nota` (id, descricao) VALUES (1, 'NFC-e'), (2, 'NF-e'), (3, 'CT-e'), (4, 'NFST'), (5, 'NF3e'), (6, 'CT-e OS'), (7, 'NFCom');
 CREATE TABLE IF NOT EXISTS almox_matriz.`almox` (id VARCHAR(10) NOT NULL PRIMARY KEY);
 ALTER TABLE almox_matriz.`almox` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(100), ADD COLUMN IF NOT EXISTS `estocado` TINYINT NOT NULL DEFAULT 1, ADD COLUMN IF NOT EXISTS `suntra` TINYINT NOT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `id_centro_custo` INT NULL;
 CREATE TABLE IF NOT EXISTS almox_matriz.`natureza` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
