@@ -291,12 +291,12 @@ Partial Public Class FrmEntradaCombustivel
 
     'Os vencimentos são os da FrmEntradaNFe (data, número da nota, valor)
     Private Sub btAddVencimento_Click(sender As Object, e As EventArgs) Handles btAddVencimento.Click
-        If MskVencimentoNF.Text = "  /  /" Or Numero(txtValorVencimentoNF.Text) <= 0 Then
+        If Not IsDate(MskVencimentoNF.Text) Or Numero(txtValorVencimentoNF.Text) <= 0 Then
             MsgBox("Data e valor do vencimento são obrigatórios!", MsgBoxStyle.Exclamation)
             MskVencimentoNF.Focus()
             Exit Sub
         End If
-        Dim item As ListViewItem = lvVencimentoNF.Items.Add(Format(txtDtVencimentoNF.Value, "dd/MM/yyyy"))
+        Dim item As ListViewItem = lvVencimentoNF.Items.Add(Format(CDate(MskVencimentoNF.Text), "dd/MM/yyyy"))
         item.SubItems.Add(txtNumeroNFVenc.Text)
         item.SubItems.Add(Format(Numero(txtValorVencimentoNF.Text), "Standard"))
         SomaValorVencimentoNF(lvVencimentoNF, txtTotalVencimentoNF)
