@@ -115,7 +115,7 @@ Partial Public Class frmOrcamento
         Dim rs As New Recordset
         If Consultar("SELECT `tipo`, SUM(`valor_total_monetario`) AS `valor` FROM `orcamento_det` WHERE `id_orcamento` = ? GROUP BY `tipo`", New Object() {id}, rs, True, False) Then
             Do While Not rs.EOF
-                valores(rs.Fields("tipo").Value.ToString) = Val(rs.Fields("valor").Value & "")
+                valores(rs.Fields("tipo").Value.ToString) = CDbl(rs.Fields("valor").Value)
                 rs.MoveNext()
             Loop
             rs.Close()

@@ -82,6 +82,28 @@ Public Class frmOrcamentoAcompProjeto
         If Not dgProjeto.Columns.Contains("P") Then dgProjeto.Columns.Insert(0, New DataGridViewImageColumn With {.Name = "P", .HeaderText = "P"})
         lblStatus.Text = dgProjeto.Rows.Count & " registro(s) encontrado(s)."
 
+        ' These names must match the aliases in the SELECT exactly, or the lookup fails after the
+        ' columns are rebuilt.
+        dgProjeto.Columns("P").Width = 22
+        dgProjeto.Columns("Código").Width = 60
+        dgProjeto.Columns("Orçamento").Width = 80
+        dgProjeto.Columns("Beneficiado/Título").Width = 300
+        dgProjeto.Columns("Localidade").Width = 150
+        dgProjeto.Columns("Data Início").Width = 86
+        dgProjeto.Columns("Data Limite").Width = 90
+        dgProjeto.Columns("Prazo (dias)").Width = 91
+        dgProjeto.Columns("Colaborador").Width = 200
+        dgProjeto.Columns("Prazo (dias)").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+
+        ' Only set after a search has run. The clear-filter and filter buttons re-run the search
+        ' with this status.
+        statusAtivo = status
+        MostrarPrazos()
+
+    End Sub
+
+    ''' <summary>The deadline images of column P, after a search and again after a sort, which makes the grid's rows anew with P empty.</summary>
+    Private Sub MostrarPrazos() Handles dgProjeto.Sorted
         ' The P column comes back from the query as img_prazo and is overwritten here. The indexes
         ' follow the ImageList2 order: 0 for more than 0 days, 1 for 0 days, 2 for overdue, 3 for
         ' no deadline.
@@ -103,23 +125,6 @@ Public Class frmOrcamentoAcompProjeto
             End If
 
         Next
-
-        ' These names must match the aliases in the SELECT exactly, or the lookup fails after the
-        ' columns are rebuilt.
-        dgProjeto.Columns("P").Width = 22
-        dgProjeto.Columns("Código").Width = 60
-        dgProjeto.Columns("Orçamento").Width = 80
-        dgProjeto.Columns("Beneficiado/Título").Width = 300
-        dgProjeto.Columns("Localidade").Width = 150
-        dgProjeto.Columns("Data Início").Width = 86
-        dgProjeto.Columns("Data Limite").Width = 90
-        dgProjeto.Columns("Prazo (dias)").Width = 91
-        dgProjeto.Columns("Colaborador").Width = 200
-        dgProjeto.Columns("Prazo (dias)").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-        ' Only set after a search has run. The clear-filter and filter buttons re-run the search
-        ' with this status.
-        statusAtivo = status
 
     End Sub
 
