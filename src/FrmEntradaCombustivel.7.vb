@@ -18,20 +18,12 @@ Partial Public Class FrmEntradaCombustivel
         If ExcluirEntrada(CInt(txtCodigoAux.Text), txtCodigo.Text) Then btNovo.PerformClick()
     End Sub
 
-    'Exclui a entrada (também a da FrmEntradaNFe), com os seus materiais, vencimentos, lançamentos no diário e
-    'custos lançados no Vida (id_odc_vida), depois da confirmação
+    'Exclui a entrada (também a da FrmEntradaNFe), com os seus materiais, vencimentos e lançamentos no diário,
+    'depois da confirmação; o que a efetivação exportou (contas a pagar, custos no Vida) sai pelo Estorno de NF
     Friend Shared Function ExcluirEntrada(ByVal id As Integer, ByVal codigo As String) As Boolean
-        Dim rs As New ADODB.Recordset
         If MsgBox("Deseja excluir a entrada " & codigo & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Return False
+        If Not frmEntradaDRM.EstornarNF(id, id, False) Then Return False
 
-        If Consultar("SELECT `id_odc_vida` FROM `entrada` WHERE `id` = ? AND `id_odc_vida` <> ''", New Object() {id}, rs, True, False) Then
-            If rs.RecordCount > 0 Then
-                For Each id_lan_custo As String In CStr(rs.Fields("id_odc_vida").Value).Split(","c)
-                    Executar("DELETE FROM `" & getConfig("integracao.bd.vida", "") & "`.`lan_custo` WHERE `id_lan_custo` = ?", New Object() {CInt(id_lan_custo)}, True, True, 0)
-                Next
-            End If
-            rs.Close()
-        End If
         For Each tabela As String In {"diario", "diario_compras"}
             Executar("DELETE FROM `" & tabela & "` WHERE `id_docto` = ? AND `tipo` = 'E'", New Object() {id}, True, True, 0)
         Next

@@ -7,8 +7,8 @@ Partial Public Class FrmEntradaNFe
 
     ''' <summary>
     ''' Grava a entrada da nota (cabeçalho, vencimentos e materiais) numa transação e a efetiva,
-    ''' como a entrada de combustível: lançamento no diário quando marcado e no financeiro quando há
-    ''' vencimentos.
+    ''' como a entrada de combustível: lançamento no diário de compras (o da DRM, que o Estorno de NF
+    ''' desfaz) quando marcado e no financeiro quando há vencimentos.
     ''' </summary>
     Private Sub salvar()
         Dim mensagem As String = ""
@@ -44,7 +44,7 @@ Partial Public Class FrmEntradaNFe
         End If
 
         If Not chkCancelarNF.Checked Then
-            If chk_exportarContabilidade.Checked AndAlso Not frmEntradaDRM.LanctoDiario(id_entrada, dtpDataRecebimento.Value) Then
+            If chk_exportarContabilidade.Checked AndAlso Not LanctoDiarioCompras(id_entrada, Format(dtpDataRecebimento.Value, "yyyy-MM-dd")) Then
                 Executar("ROLLBACK;", True, True)
                 MsgBox("Ocorreu um erro na gravação das informações no diário!", MsgBoxStyle.Critical, "Informação requerida")
                 Exit Sub

@@ -386,9 +386,10 @@ Partial Public Class frmEntradaDRM
     ''' <summary>
     ''' Estorno de NF (também o da FrmEntradaNFe): a entrada deixa de estar efetivada, e o seu diário de
     ''' compras, as contas a pagar do financeiro e os custos lançados no Vida são apagados. Falso quando
-    ''' o usuário desiste, quando um vencimento já está aprovado ou quando algo falha.
+    ''' o usuário desiste, quando um vencimento já está aprovado ou quando algo falha. Sem perguntar, é o
+    ''' Excluir da entrada (FrmEntradaCombustivel.ExcluirEntrada) que já pediu a confirmação.
     ''' </summary>
-    Friend Shared Function EstornarNF(ByVal idEntrada As Long, ByVal idOrigem As Long) As Boolean
+    Friend Shared Function EstornarNF(ByVal idEntrada As Long, ByVal idOrigem As Long, Optional ByVal perguntar As Boolean = True) As Boolean
 
         Dim strSQL As String
         Dim AXrs As New Recordset
@@ -401,7 +402,7 @@ Partial Public Class frmEntradaDRM
 
         Try
             ' Answering No leaves everything untouched.
-            If MsgBox("    Deseja estornar essa entrada? " & vbNewLine & vbNewLine & "Atenção, esse processo é irreversível.", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+            If perguntar AndAlso MsgBox("    Deseja estornar essa entrada? " & vbNewLine & vbNewLine & "Atenção, esse processo é irreversível.", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 Exit Function
             End If
 

@@ -299,16 +299,17 @@ Partial Public Class frmEntradaNFServicos
         Next
     End Sub
 
-    'Lançamento contábil da DRS: diário de compras ou diário do almox conforme o modo do sistema
+    'Lançamento contábil da DRS: diário de compras ou diário do almox conforme o modo do sistema, uma
+    'linha por custo, no serviço (almox) da linha e na natureza Serviços
     Private Sub sContabilizar()
         Dim tabela As String = IIf(getConfig("modo.Sistema", "") = "COMPRAS", "diario_compras", "diario")
         Dim id_natureza As Double = Val(Strings.Left(cmbCont.Text, 5))
-        Dim almox As String = Strings.Left(cmbAlmx.Text, 2)
 
         If chkContabilManual.Checked Or ChkApenasFiscal.Checked Then Exit Sub
 
         Executar("DELETE FROM `" & tabela & "` WHERE `id_docto` = ? AND `tipo` = 'E'", New Object() {Val(txtCodigoAux.Text)}, True, True, 0)
         For Each item As ListViewItem In lsvitem.Items
+            Dim almox As String = item.SubItems(7).Text
             If tabela = "diario_compras" Then
                 Executar("INSERT INTO `diario_compras` SET `id_docto` = ?, `tipo` = 'E', `data` = ?, " &
                          "`id_natureza` = ?, `natureza` = 'Serviços', `almox` = ?, " &
@@ -318,7 +319,7 @@ Partial Public Class frmEntradaNFServicos
                                                                  item.SubItems(2).Text, item.SubItems(3).Text, Numero(item.SubItems(5).Text)}, True, True, 0)
             Else
                 LanctoDiario("", "", 0, "", "", 0, "", "", 0, item.SubItems(3).Text, item.SubItems(2).Text, id_natureza, CDbl(txtCodigoAux.Text),
-                             CDbl(item.SubItems(5).Text), dtLancamento.Value, "E", almox)
+                             CDbl(item.SubItems(5).Text), dtLancamento.Value, "E", almox, descr_natureza:="Serviços", apagarAnteriores:=False)
             End If
         Next
     End Sub

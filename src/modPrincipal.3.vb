@@ -125,7 +125,8 @@ Partial Module modPrincipal
                             Optional ByVal historico As String = "",
                             Optional ByVal credImpostoICMS As String = "",
                             Optional ByVal debImpostoICMS As String = "",
-                            Optional ByVal VlrImpostoICMS As Double = 0
+                            Optional ByVal VlrImpostoICMS As Double = 0,
+                            Optional ByVal apagarAnteriores As Boolean = True
                             )
         Dim strSQL As String
         Dim conta_cred, conta_deb As String
@@ -168,7 +169,7 @@ Partial Module modPrincipal
         If id_regional > 0 Then
             strSQL = strSQL & "AND `regional`=" & id_regional
         End If
-        Executar(strSQL, True, True)
+        If apagarAnteriores Then Executar(strSQL, True, True)
 
         ' Manual booking writes one diario row for each debit row of the entry. Accounts and
         ' amount come from that row, not from the natureza. The accounting copy further down still
