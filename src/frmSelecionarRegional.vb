@@ -136,6 +136,8 @@ Public Class frmSelecionarRegional
         ' A chamada da rotina deve ocorrer antes de exibir o formPrincipal
         Call atualizaBancoDeDados(Me)
         ' ----------------------------------------------------------------
+        ' The meter requests' notice reads the company's LinkCenter database, when one is set.
+        frmPrincipal.TimerNotificacao.Enabled = (getConfig("integracao.bd.linkcenter", "") <> "")
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()

@@ -53,6 +53,7 @@ INSERT INTO almox_matriz.configuracao (parametro, valor, descricao) SELECT s.p, 
   SELECT 'integracao.bd.financeiro', 'financeiro_melvodex', 'Banco do financeiro' UNION ALL
   SELECT 'integracao.bd.vida', 'vida', 'Banco do Vida.NET' UNION ALL
   SELECT 'integracao.bd.veiculos', 'veiculos', 'Banco do sistema de veículos' UNION ALL
+  SELECT 'integracao.bd.fiscal', 'fiscal', 'Banco do sistema fiscal (Reinf)' UNION ALL
   SELECT 'tamanho_campo_conta', '21', 'Tamanho da conta contábil (máscara 0000.0.00.00.00.0.000)' UNION ALL
   SELECT 'pula.lancto.financeiro', 'N', 'Pular o lançamento no financeiro (S/N)' UNION ALL
   SELECT 'dia.venc.tributo', '20', 'Dia de vencimento dos tributos retidos' UNION ALL
@@ -518,6 +519,31 @@ CREATE TABLE IF NOT EXISTS veiculos.`custo_combustivel` (id INT NOT NULL AUTO_IN
   descricao_fornecedor VARCHAR(150), id_usuario INT, nome_usuario VARCHAR(100), data_usuario DATETIME);
 CREATE TABLE IF NOT EXISTS veiculos.`configuracoes` (nome VARCHAR(50) NOT NULL PRIMARY KEY, valor VARCHAR(255));
 INSERT IGNORE INTO veiculos.`configuracoes` (nome, valor) VALUES ('ano_mes', '202612');
+-- fiscal system database (named by configuration integracao.bd.fiscal): the natures of income a supplier is given (frmCadastroFornecedor's REINF search,
+-- read back by frmEntradaNFServicos) and the Reinf 4020 payments and events a service entry with withholdings writes (its company's id is read)
+CREATE DATABASE IF NOT EXISTS fiscal CHARACTER SET utf8;
+CREATE TABLE IF NOT EXISTS fiscal.`natureza_rendimento` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, codigo INT NOT NULL);
+CREATE TABLE IF NOT EXISTS fiscal.`pagamento_beneficiario_juridico` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, cnpjBenef VARCHAR(14), nmBenef VARCHAR(150), natRend INT,
+  dtFG DATE, vlrBruto DECIMAL(15,2) NOT NULL DEFAULT 0, nrProc VARCHAR(30), nrInscAdv VARCHAR(30), nifBenef VARCHAR(30), id_nat_rendimento INT, ano_mes INT,
+  vlrBase DECIMAL(15,2) NOT NULL DEFAULT 0, vlrImposto DECIMAL(15,2) NOT NULL DEFAULT 0, vlrBaseAgregada DECIMAL(15,2) NOT NULL DEFAULT 0,
+  vlrImpostoAgregada DECIMAL(15,2) NOT NULL DEFAULT 0, vlrBaseCSLL DECIMAL(15,2) NOT NULL DEFAULT 0, vlrImpostoCSLL DECIMAL(15,2) NOT NULL DEFAULT 0,
+  vlrBasePis DECIMAL(15,2) NOT NULL DEFAULT 0, vlrImpostoPis DECIMAL(15,2) NOT NULL DEFAULT 0, vlrBaseCofins DECIMAL(15,2) NOT NULL DEFAULT 0,
+  vlrImpostoCofins DECIMAL(15,2) NOT NULL DEFAULT 0, id_drs_almox INT);
+CREATE TABLE IF NOT EXISTS fiscal.`eventos_reinf` (id INT NOT NULL PRIMARY KEY, evento VARCHAR(255), status VARCHAR(20), data DATETIME, id_empresa INT,
+  identificador VARCHAR(20), pkey VARCHAR(40), info_complementar VARCHAR(20));
+CREATE TABLE IF NOT EXISTS fiscal.`empresa` (id INT NOT NULL PRIMARY KEY);
+-- commercial system database, LinkCenter (named by configuration integracao.bd.linkcenter, which no seed sets: with it the budgets' street search reads
+-- this logra_rua): the service orders with their consumer unit, new or existing (frmSaidaRequisicao, frmCadastroOrcProjeto, frmCadastroLaudo's OS search),
+-- the streets, and the meter requests still without a warehouse requisition (frmPrincipal's notice)
+CREATE DATABASE IF NOT EXISTS linkcenter CHARACTER SET utf8;
+CREATE TABLE IF NOT EXISTS linkcenter.`os` (cod INT NOT NULL AUTO_INCREMENT PRIMARY KEY, sequencia_os VARCHAR(20), protocolo VARCHAR(20), data_soli DATE, zlc VARCHAR(30),
+  nomesol VARCHAR(150), solicitante VARCHAR(150), descr_serv VARCHAR(255), descr_class_comercial VARCHAR(100), prioridade CHAR(1), id_uc INT,
+  uc_nova_ligacao TINYINT NOT NULL DEFAULT 0);
+CREATE TABLE IF NOT EXISTS linkcenter.`uc` (id INT NOT NULL PRIMARY KEY, endereco VARCHAR(255));
+CREATE TABLE IF NOT EXISTS linkcenter.`uc_nova_ligacao` (id INT NOT NULL PRIMARY KEY, endereco VARCHAR(255));
+CREATE TABLE IF NOT EXISTS linkcenter.`logra_rua` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, descricao VARCHAR(150), cep VARCHAR(10), descricao_bairro VARCHAR(150),
+  descricao_municipio VARCHAR(150));
+CREATE TABLE IF NOT EXISTS linkcenter.`solicitacao_medidor` (id INT NOT NULL AUTO_INCREMENT PRIMARY KEY, data_requisicao_almox DATE NULL);
 -- the costs an entry posts on an order (frmEntradaNFServicos' ODI and ODD)
 CREATE TABLE IF NOT EXISTS vida.`lan_custo` (id_lan_custo INT NOT NULL AUTO_INCREMENT PRIMARY KEY, id_tipo_ordem INT, cod_ordem VARCHAR(20), sub_ordem VARCHAR(20), modelo_ordem VARCHAR(5),
   conta VARCHAR(30), titulo VARCHAR(255), valor DECIMAL(15,4) NOT NULL DEFAULT 0, compl_hp VARCHAR(255), cod_tipo_custo INT, id_hp INT, data DATE, num_doc VARCHAR(20), importado_almox INT NOT NULL DEFAULT 0,
