@@ -315,6 +315,8 @@ Public Class OutrasTelasTests
     <Fact>
     Public Sub NotasDaVersaoMostramOHistoricoAoLadoDoPrograma()
         Dim arquivo As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmChangeLog).Assembly.Location), "historico.txt")
+        ' The build's own file beside the program is put back afterwards (xunit runs no shadow copy).
+        Dim original As Byte() = If(IO.File.Exists(arquivo), IO.File.ReadAllBytes(arquivo), Nothing)
         IO.File.Delete(arquivo)
         Try
             Using principal As New frmPrincipal
@@ -331,6 +333,7 @@ Public Class OutrasTelasTests
             End Using
         Finally
             IO.File.Delete(arquivo)
+            If original IsNot Nothing Then IO.File.WriteAllBytes(arquivo, original)
         End Try
     End Sub
 
