@@ -123,7 +123,7 @@ Public Class EntradaEstornoTests
 
             Responder(Sub() frm.btHabilitar.PerformClick(), "Yes")
             Assert.IsType(Of DBNull)(Valor("SELECT data_entrada FROM entrada WHERE id = " & entrada))
-            Assert.Equal(0, CInt(Valor("SELECT (SELECT COUNT(*) FROM diario WHERE id_docto = " & entrada & ") + (SELECT COUNT(*) FROM diario_compras WHERE id_docto = " & entrada & ") + " &
+            Assert.Equal(0, CInt(Valor("SELECT (SELECT COUNT(*) FROM diario WHERE almox = '" & almox & "') + (SELECT COUNT(*) FROM diario_compras WHERE id_docto = " & entrada & ") + " &
                                        "(SELECT COUNT(*) FROM financeiro_melvodex.pagar WHERE id_origem = " & entrada & ")")))
         End Using
     End Sub
