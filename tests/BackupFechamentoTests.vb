@@ -58,27 +58,6 @@ Public Class BackupFechamentoTests
         Sql("INSERT INTO configuracao (parametro, valor) VALUES ('" & parametro & "', '" & valor & "')", "DELETE FROM configuracao WHERE parametro = '" & parametro & "'")
     End Sub
 
-    ''' Runs acao answering each message box (Yes to questions) and returns their texts.
-    Private Shared Function Mensagens(acao As Action) As List(Of String)
-        Dim textos As New List(Of String)
-        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler relogio.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If f.GetType().Name = "MessageBoxForm" Then
-                            Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                            textos.Add(If(campo IsNot Nothing, CStr(campo.GetValue(f)), f.Text))
-                            f.DialogResult = DialogResult.Yes
-                            f.Close()
-                        End If
-                    Next
-                End Sub
-            relogio.Start()
-            acao()
-        End Using
-        Return textos
-    End Function
-
     Private Shared Function PeloMenu(Of T As Form)(principal As frmPrincipal, item As String) As T
         Dim folhas As Func(Of ToolStripItemCollection, IEnumerable(Of ToolStripItem)) = Nothing
         folhas = Function(itens) itens.Cast(Of ToolStripItem).SelectMany(
@@ -97,8 +76,8 @@ Public Class BackupFechamentoTests
         limpeza.Add("DROP TABLE IF EXISTS almox.`material_transito_matriz_" & regional & "_20261205`")
         Using principal As New frmPrincipal
             Dim tela = PeloMenu(Of frmFechamentoDiario)(principal, "FechamentoDiárioToolStripMenuItem")
-            Mensagens(Sub() tela.btAnalisar.PerformClick())
-            Dim textos = Mensagens(Sub() tela.btProcessar.PerformClick())
+            Responder(Sub() tela.btAnalisar.PerformClick(), "Yes")
+            Dim textos = Responder(Sub() tela.btProcessar.PerformClick(), "Yes")
             Assert.DoesNotContain(textos, Function(t) t.Contains("mysqldump.exe"))
             Assert.Equal("06/12/2026", tela.txtDataFechamento.Text)
             tela.Close()
@@ -126,7 +105,7 @@ Public Class BackupFechamentoTests
             tela.txtMesAno.Value = New Date(2026, 12, 1)
             tela.btPesquisar.PerformClick()
             tela.listDia.Items(0).Selected = True
-            Dim textos = Mensagens(Sub() tela.btProcessar.PerformClick())
+            Dim textos = Responder(Sub() tela.btProcessar.PerformClick(), "Yes")
             Assert.Contains(textos, Function(t) t.StartsWith("Back-up realizado com sucesso!MATRIZ 20261210 "))
             Assert.Contains(textos, Function(t) t.StartsWith("Retorno concluído com sucesso!"))
             tela.Close()

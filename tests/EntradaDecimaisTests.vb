@@ -46,32 +46,6 @@ Public Class EntradaDecimaisTests
         Assert.True(modMySQL.Executar(comando, False, False, 0), comando)
     End Sub
 
-    Private Shared Function Valor(consulta As String) As Object
-        Dim rs As New ADODB.Recordset
-        Assert.True(modMySQL.Consultar(consulta, rs, False), consulta)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
-    ''' Runs acao answering each message box with botao; returns the boxes' texts.
-    Private Shared Function Responder(acao As Action, Optional botao As String = "OK") As List(Of String)
-        Dim textos As New List(Of String)
-        Dim vistas As New HashSet(Of Form)
-        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler relogio.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If f.GetType().Name = "MessageBoxForm" AndAlso vistas.Add(f) Then
-                            textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                            f.Controls.OfType(Of Button).First(Function(b) b.Text = botao).PerformClick()
-                        End If
-                    Next
-                End Sub
-            relogio.Start()
-            acao()
-        End Using
-        Return textos
-    End Function
 
     ''' The form as the menu opens it (New, Show).
     Private Function Abrir(Of T As {Form, New})() As T

@@ -54,34 +54,6 @@ Public Class EntradaEstornoTests
         If desfazer <> "" Then limpeza.Insert(0, desfazer)
     End Sub
 
-    Private Shared Function Valor(consulta As String) As Object
-        Dim rs As New ADODB.Recordset
-        Assert.True(modMySQL.Consultar(consulta, rs, False), consulta)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
-    ''' Runs acao answering each message box with botao; returns their texts.
-    Private Shared Function Responder(acao As Action, Optional botao As String = "OK") As List(Of String)
-        Dim textos As New List(Of String)
-        Dim vistas As New HashSet(Of Form)
-        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler relogio.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If f.GetType().Name = "MessageBoxForm" AndAlso vistas.Add(f) Then
-                            textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                            Dim botoes = f.Controls.OfType(Of Button).ToList()
-                            botoes.FirstOrDefault(Function(b) b.Text = botao OrElse b.Text = "OK")?.PerformClick()
-                            If Not botoes.Any(Function(b) b.Text = botao OrElse b.Text = "OK") Then f.Close()
-                        End If
-                    Next
-                End Sub
-            relogio.Start()
-            acao()
-        End Using
-        Return textos
-    End Function
 
     ''' A DRML (opened as the Compras toolbar's DRML button opens it) saved with its journal and a due date of 300,00.
     Private Function SalvarDRML() As FrmEntradaNFe

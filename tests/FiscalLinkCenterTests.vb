@@ -37,12 +37,6 @@ Public Class FiscalLinkCenterTests
         If desfazer <> "" Then limpeza.Add(desfazer)
     End Sub
 
-    Private Shared Function Valor(consulta As String) As Object
-        Dim rs As New Recordset
-        Assert.True(modMySQL.Consultar(consulta, rs, False), consulta)
-        Valor = If(rs.EOF, DBNull.Value, rs.Fields(0).Value)
-        rs.Close()
-    End Function
 
     ''' LinkCenter's database named by the company's setting, as Ferramentas > Configurações Gerais adds it.
     Private Sub LigarLinkCenter()
@@ -83,18 +77,7 @@ Public Class FiscalLinkCenterTests
         f.btPesquisaReinf.PerformClick()
         Escolher(f, CStr(natureza))
         Assert.Equal(CStr(natureza), f.txtCodigoReinf.Text)
-        Dim textos As New List(Of String)
-        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler relogio.Tick, Sub()
-                                         For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                                             textos.Add(CStr(m.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m)))
-                                             m.Close()
-                                         Next
-                                     End Sub
-            relogio.Start()
-            f.btSalvar.PerformClick()
-        End Using
-        Assert.Equal({"Fornecedor gravado com sucesso!"}, textos.ToArray())
+        Assert.Equal({"Fornecedor gravado com sucesso!"}, Responder(Sub() f.btSalvar.PerformClick()).ToArray())
         Dim codigo As String = f.txtCodigo.Text
         Assert.Equal(natureza, CInt(Valor("SELECT nat_operacao_reinf4020 FROM fornecedor WHERE id = " & CInt(codigo))))
         f.btNovo.PerformClick()

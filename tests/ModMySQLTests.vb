@@ -12,6 +12,37 @@ Public Module BancoTeste
             Assert.True(modMySQL.Conectar(Servidor, 3306, "almox_matriz", Usuario, Senha), "Conectar falhou")
         End If
     End Sub
+
+    ''' The first column of the query's first row; Nothing when it gives none.
+    Public Function Valor(consulta As String) As Object
+        Dim rs As New Recordset
+        Assert.True(modMySQL.Consultar(consulta, rs, False), consulta)
+        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        rs.Close()
+    End Function
+
+    ''' Runs acao answering each message box with botao (OK where the box has no such button, closed
+    ''' where it has neither); returns the boxes' texts.
+    Public Function Responder(acao As Action, Optional botao As String = "OK") As List(Of String)
+        Dim textos As New List(Of String)
+        Dim vistas As New HashSet(Of Form)
+        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If f.GetType().Name = "MessageBoxForm" AndAlso vistas.Add(f) Then
+                            textos.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                            Dim botoes = f.Controls.OfType(Of Button).ToList()
+                            botoes.FirstOrDefault(Function(b) b.Text = botao OrElse b.Text = "OK")?.PerformClick()
+                            If Not botoes.Any(Function(b) b.Text = botao OrElse b.Text = "OK") Then f.Close()
+                        End If
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+        Return textos
+    End Function
 End Module
 
 Public Class ModMySQLTests
