@@ -555,19 +555,25 @@ Partial Public Class frmEntradaDRM
     Private Sub btAddVencimento_Click(sender As Object, e As EventArgs) Handles btAddVencimento.Click, btVencAutomatico.Click
         If DrmEfetivada() Then Exit Sub
 
+        If Not IsDate(MskVencimentoNF.Text) Then
+            MsgBox("Data Vencimento é obrigatória!", MsgBoxStyle.Exclamation)
+            MskVencimentoNF.Focus()
+            Exit Sub
+        End If
+
         If Not IsNumeric(txtValorVencimentoNF.Text) OrElse CDbl(txtValorVencimentoNF.Text) <= 0 Then
             MsgBox("Informe o valor do vencimento!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
-        'Em parcelas (btVencAutomatico), como na entrada de serviços: a primeira na data escolhida, cada outra o
+        'Em parcelas (btVencAutomatico), como na entrada de serviços: a primeira na data digitada, cada outra o
         'intervalo de dias depois, todas com o valor informado e o número da nota seguido do da parcela
         If sender Is btVencAutomatico Then
             For a As Integer = 1 To CInt(Val(txtVencParcelas.Text))
-                addVencimentoNF(txtDtVencimentoNF.Value.AddDays((a - 1) * Val(txtVencIntervalo.Text)), txtNumeroNFVenc.Text & " " & a, CDbl(txtValorVencimentoNF.Text))
+                addVencimentoNF(CDate(MskVencimentoNF.Text).AddDays((a - 1) * Val(txtVencIntervalo.Text)), txtNumeroNFVenc.Text & " " & a, CDbl(txtValorVencimentoNF.Text))
             Next
         Else
-            addVencimentoNF(txtDtVencimentoNF.Value, txtNumeroNFVenc.Text, CDbl(txtValorVencimentoNF.Text))
+            addVencimentoNF(CDate(MskVencimentoNF.Text), txtNumeroNFVenc.Text, CDbl(txtValorVencimentoNF.Text))
         End If
     End Sub
 

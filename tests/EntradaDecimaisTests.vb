@@ -4,8 +4,8 @@ Imports System.Threading
 
 ''' The entry screens as the menus open them: the DRM's Duplicar keeps the unit values' cents through
 ''' the ADODB stand-in, the DRM's note type list holds the seeded types and builds the key with the
-''' chosen one's model, and the fuel entry's due date is the one typed. Rows are seeded in almox_matriz
-''' and removed afterwards.
+''' chosen one's model, and the fuel entry's and the DRM's due dates are the ones typed. Rows are seeded
+''' in almox_matriz and removed afterwards.
 Public Class EntradaDecimaisTests
     Implements IDisposable
 
@@ -101,6 +101,23 @@ Public Class EntradaDecimaisTests
         frm.btAddVencimento.PerformClick()
 
         Assert.Equal("30/01/2027", frm.lvVencimentoNF.Items.Cast(Of ListViewItem).Single().Text)
+    End Sub
+
+    <Fact>
+    Public Sub DRM_Vencimento_ParcelasEMaisContamDaDataDigitada()
+        Dim frm As frmEntradaDRM = Abrir(Of frmEntradaDRM)()
+        frm.btNovo.PerformClick()
+        frm.TabControl1.SelectedTab = frm.TabPage4
+        frm.chkVencimentoNF.Checked = True
+        frm.MskVencimentoNF.Text = "10/01/2027"
+        frm.txtValorVencimentoNF.Text = "100,00"
+        frm.txtVencParcelas.Text = "2"
+        frm.txtVencIntervalo.Text = "30"
+
+        frm.btVencAutomatico.PerformClick()
+        frm.btAddVencimento.PerformClick()
+
+        Assert.Equal({"10/01/2027", "09/02/2027", "10/01/2027"}, frm.lvVencimentoNF.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray())
     End Sub
 
 End Class
