@@ -385,7 +385,7 @@ Partial Module modPrincipal
                 If origem = "SERVICOS" Or origem = "SERVICOS_M" Then
                     sSQL = sSQL & "p.ValorDocumento = e.valor_nf, "
                 Else
-                    sSQL = sSQL & "p.ValorDocumento = e.valor_total_financeiro, "
+                    sSQL = sSQL & "p.ValorDocumento = CASE WHEN e.valor_total_financeiro = 0 THEN e.valor_nf ELSE e.valor_total_financeiro END, "
                 End If
 
                 sSQL = sSQL & "p.Simples = 'N', "
