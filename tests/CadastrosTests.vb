@@ -27,17 +27,6 @@ Public Class CadastrosTests
         dono.Close()
     End Sub
 
-    Private Shared Function Valor(sql As String) As Object
-        Dim rs As New Recordset
-        Assert.True(modMySQL.Consultar(sql, rs, False))
-        If rs.EOF Then
-            Valor = Nothing
-        Else
-            Valor = rs.Fields(0).Value
-        End If
-        rs.Close()
-    End Function
-
     Private Sub Executar(sql As String, desfazer As String)
         Assert.True(modMySQL.Executar(sql, False, False, 0), sql)
         If desfazer <> "" Then limpeza.Add(desfazer)

@@ -29,38 +29,6 @@ Public Class ComprasCombustivelAvaliacaoTests
         Assert.True(modMySQL.Executar(comando, False, False, 0), comando)
     End Sub
 
-    Private Shared Function Valor(consulta As String) As Object
-        Dim rs As New ADODB.Recordset
-        Assert.True(modMySQL.Consultar(consulta, rs, False), consulta)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
-    ''' Runs acao answering each message box with botao, and handing each other modal form to
-    ''' noModal; returns the texts of the message boxes.
-    Private Shared Function Responder(acao As Action, Optional botao As String = "OK", Optional noModal As Action(Of Form) = Nothing) As List(Of String)
-        Dim textos As New List(Of String)
-        Dim vistas As New HashSet(Of Form)
-        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler relogio.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If f.GetType().Name = "MessageBoxForm" AndAlso vistas.Add(f) Then
-                            textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                            Dim botoes = f.Controls.OfType(Of Button).ToList()
-                            botoes.FirstOrDefault(Function(b) b.Text = botao)?.PerformClick()
-                            If Not botoes.Any(Function(b) b.Text = botao) Then f.Close()
-                        ElseIf f.Modal AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso noModal IsNot Nothing AndAlso vistas.Add(f) Then
-                            noModal(f)
-                        End If
-                    Next
-                End Sub
-            relogio.Start()
-            acao()
-        End Using
-        Return textos
-    End Function
-
     ''' The scoring row (id 1) that FrmAvaliaFornecedorPontos updates, put in place for the test and
     ''' given back afterwards.
     Private Sub PontosDeTeste()

@@ -72,13 +72,6 @@ Public Class EntradaBotoesTests
         Assert.True(modMySQL.Executar(comando, False, False, 0), comando)
     End Sub
 
-    Private Shared Function Valor(consulta As String) As Object
-        Dim rs As New ADODB.Recordset
-        Assert.True(modMySQL.Consultar(consulta, rs, False), consulta)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
     ''' A setting for the test, given back afterwards.
     Private Sub Configurar(parametro As String, texto As String)
         Dim anterior As Object = Valor("SELECT valor FROM configuracao WHERE parametro = '" & parametro & "'")
@@ -90,31 +83,6 @@ Public Class EntradaBotoesTests
             limpeza.Add("UPDATE configuracao SET valor = '" & CStr(anterior).Replace("'", "''") & "' WHERE parametro = '" & parametro & "'")
         End If
     End Sub
-
-    ''' Runs acao answering each message box with botao and handing other modal forms to noModal;
-    ''' returns the texts of the message boxes.
-    Private Shared Function Responder(acao As Action, Optional botao As String = "OK", Optional noModal As Action(Of Form) = Nothing) As List(Of String)
-        Dim textos As New List(Of String)
-        Dim vistas As New HashSet(Of Form)
-        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler relogio.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If f.GetType().Name = "MessageBoxForm" AndAlso vistas.Add(f) Then
-                            textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                            Dim botoes = f.Controls.OfType(Of Button).ToList()
-                            botoes.FirstOrDefault(Function(b) b.Text = botao)?.PerformClick()
-                            If Not botoes.Any(Function(b) b.Text = botao) Then f.Close()
-                        ElseIf f.Modal AndAlso noModal IsNot Nothing AndAlso vistas.Add(f) Then
-                            noModal(f)
-                        End If
-                    Next
-                End Sub
-            relogio.Start()
-            acao()
-        End Using
-        Return textos
-    End Function
 
     ''' The file dialog's answer: Mono's dialog keeps its name box and Open button in these fields.
     Private Shared Function Arquivo(dialogo As FileDialog, caminho As String) As Action(Of Form)

@@ -58,13 +58,6 @@ Public Class EntradaNFeTests
         Assert.True(modMySQL.Executar(comando, False, False, 0), comando)
     End Sub
 
-    Private Shared Function Valor(consulta As String) As Object
-        Dim rs As New ADODB.Recordset
-        Assert.True(modMySQL.Consultar(consulta, rs, False), consulta)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
     ''' Runs acao answering each message box (modal) with botao and filling an open-file dialog with
     ''' arquivo; returns the texts of the message boxes.
     Private Shared Function Responder(acao As Action, Optional botao As String = "OK", Optional dialogo As FileDialog = Nothing, Optional arquivo As String = "") As List(Of String)

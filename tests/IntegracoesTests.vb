@@ -47,13 +47,6 @@ Public Class IntegracoesTests
         limpeza.Add("DELETE FROM " & tabela & " WHERE " & chave & " = " & Inserir)
     End Function
 
-    Private Shared Function Valor(consulta As String) As Object
-        Dim rs As New Recordset
-        Assert.True(modMySQL.Consultar(consulta, rs, False), consulta)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
     ''' Runs acao answering each message box (Yes to questions) and returns their texts.
     Private Shared Function Mensagens(acao As Action) As List(Of String)
         Dim textos As New List(Of String)

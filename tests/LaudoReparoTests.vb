@@ -36,13 +36,6 @@ Public Class LaudoReparoTests
         dono.Close()
     End Sub
 
-    Private Shared Function Valor(sql As String) As Object
-        Dim rs As New Recordset
-        Assert.True(modMySQL.Consultar(sql, rs, False), sql)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
     Private Function Inserir(sql As String, desfazer As String) As Integer
         Assert.True(modMySQL.Executar(sql, False, False, 0), sql)
         If desfazer <> "" Then limpeza.Add(desfazer)

@@ -141,13 +141,6 @@ Public Class MenuPrincipalTests
                            Folhas(CType(i, ToolStripMenuItem).DropDownItems), {i}))
     End Function
 
-    Private Shared Function Valor(sql As String) As Object
-        Dim rs As New ADODB.Recordset
-        Assert.True(modMySQL.Consultar(sql, rs, False), sql)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
     Private Shared Function Contar(tabela As String, chave As String, codigo As String) As Integer
         Return CInt(Valor("SELECT COUNT(*) FROM " & tabela & " WHERE `" & chave & "` = '" & codigo & "'"))
     End Function

@@ -22,8 +22,8 @@ Public Module BancoTeste
     End Function
 
     ''' Runs acao answering each message box with botao (OK where the box has no such button, closed
-    ''' where it has neither); returns the boxes' texts.
-    Public Function Responder(acao As Action, Optional botao As String = "OK") As List(Of String)
+    ''' where it has neither) and handing other modal forms to noModal; returns the boxes' texts.
+    Public Function Responder(acao As Action, Optional botao As String = "OK", Optional noModal As Action(Of Form) = Nothing) As List(Of String)
         Dim textos As New List(Of String)
         Dim vistas As New HashSet(Of Form)
         Using relogio As New Windows.Forms.Timer With {.Interval = 50}
@@ -35,6 +35,8 @@ Public Module BancoTeste
                             Dim botoes = f.Controls.OfType(Of Button).ToList()
                             botoes.FirstOrDefault(Function(b) b.Text = botao OrElse b.Text = "OK")?.PerformClick()
                             If Not botoes.Any(Function(b) b.Text = botao OrElse b.Text = "OK") Then f.Close()
+                        ElseIf f.Modal AndAlso noModal IsNot Nothing AndAlso vistas.Add(f) Then
+                            noModal(f)
                         End If
                     Next
                 End Sub

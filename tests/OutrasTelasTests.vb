@@ -64,17 +64,6 @@ Public Class OutrasTelasTests
         Return Application.OpenForms.OfType(Of T).Last()
     End Function
 
-    Private Shared Function Valor(sql As String) As Object
-        Dim rs As New Recordset
-        Assert.True(modMySQL.Consultar(sql, rs, False), sql)
-        If rs.EOF Then
-            Valor = Nothing
-        Else
-            Valor = rs.Fields(0).Value
-        End If
-        rs.Close()
-    End Function
-
     Private Shared Function Inserir(sql As String) As Integer
         Assert.True(modMySQL.Executar(sql, False, False, 0), sql)
         Return CInt(Valor("SELECT LAST_INSERT_ID()"))

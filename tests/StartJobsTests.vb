@@ -27,13 +27,6 @@ Public Class StartJobsTests
         If limpeza <> "" Then modMySQL.Executar(limpeza, False, False, 0)
     End Sub
 
-    Private Shared Function Valor(sql As String) As Object
-        Dim rs As New Recordset
-        Assert.True(modMySQL.Consultar(sql, rs, False), sql)
-        Valor = If(rs.EOF, Nothing, rs.Fields(0).Value)
-        rs.Close()
-    End Function
-
     ''' Runs acao, answering each message box it opens (they are modal) with the button named botao;
     ''' returns their texts.
     Private Shared Function Responder(acao As Action, Optional botao As String = "OK") As List(Of String)
