@@ -96,8 +96,11 @@ Partial Public Class FrmAvaliaFornecedor
                     Relatorio.Show(Me)
                 Else
                     MsgBox("Relatório não encontrado.", MsgBoxStyle.Critical, "Atenção")
+                    rc_rel.Close()
                 End If
 
+            Else
+                rc_rel.Close()
             End If
 
         End If
@@ -118,7 +121,10 @@ Partial Public Class FrmAvaliaFornecedor
         If txtIdPCM.Text <> "" And e.KeyCode = Keys.Enter Then
             ' Stops the Enter key from also being handled by the text box.
             e.SuppressKeyPress = True
-            LocalizarPCM(CInt(txtIdPCM.Text.Trim))
+            Dim idPCM As Integer
+            If Integer.TryParse(txtIdPCM.Text.Trim, idPCM) Then
+                LocalizarPCM(idPCM)
+            End If
         End If
     End Sub
 
