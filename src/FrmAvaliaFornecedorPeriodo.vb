@@ -257,6 +257,7 @@ Public Class FrmAvaliaFornecedorPeriodo
     Private Sub MskAvaliacaoFinal_KeyDown(sender As Object, e As KeyEventArgs) Handles MskAvaliacaoFinal.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter on the final date prints, which runs the same validation as the button.
+            MskAvaliacaoFinal_LostFocus(MskAvaliacaoFinal, EventArgs.Empty)
             btImprimir.PerformClick()
         End If
     End Sub
