@@ -78,8 +78,8 @@ Public Class FrmContabilManual
             ' Scanning stops at the first row with a blank account. Rows after it are left out of
             ' the duplicate check, the total and the save.
             If dgvRow.Cells(0).Value.ToString <> "" Then
-                ' The account is compared exactly as displayed, including the mask's separators.
-                If txtManualDebito.Text = dgvRow.Cells(0).Value.ToString Then
+                ' The account is compared with commas turned into dots on both sides, so typed and loaded rows match.
+                If Replace(txtManualDebito.Text, ",", ".") = Replace(dgvRow.Cells(0).Value.ToString, ",", ".") Then
                     MsgBox("Essa conta já está cadastrada.", MsgBoxStyle.Exclamation, "Processo cancelado")
                     txtManualDebito.Select()
                     txtManualDebito.SelectAll()
@@ -119,10 +119,10 @@ Public Class FrmContabilManual
             If Not (reg.RecordCount > 0) Then
                 retorno = False
             End If
-
+            reg.Close()
+        Else
+            retorno = False
         End If
-
-        reg.Close()
 
         Return retorno
     End Function
@@ -211,8 +211,8 @@ Public Class FrmContabilManual
         strsql = "INSERT INTO `contabilizacao_manual_debito` SET "
         strsql = strsql & "`id_entrada`=" & txtNumeroDRM.Text & ","
         strsql = strsql & "`destino`='N',"
-        strsql = strsql & "`conta`='" & EscaparSql(Replace(Replace(Replace(contaDebitoFornecedor, ",", "."), "/n", ""), "/r", "")) & "',"
-        strsql = strsql & "`conta_credito`='" & EscaparSql(Replace(Replace(Replace(contaCreditoFornecedor, ",", "."), "/n", ""), "/r", "")) & "',"
+        strsql = strsql & "`conta`='" & EscaparSql(Replace(Replace(Replace(contaDebitoFornecedor, ",", "."), vbLf, ""), vbCr, "")) & "',"
+        strsql = strsql & "`conta_credito`='" & EscaparSql(Replace(Replace(Replace(contaCreditoFornecedor, ",", "."), vbLf, ""), vbCr, "")) & "',"
         ' The displayed amount is turned into a SQL numeric literal by dropping thousands dots and
         ' making the comma a dot, e.g. "1.234,56" becomes 1234.56.
         strsql = strsql & "`valor_debito`=" & valorFornecedor.Replace(".", "").Replace(",", ".") & " "
@@ -263,10 +263,15 @@ Public Class FrmContabilManual
             End If
         End If
 
-        ' The success message is shown before COMMIT runs.
-        MsgBox("Contas atualizadas com sucesso.", MsgBoxStyle.Information, "Confirmação")
+        ' The success message is shown only after COMMIT succeeds.
         strsql = "COMMIT;"
-        Executar(strsql, True, True, 0)
+        If Not Executar(strsql, True, True, 0) Then
+            MsgBox("Problemas ao salvar a conta de débito.", MsgBoxStyle.Exclamation, "Processo cancelado")
+            strsql = "ROLLBACK;"
+            Executar(strsql, True, True, 0)
+            Exit Sub
+        End If
+        MsgBox("Contas atualizadas com sucesso.", MsgBoxStyle.Information, "Confirmação")
 
     End Sub
 
