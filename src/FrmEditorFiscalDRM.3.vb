@@ -68,10 +68,10 @@ Partial Public Class FrmEditorFiscalDRM
                 txt_id_destino.Text = IIf(IsDBNull(Rst.Fields("id_destino").Value), "", Rst.Fields("id_destino").Value)
                 txt_id_origem.Text = IIf(IsDBNull(Rst.Fields("id_origem").Value), "", Rst.Fields("id_origem").Value)
 
-                ' The freight and materials lists are loaded only when the record exists.
-                carregarTransporte(codigoDRM)
-                carregarMateriais(codigoDRM)
             End If
+            ' The freight and materials lists are reloaded for every id, so a missing record leaves them empty.
+            carregarTransporte(codigoDRM)
+            carregarMateriais(codigoDRM)
             Rst.Close()
         End If
     End Sub
@@ -170,9 +170,9 @@ Partial Public Class FrmEditorFiscalDRM
                     objhead.SubItems.Add(rst.Fields("modalidade").Value)
                     rst.MoveNext()
                 Loop
-                ' The totals are recalculated only when at least one carrier row was read.
-                SomaValorTransporte()
             End If
+            ' The totals are recalculated even when no carrier row was read, so they drop to zero.
+            SomaValorTransporte()
         End If
         rst.Close()
     End Sub
@@ -265,8 +265,8 @@ Partial Public Class FrmEditorFiscalDRM
                     End If
                 End If
                 LocalizarFornecedorTransporte(codigoFrete)
-                LocalizarCidadeOrigem(CDbl(txt_id_origem.Text))
-                LocalizarCidadeDestino(CDbl(txt_id_destino.Text))
+                If txt_id_origem.Text <> "" Then LocalizarCidadeOrigem(CDbl(txt_id_origem.Text))
+                If txt_id_destino.Text <> "" Then LocalizarCidadeDestino(CDbl(txt_id_destino.Text))
             End If
             Rst.Close()
         End If
