@@ -81,7 +81,7 @@ Partial Public Class FrmEditorFiscalDRM
         sql &= "`descricao` = '" & Replace(txtDescrMaterial.Text, "'", "''") & "'" & vbCrLf
         If txtNCM.Text.Length > 0 Then sql &= ", `ncm_material`='" & Replace(txtNCM.Text, "'", "''") & "'" & vbCrLf
         If txtCstIcms.Text.Length > 0 Then sql &= ", `cst_icms`='" & Replace(txtCstIcms.Text, "'", "''") & "'" & vbCrLf
-        If txtMaterialCFOP.Text.Length > 0 Then sql &= ", `cfop` = " & txtMaterialCFOP.Text & "  " & vbCrLf
+        If txtMaterialCFOP.Text.Length > 0 Then sql &= ", `cfop` = '" & Replace(txtMaterialCFOP.Text, "'", "''") & "'  " & vbCrLf
         If txtAliqDifal.Text.Length > 0 Then sql &= ", `AliqDifal` = " & Replace(Replace(txtAliqDifal.Text, ".", ""), ",", ".") & "  " & vbCrLf
         If txtValorDifal.Text.Length > 0 Then sql &= ", `ValorDifal` = " & Replace(Replace(txtValorDifal.Text, ".", ""), ",", ".") & " " & vbCrLf
         If txtAliqFECP.Text.Length > 0 Then sql &= ", `AliqFECP` = " & Replace(Replace(txtAliqFECP.Text, ".", ""), ",", ".") & " " & vbCrLf
@@ -150,9 +150,9 @@ Partial Public Class FrmEditorFiscalDRM
         End If
 
         sql = "UPDATE `entrada` SET " & vbCrLf
-        sql &= "`id_origem` = " & txtLocOrigem.Text & ", " & vbCrLf
+        sql &= "`id_origem` = " & Val(txtLocOrigem.Text) & ", " & vbCrLf
         sql &= "`descr_origem` = '" & Replace(txtLocOrigemDescr.Text, "'", "''") & "', " & vbCrLf
-        sql &= "`id_destino` = " & txtLocDestino.Text & ", " & vbCrLf
+        sql &= "`id_destino` = " & Val(txtLocDestino.Text) & ", " & vbCrLf
         sql &= "`descr_destino` = '" & Replace(txtLocDestinoDescr.Text, "'", "''") & "'" & vbCrLf
         sql &= " WHERE `id` = " & txtCodigoAux.Text & " "
 
@@ -181,7 +181,7 @@ Partial Public Class FrmEditorFiscalDRM
         If txtNumeroNF.Text.Length > 0 Then sql &= ", `numero_nf`='" & Replace(txtNumeroNF.Text, "'", "''") & "'" & vbCrLf
         If txtSerieNf.Text.Length > 0 Then sql &= ", `serie_nf`='" & Replace(txtSerieNf.Text, "'", "''") & "'" & vbCrLf
         If txtChaveEletronica.Text.Length > 0 Then sql &= ", `chave_eletronica_nf`='" & Replace(txtChaveEletronica.Text, "'", "''") & "'" & vbCrLf
-        If txtCFOP.Text.Length > 0 Then sql &= ", `cfop`=" & txtCFOP.Text & " " & vbCrLf
+        If txtCFOP.Text.Length > 0 Then sql &= ", `cfop`='" & Replace(txtCFOP.Text, "'", "''") & "' " & vbCrLf
 
 
         If cmbTipoNotaFiscal.Text <> "" Then
