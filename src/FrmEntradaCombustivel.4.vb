@@ -13,10 +13,10 @@ Partial Public Class FrmEntradaCombustivel
     ''' </summary>
     Public Function exportarVidaODC(numeroNF As String, id_espelho As String, dataLancamento As Date, tipo_custo As String, Valor_Doc As Double, valor_icms As Double, nomeFornecedor As String, ByRef id_retorno_vida As String) As Boolean
 
+        Dim rst_ordem_vida As ADODB.Recordset = New ADODB.Recordset
         Try
 
             Dim bd_vida = getConfig("integracao.bd.vida", "")
-            Dim rst_ordem_vida As ADODB.Recordset = New ADODB.Recordset
             Dim Sql As String
             Dim instrucao_inserir As String
             id_retorno_vida = ""
@@ -142,6 +142,8 @@ Partial Public Class FrmEntradaCombustivel
         Catch ex As Exception
             MsgBox("Problemas com o envio para o Vida!", MsgBoxStyle.Exclamation)
             exportarVidaODC = False
+        Finally
+            If rst_ordem_vida.State = ADODB.ObjectStateEnum.adStateOpen Then rst_ordem_vida.Close()
         End Try
 
     End Function
