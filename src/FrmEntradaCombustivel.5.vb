@@ -164,11 +164,15 @@ Partial Public Class FrmEntradaCombustivel
     Private Function getSubOrdem(pSubOrdem As Integer) As String
         Dim rs As New ADODB.Recordset
         If Consultar("SELECT `subordem` FROM `ordem` WHERE `id` = " & pSubOrdem, rs, True, False) Then
-            If rs.RecordCount = 1 Then
-                Return rs.Fields("subordem").Value
-            Else
-                Return ""
-            End If
+            Try
+                If rs.RecordCount = 1 Then
+                    Return rs.Fields("subordem").Value
+                Else
+                    Return ""
+                End If
+            Finally
+                rs.Close()
+            End Try
         Else
             Return ""
         End If
@@ -179,11 +183,15 @@ Partial Public Class FrmEntradaCombustivel
     Private Function getOrdem(pOrdem As Integer) As String
         Dim rs As New ADODB.Recordset
         If Consultar("SELECT `ordem` FROM `ordem` WHERE `id` = " & pOrdem, rs, True, False) Then
-            If rs.RecordCount = 1 Then
-                Return rs.Fields("ordem").Value
-            Else
-                Return ""
-            End If
+            Try
+                If rs.RecordCount = 1 Then
+                    Return rs.Fields("ordem").Value
+                Else
+                    Return ""
+                End If
+            Finally
+                rs.Close()
+            End Try
         Else
             Return ""
         End If
