@@ -243,11 +243,11 @@ Partial Public Class FrmEntradaNFe
                                 If Not enderEmit Is Nothing Then
                                     nodeLogradouroRemetente = enderEmit.SelectSingleNode("nfe:xLgr", nsmgr).InnerText
                                     nodeNumeroRemetente = enderEmit.SelectSingleNode("nfe:nro", nsmgr).InnerText
-                                    Dim xCpl As XmlNode = root.SelectSingleNode("nfe:xCpl", nsmgr)
+                                    Dim xCpl As XmlNode = enderEmit.SelectSingleNode("nfe:xCpl", nsmgr)
                                     If Not xCpl Is Nothing Then
                                         nodeComplementoRemetente = xCpl.InnerText
                                     End If
-                                    Dim xBairro As XmlNode = root.SelectSingleNode("nfe:xBairro", nsmgr)
+                                    Dim xBairro As XmlNode = enderEmit.SelectSingleNode("nfe:xBairro", nsmgr)
                                     If Not xBairro Is Nothing Then
                                         nodeBairroRemetente = xBairro.InnerText
                                     End If
@@ -300,10 +300,11 @@ Partial Public Class FrmEntradaNFe
                             valorBaseIpiE = valorBrutoE
 
                             ' The discount is taken only when vDesc exists and is not empty.
+                            valorDescontoE = "0"
                             Dim vDesc As XmlNode = detNodes.SelectSingleNode("nfe:prod/nfe:vDesc", nsmgr)
                             If Not vDesc Is Nothing Then
                                 If Not String.IsNullOrEmpty(vDesc.InnerText) Then
-                                    valorDescontoE = vDesc.InnerText
+                                    valorDescontoE = Replace(vDesc.InnerText, ".", ",")
                                 End If
                             End If
 
@@ -319,14 +320,14 @@ Partial Public Class FrmEntradaNFe
                             txtCFOP.Text = cfop
                             txtMaterialCFOP.Text = txtCFOP.Text
 
-                            ' The text box is set before this item's ICMS40 CST is read, so it
-                            ' shows the value held before this item.
-                            txtCstIcms.Text = CstIcms
+                            ' The text box is set after this item's ICMS40 CST is read, so it
+                            ' shows the value for this item.
 
                             Dim nodeCstIcms As XmlNode = detNodes.SelectSingleNode("nfe:imposto/nfe:ICMS/nfe:ICMS40/nfe:CST", nsmgr)
                             If Not nodeCstIcms Is Nothing Then
                                 CstIcms = nodeCstIcms.InnerText
                             End If
+                            txtCstIcms.Text = CstIcms
 
                             Dim valorCstPis As XmlNode = detNodes.SelectSingleNode("nfe:imposto/nfe:PIS/nfe:PISOutr/nfe:CST", nsmgr)
                             If Not valorCstPis Is Nothing Then
@@ -391,6 +392,8 @@ Partial Public Class FrmEntradaNFe
 
                         Next
 
+                    Else
+                        MessageBox.Show("Nenhuma 'NFe' foi encontrado no XML.", "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
 
                     Dim cobr As XmlNode = myXmlDocument.SelectSingleNode("//nfe:cobr", nsmgr)
@@ -423,8 +426,6 @@ Partial Public Class FrmEntradaNFe
 
                     End If
                 End If
-            Else
-                MessageBox.Show("Nenhuma 'NFe' foi encontrado no XML.", "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
             Enabled = True
@@ -517,7 +518,7 @@ Partial Public Class FrmEntradaNFe
         sqlFornecedor = "SELECT `id`, `uf`, `nome` FROM `fornecedor` " & vbCrLf
         ' Dots, dashes and slashes are stripped from the stored CNPJ so a formatted value matches
         ' the digits-only CNPJ from the XML. Quotes in the input are doubled.
-        sqlFornecedor = sqlFornecedor & "WHERE REPLACE(REPLACE(REPLACE(`cnpj`, '.', ''),'-',''),'/','') = '" & Replace(cnpjFornecedor, "'", "''") & "' "
+        sqlFornecedor = sqlFornecedor & "WHERE REPLACE(REPLACE(REPLACE(`cnpj`, '.', ''),'-',''),'/','') = '" & Replace(cnpjFornecedor, "'", "''") & "' and fornecedor=1 "
 
         If Consultar(sqlFornecedor, rsFornecedor) Then
 
@@ -542,8 +543,7 @@ Partial Public Class FrmEntradaNFe
         Dim rsFornecedor As New ADODB.Recordset
         Dim cnpj As String = ""
 
-        ' Only rows with fornecedor=1 are loaded. For any other row matched by buscarFornecedor,
-        ' nothing is filled, yet that function still returns True.
+        ' Only rows with fornecedor=1 are loaded, the same rows that buscarFornecedor matches.
         sqlFornecedor = "SELECT * FROM `fornecedor` WHERE `id` = " & codigo & " and fornecedor=1"
         If Consultar(sqlFornecedor, rsFornecedor) Then
 
@@ -604,6 +604,10 @@ Partial Public Class FrmEntradaNFe
              Replace(",", "")
     End Function
 
+    Private Function EscaparTexto(ByVal texto As String) As String
+        Return Replace(Replace(texto, "\", "\\"), "'", "''")
+    End Function
+
     Private Sub salvarFornecedor(ByVal cnpjFornecedor As String, ByVal NomeRemetente As String, ByVal logradouroRemetente As String, ByVal numeroRemetente As String,
                                         ByVal complementoRemetente As String, ByVal bairroRemetente As String, ByVal municipioRemetente As String,
                                             ByVal nomeMunicipioRemetente As String, ByVal ufRemetente As String, ByVal cepRemetente As String, ByVal IeRemetente As String,
@@ -637,7 +641,7 @@ Partial Public Class FrmEntradaNFe
         ' back to 1 when the query fails.
         If Consultar(strSQL, rs) Then
             'MAIOR CODIGO
-            If rs.RecordCount > 0 Then
+            If rs.RecordCount > 0 AndAlso Not IsDBNull(rs.Fields("codigo").Value) Then
                 intCodFornecedor = rs.Fields("codigo").Value + 1
             Else
                 intCodFornecedor = 1
@@ -665,17 +669,17 @@ Partial Public Class FrmEntradaNFe
         strSQL = strSQL & "`tipo`=''," & vbCrLf
         strSQL = strSQL & "`fornecedor`=1," & vbCrLf
         strSQL = strSQL & "`cliente`=0," & vbCrLf
-        strSQL = strSQL & "`nome` = '" & Replace(NomeRemetente, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`cnpj` = '" & Replace(cnpj, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`ie` = '" & Replace(IeRemetente, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`endereco` = '" & Replace(logradouroRemetente, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`numero` = '" & Replace(numeroRemetente, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`cep` = '" & Replace(cepRemetente, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`complemento` = '" & Replace(complementoRemetente, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`bairro` = '" & Replace(bairroRemetente, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`id_municipio` = '" & Replace(municipioRemetente, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`municipio` = '" & Replace(nomeMunicipioRemetente, "'", "''") & "', " & vbCrLf
-        strSQL = strSQL & "`uf` = '" & Replace(ufRemetente, "'", "''") & "', " & vbCrLf
+        strSQL = strSQL & "`nome` = '" & EscaparTexto(NomeRemetente) & "', " & vbCrLf
+        strSQL = strSQL & "`cnpj` = '" & EscaparTexto(cnpj) & "', " & vbCrLf
+        strSQL = strSQL & "`ie` = '" & EscaparTexto(IeRemetente) & "', " & vbCrLf
+        strSQL = strSQL & "`endereco` = '" & EscaparTexto(logradouroRemetente) & "', " & vbCrLf
+        strSQL = strSQL & "`numero` = '" & EscaparTexto(numeroRemetente) & "', " & vbCrLf
+        strSQL = strSQL & "`cep` = '" & EscaparTexto(cepRemetente) & "', " & vbCrLf
+        strSQL = strSQL & "`complemento` = '" & EscaparTexto(complementoRemetente) & "', " & vbCrLf
+        strSQL = strSQL & "`bairro` = '" & EscaparTexto(bairroRemetente) & "', " & vbCrLf
+        strSQL = strSQL & "`id_municipio` = '" & EscaparTexto(municipioRemetente) & "', " & vbCrLf
+        strSQL = strSQL & "`municipio` = '" & EscaparTexto(nomeMunicipioRemetente) & "', " & vbCrLf
+        strSQL = strSQL & "`uf` = '" & EscaparTexto(ufRemetente) & "', " & vbCrLf
         strSQL = strSQL & "`id_uf` = '" & cod_uf & "', " & vbCrLf
         ' Datx holds the current date as yyyy-MM-dd, built by position as in importarNota.
         strSQL = strSQL & "`data_cadastro` = '" & Datx & "', " & vbCrLf
