@@ -114,8 +114,8 @@ Public Class FrmFechamentoCompetencia
     Private Function VerificarCampos(ByRef mensagem As String) As Boolean
         Dim bOK = True
 
-        ' Only an empty field is refused here. A partly filled mask still passes.
-        If txtMesAno.Text.Length <= 0 Then
+        ' The field must hold six digits (mmyyyy) with a month from 01 to 12.
+        If Not (txtMesAno.Text Like "######") OrElse CInt(Mid(txtMesAno.Text, 1, 2)) < 1 OrElse CInt(Mid(txtMesAno.Text, 1, 2)) > 12 Then
             bOK = False
             mensagem = "O Campo mês/ano da competência é obrigátorio." & vbNewLine
         End If
@@ -170,7 +170,9 @@ Public Class FrmFechamentoCompetencia
         anoMesSelected = dgvBloco1.Item(0, dgvBloco1.CurrentRow.Index).Value
 
         strSQL = "DELETE FROM `fechamento_competencia` WHERE `ano_mes` = " & anoMesSelected
-        Executar(strSQL, True, True, 0)
+        If Not Executar(strSQL, True, True, 0) Then
+            Exit Sub
+        End If
 
         MsgBox("Competência aberta com sucesso.", MsgBoxStyle.Information, "Confirmação")
 
