@@ -1,6 +1,8 @@
 Imports ADODB
 Public Class frmLancamentoCusto
 
+    Private vIdSalvo As Double = 0
+
 #Region "Métodos"
 
     ''' <summary>
@@ -96,7 +98,8 @@ Public Class frmLancamentoCusto
 
                     ' VEICULO '
                     txtCodigoPrincipal.Text = vRegistros.Fields("id").Value
-                    lvVeiculos.Items.Add(Format(vRegistros.Fields("id").Value, "00000"))
+                    txtObservacoes.Text = vRegistros.Fields("observacoes").Value.ToString
+                    lvVeiculos.Items.Add(Format(vRegistros.Fields("id_veiculo").Value, "00000"))
                     lvVeiculos.Items(lvVeiculos.Items.Count - 1).SubItems.Add(vRegistros.Fields("descricao_veiculo").Value.ToString)
                     lvVeiculos.Items(lvVeiculos.Items.Count - 1).SubItems.Add(Format(vRegistros.Fields("Data").Value, "dd/MM/yyyy").ToString)
                     lvVeiculos.Items(lvVeiculos.Items.Count - 1).SubItems.Add(vRegistros.Fields("descricao_tipo_custo").Value)
@@ -104,10 +107,28 @@ Public Class frmLancamentoCusto
 
                     vRegistros.MoveNext()
                 Loop
+
+                ' PRODUTOS '
+                vSql = "SELECT * FROM " & getConfig("integracao.bd.veiculos", "") & ".`custo_outros_det` WHERE `id_custo` = " & pId & " "
+                If Consultar(vSql, vRegistrosProdutos, True, False) Then
+                    Do While Not vRegistrosProdutos.EOF
+                        lvProdutos.Items.Add(Format(vRegistrosProdutos.Fields("id_produto").Value, "00000"))
+                        lvProdutos.Items(lvProdutos.Items.Count - 1).SubItems.Add(vRegistrosProdutos.Fields("descricao_produto").Value.ToString)
+                        lvProdutos.Items(lvProdutos.Items.Count - 1).SubItems.Add(vRegistrosProdutos.Fields("unidade_produto").Value.ToString)
+                        lvProdutos.Items(lvProdutos.Items.Count - 1).SubItems.Add(Format(vRegistrosProdutos.Fields("quantidade_produto").Value, "Standard"))
+                        lvProdutos.Items(lvProdutos.Items.Count - 1).SubItems.Add(Format(vRegistrosProdutos.Fields("valor_unitario_produto").Value, "Standard"))
+                        lvProdutos.Items(lvProdutos.Items.Count - 1).SubItems.Add(Format(vRegistrosProdutos.Fields("valor_total_produto").Value, "Standard"))
+
+                        vRegistrosProdutos.MoveNext()
+                    Loop
+                Else
+                    MsgBox("Ocorreu um erro ao pesquisar os produtos do custo!", MsgBoxStyle.Critical)
+                End If
+            Else
+                MsgBox("Custo não cadastrado!", MsgBoxStyle.Exclamation)
+                modPrincipal.LimparForm(Me)
             End If
         Else
-            MsgBox("Custo não cadastrado!", MsgBoxStyle.Exclamation)
-            modPrincipal.LimparForm(Me)
             MsgBox("Ocorreu um erro ao pesquisar o custo!", MsgBoxStyle.Critical)
             modPrincipal.LimparForm(Me)
         End If
@@ -151,6 +172,8 @@ Public Class frmLancamentoCusto
         Dim vMesLancamento As Integer = Format(dtpDataLancamento.Value, "yyyyMM")
         Dim vId As Double
 
+        vIdSalvo = 0
+
         ' Both sides are yyyyMM integers, so months compare in calendar order: for a year Y, Y12
         ' is below (Y+1)01. A date in any month before the configured ano_mes is refused, while
         ' that month itself stays open.
@@ -161,8 +184,8 @@ Public Class frmLancamentoCusto
             vId = 0
 
             ' Editing re-saves by deleting every row of the current id and inserting the whole
-            ' list again. The delete runs before the MAX query, so if this cost held the highest
-            ' id, the same id comes back; otherwise the cost gets a new id.
+            ' list again. An edited cost keeps its current id; only a new cost takes the next id
+            ' after MAX.
             If txtCodigoPrincipal.Text <> "" Then
                 ' EXCLUI OS CUSTOS EXISTENTES '
                 vSql = " DELETE FROM " & getConfig("integracao.bd.veiculos", "") & ".`custo_outros` "
@@ -186,6 +209,10 @@ Public Class frmLancamentoCusto
                 End If
             End If
             vRegistros.Close()
+
+            If txtCodigoPrincipal.Text <> "" Then
+                vId = CLng(Trim(txtCodigoPrincipal.Text))
+            End If
 
             ' Every list line becomes its own row, and all of them share vId, which is why a
             ' lookup or a delete by id covers all vehicles of one cost.
@@ -221,6 +248,7 @@ Public Class frmLancamentoCusto
 
             txtCodigoPrincipal.Text = vId
             txtCodigo.Text = vId
+            vIdSalvo = vId
             MsgBox("Custo gravado com sucesso!", MsgBoxStyle.Information)
             modPrincipal.LimparForm(Me)
 
@@ -584,7 +612,18 @@ Public Class frmLancamentoCusto
             ' Product rows are keyed by id_custo, so the cost needs an id before any product can
             ' be linked.
             If MsgBox("Você precisa salvar o custo antes de adicionar os produtos!" & vbCrLf & vbCrLf & "Deseja salvá-lo agora?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                Dim vProduto() As String = {txtCodigoProduto.Text, txtDescricaoProduto.Text, txtUnidadeProduto.Text, txtQuantidadeProduto.Text, txtValorTotalProduto.Text}
                 Salvar()
+                ' Salvar clears the form, so the saved cost is loaded again and the product boxes
+                ' are filled back.
+                If vIdSalvo = 0 Then Exit Sub
+                LocalizarCusto(CInt(vIdSalvo))
+                If txtCodigoPrincipal.Text = "" Then Exit Sub
+                txtCodigoProduto.Text = vProduto(0)
+                txtDescricaoProduto.Text = vProduto(1)
+                txtUnidadeProduto.Text = vProduto(2)
+                txtQuantidadeProduto.Text = vProduto(3)
+                txtValorTotalProduto.Text = vProduto(4)
             Else
                 Exit Sub
             End If
