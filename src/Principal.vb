@@ -143,6 +143,7 @@ Partial Module modPrincipal
                 rsContratoClix.Close()
             Else
                 mensagem = "Contrato inexistente ou finalizado. Verifique também a questão do Saldo Contratual ! "
+                rsContratoClix.Close()
                 Return False
             End If
         End If
