@@ -43,6 +43,7 @@ Partial Public Class frmCadOrdem_vida
             'Se encontrar, e os campos forem alterados anteriormente, verifica se existe lançamento no almox para esta ordem.
             If rst_consulta.RecordCount > 0 Then
                 lngID_Ordem = rst_consulta.Fields("id").Value.ToString
+                If rst_consulta.State = ADODB.ObjectStateEnum.adStateOpen Then rst_consulta.Close()
                 ' Entries and issues are checked only when the order or sub-order changed. Edits
                 ' to the description or installation type go straight to the update.
                 If pstrOrdemInicial <> txtCod_tipo_ordem.Text Or
@@ -58,6 +59,7 @@ Partial Public Class frmCadOrdem_vida
                         MsgBox("Não foi possível salvar o espelho. " & vbCr &
                                "Existe(m) lançamento(s) de entrada vinculado(s) à essa obra no Almox." & vbCr &
                                "Altere os documentos relacionados a essa obra no Almox e repita a operação.", vbExclamation, gstrTituloMensagem)
+                        If rst_aux.State = ADODB.ObjectStateEnum.adStateOpen Then rst_aux.Close()
                         ' The result is never set on this path, so the function returns False.
                         Exit Function
 
@@ -75,6 +77,7 @@ Partial Public Class frmCadOrdem_vida
                             MsgBox("Não foi possível salvar o espelho. " & vbCr &
                                    "Existe(m) lançamento(s) de saída vinculado(s) à essa obra no Almox." & vbCr &
                                    "Altere os documentos relacionados a essa obra no Almox e repita a operação.", vbExclamation, gstrTituloMensagem)
+                            If rst_aux.State = ADODB.ObjectStateEnum.adStateOpen Then rst_aux.Close()
                             Exit Function
 
                         End If
@@ -103,6 +106,7 @@ Partial Public Class frmCadOrdem_vida
                 Return True
             Else
 
+                If rst_consulta.State = ADODB.ObjectStateEnum.adStateOpen Then rst_consulta.Close()
                 Return True
             End If
 
@@ -138,6 +142,7 @@ Partial Public Class frmCadOrdem_vida
                 MsgBox("Não foi possível salvar o espelho. " & vbCr &
                        "Existe(m) lançamento(s) de classificação vinculado(s) à essa obra." & vbCr &
                        "Altere os documentos relacionados a essa obra no lançamento de custos e repita a operação.", vbExclamation, gstrTituloMensagem)
+                If rst_aux.State = ADODB.ObjectStateEnum.adStateOpen Then rst_aux.Close()
                 ' The result is never set here, so this also returns False.
                 Exit Function
 
@@ -158,6 +163,7 @@ Partial Public Class frmCadOrdem_vida
                     MsgBox("Não foi possível salvar o espelho. " & vbCr &
                            "Existe(m) lançamento(s) de custo(s) vinculado(s) à essa obra." & vbCr &
                            "Altere os documentos relacionados a essa obra no lançamento de custos e repita a operação.", vbExclamation, gstrTituloMensagem)
+                    If rst_aux.State = ADODB.ObjectStateEnum.adStateOpen Then rst_aux.Close()
                     Return False
 
                 Else
