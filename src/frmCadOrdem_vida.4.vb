@@ -95,7 +95,7 @@ Partial Public Class frmCadOrdem_vida
                     End If
 
 
-                    txtCodigoOrcamento.Text = lrec.Fields("id_orcamento").Value
+                    txtCodigoOrcamento.Text = lrec.Fields("id_orcamento").Value.ToString
 
                     lstrTipo = IIf(String.IsNullOrEmpty(.Fields("tipo").Value.ToString), "", .Fields("tipo").Value.ToString)
 
