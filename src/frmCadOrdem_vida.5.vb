@@ -23,6 +23,8 @@ Partial Public Class frmCadOrdem_vida
 
         Dim strSQL As String
         Dim lngTeste As Integer
+        Dim lngIdOrdemAlmox As Integer = 0
+        Dim blnExcluirAlmox As Boolean = False
 
         If banco_almox.Length > 0 Then
 
@@ -50,6 +52,8 @@ Partial Public Class frmCadOrdem_vida
                             "Altere os documentos relacionados a essa obra no Almox e repita a operação.", _
                             MsgBoxStyle.Exclamation, _
                             modPrincipal.gstrTituloMensagem)
+                    If rsc.State = 1 Then rsc.Close()
+                    If rscCodErrado.State = 1 Then rscCodErrado.Close()
                     Exit Sub
                 End If
 
@@ -69,18 +73,15 @@ Partial Public Class frmCadOrdem_vida
                             "Altere os documentos relacionados a essa obra no Almox e repita a operação.", _
                             MsgBoxStyle.Exclamation, _
                             modPrincipal.gstrTituloMensagem)
+                    If rsc.State = 1 Then rsc.Close()
+                    If rscCodErrado.State = 1 Then rscCodErrado.Close()
                     Exit Sub
                 End If
 
                 If rsc.State = 1 Then rsc.Close()
 
-                GravarNovoRastreamento(banco_almox & ".ordem", _
-                                          "id = " & lngIdOrdem, _
-                                          "D")
-
-                strSQL = "DELETE  FROM " & banco_almox & ".ordem " & _
-                     "WHERE id = " & lngIdOrdem
-                Executar(strSQL, True, True, lngTeste)
+                lngIdOrdemAlmox = lngIdOrdem
+                blnExcluirAlmox = True
 
             End If
 
@@ -121,6 +122,16 @@ Partial Public Class frmCadOrdem_vida
         End If
 
         If rscCodErrado.State = 1 Then rscCodErrado.Close()
+
+        If blnExcluirAlmox Then
+            GravarNovoRastreamento(banco_almox & ".ordem", _
+                                      "id = " & lngIdOrdemAlmox, _
+                                      "D")
+
+            strSQL = "DELETE  FROM " & banco_almox & ".ordem " & _
+                 "WHERE id = " & lngIdOrdemAlmox
+            Executar(strSQL, True, True, lngTeste)
+        End If
 
         GravarNovoRastreamento("cad_ordem", _
                                     "id_ordem = " & lngIdOrdemVida, _
