@@ -279,6 +279,8 @@ Partial Public Class frmCadOrdem_vida
                     ' they are used.
                     rsOrc.Close()
                 End Try
+            Else
+                rsOrc.Close()
             End If
         End If
     End Sub
@@ -351,7 +353,7 @@ Partial Public Class frmCadOrdem_vida
     Private Sub txtId_tipo_instalacao_LostFocus(sender As Object, e As EventArgs) Handles txtId_tipo_instalacao.LostFocus
         ' A blank id only clears the description. The modular centre fields keep their current
         ' state.
-        If Len(Trim(txtId_tipo_instalacao.Text)) > 0 Then
+        If Len(Trim(txtId_tipo_instalacao.Text)) > 0 AndAlso IsNumeric(txtId_tipo_instalacao.Text) Then
             Call BuscaDadosInstalacao(txtId_tipo_instalacao.Text)
         Else
             txtDescrInstalacao.Text = ""
