@@ -62,8 +62,13 @@ Partial Public Class frmCadOrdem_vida
 
     Private Sub txtId_contrato_concessao_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtId_contrato_concessao.LostFocus
         If Len(Trim(txtId_contrato_concessao.Text)) > 0 Then
-            ' The text must be numeric; CInt raises an exception for anything else.
-            BuscaDadosConcessao(CInt(txtId_contrato_concessao.Text))
+            ' Only text that converts to an Integer is searched; other text clears the description.
+            Dim intId As Integer
+            If Integer.TryParse(Trim(txtId_contrato_concessao.Text), intId) Then
+                BuscaDadosConcessao(intId)
+            Else
+                txtDescr_concessao.Text = ""
+            End If
 
         Else
             txtDescr_concessao.Text = ""
