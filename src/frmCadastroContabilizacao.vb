@@ -92,7 +92,7 @@ Public Class frmCadastroContabilizacao
                         .MoveNext()
                     Loop
                 End If
-                If .RecordCount > 0 Then .Close()
+                If .State = 1 Then .Close()
             End With
         End If
 
@@ -231,7 +231,7 @@ Public Class frmCadastroContabilizacao
             Me.cmbConta.Items.Clear()
             If rs.RecordCount > 0 Then
                 Do While Not rs.EOF
-                    Me.cmbConta.Items.Add(rs.Fields("conta_deb").Value)
+                    Me.cmbConta.Items.Add(Format(rs.Fields("id").Value, "00000") & " - " & rs.Fields("conta_deb").Value)
                     ' With several rows, the description of the last row is what remains.
                     txtDescr_hp.Text = IIf(String.IsNullOrEmpty(rs.Fields("descricao").Value.ToString), "", rs.Fields("descricao").Value.ToString)
                     rs.MoveNext()
@@ -577,7 +577,7 @@ Public Class frmCadastroContabilizacao
             Executar(pstrSQL, True, True, 0)
         Next
 
-        txtId.Text = Format(getLastInsertID("contabilizacao"), "00000")
+        txtId.Text = Format(id, "00000")
 
         MsgBox("Salvo com sucesso!", vbInformation, "Salvo.")
 
@@ -587,7 +587,7 @@ Public Class frmCadastroContabilizacao
     Private Sub cmbAlmox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbAlmox.SelectedIndexChanged
         Dim pSql As String
 
-        pSql = "Select id as codigo, descricao , conta_deb from natureza where almox = '" & EscaparSql(Strings.Left(cmbAlmox.Text, 4)) & "'"
+        pSql = "Select id as codigo, descricao , conta_deb from natureza where almox = '" & EscaparSql(cmbAlmox.Text.Split("-")(0).Trim()) & "'"
         sCarregaComboGeral(pSql, Me.cmbNatureza, "txtnatureza")
 
     End Sub
