@@ -375,7 +375,10 @@ Public Class frmCadastroEstrutura
         strSql = strSql & "`regional` = 1 "
         If Not blnNovo Then strSql = strSql & "WHERE `id` = " & InteiroSql(txtCodigo.Text) & " "
 
-        Executar(strSql, True, True, 0)
+        If Executar(strSql, True, True, 0) = False Then
+            MsgBox("Erro ao gravar a estrutura!", vbCritical)
+            Exit Sub
+        End If
 
         ' The new id goes into txtCodigo, which the detail rows below and any later save use.
         ' After the first save the form is in update mode.
@@ -460,7 +463,7 @@ Public Class frmCadastroEstrutura
     End Sub
 
     Private Sub btAddMaterial_Click(sender As Object, e As System.EventArgs) Handles btAddMaterial.Click
-        If cmbComUc.SelectedIndex > -1 And txtQuantMaterial.Text <> "" And CDbl(txtQuantMaterial.Text) > 0 Then AddMaterial()
+        If cmbComUc.SelectedIndex > -1 AndAlso txtQuantMaterial.Text <> "" AndAlso CDbl(txtQuantMaterial.Text) > 0 Then AddMaterial()
     End Sub
 
     Private Sub btDelMaterial_Click(sender As Object, e As System.EventArgs) Handles btDelMaterial.Click
@@ -569,7 +572,7 @@ Public Class frmCadastroEstrutura
 
         listMaterial.Items.Clear()
 
-        strSql = "SELECT * "
+        strSql = "SELECT *, `d`.`descricao` AS `descricao_material` "
         strSql = strSql & "FROM `estrutura` `e`, `estrutura_det` `d` "
         strSql = strSql & "WHERE `e`.`id` = `d`.`id` "
         strSql = strSql & "AND `e`.`id` = " & pId & " "
@@ -587,7 +590,7 @@ Public Class frmCadastroEstrutura
 
                 While Not rsConsulta.EOF
                     listMaterial.Items.Add(Format(rsConsulta.Fields("id_material").Value, "00000"))
-                    listMaterial.Items(listMaterial.Items.Count - 1).SubItems.Add(rsConsulta.Fields("descricao").Value.ToString)
+                    listMaterial.Items(listMaterial.Items.Count - 1).SubItems.Add(rsConsulta.Fields("descricao_material").Value.ToString)
                     listMaterial.Items(listMaterial.Items.Count - 1).SubItems.Add(rsConsulta.Fields("unidade").Value.ToString)
                     listMaterial.Items(listMaterial.Items.Count - 1).SubItems.Add(rsConsulta.Fields("almox").Value.ToString)
                     listMaterial.Items(listMaterial.Items.Count - 1).SubItems.Add(IIf(rsConsulta.Fields("uc").Value = 0, "COM", "UC"))
