@@ -49,12 +49,12 @@ Public Class frmCadastroImposto
     End Sub
 
     ''' <summary>
-    ''' Looks up one tax by id. Only descricao and conta are read back, so cbxTipo is not filled
+    ''' Looks up one tax by id. descricao, conta and tipo are read back, and cbxTipo is filled
     ''' from the record.
     ''' </summary>
     Public Sub Localizar(ByVal id As Double)
 
-        Dim sql As String = "select `id`,`descricao`,`conta`  from `imposto` where `id`=" & id
+        Dim sql As String = "select `id`,`descricao`,`conta`,`tipo`  from `imposto` where `id`=" & id
         Dim bdcmd As New Recordset
 
         LimparForm(Me)
@@ -66,6 +66,11 @@ Public Class frmCadastroImposto
                 txtCodigo.Text = txtCodigoPrincipal.Text
                 cmbConta.Text = bdcmd.Fields("descricao").Value & ""
                 txtConta.Text = bdcmd.Fields("conta").Value & ""
+                If bdcmd.Fields("tipo").Value & "" = "D" Then
+                    cbxTipo.Text = "DÉBITO"
+                ElseIf bdcmd.Fields("tipo").Value & "" = "C" Then
+                    cbxTipo.Text = "CRÉDITO"
+                End If
             End If
         End If
     End Sub
