@@ -65,7 +65,7 @@ Partial Public Class frmCadastroLaudo
             End If
 
             If Strings.Left(cmbAlmoxOrigem.Text, 2) = "MS" And Strings.Left(cmbAlmoxDestino.Text, 2) <> "MS" Then
-                msgErro = Replace(msgErro, "#DESTINO1# ou MS", "")
+                msgErro = Replace(msgErro, "#DESTINO1# ou MS", "MS")
                 Erro = True
             End If
 
@@ -146,7 +146,7 @@ Partial Public Class frmCadastroLaudo
 
             If cmbDestino.Text <> "Inutilizado no Local" Then
                 SQL = SQL & "quantidade_destino=" & Replace(Replace(txtQuantidadeDestino.Text, ".", ""), ",", ".") & ","
-                SQL = SQL & "valor_destino=" & Replace(Replace(IIf(Double.IsNaN(txtValorAvalidoDestino.Text / txtQuantidadeDestino.Text), 0, txtValorAvalidoDestino.Text / txtQuantidadeDestino.Text), ".", ""), ",", ".") & ","
+                SQL = SQL & "valor_destino=" & Replace(Replace(IIf(Double.IsNaN(txtValorAvalidoDestino.Text / txtQuantidadeDestino.Text) Or Double.IsInfinity(txtValorAvalidoDestino.Text / txtQuantidadeDestino.Text), 0, txtValorAvalidoDestino.Text / txtQuantidadeDestino.Text), ".", ""), ",", ".") & ","
                 SQL = SQL & "valor_total_destino=" & Replace(Replace(txtValorAvalidoDestino.Text, ".", ""), ",", ".") & ","
                 SQL = SQL & "almox_destino='" & SqlTexto(Mid(cmbAlmoxDestino.Text, 1, 2)) & "'"
             Else
@@ -233,6 +233,7 @@ Partial Public Class frmCadastroLaudo
                         rst2.MoveNext()
                     Loop
                 End If
+                rst2.Close()
             End If
 
         End If
@@ -277,6 +278,7 @@ Partial Public Class frmCadastroLaudo
                     cryRpt.Load(My.Application.Info.DirectoryPath & "\Report\repLaudo.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `repLaudo.rpt`!", MsgBoxStyle.Critical)
+                    frm.Close()
                     Exit Sub
                 End Try
 
