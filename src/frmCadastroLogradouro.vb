@@ -605,10 +605,10 @@ Public Class frmCadastroLogradouro
         txtResultadoLogradouro.Text = ""
         'monta o resultado
         txtResultadoLogradouro.Text = txtDescricaoRua.Text & " - " & txtRuaCEP.Text & ", " & txtDescricaoBairro.Text & " - " & txtDescricaoCidade.Text & "/" & txtCidadeUF.Text
-        ' When all three codes are numeric, the rebuilt text is written back to logra_rua, matched
-        ' by the street id alone. If any code is empty or not numeric, nothing is written.
-        If IsNumeric(txtCodigoBairro.Text) And IsNumeric(txtCodigoCidade.Text) And IsNumeric(txtCodigoRua.Text) Then
-            Dim sql As String = "update `logra_rua` set `descricao_completa`='" & SetStringMySql(txtResultadoLogradouro.Text, False) & "' where id=" & txtCodigoRua.Text
+        ' In Rua mode, when all three codes are numeric, the rebuilt text is written back to
+        ' logra_rua, matched by street, bairro and city ids. Otherwise nothing is written.
+        If modo.tipo = "Rua" And IsNumeric(txtCodigoBairro.Text) And IsNumeric(txtCodigoCidade.Text) And IsNumeric(txtCodigoRua.Text) Then
+            Dim sql As String = "update `logra_rua` set `descricao_completa`='" & SetStringMySql(txtResultadoLogradouro.Text, False) & "' where id=" & txtCodigoRua.Text & " and `id_cidade`=" & txtCodigoCidade.Text & " and `id_bairro`=" & txtCodigoBairro.Text
             Executar(sql, True, True, 0)
         End If
 
