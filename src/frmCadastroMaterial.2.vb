@@ -130,18 +130,20 @@ Partial Public Class frmCadastroMaterial
                                         Dim nomeTabela As String = (rstTipoBem.Fields("a" & i).Value & "").Replace("\", "\\").Replace("'", "''")
                                         strQuery = "select descricao from vida.cad_tabela where codigo=" & rst.Fields("a" & i).Value & " and tabela='" & nomeTabela & "'"
                                         If Consultar(strQuery, rstAux, True, False) Then
-                                            Select Case i
-                                                Case 2
-                                                    txtDescrA2.Text = rstAux.Fields("descricao").Value & ""
-                                                Case 3
-                                                    txtDescrA3.Text = rstAux.Fields("descricao").Value & ""
-                                                Case 4
-                                                    txtDescrA4.Text = rstAux.Fields("descricao").Value & ""
-                                                Case 5
-                                                    txtDescrA5.Text = rstAux.Fields("descricao").Value & ""
-                                                Case 6
-                                                    txtDescrA6.Text = rstAux.Fields("descricao").Value & ""
-                                            End Select
+                                            If rstAux.RecordCount > 0 Then
+                                                Select Case i
+                                                    Case 2
+                                                        txtDescrA2.Text = rstAux.Fields("descricao").Value & ""
+                                                    Case 3
+                                                        txtDescrA3.Text = rstAux.Fields("descricao").Value & ""
+                                                    Case 4
+                                                        txtDescrA4.Text = rstAux.Fields("descricao").Value & ""
+                                                    Case 5
+                                                        txtDescrA5.Text = rstAux.Fields("descricao").Value & ""
+                                                    Case 6
+                                                        txtDescrA6.Text = rstAux.Fields("descricao").Value & ""
+                                                End Select
+                                            End If
                                             ' Closing the recordsets lets the same objects be
                                             ' opened again on the next loop pass.
                                             rstAux.Close()
@@ -153,6 +155,8 @@ Partial Public Class frmCadastroMaterial
                         End If
                     Next
                 Catch ex As Exception
+                    If rstAux.State = ObjectStateEnum.adStateOpen Then rstAux.Close()
+                    If rstTipoBem.State = ObjectStateEnum.adStateOpen Then rstTipoBem.Close()
                     lblImagem.Image = imgList.Images(1)
                     lblStatus.Text = "Material não classificado."
                     classificado = False
@@ -162,6 +166,7 @@ Partial Public Class frmCadastroMaterial
                 lblStatus.Text = "Material não classificado."
                 classificado = False
             End If
+            rst.Close()
         End If
     End Sub
 End Class
