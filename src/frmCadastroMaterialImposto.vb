@@ -42,12 +42,15 @@ Public Class frmCadastroMaterialImposto
                     Loop
                 End If
             End If
+            If tabela.State = ADODB.ObjectStateEnum.adStateOpen Then
+                tabela.Close()
+            End If
 
             ' This leaves nothing selected after a reload, so the groups stay empty until a row is
             ' picked.
             lvMaterialImpostos.SelectedItems.Clear()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, nomeSistema)
         End Try
     End Sub
 
@@ -130,6 +133,9 @@ Public Class frmCadastroMaterialImposto
                         rbDiminui_Despesa_Valor = IIf(IsDBNull(tabela.Fields.Item("despesa").Value), "3", tabela.Fields.Item("despesa").Value)
 
                     End If
+                End If
+                If tabela.State = ADODB.ObjectStateEnum.adStateOpen Then
+                    tabela.Close()
                 End If
 
                 'Carrega almox
