@@ -227,7 +227,7 @@ Partial Public Class frmCadastroPCM
 
             listMaterial.Items.Item(p).SubItems(2).Text = txtDescrMaterial.Text
             listMaterial.Items.Item(p).SubItems(3).Text = txtUnidadeMat.Text
-            listMaterial.Items.Item(p).SubItems(5).Text = Format(Val(txtQuantMaterial.Text), "Standard")
+            listMaterial.Items.Item(p).SubItems(5).Text = Format(CDbl(txtQuantMaterial.Text), "Standard")
             listMaterial.Items.Item(p).Checked = True
 
         Else
@@ -341,7 +341,7 @@ Partial Public Class frmCadastroPCM
             Exit Sub
         End If
 
-        strSQL = "SELECT `p`.`destino`,`p`.`id_saida`,`p`.`data_requisicao`,`p`.`id` AS `id_pcm`, `p`.`data`, `ordem`, `subordem`, `conta_deb`,`conta_cred`, `origem_recursos`, `almox`, `prazo_cotacao`, `p`.`descricao` AS `pcm_descricao`, `valor_custo_odc`, `s`.`descricao` AS `setor`, `c`.`descricao` AS `centro_custo`, `valor_extenso`, `valor_total`, '" & getNomeCompletoUsuario(txtIdUsuario.Text) & "' AS `emitido_por` "
+        strSQL = "SELECT `p`.`destino`,`p`.`id_saida`,`p`.`data_requisicao`,`p`.`id` AS `id_pcm`, `p`.`data`, `ordem`, `subordem`, `conta_deb`,`conta_cred`, `origem_recursos`, `almox`, `prazo_cotacao`, `p`.`descricao` AS `pcm_descricao`, `valor_custo_odc`, `s`.`descricao` AS `setor`, `c`.`descricao` AS `centro_custo`, `valor_extenso`, `valor_total`, '" & SetStringMySql(getNomeCompletoUsuario(txtIdUsuario.Text), False) & "' AS `emitido_por` "
         strSQL = strSQL & "FROM `pcm` `p`, `setor` `s`, `centro_custo` `c` "
         strSQL = strSQL & "WHERE `p`.`id_setor` = `s`.`id` "
         strSQL = strSQL & "AND `p`.`id_centro_custo` = `c`.`id` "
@@ -466,7 +466,7 @@ Partial Public Class frmCadastroPCM
             frmPesq.p7ColunasLista = p7MatSimples
             frmPesq.p8ColunasFiltro = p8MatSimples
             frmPesq.p9RetornarResultado = True
-            frmPesq.Show(Me)
+            frmPesq.ShowDialog(Me)
 
             If txtCodigoMat.Text <> "" Then
                 'procura o item na listview
