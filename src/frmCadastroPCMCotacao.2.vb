@@ -23,8 +23,9 @@ Partial Public Class frmCadastroPCMCotacao
     ''' </summary>
     Private Sub ImportarCotacao()
         Dim StrFileName As String = ""
-        OpenFD.ShowDialog()
-        StrFileName = OpenFD.FileName
+        If OpenFD.ShowDialog() = DialogResult.OK Then
+            StrFileName = OpenFD.FileName
+        End If
 
         If Trim(StrFileName) = "" Then
             MsgBox("A planilha de cotação precisa ser selecioanda.", MsgBoxStyle.Critical, "Atenção!")
@@ -32,7 +33,6 @@ Partial Public Class frmCadastroPCMCotacao
         End If
 
         Dim xlsFile As New ExcelFile
-        xlsFile.LoadXls(StrFileName, XlsOptions.PreserveAll)
 
         Dim dblCodCotacao, dblCodFornecedor As Double
         dblCodCotacao = 0
@@ -45,6 +45,8 @@ Partial Public Class frmCadastroPCMCotacao
         Dim blnFinalLista As Boolean = False
 
         Try
+            xlsFile.LoadXls(StrFileName, XlsOptions.PreserveAll)
+
             ' I2 holds "NNNNN/NNNNN" from Format(..., "00000") at export, e.g. "00042/00007" gives
             ' quotation 42 and supplier 7. Characters 1-5 and 7-11 only line up while both ids fit
             ' in five digits.
@@ -101,9 +103,6 @@ Partial Public Class frmCadastroPCMCotacao
                 rs.Close()
             End If
 
-        Catch ex As Exception
-            MsgBox("Erro " & ex.Message, MsgBoxStyle.Critical, "Atenção!")
-        Finally
             MsgBox("Arquivo " & StrFileName & " importado com sucesso.", MsgBoxStyle.Information, "Atenção!")
             ' The history entry is written only when a request code was found or is already on
             ' screen.
@@ -112,6 +111,9 @@ Partial Public Class frmCadastroPCMCotacao
                 strSQL = strSQL & "VALUES ('" & EscaparSQL(txtCodigoPCM.Text) & "', CURRENT_TIMESTAMP, 'Importada Cotação', '" & usuario.id & "', '" & EscaparSQL(usuario.nome) & "')"
                 Call Executar(strSQL)
             End If
+
+        Catch ex As Exception
+            MsgBox("Erro " & ex.Message, MsgBoxStyle.Critical, "Atenção!")
         End Try
     End Sub
 
@@ -217,6 +219,7 @@ Partial Public Class frmCadastroPCMCotacao
         Dim MR As CellRange
 
         xlsFile.Worksheets.Add("Plan1")
+        Dim blnErro As Boolean = False
 
         Try
             frmAguarde.Show(Me)
@@ -378,27 +381,30 @@ Partial Public Class frmCadastroPCMCotacao
             xlsFile.Worksheets(0).Cells("A" & dblLinhaAtual.ToString).Value = "Por gentileza preencher os valores no seus respectivos campos"
 
         Catch ex As Exception
+            blnErro = True
             MsgBox("Erro " & ex.Message, MsgBoxStyle.Critical)
         Finally
             frmAguarde.Close()
-            Try
-                ' The save runs from Finally, so it is attempted even when building the sheet
-                ' raised an error.
-                xlsFile.SaveXls(strArquivo)
-                MsgBox("Arquivo " & strArquivo & " exportado com sucesso.", MsgBoxStyle.Information)
-                If txtCodigoPCM.Text <> "" Then
-                    strSQL = "INSERT INTO `pcm_rastreamento` (`id_pcm`, `data`, `descricao`, `id_usuario`, `nome_usuario`) "
-                    strSQL = strSQL & "VALUES ('" & EscaparSQL(txtCodigoPCM.Text) & "', CURRENT_TIMESTAMP, 'Exportado Cotação .xls', '" & usuario.id & "', '" & EscaparSQL(usuario.nome) & "')"
-                    Call Executar(strSQL)
-                End If
-            Catch ex As Exception
-                MsgBox("O arquivo não pôde ser gravado!" & vbNewLine & vbNewLine & "Verifique se o arquivo está aberto em outro programa.", MsgBoxStyle.Exclamation)
-            End Try
+            If Not blnErro Then
+                Try
+                    ' The save runs from Finally and is skipped when building the sheet raised an
+                    ' error.
+                    xlsFile.SaveXls(strArquivo)
+                    MsgBox("Arquivo " & strArquivo & " exportado com sucesso.", MsgBoxStyle.Information)
+                    If txtCodigoPCM.Text <> "" Then
+                        strSQL = "INSERT INTO `pcm_rastreamento` (`id_pcm`, `data`, `descricao`, `id_usuario`, `nome_usuario`) "
+                        strSQL = strSQL & "VALUES ('" & EscaparSQL(txtCodigoPCM.Text) & "', CURRENT_TIMESTAMP, 'Exportado Cotação .xls', '" & usuario.id & "', '" & EscaparSQL(usuario.nome) & "')"
+                        Call Executar(strSQL)
+                    End If
+                Catch ex As Exception
+                    MsgBox("O arquivo não pôde ser gravado!" & vbNewLine & vbNewLine & "Verifique se o arquivo está aberto em outro programa.", MsgBoxStyle.Exclamation)
+                End Try
+            End If
         End Try
 
         ' The sheet is offered by email only when the contact has a primary address. The alternate
         ' address is passed along as well.
-        If Len(Trim(strEmail)) > 0 Then
+        If Not blnErro AndAlso Len(Trim(strEmail)) > 0 Then
             If MsgBox("O fornecedor selecionado possui email de contato cadastrado." & vbNewLine & vbNewLine & "Deseja enviar a Planilha de Cotações?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = vbYes Then
                 Call EnviarEmail(strArquivo, strEmail, strEmailAlternativo)
             End If
