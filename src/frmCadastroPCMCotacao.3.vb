@@ -213,6 +213,7 @@ Partial Public Class frmCadastroPCMCotacao
                 End If
             End If
         End If
+        If qrF.State = ADODB.ObjectStateEnum.adStateOpen Then qrF.Close()
 
         SomaListMaterial()
         ' The quote code is cleared after the reload, so the next add is treated as new unless a
