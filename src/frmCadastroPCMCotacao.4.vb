@@ -22,6 +22,11 @@ Partial Public Class frmCadastroPCMCotacao
         End If
 
 
+        If Not IsNumeric(txtCodigoMaterial.Text) OrElse Not IsNumeric(txtItem.Text) Then
+            MsgBox("Nenhum material selecionado.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Inserir preço material")
+            Exit Sub
+        End If
+
         ' OrElse keeps the numeric comparison from running on non-numeric text. Zero or blank
         ' prices are allowed only after the user confirms.
         If Not IsNumeric(txtValorUnitMaterial.Text) OrElse txtValorUnitMaterial.Text <= 0 Then
@@ -180,8 +185,6 @@ Partial Public Class frmCadastroPCMCotacao
 
                 End While
 
-                rs.Close()
-
                 ' The amount in words is built from the same sum written to valor_total, so both
                 ' stay consistent.
                 rsValorExtenso = Extenso(rsTotalGeral + rsVfcpAliqDifICMS)
@@ -196,6 +199,8 @@ Partial Public Class frmCadastroPCMCotacao
 
 
             End If
+
+            rs.Close()
 
         End If
 
@@ -276,6 +281,8 @@ Partial Public Class frmCadastroPCMCotacao
                     txtCodigoMaterial.Focus()
 
                 End If
+
+                rsC.Close()
 
             End If
 
