@@ -168,7 +168,7 @@ Partial Public Class frmCadastroPCMCotacao
     End Sub
 
     Private Sub ExportarPDF()
-        If txtCodigoCotacao.Text.Length < 1 Then
+        If txtCodigoCotacao.Text.Length < 1 Or listFornec.SelectedItems.Count = 0 Then
             MsgBox("É necessário selecionar um fornecedor para exportar.", MsgBoxStyle.Critical, "Atenção!")
             Exit Sub
         End If
@@ -263,12 +263,13 @@ Partial Public Class frmCadastroPCMCotacao
                 cryRpt.SetParameterValue("aliqIcmsDif", txtAliqDif.Text)
                 cryRpt.SetParameterValue("valorIcmsDif", rsPcmCotacao.Fields("dif_aliq_icms_valor").Value)
                 Try
-                    ' On failure the error is shown and logged, but the viewer still opens and the
-                    ' email offer still follows with the same path.
+                    ' On failure the error is shown and logged, and the routine ends without opening
+                    ' the viewer or offering the email.
                     cryRpt.ExportToDisk(ExportFormatType.PortableDocFormat, sCaminho)
                 Catch ex As Exception
                     MsgBox("Ocorreu um problema ao gerar o arquivo " & sCaminho & ". Mensagem do sistema: " & ex.Message)
                     GravaErro("Erro ao gerar pdf ExportarPDF. Msg: " & ex.Message, "")
+                    Exit Sub
                 End Try
 
                 ' Abrir Report '
@@ -289,9 +290,9 @@ Partial Public Class frmCadastroPCMCotacao
         sServer = "SELECT `nome`, `email`, `email_alternativo` FROM `fornecedor_contato` WHERE `id` = " & idContatoForn & " "
         If Consultar(sServer, rsContatoForn, True, False) Then
             If rsContatoForn.RecordCount > 0 Then
-                sNome = rsContatoForn.Fields("nome").Value
-                sEmail = rsContatoForn.Fields("email").Value
-                sEmailAlt = rsContatoForn.Fields("email_alternativo").Value
+                sNome = IIf(IsDBNull(rsContatoForn.Fields("nome").Value), "", rsContatoForn.Fields("nome").Value)
+                sEmail = IIf(IsDBNull(rsContatoForn.Fields("email").Value), "", rsContatoForn.Fields("email").Value)
+                sEmailAlt = IIf(IsDBNull(rsContatoForn.Fields("email_alternativo").Value), "", rsContatoForn.Fields("email_alternativo").Value)
             End If
             rsContatoForn.Close()
         End If
