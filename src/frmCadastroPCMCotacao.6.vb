@@ -62,7 +62,7 @@ Partial Public Class frmCadastroPCMCotacao
                         stSQL2 &= "valor_icms_dif=" & Replace(Replace(dblValICMS, ".", ""), ",", ".") & ", "
                     End If
 
-                    stSQL2 &= "quantidade=" & quantidade & ", "
+                    stSQL2 &= "quantidade=" & Replace(Replace(quantidade, ".", ""), ",", ".") & ", "
                     stSQL2 &= "valor_unitario='" & Replace(Replace(rsUpdt("valor_unitario").Value, ".", ""), ",", ".") & "', "
                     stSQL2 &= "valor_total='" & Replace(Replace(dblValorTotalMat, ".", ""), ",", ".") & "' "
                     stSQL2 &= "WHERE id_pcm=" & txtCodigoPCM.Text & " "
@@ -137,6 +137,7 @@ Partial Public Class frmCadastroPCMCotacao
                 Else
                     btAtualizarQtd.Visible = False
                 End If
+                rs.Close()
             End If
         Else
             btAtualizarQtd.Visible = False
@@ -213,6 +214,7 @@ Partial Public Class frmCadastroPCMCotacao
     End Sub
 
     Private Sub txtFECP_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtFECP.KeyPress
+        somenteDouble(e.KeyChar, txtFECP, False)
     End Sub
 
     Private Sub txtSubTrib_GotFocus(sender As Object, e As EventArgs) Handles txtSubTrib.GotFocus
@@ -235,7 +237,7 @@ Partial Public Class frmCadastroPCMCotacao
         If e.KeyCode = Keys.Enter Then
             ' Suppressing the key stops Enter from reaching the text box.
             e.SuppressKeyPress = True
-            txtAliqDif.Focus()
+            Me.SelectNextControl(txtAliqDif, True, True, True, True)
         End If
     End Sub
 
