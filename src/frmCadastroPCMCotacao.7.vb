@@ -87,7 +87,7 @@ Partial Public Class frmCadastroPCMCotacao
                         rpt.SetParameterValue("aliqIcmsDif", Format(rsCotacaoPrincipal.Fields("dif_aliq_icms_aliq").Value, "Standard"))
                     End If
 
-                    rpt.SetParameterValue("valorIcmsDif", rsCotacaoPrincipal.Fields("dif_aliq_icms_valor").Value)
+                    rpt.SetParameterValue("valorIcmsDif", If(IsDBNull(rsCotacaoPrincipal.Fields("dif_aliq_icms_valor").Value), 0.0, rsCotacaoPrincipal.Fields("dif_aliq_icms_valor").Value))
 
                     Try
                         ' Export errors are shown and logged but not rethrown, so the caller
@@ -105,6 +105,11 @@ Partial Public Class frmCadastroPCMCotacao
 
         Catch ex As Exception
             MessageBox.Show("Ocorreu o Erro: " & Err.Description & " - Rotina: " & "Imp" & "", "Aviso de Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            rpt.Close()
+            rpt.Dispose()
+            If rsCotacaoPrincipal.State = ADODB.ObjectStateEnum.adStateOpen Then rsCotacaoPrincipal.Close()
+            If rsCotacaoItens.State = ADODB.ObjectStateEnum.adStateOpen Then rsCotacaoItens.Close()
         End Try
 
     End Sub
