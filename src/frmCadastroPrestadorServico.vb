@@ -92,6 +92,8 @@ Public Class frmCadastroPrestadorServico
             Limpar()
         End If
 
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+
         txtCodigo.Select()
         txtCodigo.SelectAll()
     End Sub
