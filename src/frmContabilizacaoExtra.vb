@@ -124,7 +124,7 @@ Public Class frmContabilizacaoExtra
         Dim objItemLista As New ListViewItem
 
         'Verifico se o valor digitado foi preenchido.
-        If CDbl(txtValorItem.Text) = 0 Then
+        If Not IsNumeric(txtValorItem.Text) OrElse CDbl(txtValorItem.Text) = 0 Then
             txtValorItem.Focus()
             Exit Sub
         End If
@@ -266,14 +266,14 @@ Public Class frmContabilizacaoExtra
 
         ordem = txtOrdem.Text
         subordem = txtSubordem.Text
+        data = txtData.Text
+        valor = txtValor.Text
         If txtHistorico.Text = "" Then
             historico = getHistorico(id_natureza, id_docto, valor, data)
             txtHistorico.Text = getHistorico(id_natureza, id_docto, valor, data)
         Else
             historico = txtHistorico.Text
         End If
-        data = txtData.Text
-        valor = txtValor.Text
         valor_integracao = txtValorIntegra.Text
 
         'SE FOR ODC, NÃO HÁ CONVERSÃO, LOGO, NÃO HÁ COMO SABER O CÓDIGO DA ORDEM COM
