@@ -322,6 +322,16 @@ Public Class frmCustoCombustivel
 
     Private Sub btDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDel.Click
         If lv.SelectedItems.Count > 0 Then
+            Dim mesAnoFiltro As Integer
+            Dim mesAnoCusto As Integer
+            mesAnoFiltro = getValorCampoTabela("valor", getConfig("integracao.bd.veiculos") & ".configuracoes", "nome='ano_mes'")
+            For Each itemFechado As ListViewItem In lv.SelectedItems
+                mesAnoCusto = Format(Convert.ToDateTime(itemFechado.SubItems(1).Text), "yyyyMM")
+                If mesAnoCusto < mesAnoFiltro Then
+                    MsgBox("O mês " & Format(Convert.ToDateTime(itemFechado.SubItems(1).Text), "MM/yyyy") & " está fechado e seus lançamentos não podem ser excluídos!", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
+            Next
             If MsgBox("Deseja excluir o lançamento selecionado?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exclusão") = MsgBoxResult.Yes Then
                 Dim sql As String
                 For Each lstitem As ListViewItem In lv.SelectedItems
@@ -459,7 +469,7 @@ Public Class frmCustoCombustivel
     End Sub
 
     Private Sub txtCodigoRequisicao_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigoRequisicao.GotFocus
-        txtCodigoRequisicao.Focus()
+        txtCodigoRequisicao.SelectAll()
     End Sub
 
     Private Sub txtCodigoRequisicao_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigoRequisicao.KeyDown
