@@ -31,6 +31,7 @@ Partial Public Class frmEntrada
                     rs.MoveNext()
                 Loop
             End If
+            rs.Close()
         End If
 
 
