@@ -38,6 +38,7 @@ Partial Public Class frmEntrada
         ' Cleared first so a reload does not append a second copy of the items.
         listEntrada.Items.Clear()
         If Consultar("SELECT `entrada_det`.*, `entrada`.`valor_nf`, `entrada`.`almox`, `entrada`.`natureza`, `entrada`.`desconto` FROM `entrada_det`,`entrada` WHERE `entrada`.`id`=`entrada_det`.`id_entrada` AND `id_entrada`= " & pIdEntrada & " ORDER BY `id` ", RsM, True, False) Then
+            Try
             ' With no item rows, only the freight tax and invoice total are recomputed from the
             ' boxes, and nothing is written to the database.
             If RsM.RecordCount > 0 Then
@@ -53,11 +54,11 @@ Partial Public Class frmEntrada
                     ' ICMS is kept apart in valorICMSNormal.
                     valorICMSTotal = valorICMSTotal + IIf(IsDBNull(RsM.Fields("valoricmssubst").Value), 0, RsM.Fields("valoricmssubst").Value)
 
+                    natureza_credita_icms = 0
                     If Not IsDBNull(RsM.Fields("nao_contabilizar_icms").Value) Then
                         If RsM.Fields("nao_contabilizar_icms").Value = 1 Then
-                            ' The flag is never reset inside the loop. Once a row has
-                            ' nao_contabilizar_icms = 1, that row and every later row in id order
-                            ' stop adding normal ICMS, while earlier rows stay counted.
+                            ' The flag is reset for each row, so only a row with
+                            ' nao_contabilizar_icms = 1 stops adding normal ICMS.
                             natureza_credita_icms = 1
                         End If
                     End If
@@ -356,6 +357,9 @@ Partial Public Class frmEntrada
                 'TOTAL
                 txtValorTotal.Text = Format(CDbl(txtValorTotalMaterial.Text) + CDbl(txtValorTotalImpostoMaterial.Text) + CDbl(txtValorTotalFrete.Text) + CDbl(txtValorTotalImpostoFrete.Text) - (CDbl(txtValorTotalDesconto.Text) + CDbl(txtValorTotalICMS.Text)), "Standard")
             End If
+            Finally
+                If RsM.State <> ObjectStateEnum.adStateClosed Then RsM.Close()
+            End Try
         End If
 
     End Sub
