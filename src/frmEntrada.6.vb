@@ -49,8 +49,8 @@ Partial Public Class frmEntrada
 
             If Consultar(sSQL, rsRegional, True, False) Then
                 ' Regionals are tried in the order the query returns them. The first one with a
-                ' row for the same material and almox ends the search with that row's price,
-                ' whatever its value. When no regional has such a row the function returns 0.
+                ' row for the same material and almox and a non-null price ends the search with
+                ' that price, whatever its value. When no regional has such a row the function returns 0.
                 Do Until rsRegional.EOF
                     sSQL = "SELECT `preco_medio` "
                     sSQL &= "FROM `material_detalhe` "
@@ -59,9 +59,13 @@ Partial Public Class frmEntrada
                     sSQL &= "AND `regional` = " & rsRegional.Fields("id").Value & " "
 
                     If Consultar(sSQL, rsEntrada, True, False) Then
-                        If rsEntrada.RecordCount > 0 Then
-                            Return rsEntrada.Fields("preco_medio").Value
+                        If rsEntrada.RecordCount > 0 AndAlso Not IsDBNull(rsEntrada.Fields("preco_medio").Value) Then
+                            PesquisaValorUnitario = rsEntrada.Fields("preco_medio").Value
+                            rsEntrada.Close()
+                            rsRegional.Close()
+                            Exit Function
                         End If
+                        rsEntrada.Close()
                     End If
 
                     rsRegional.MoveNext()
@@ -249,6 +253,7 @@ Partial Public Class frmEntrada
             If rsContab.RecordCount <= 0 Then
                 If Not VerificarContas(mensagem) Then
                     MsgBox(mensagem, MsgBoxStyle.Exclamation, "Informação requerida")
+                    rsContab.Close()
                     Exit Sub
                 End If
             End If
@@ -489,7 +494,7 @@ Partial Public Class frmEntrada
 
             sSQL = "SELECT id, conta " & vbNewLine
             sSQL &= "FROM `" & base_contabil & "`.`plano_contas` " & vbNewLine
-            sSQL &= "WHERE conta = '" & EscaparSQL(contaCredito) & "'" & vbNewLine
+            sSQL &= "WHERE conta = '" & EscaparSQL(contaCredito) & "' AND ativo = 1 " & vbNewLine
 
             If Consultar(sSQL, rs, True, False) Then
                 If rs.RecordCount <= 0 Then
