@@ -302,10 +302,16 @@ Partial Public Class frmEntrada
                             If OrdemPossuiACOC(rs("ordem").Value & "", rs("subordem").Value & "", rs("tipo_ordem").Value & "") Then
                                 'Limpar os itens da tela
                                 modPrincipal.LimparForm(Me)
+                                If Not pIgnoreTransaction Then
+                                    Executar("ROLLBACK;")
+                                End If
+                                EfetivarEntrada = False
                                 GoTo FimSub
                             End If
                         End If
                     End If
+
+                    strDataMaterial = Format(rs("data_drm").Value, "dd/MM/yyyy")
 
                     'Verifica se pode processar o DRM atrás do cadastro de informações da Nota Fiscal, caso seja "Compras".
                     If rs("natureza").Value = "Compras" Then
@@ -577,6 +583,7 @@ Partial Public Class frmEntrada
                                 rs2.MoveNext()
                             End While
                         End If
+                        rs2.Close()
                     End If
 
                     If txtItemImobilizado.Text = "1" Then
