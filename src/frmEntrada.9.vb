@@ -196,6 +196,7 @@ Partial Public Class frmEntrada
 
 
                 End If
+                rs.Close()
             Else
 
                 exportarVidaODC = False
