@@ -61,7 +61,7 @@ Public Class frmEntradaControleIndividual
                 End If
                 Me.txtQuantidade.Text = Format(Rst.Fields("quantidade").Value, "Standard")
 
-                sql = "select * from material_indiv where id_material=" & id
+                sql = "select * from material_indiv where id_material=" & id & " and id_docto=" & SqlNumero(Me.txtCodigoEntrada.Text) & " and tipo_docto='E'"
                 If modMySQL.Consultar(sql, Rst2, True) Then
                     If Rst2.RecordCount > 0 Then
                         While Not Rst2.EOF
@@ -107,7 +107,9 @@ Public Class frmEntradaControleIndividual
                             modMySQL.Executar(sql)
                         Next
 
-                        LocalizarMaterial(id)
+                        If qtd >= 1 Then
+                            LocalizarMaterial(id)
+                        End If
                     End If
                 End If
             End If
@@ -182,7 +184,7 @@ Public Class frmEntradaControleIndividual
                     Me.txtCodigoFabricante.Enabled = True
                     Me.txtDescrFabricante.Enabled = True
 
-                    Me.btPesqEntrada.Enabled = True
+                    Me.btPesqFabricante.Enabled = True
                     Me.btLimparFabricante.Enabled = True
 
                 Else
