@@ -90,6 +90,8 @@ Partial Public Class frmEntradaDRM
             End If
         End If
 
+        If rsFornec.State <> ADODB.ObjectStateEnum.adStateClosed Then rsFornec.Close()
+
     End Sub
 
     Private Sub btPesquisaFornecedor_Click(sender As Object, e As System.EventArgs) Handles btPesquisaFornecedor.Click
