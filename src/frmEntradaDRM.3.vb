@@ -65,6 +65,12 @@ Partial Public Class frmEntradaDRM
         For Each item As ListViewItem In listMaterial.SelectedItems
 
             idMaterial = item.SubItems(0).Text
+            vlrDif = 0
+
+            If idEntrada = "" Then
+                item.Remove()
+                Continue For
+            End If
 
             MySQL = "SELECT `valordifal`, `valorfecp`,  `valoricmssubst` FROM `entrada_det` WHERE `id_entrada` = " & idEntrada & " And `id_material` = " & idMaterial
             If Consultar(MySQL, rsDif, True, False) Then
@@ -140,7 +146,7 @@ Partial Public Class frmEntradaDRM
         Next
 
         ' An empty list always clears the tax fields, whatever the subtraction left.
-        If listMaterial.Items.Count = 0 Then
+        If listMaterial.Items.Count = 0 And idEntrada <> "" Then
             MySQL = ""
             MySQL = "UPDATE `entrada` SET "
             MySQL &= "`conta_cred_imp`=NULL,"
@@ -262,7 +268,7 @@ Partial Public Class frmEntradaDRM
             txtValorUnitMaterial.Text = CDbl(0)
         End If
 
-        If CDbl(txtValorUnitMaterial.Text) > 0 And CDbl(txtQtdeMaterial.Text) > 0 Then
+        If CDbl(txtValorUnitMaterial.Text) > 0 AndAlso IsNumeric(txtQtdeMaterial.Text) AndAlso CDbl(txtQtdeMaterial.Text) > 0 Then
             ' The line total is unit price times quantity, to 5 decimals. For example, 2.5 × 4 =
             ' 10.00000.
             txtValorTotalItemMaterial.Text = FormatNumber((CDbl(txtValorUnitMaterial.Text) * CDbl(txtQtdeMaterial.Text)), 5)
