@@ -241,13 +241,14 @@ Partial Public Class frmEntradaDRM
                 ' already run, so the receipt is left with no diario entry.
                 If Not Executar(sSQL, True, True, 0) Then
                     LanctoDiario = False
+                    rsEntrDRM.Close()
                     Exit Function
                 End If
 
             End If
 
             ' This posting has no effect on the return value; its outcome is not checked.
-            If getConfig("integracao.bd.contab.contabliza_na_origem", "") = "S" Then
+            If rsEntrDRM.RecordCount > 0 AndAlso getConfig("integracao.bd.contab.contabliza_na_origem", "") = "S" Then
 
                 Dim nome_bd_contab As String = getConfig("integracao.bd.contab", "")
 
