@@ -81,17 +81,17 @@ Partial Public Class frmEntradaNFServicos
 
                     Executar(SQL2, True, True, 0)
 
+                    ' The new id is appended to the ByRef string instead of replacing it, so a caller can
+                    ' collect the ids of several postings in one variable.
+                    id_retorno_vida_odd = id_retorno_vida_odd & getLastInsertID(bd & ".`lan_custo`")
+
                 End If
             Else
                 exportarVidaODD = False
             End If
 
-            ' The new id is appended to the ByRef string instead of replacing it, so a caller can
-            ' collect the ids of several postings in one variable.
-            id_retorno_vida_odd = id_retorno_vida_odd & getLastInsertID(bd & ".`lan_custo`")
 
-
-            exportarVidaODD = True
+            exportarVidaODD = exportarVidaODD
 
         Catch ex As Exception
             ' Any database error ends here with a message box and a False result. Whatever ran
@@ -165,14 +165,14 @@ Partial Public Class frmEntradaNFServicos
 
                     Executar(SQL2, True, True, 0)
 
+                    id_retorno_vida = id_retorno_vida & getLastInsertID(bd & ".`lan_custo`")
+
                 End If
             Else
                 exportarVidaODI = False
             End If
 
-            id_retorno_vida = id_retorno_vida & getLastInsertID(bd & ".`lan_custo`")
-
-            ' Unlike exportarVidaODD, this keeps the value set above, so a failed order query
+            ' Like exportarVidaODD, this keeps the value set above, so a failed order query
             ' returns False here.
             exportarVidaODI = exportarVidaODI
 
