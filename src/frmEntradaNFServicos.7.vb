@@ -19,7 +19,7 @@ Partial Public Class frmEntradaNFServicos
         Dim _leitura As String
         Dim _inicio, _fim As Int32
 
-        OpenFD.ShowDialog()
+        If OpenFD.ShowDialog() <> DialogResult.OK Then Exit Sub
         _strCaminhoXML = OpenFD.FileName
         ' An empty path stops here before any parsing.
         If Trim(_strCaminhoXML) = "" Then
@@ -288,6 +288,7 @@ Partial Public Class frmEntradaNFServicos
                 End If
 
             End If
+            rs.Close()
         End If
     End Sub
 
@@ -332,6 +333,7 @@ Partial Public Class frmEntradaNFServicos
                 txtHistoricoNF.Text = UCase(rs.Fields("descricao").Value.ToString & " " & txtNumeroDocumento.Text & " - " & txtDescricaoFornecedor.Text)
 
             End If
+            rs.Close()
         End If
     End Sub
 
