@@ -32,6 +32,7 @@ Partial Public Class frmEntradaNFServicos
                 Loop
                 SomaValorVencimentoNF()
             End If
+            rst.Close()
         End If
 
     End Sub
@@ -89,6 +90,7 @@ Partial Public Class frmEntradaNFServicos
                 Loop
             End If
             SomaValorCusto()
+            rst.Close()
         End If
 
     End Sub
@@ -102,7 +104,7 @@ Partial Public Class frmEntradaNFServicos
     ''' The automatic due-date button needs both the installment count and the interval.
     ''' </summary>
     Private Sub txtVencParcelas_TextChanged(sender As Object, e As EventArgs) Handles txtVencParcelas.TextChanged
-        If Me.txtVencIntervalo.Text <> "" Then
+        If Me.txtVencIntervalo.Text <> "" And Me.txtVencParcelas.Text <> "" Then
             Me.btVencAutomatico.Enabled = True
         Else
             Me.btVencAutomatico.Enabled = False
@@ -110,7 +112,7 @@ Partial Public Class frmEntradaNFServicos
     End Sub
 
     Private Sub txtVencIntervalo_TextChanged(sender As Object, e As EventArgs) Handles txtVencIntervalo.TextChanged
-        If Me.txtVencParcelas.Text <> "" Then
+        If Me.txtVencParcelas.Text <> "" And Me.txtVencIntervalo.Text <> "" Then
             Me.btVencAutomatico.Enabled = True
         Else
             Me.btVencAutomatico.Enabled = False
@@ -195,8 +197,8 @@ Partial Public Class frmEntradaNFServicos
             If Not rst.RecordCount > 0 Then
                 VerificarContaContabil = False
             End If
+            rst.Close()
         End If
-        rst.Close()
     End Function
 
     Private Sub addCustos(Optional ByVal tipo As String = "")
@@ -400,9 +402,9 @@ Partial Public Class frmEntradaNFServicos
         For Each itm As ListViewItem In lsvitem.SelectedItems
 
             index_field_pk = lsvitem.SelectedItems(0).Text
-            For i = 0 To dgvBloco1.Rows.Count - 1
+            For i = dgvBloco1.Rows.Count - 1 To 0 Step -1
                 If index_field_pk = dgvBloco1.Rows(i).Cells(0).Value.ToString Then
-                    dgvBloco1.Rows.Remove(dgvBloco1.CurrentRow)
+                    dgvBloco1.Rows.RemoveAt(i)
                 End If
             Next
             itm.Remove()
@@ -460,7 +462,9 @@ Partial Public Class frmEntradaNFServicos
 
             ' The user is asked only after the lookup query succeeds.
             If consultar(sSql, rst, True, False) Then
-                If MsgBox("Deseja realizar a Contabilização Extra?", vbYesNo + vbQuestion, "Atenção") = vbYes Then
+                If rst.EOF Then
+                    MsgBox("Contabilização não encontrada!", vbExclamation)
+                ElseIf MsgBox("Deseja realizar a Contabilização Extra?", vbYesNo + vbQuestion, "Atenção") = vbYes Then
 
                     Try
                         ' Deletes this document's existing diary rows for type 'E', this natureza,
@@ -501,13 +505,16 @@ Partial Public Class frmEntradaNFServicos
                             .txtHistorico.Text = IIf(String.IsNullOrEmpty(rst("historico").Value.ToString), "", rst("historico").Value.ToString)
                         End With
 
-                    Catch
+                    Catch ex As Exception
+                        MsgBox(ex.Message, vbExclamation)
+                        rst.Close()
+                        Return
                     End Try
 
                     frmContabilizacaoExtra.Show(Me)
                 End If
+                rst.Close()
             End If
-            rst.Close()
         End If
     End Sub
 
