@@ -66,6 +66,7 @@ Partial Public Class frmEntradaNFServicos
                 Loop
                 cmbCont.SelectedIndex = 0
             End If
+            rst.Close()
         End If
     End Sub
     Private Sub getContas(pId As Integer)
@@ -139,7 +140,7 @@ Partial Public Class frmEntradaNFServicos
             sSQL = "insert into entrada_det_custo set "
             sSQL = sSQL & "id_entrada='" & txtCodigo.Text & "',"
             sSQL = sSQL & "id_custo='" & objItem.SubItems.Item(0).Text & "',"
-            sSQL = sSQL & "descricao_custo='" & objItem.SubItems.Item(1).Text & "',"
+            sSQL = sSQL & "descricao_custo='" & Replace(objItem.SubItems.Item(1).Text, "'", "''") & "',"
             sSQL = sSQL & "sinal='" & objItem.SubItems.Item(6).Text & "',"
             sSQL = sSQL & "tipo_custo='" & objItem.SubItems.Item(7).Text & "',"
             sSQL = sSQL & "data='" & sData & "', "
@@ -166,7 +167,7 @@ Partial Public Class frmEntradaNFServicos
             'pega contas do custo
             sSQL = "SELECT * FROM contabilizacao_item a INNER JOIN contabilizacao b ON(a.id_contabilizacao = b.id)"
             sSQL = sSQL & " INNER JOIN " & getConfig("integracao.bd.financeiro") & ".`tipo_custo` c on(b.id_custo = c.id)"
-            sSQL = sSQL & " WHERE a.tipo = '" & sTipo & "' and b.id_custo = " & Trim(txtCodCusto.Text)
+            sSQL = sSQL & " WHERE a.tipo = '" & sTipo & "' and b.id_custo = " & Val(Trim(txtCodCusto.Text))
 
 
             If Consultar(sSQL, rstFi, True) Then
