@@ -359,8 +359,12 @@ Public Class frmExportacaoBancoPreco
         End If
 
         ' Saving happens whether or not rows were found.
-        ef.SaveXls(strDest)
-        aguarde.Close()
+        Try
+            ef.SaveXls(strDest)
+        Finally
+            If rsExporta.State = ObjectStateEnum.adStateOpen Then rsExporta.Close()
+            aguarde.Close()
+        End Try
         MsgBox("Arquivo " & strDest & " gerado com sucesso.", MsgBoxStyle.Information)
 
     End Sub
@@ -372,7 +376,7 @@ Public Class frmExportacaoBancoPreco
     Private Sub Processar()
 
         Dim strDest As String = ""
-        fbd.ShowDialog(Me)
+        If fbd.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
         strDest = fbd.SelectedPath.ToString & "\" & "Banco Preços " & Format(Now, "yyyyMMdd") & Format(Now, "HHmmss") & ".xls"
 
         ' The comma join keeps only receipts that have items. The subqueries give per-receipt
@@ -467,9 +471,9 @@ Public Class frmExportacaoBancoPreco
                     'icms total nf
                     ef.Worksheets("Plan1").Cells(iLinha, 20).Value = rsExporta.Fields("valor_total_icms").Value
 
-                    ' Net value is the NF total minus the receipt's ICMS. When that ICMS is NULL,
-                    ' the NF total is kept as is.
-                    If IsDBNull(rsExporta.Fields("valor_total_icms").Value) Then
+                    ' Net value is the NF total minus the receipt's ICMS. When that ICMS or the NF
+                    ' total is NULL, the NF total is kept as is.
+                    If IsDBNull(rsExporta.Fields("valor_total_icms").Value) OrElse IsDBNull(rsExporta.Fields("valor_nf").Value) Then
                         ef.Worksheets("Plan1").Cells(iLinha, 21).Value = rsExporta.Fields("valor_nf").Value
                     Else
                         ef.Worksheets("Plan1").Cells(iLinha, 21).Value = rsExporta.Fields("valor_nf").Value - rsExporta.Fields("valor_total_icms").Value
@@ -483,6 +487,7 @@ Public Class frmExportacaoBancoPreco
                     rsExporta.MoveNext()
                 Loop
             End If
+            rsExporta.Close()
         End If
 
         ' Runs even when the query fails or returns no rows, leaving a file with only the header
