@@ -195,7 +195,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
                     ' amount produces no entry.
                     If ContaDebito1 <> "" And ValorDiario > 0 Then
                         InsereListNaoExportado(RSD.Fields("id_docto").Value, RSD.Fields("tipo").Value, RSD.Fields("data").Value, getDescrTipoNatureza(RSD.Fields("id_natureza").Value), ValorDiario, RSD.Fields("conta_deb1").Value, "D", RSD.Fields("id").Value)
-                        AddLancto(RSD.Fields("conta_deb1").Value, RSD.Fields("valor").Value, "D")
+                        AddLancto(RSD.Fields("conta_deb1").Value, ValorDiario, "D")
                     End If
 
                     If Not IsDBNull(RSD.Fields("conta_cred1").Value) Then
@@ -205,7 +205,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
                     End If
                     If ContaCredito1 <> "" And ValorDiario > 0 Then
                         InsereListNaoExportado(RSD.Fields("id_docto").Value, RSD.Fields("tipo").Value, RSD.Fields("data").Value, getDescrTipoNatureza(RSD.Fields("id_natureza").Value), ValorDiario, RSD.Fields("conta_cred1").Value, "C", RSD.Fields("id").Value)
-                        AddLancto(RSD.Fields("conta_cred1").Value, RSD.Fields("valor").Value, "C")
+                        AddLancto(RSD.Fields("conta_cred1").Value, ValorDiario, "C")
                     End If
 
                     If Not IsDBNull(RSD.Fields("conta_deb_imp").Value) Then
@@ -306,7 +306,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
                         End If
                         If ContaDebito <> "" And ValorTransportadoraDiario > 0 Then
                             InsereListNaoExportado(RSD.Fields("id_docto").Value, RSD.Fields("tipo").Value, RSD.Fields("data").Value, getDescrTipoNatureza(RSD.Fields("id_natureza").Value), ValorTransportadoraDiario + ValorImpostoTransportadoraDiario, RSD.Fields("conta_deb").Value, "D", RSD.Fields("id").Value)
-                            AddLancto(RSD.Fields("conta_deb").Value, RSD.Fields("valor").Value, "D")
+                            AddLancto(RSD.Fields("conta_deb").Value, ValorTransportadoraDiario + ValorImpostoTransportadoraDiario, "D")
                         End If
 
                         If Not IsDBNull(RSD.Fields("conta_cred").Value) Then
@@ -314,7 +314,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
                         End If
                         If ContaCredito <> "" And ValorTransportadoraDiario > 0 Then
                             InsereListNaoExportado(RSD.Fields("id_docto").Value, RSD.Fields("tipo").Value, RSD.Fields("data").Value, getDescrTipoNatureza(RSD.Fields("id_natureza").Value), ValorTransportadoraDiario + ValorImpostoTransportadoraDiario, RSD.Fields("conta_cred").Value, "C", RSD.Fields("id").Value)
-                            AddLancto(RSD.Fields("conta_cred").Value, RSD.Fields("valor").Value, "C")
+                            AddLancto(RSD.Fields("conta_cred").Value, ValorTransportadoraDiario + ValorImpostoTransportadoraDiario, "C")
                         End If
                     End If
                     RSD.MoveNext()
