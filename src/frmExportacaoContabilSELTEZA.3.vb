@@ -608,7 +608,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
                         ' tipo with matching items.
                         If conta_deb1 <> "" And vlrTotalSemImposto > 0 Then
                             InsereListNaoExportado(rsDocto("id_docto").Value, rsDocto("tipo").Value, rsDocto("data").Value, getDescrTipoNatureza(rsDocto("id_natureza").Value), vlrTotalSemImposto, rsDocto("conta_deb1").Value, "D", rsDocto("id").Value)
-                            AddLancto(rsDocto("conta_deb1").Value, rsDocto("valor").Value, "D")
+                            AddLancto(rsDocto("conta_deb1").Value, vlrTotalSemImposto, "D")
                         End If
 
 
@@ -623,7 +623,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
 
                         If conta_cred1 <> "" And vlrTotalSemImposto > 0 Then
                             InsereListNaoExportado(rsDocto("id_docto").Value, rsDocto("tipo").Value, rsDocto("data").Value, getDescrTipoNatureza(rsDocto("id_natureza").Value), vlrTotalSemImposto, rsDocto("conta_cred1").Value, "C", rsDocto("id").Value)
-                            AddLancto(rsDocto("conta_cred1").Value, rsDocto("valor").Value, "C")
+                            AddLancto(rsDocto("conta_cred1").Value, vlrTotalSemImposto, "C")
                         End If
 
 
@@ -807,7 +807,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
 
                             If conta_deb <> "" And vlrTransp > 0 Then
                                 InsereListNaoExportado(rsDocto("id_docto").Value, rsDocto("tipo").Value, rsDocto("data").Value, getDescrTipoNatureza(rsDocto("id_natureza").Value), vlrTransp + vlrTransp_imp, rsDocto("conta_deb").Value, "D", rsDocto("id").Value)
-                                AddLancto(rsDocto("conta_deb").Value, rsDocto("valor").Value, "D")
+                                AddLancto(rsDocto("conta_deb").Value, vlrTransp + vlrTransp_imp, "D")
                             End If
 
 
@@ -822,7 +822,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
 
                             If conta_cred <> "" And vlrTransp > 0 Then
                                 InsereListNaoExportado(rsDocto("id_docto").Value, rsDocto("tipo").Value, rsDocto("data").Value, getDescrTipoNatureza(rsDocto("id_natureza").Value), vlrTransp + vlrTransp_imp, rsDocto("conta_cred").Value, "C", rsDocto("id").Value)
-                                AddLancto(rsDocto("conta_cred").Value, rsDocto("valor").Value, "C")
+                                AddLancto(rsDocto("conta_cred").Value, vlrTransp + vlrTransp_imp, "C")
                             End If
 
                         End If
