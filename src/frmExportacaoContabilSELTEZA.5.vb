@@ -24,8 +24,6 @@ Partial Public Class frmExportacaoContabilSELTEZA
 
             vDocto = Convert.ToDouble(Item.SubItems(0).Text)
 
-            chaveInconsistente = Item.SubItems(1).Text
-
             If vDocValidacao <> 0 Then
 
                 If vDocValidacao <> vDocto Then
@@ -73,6 +71,8 @@ Partial Public Class frmExportacaoContabilSELTEZA
             End If
 
 
+            chaveInconsistente = Item.SubItems(1).Text
+
         Next
 
         ' The last document has no following change of number, so it is checked here.
@@ -80,7 +80,9 @@ Partial Public Class frmExportacaoContabilSELTEZA
             msgInconsistencia = msgInconsistencia & "(Docto: " & vDocValidacao & " - Entrada: " & chaveInconsistente & " - Valor Débito = " & valorD & " - Valor Créditro = " & valorC & ")" & vbNewLine
         End If
 
-        MsgBox(msgInconsistencia, MsgBoxStyle.Exclamation, "Inconsistência")
+        If msgInconsistencia <> "" Then
+            MsgBox(msgInconsistencia, MsgBoxStyle.Exclamation, "Inconsistência")
+        End If
 
     End Sub
 
