@@ -2,6 +2,8 @@ Imports System.IO
 
 Public Class frmExportacaoNotaFiscalSeniorErp
 
+    Private SelecionarCodigoFornecedor As Boolean = True
+
     Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
         Me.Close()
     End Sub
@@ -55,6 +57,7 @@ Public Class frmExportacaoNotaFiscalSeniorErp
 
         'Exibe mensagem de progresso'
         Frm.Show(Me)
+        Try
 
         Dim Sql As String = ""
         Dim Consulta As New ADODB.Recordset
@@ -134,6 +137,7 @@ Public Class frmExportacaoNotaFiscalSeniorErp
                     Consulta.MoveNext()
                 End While
             End If
+            Consulta.Close()
         End If
         Label4.Text = "Número de inconsistências: " & lbAnalise.Items.Count
 
@@ -176,7 +180,9 @@ Public Class frmExportacaoNotaFiscalSeniorErp
             End If
         End If
 
-        Frm.Close()
+        Finally
+            Frm.Close()
+        End Try
 
         If lbAnalise.Items.Count = 0 Then
             TabControl1.SelectedTab = TabPage1
@@ -205,11 +211,14 @@ Public Class frmExportacaoNotaFiscalSeniorErp
                 txtCodigoFornecedor.Text = Format(pIdFornecedor, "00000")
                 txtDescricaoFornecedor.Text = Consulta.Fields("nome").Value.ToString()
             End If
+            Consulta.Close()
         End If
 
         'Seleciona o campo'
-        txtCodigoFornecedor.Select()
-        txtCodigoFornecedor.SelectAll()
+        If SelecionarCodigoFornecedor Then
+            txtCodigoFornecedor.Select()
+            txtCodigoFornecedor.SelectAll()
+        End If
     End Sub
     Private Sub Processar()
         'Declaração de variáveis'
@@ -304,7 +313,7 @@ Public Class frmExportacaoNotaFiscalSeniorErp
                     REGISTRO_1 = REGISTRO_1 + Consulta.Fields("serie_nf").Value.ToString().Trim() + "|"
 
                     ''Valor do IPI''
-                    REGISTRO_1 = REGISTRO_1 + Format(GetSumCampoDetalhe(Consulta.Fields("id").Value, "ipi_base_calc_icms"), "############0.00") + "|"
+                    REGISTRO_1 = REGISTRO_1 + Format(GetSumCampoDetalhe(Consulta.Fields("id").Value, "ipi"), "############0.00") + "|"
 
                     ''Valor de outras despesas''
                     REGISTRO_1 = REGISTRO_1 + Format(GetSumCampoDetalhe(Consulta.Fields("id").Value, "ipi"), "############0.00") + "|"
@@ -700,7 +709,9 @@ Public Class frmExportacaoNotaFiscalSeniorErp
         If txtCodigoFornecedor.Text = "" Then
             txtDescricaoFornecedor.Clear()
         Else
+            SelecionarCodigoFornecedor = False
             LocalizarFornecedor(txtCodigoFornecedor.Text)
+            SelecionarCodigoFornecedor = True
         End If
     End Sub
 
@@ -714,10 +725,12 @@ Public Class frmExportacaoNotaFiscalSeniorErp
         Sql = Sql + "WHERE `id_entrada` = " & pIdEntrada & " "
         If Consultar(Sql, Consulta, True, False) Then
             If Consulta.RecordCount > 0 Then
-                Return (Consulta.Fields("sum").Value)
+                GetSumCampoDetalhe = Consulta.Fields("sum").Value
             Else
-                Return 0
+                GetSumCampoDetalhe = 0
             End If
+            Consulta.Close()
+            Return GetSumCampoDetalhe
         Else
             Return 0
         End If
