@@ -140,6 +140,8 @@ Partial Public Class frmFabricacao
                     msg = msg & "regional=" & intRegional
                     Executar(msg, True, True, 0)
 
+                    Return True
+
                 Else
 
                     Executar("ROLLBACK;", True, True, 0)
@@ -171,7 +173,7 @@ Partial Public Class frmFabricacao
             cSQL &= "`data_cancelamento` = '" & Format(DataAtiva, "yyyy-MM-dd") & "' "
             cSQL &= "WHERE `id` = " & txtCodigoEntrada.Text & " "
             If Executar(cSQL, True, True, 0) Then
-                GravaRastreamento("DRM N.º " & Format(Convert.ToDouble(txtCodigo.Text), "00000") & " inutilizada na Data Ativa: " & Format(DataAtiva, "dd/MM/yyyy"))
+                GravaRastreamento("DRM N.º " & Format(Convert.ToDouble(txtCodigoEntrada.Text), "00000") & " inutilizada na Data Ativa: " & Format(DataAtiva, "dd/MM/yyyy"))
 
                 cSQL = "INSERT INTO `cancelamento` SET "
                 cSQL &= "`id_docto` = " & txtCodigoEntrada.Text & ", "
