@@ -28,8 +28,8 @@ Partial Public Class frmFabricacao
         ' exibir resultados
         If oCentroCusto.RecordCount > 0 Then
             While Not oCentroCusto.EOF
-                ' LocalizarSaida recovers the id from the first three characters of this text, so
-                ' the "000" prefix format must be kept.
+                ' LocalizarSaida recovers the id from the text before " - ", so this prefix format
+                ' must be kept.
                 cmbCentroCusto.Items.Add(Format(oCentroCusto.Fields("id").Value, "000") & " - " & oCentroCusto.Fields("descricao").Value)
                 oCentroCusto.MoveNext()
             End While
@@ -370,15 +370,14 @@ Partial Public Class frmFabricacao
                         LocalizarOrdem(txtIdOrdem.Text)
                     End If
                     LocalizarSetor(txtIdSetor.Text)
-                    LocalizarCentroCusto(txtIdSetor.Text)
+                    LocalizarCentroCusto(oSaida.Fields("id_setor").Value)
                     If cmbCentroCusto.Items.Count > 0 Then
                         For c As Integer = 0 To cmbCentroCusto.Items.Count - 1
                             cmbCentroCusto.SelectedIndex = c
-                            ' The id is read back from the first three characters of the combo
-                            ' text. This relies on the "000" padding used when
-                            ' LocalizarCentroCusto fills the list. If no item matches, the last
-                            ' item stays selected.
-                            If Val(Microsoft.VisualBasic.Left(cmbCentroCusto.Text, 3)) = oSaida.Fields("id_centro_custo").Value Then
+                            ' The id is read back from the combo text before " - ". This relies
+                            ' on the "id - descricao" format used when LocalizarCentroCusto
+                            ' fills the list. If no item matches, the last item stays selected.
+                            If Val(Split(cmbCentroCusto.Text, " - ")(0)) = oSaida.Fields("id_centro_custo").Value Then
                                 Exit For
                             End If
                         Next
