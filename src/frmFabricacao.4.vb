@@ -26,7 +26,7 @@ Partial Public Class frmFabricacao
                 strSQL += "`qtde_horas_fabricacao` = " & SetDoubleMySql(Item.SubItems.Item(3).Text) & ", "
                 strSQL += "`valor_homem_hora` = " & SetDoubleMySql(Item.SubItems.Item(4).Text) & ", "
                 strSQL += "`Valor_total` = " & SetDoubleMySql(Item.SubItems.Item(5).Text) & " "
-                strSQL += "WHERE `id_fabricacao` = " & txtCodigo.Text & " "
+                strSQL += "WHERE `id_fabricacao` = " & txtCodigoPrincipal.Text & " "
                 strSQL += "AND `id_colaborador` = " & Item.SubItems.Item(0).Text & " "
                 Call Executar(strSQL)
 
@@ -386,7 +386,7 @@ Partial Public Class frmFabricacao
                     strSQL += "`id_estrutura` = " & txtCodigoEstrutura.Text & ", "
                     strSQL += "`ident_estrutura` = '" & EscaparTexto(txtIdentEstrutura.Text) & "', "
                     strSQL += "`descricao_estrutura` = '" & EscaparTexto(txtDescricaoEstrutura.Text) & "' "
-                    strSQL += "WHERE `id` = " & txtCodigo.Text & " "
+                    strSQL += "WHERE `id` = " & txtCodigoPrincipal.Text & " "
                     Call Executar(strSQL)
                 End If
             Next
