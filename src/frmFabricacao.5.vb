@@ -342,8 +342,6 @@ Partial Public Class frmFabricacao
         strSqlRequisitante &= "WHERE `f`.`id` = `d`.`id_fabricacao` "
         strSqlRequisitante &= "AND `f`.`id` = " & pIdFabricacao & " "
 
-        Clipboard.SetText(strSqlRequisitante)
-
         strSQLDetalhes = "SELECT `id_entrada`, `id_material`, `descricao`, `unidade`, `quantidade`, `valor_unitario`, `valor_fabricacao`, `valor_total`, `valor_efetivo` "
         strSQLDetalhes &= "FROM `entrada_det` "
         strSQLDetalhes &= "WHERE `id_entrada` = " & pIdEntrada & " "
