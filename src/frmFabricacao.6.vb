@@ -62,6 +62,8 @@ Partial Public Class frmFabricacao
                     Report.Load(My.Application.Info.DirectoryPath & "\Report\repEntrada_Fab.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `repEntrada_Fab.rpt`!", MsgBoxStyle.Critical)
+                    FecharRecordsets(rs, rsDet, rsCol)
+                    Report.Dispose()
                     Exit Sub
 
                 End Try
@@ -91,8 +93,22 @@ Partial Public Class frmFabricacao
                 ' Non-modal and owned by this form, so the voucher stays above it.
                 frmRel.Show(Me)
 
+            Else
+                FecharRecordsets(rs, rsDet, rsCol)
+                Report.Dispose()
             End If
+        Else
+            FecharRecordsets(rs, rsDet, rsCol)
+            Report.Dispose()
         End If
+    End Sub
+
+    Private Sub FecharRecordsets(ParamArray pRecordsets() As Recordset)
+        For Each r As Recordset In pRecordsets
+            If r IsNot Nothing AndAlso r.State = ObjectStateEnum.adStateOpen Then
+                r.Close()
+            End If
+        Next
     End Sub
 
     Private Sub btLimparPesqSetor_Click(sender As Object, e As EventArgs) Handles btLimparPesqSetor.Click
@@ -109,8 +125,9 @@ Partial Public Class frmFabricacao
             ' SuppressKeyPress also stops Enter and F3 from reaching the KeyPress filter and the
             ' text box.
             e.SuppressKeyPress = True
-            If txtCodigoServico.Text <> "" Then
-                LocalizarServico(CInt(txtCodigoServico.Text))
+            Dim codigoServico As Integer
+            If txtCodigoServico.Text <> "" AndAlso Integer.TryParse(txtCodigoServico.Text, codigoServico) Then
+                LocalizarServico(codigoServico)
             End If
         ElseIf e.KeyCode = Keys.F3 Then
             e.SuppressKeyPress = True
