@@ -80,6 +80,7 @@ Public Class frmFabricacaoCancelamento
                 If rsConsulta.Fields("data_efetivacao").Value <> DataAtiva Then
                     MsgBox("Não é possível cancelar a fabricação porque a data ativa é diferente da data de efetivação!" & vbCrLf & vbCrLf & _
                            "Retorne para a data " & Format(rsConsulta.Fields("data_efetivacao").Value, "dd/MM/yyyy") & " para poder cancelar esta fabricação.", MsgBoxStyle.Exclamation)
+                    rsConsulta.Close()
                     LimparForm(Me)
                     txtCodigo.Select()
                     Exit Sub
@@ -98,6 +99,8 @@ Public Class frmFabricacaoCancelamento
                 End If
             End If
         End If
+
+        If rsConsulta.State = ObjectStateEnum.adStateOpen Then rsConsulta.Close()
 
         txtCodigo.Select()
         txtCodigo.SelectAll()
