@@ -261,6 +261,9 @@ Public Class frmFechamentoDiario
                     ' A failed insert ends the closing here. Later almox and the zero-balance rows
                     ' are then not written.
                     If Executar(sqlLocal, True, True, 0) = False Then
+                        recLocal.Close()
+                        Me.Enabled = True
+                        frmAguarde.Close()
                         Exit Sub
                     End If
 
@@ -273,7 +276,7 @@ Public Class frmFechamentoDiario
         ' Accounts whose almox has no stock or transit rows in this regional get a zero row, so
         ' each account has an entry for the new active date. Failures in this loop are not
         ' checked.
-        sqlLocal = "SELECT almox FROM plano_contas WHERE almox NOT IN ("
+        sqlLocal = "SELECT DISTINCT almox FROM plano_contas WHERE regional=" & intRegional & " AND almox NOT IN ("
         sqlLocal &= " SELECT"
         sqlLocal &= " `almox`"
         sqlLocal &= " FROM `material_detalhe`"
@@ -355,8 +358,8 @@ Public Class frmFechamentoDiario
         sqlTmp &= "d1.data = '" & Format(CDate(txtDataFechamento.Text), "yyyy-MM-dd") & "' and almox='" & TextoSql(almox) & "' "
         sqlTmp &= "GROUP BY d1.almox"
 
-        ' Everything comes from a query grouped on that day's diario rows. An almox with no
-        ' movement on the date therefore keeps all three values at zero, including saldo_anterior.
+        ' Entries and outgoings come from a query grouped on that day's diario rows. An almox with
+        ' no movement on the date therefore keeps both at zero.
         If Consultar(sqlTmp, recTmp, True, False) Then
             If recTmp.RecordCount > 0 Then
                 If Not IsDBNull(recTmp.Fields("entradas").Value) Then
@@ -382,6 +385,16 @@ Public Class frmFechamentoDiario
             End If
             recTmp.Close()
         End If
+
+        sqlTmp = "SELECT saldo FROM fechamento_diario WHERE almox='" & TextoSql(almox) & "' AND regional=" & intRegional & " AND data_ativa='" & Format(dataAnterior, "yyyy-MM-dd") & "'"
+        If Consultar(sqlTmp, recTmp, True, False) Then
+            If recTmp.RecordCount > 0 Then
+                If Not IsDBNull(recTmp.Fields("saldo").Value) Then
+                    saldo_anterior = recTmp.Fields("saldo").Value
+                End If
+            End If
+            recTmp.Close()
+        End If
     End Sub
 
     ''' <summary>
@@ -392,7 +405,7 @@ Public Class frmFechamentoDiario
         Dim rsLoc As New ADODB.Recordset
         Dim sqlLoc As String
 
-        sqlLoc = "select conta from plano_contas where almox='" & TextoSql(almox) & "'"
+        sqlLoc = "select conta from plano_contas where almox='" & TextoSql(almox) & "' and regional=" & intRegional
         LocalizarConta = ""
         If Consultar(sqlLoc, rsLoc, True, False) Then
             Try
