@@ -1,5 +1,6 @@
 Imports ADODB
 Public Class frmFechamentoDiarioVoltarDia
+    Private backupOk As Boolean
     ''' <summary>
     ''' KeyPreview is on, so these keys reach the form before the focused control. Enter moves focus
     ''' on like Tab; Escape closes the form.
@@ -90,6 +91,7 @@ Public Class frmFechamentoDiarioVoltarDia
                 End While
 
             End If
+            rs.Close()
         End If
 
         ' Processing is allowed only while at least one day is listed.
@@ -149,6 +151,7 @@ Public Class frmFechamentoDiarioVoltarDia
         ' The dump runs before START TRANSACTION, so the file holds the data as it was before this
         ' rollback.
         exportar_mat_atual()
+        If Not backupOk Then Exit Sub
 
         '- INICIA A TRANSACTION
 
@@ -195,6 +198,8 @@ Public Class frmFechamentoDiarioVoltarDia
             rs.Close()
         End If
 
+        ProcessarEntradaDevolucao(dataVoltar)
+
         ' Rows are kept with their posting date cleared, not deleted.
         If Not Executar("UPDATE `entrada` SET `data_entrada` = NULL WHERE `data_entrada` > '" & Format(dataVoltar, "yyyy-MM-dd") & "' AND `regional` = " & intRegional & " And Almox in('OB', 'ME', 'MS', 'MR', 'EP', 'MP', 'MA', 'LP')", True, True, 0) Then erroFound = True
         If Not Executar("UPDATE `saida` Set `data_saida` = NULL WHERE `data_saida` > '" & Format(dataVoltar, "yyyy-MM-dd") & "' AND `id_regional` = " & intRegional & " ", True, True, 0) Then erroFound = True
@@ -203,8 +208,6 @@ Public Class frmFechamentoDiarioVoltarDia
         If Not Executar("UPDATE `fabricacao` SET `data_efetivacao` = NULL WHERE `data_efetivacao` > '" & Format(dataVoltar, "yyyy-MM-dd") & "' AND `regional` = " & intRegional & " ", True, True, 0) Then erroFound = True
         If Not Executar("UPDATE `reparo` SET `data_envio` = NULL WHERE `data` > '" & Format(dataVoltar, "yyyy-MM-dd") & "' AND `regional` = " & intRegional & " ", True, True, 0) Then erroFound = True
         If Not Executar("UPDATE `reparo_det` SET `quantidade_retornada` = 0 WHERE `data_entrada` > '" & Format(dataVoltar, "yyyy-MM-dd") & "' ", True, True, 0) Then erroFound = True
-
-        ProcessarEntradaDevolucao(dataVoltar)
 
         '- Transferências
         If Not Executar("UPDATE `transf_almox` SET `data_transferencia` = NULL WHERE `data` > '" & Format(dataVoltar, "yyyy-MM-dd") & "' AND `regional` = " & intRegional & " ", True, True, 0) Then erroFound = True
@@ -256,7 +259,7 @@ Public Class frmFechamentoDiarioVoltarDia
                     If Consultar(strSql, rs_ent, True, False) Then
                         If rs_ent.RecordCount > 0 Then
                             While Not rs_ent.EOF
-                                strSql = "update saida_det set quantidade_devolvida=quantidade_devolvida+" & rs_ent.Fields("quantidade").Value & " where id_saida=" & rs_saida.Fields("id_saida").Value & " and id_material=" & rs_ent.Fields("id_material").Value
+                                strSql = "update saida_det set quantidade_devolvida=quantidade_devolvida-" & SetDoubleMySql(CDbl(rs_ent.Fields("quantidade").Value)) & " where id_saida=" & rs_saida.Fields("id_saida").Value & " and id_material=" & rs_ent.Fields("id_material").Value
                                 Executar(strSql, True, True, 0)
                                 rs_ent.MoveNext()
                             End While
@@ -267,6 +270,7 @@ Public Class frmFechamentoDiarioVoltarDia
                     rs_saida.MoveNext()
                 End While
             End If
+            rs_saida.Close()
         End If
 
     End Sub
@@ -303,6 +307,7 @@ Public Class frmFechamentoDiarioVoltarDia
         Dim sqlstr As String
         Dim caminho As String = ""
         Dim arquivo As String = ""
+        backupOk = False
 
         ' A relative path, so File.Exists looks for mysqldump.exe in the current working
         ' directory.
@@ -321,13 +326,19 @@ Public Class frmFechamentoDiarioVoltarDia
         ' The name is the upper-cased company, the active date as yyyyMMdd and the current time as
         ' HHmmss, so two backups made in the same second write to the same file.
         arquivo = UCase(strNomeEmpresa) & " " & Format(DataAtiva, "yyyyMMdd") & " " & Format(Now(), "HHmmss") & ".sql"
-        sqlstr = "mysqldump.exe -h " & mySqlHostName & " -P " & mySqlPort & " -u " & mySqlUserName & " -p" & mySqlPassWord & " -R " & strBancoDados
+        sqlstr = "-h " & mySqlHostName & " -P " & mySqlPort & " -u " & mySqlUserName & " -p" & mySqlPassWord & " -R " & strBancoDados
         sqlstr &= " --result-file=""" & caminho & "\" & arquivo & """"
-        ' Wait is True with a timeout of -1, so this blocks until mysqldump exits, and the form
-        ' stays disabled meanwhile.
-        Shell(sqlstr, vbHide, True, -1)
+        ' WaitForExit blocks until mysqldump exits, and the form stays disabled meanwhile.
+        Dim p As System.Diagnostics.Process = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("mysqldump.exe", sqlstr) With {.WindowStyle = System.Diagnostics.ProcessWindowStyle.Hidden})
+        p.WaitForExit()
         frmAguarde.Close()
+        If p.ExitCode <> 0 Then
+            Me.Enabled = True
+            MsgBox("Não foi possível realizar o back-up do banco de dados.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         MsgBox("Back-up realizado com sucesso!" & arquivo, MsgBoxStyle.Information)
+        backupOk = True
         Me.Enabled = True
 
     End Sub
