@@ -260,7 +260,7 @@ Public Class frmFluxoCompras
                 Try
                     ' When the request has no entrada row the lookup returns "", and converting
                     ' that to Integer throws. The empty Catch then leaves the button grey.
-                    Dim idEntrada As Integer = GetValorCampoTabela("id", "entrada", "id_pcm=" + lvCompras.SelectedItems(0).SubItems(0).Text, "")
+                    Dim idEntrada As Integer = GetValorCampoTabela("id", "entrada", "id_pcm=" + lvCompras.SelectedItems(0).SubItems(0).Text + " ORDER BY id DESC", "")
                     If IsDrmEfetivada(idEntrada) Then
                         btEfetivacao.BackColor = Color.LawnGreen
                     End If
