@@ -100,7 +100,7 @@ Public Class frmImportacaoSistemaAntigo
             tbl &= "WHERE LEFT(FORMAT(`campo(0)`, '00000'), 2) IN ("
 
             For Each f In Me.listFamiliasAlmoxWin.CheckedItems
-                tbl &= "'" & Microsoft.VisualBasic.Left(f, 2) & "', "
+                tbl &= "'" & Format(CInt(Split(CStr(f), " - ")(0)), "00") & "', "
             Next
 
             tbl = Microsoft.VisualBasic.Left(tbl, tbl.Length - 2)
@@ -257,9 +257,9 @@ Public Class frmImportacaoSistemaAntigo
                                     tbl &= "`saldo_fisico`     = " & Replace(Replace(rs.Fields(8).Value, ".", ""), ",", ".") & ", "
                                     tbl &= "`preco_medio`      = `saldo_financeiro` / `saldo_fisico` "
 
-                                ElseIf rs.Fields(2).Value = "MS" Or rs.Fields(2).Value = "MA" Then
+                                Else
 
-                                    tbl &= "`almox`            = '" & rs.Fields(2).Value & "', "
+                                    tbl &= "`almox`            = '" & textoSql(rs.Fields(2).Value) & "', "
                                     tbl &= "`regional`         = " & rs.Fields("campo(99)").Value & ", "
                                     tbl &= "`saldo_financeiro` = " & Replace(Replace(rs.Fields(9).Value, ".", ""), ",", ".") & ", "
                                     tbl &= "`saldo_fisico`     = " & Replace(Replace(rs.Fields(8).Value, ".", ""), ",", ".") & ", "
@@ -377,7 +377,7 @@ Public Class frmImportacaoSistemaAntigo
 
             While rs.EOF <> True
 
-                If totalized = CInt(rs.Fields(0).Value) Then
+                If totalized >= CInt(rs.Fields(0).Value) Then
 
                     tbl = "INSERT INTO `fornecedor` SET "
 
