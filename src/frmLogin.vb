@@ -154,6 +154,7 @@ Public Class frmLogin
                             usuario.nome = rs.Fields("nome").Value
                             usuario.tipoAcesso = IIf(CBool(rs.Fields("administrador").Value), _
                                                         "Administrador", "Limitado")
+                            usuario.administrador = rs.Fields("administrador").Value
                             If IsDBNull(rs.Fields("perfil_menu").Value) Then
                                 usuario.perfil_menus = -1
                             Else
