@@ -7,6 +7,8 @@ Imports ADODB
 ''' </summary>
 Public Class frmManutencaoComUc
 
+    Private mIdDocto As Integer
+
     ''' <summary>
     ''' True when at least one row has its changed flag at 1. Stays False on an empty list, so
     ''' Salvar then reports that there is nothing to save.
@@ -223,6 +225,7 @@ Public Class frmManutencaoComUc
             If rs.RecordCount > 0 Then
                 ' Example: 42 is shown as "00042".
                 Me.txtCodigo.Text = Format(pIdEntrada, "00000")
+                mIdDocto = pIdEntrada
                 'Data
                 If IsDBNull(rs.Fields("data_entrada").Value) Then
                     Me.txtData.Clear()
@@ -276,6 +279,7 @@ Public Class frmManutencaoComUc
         If Consultar(sSql, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 Me.txtCodigo.Text = Format(pIdSaida, "00000")
+                mIdDocto = pIdSaida
                 'Data
                 If IsDBNull(rs.Fields("data_saida").Value) Then
                     Me.txtData.Clear()
@@ -320,6 +324,7 @@ Public Class frmManutencaoComUc
         If Consultar(sSql, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 Me.txtCodigo.Text = Format(pIdLaudo, "00000")
+                mIdDocto = pIdLaudo
                 'Data
                 If IsDBNull(rs.Fields("data").Value) Then
                     Me.txtData.Clear()
@@ -349,7 +354,7 @@ Public Class frmManutencaoComUc
 
     ''' <summary>
     ''' Writes only rows whose flag is 1, into the detail table of the selected type. The document
-    ''' ID is taken from the code box.
+    ''' ID is the one of the document last loaded into the list.
     ''' </summary>
     Private Sub Salvar()
 
@@ -379,7 +384,7 @@ Public Class frmManutencaoComUc
                                 sSql = "UPDATE `entrada_det` SET "
                                 ' COM is stored as 0 and UC as 1.
                                 sSql &= "`uc` = " & IIf(lvItem.SubItems(2).Text = "COM", "0", "1") & " "
-                                sSql &= "WHERE `id_entrada` = " & Val(Me.txtCodigo.Text) & " "
+                                sSql &= "WHERE `id_entrada` = " & mIdDocto & " "
                                 ' The padded code, e.g. "00042", is read by SQL as 42. Every line
                                 ' of this document with that material gets the new value.
                                 sSql &= "AND `id_material` = " & lvItem.SubItems(0).Text & " "
@@ -403,7 +408,7 @@ Public Class frmManutencaoComUc
                             If lvItem.SubItems(5).Text = 1 Then
                                 sSql = "UPDATE `saida_det` SET "
                                 sSql &= "`uc` = " & IIf(lvItem.SubItems(2).Text = "COM", "0", "1") & " "
-                                sSql &= "WHERE `id_saida` = " & Val(Me.txtCodigo.Text) & " "
+                                sSql &= "WHERE `id_saida` = " & mIdDocto & " "
                                 sSql &= "AND `id_material` = " & lvItem.SubItems(0).Text & " "
                                 Executar(sSql, True, True, 0)
                             End If
@@ -415,7 +420,7 @@ Public Class frmManutencaoComUc
                             If lvItem.SubItems(5).Text = 1 Then
                                 sSql = "UPDATE `laudo_det` SET "
                                 sSql &= "`uc_origem` = " & IIf(lvItem.SubItems(2).Text = "COM", "0", "1") & " "
-                                sSql &= "WHERE `id` = " & Val(Me.txtCodigo.Text) & " "
+                                sSql &= "WHERE `id` = " & mIdDocto & " "
                                 sSql &= "AND `id_material_origem` = " & lvItem.SubItems(0).Text & " "
                                 Executar(sSql, True, True, 0)
                             End If
