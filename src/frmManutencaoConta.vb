@@ -227,21 +227,21 @@ Public Class frmManutencaoConta
         Dim SQL As String = ""
 
         If Me.cmbTipo.Text = "Entrada" Then
-            ' The first three characters are the category id that LocalizarNatureza wrote with
+            ' The characters before the first " - " are the category id that LocalizarNatureza wrote with
             ' format "000", e.g. id 7 gives "007 - ...". Goods-in changes only the credit account,
             ' matching the conta_cred list shown for index 0.
-            SQL = "update entrada set id_natureza=" & Mid(Me.cmbNatureza.Text, 1, 3) & ",conta_cred=(select natureza.conta_cred from natureza where natureza.id=" & Mid(Me.cmbNatureza.Text, 1, 3) & ") where id=" & Me.txtCodigo.Text
+            SQL = "update entrada set id_natureza=" & Mid(Me.cmbNatureza.Text, 1, InStr(Me.cmbNatureza.Text, " - ") - 1) & ",conta_cred=(select natureza.conta_cred from natureza where natureza.id=" & Mid(Me.cmbNatureza.Text, 1, InStr(Me.cmbNatureza.Text, " - ") - 1) & ") where id=" & Me.txtCodigo.Text
             Executar(SQL, True, True, 0)
             ' The journal rows of the same document get the same category and account, so they
             ' stay in step with the document. 'E' and 'S' tell goods-in rows from goods-out rows
             ' that share an id.
-            SQL = "update diario set id_natureza=" & Mid(Me.cmbNatureza.Text, 1, 3) & ",conta_cred=(select natureza.conta_cred from natureza where natureza.id=" & Mid(Me.cmbNatureza.Text, 1, 3) & ") where id_docto=" & Me.txtCodigo.Text & " and tipo='E'"
+            SQL = "update diario set id_natureza=" & Mid(Me.cmbNatureza.Text, 1, InStr(Me.cmbNatureza.Text, " - ") - 1) & ",conta_cred=(select natureza.conta_cred from natureza where natureza.id=" & Mid(Me.cmbNatureza.Text, 1, InStr(Me.cmbNatureza.Text, " - ") - 1) & ") where id_docto=" & Me.txtCodigo.Text & " and tipo='E'"
             Executar(SQL, True, True, 0)
 
         Else
-            SQL = "update saida set id_natureza=" & Mid(Me.cmbNatureza.Text, 1, 3) & ",conta_deb=(select natureza.conta_deb from natureza where natureza.id=" & Mid(Me.cmbNatureza.Text, 1, 3) & ") where id=" & Me.txtCodigo.Text
+            SQL = "update saida set id_natureza=" & Mid(Me.cmbNatureza.Text, 1, InStr(Me.cmbNatureza.Text, " - ") - 1) & ",conta_deb=(select natureza.conta_deb from natureza where natureza.id=" & Mid(Me.cmbNatureza.Text, 1, InStr(Me.cmbNatureza.Text, " - ") - 1) & ") where id=" & Me.txtCodigo.Text
             Executar(SQL, True, True, 0)
-            SQL = "update diario set id_natureza=" & Mid(Me.cmbNatureza.Text, 1, 3) & ",conta_deb=(select natureza.conta_deb from natureza where natureza.id=" & Mid(Me.cmbNatureza.Text, 1, 3) & ") where id_docto=" & Me.txtCodigo.Text & " and tipo='S'"
+            SQL = "update diario set id_natureza=" & Mid(Me.cmbNatureza.Text, 1, InStr(Me.cmbNatureza.Text, " - ") - 1) & ",conta_deb=(select natureza.conta_deb from natureza where natureza.id=" & Mid(Me.cmbNatureza.Text, 1, InStr(Me.cmbNatureza.Text, " - ") - 1) & ") where id_docto=" & Me.txtCodigo.Text & " and tipo='S'"
             Executar(SQL, True, True, 0)
         End If
 
