@@ -41,6 +41,7 @@ Partial Public Class frmOrcamento
                                 MsgBox("O serviço selecionado é de Linha Viva, o tipo selecionado é outro." & vbCrLf &
                                            vbCrLf &
                                            "Verifique antes de continuar.", vbInformation + vbOKOnly, "Atenção!")
+                                Rst.Close()
                                 Exit Function
                             End If
                         Case "M"
@@ -48,6 +49,7 @@ Partial Public Class frmOrcamento
                                 MsgBox("O serviço selecionado é de Linha Morta, o tipo selecionado é outro." & vbCrLf &
                                            vbCrLf &
                                            "Verifique antes de continuar.", vbInformation + vbOKOnly, "Atenção!")
+                                Rst.Close()
                                 Exit Function
                             End If
                         Case Else
@@ -65,7 +67,7 @@ Partial Public Class frmOrcamento
                 ' Searches the applied list when the first tab is selected and the removed list
                 ' otherwise. A service already listed reloads its quantity and line type.
                 For Each item As ListViewItem In IIf(Me.TabControl2.SelectedIndex = 0, listServTerceirosAplicado.Items, listServTerceirosRetirado.Items)
-                    If id = Convert.ToInt16(item.SubItems(0).Text) Then
+                    If id = Convert.ToInt32(item.SubItems(0).Text) Then
                         txtQuantServTerceiros.Text = (item.SubItems(3).Text)
                         Me.cmbLinha.SelectedIndex = Me.cmbLinha.FindStringExact(item.SubItems(2).Text)
                         Exit For
@@ -73,12 +75,14 @@ Partial Public Class frmOrcamento
                 Next
 
                 txtQuantServTerceiros.Select()
+                Rst.Close()
                 Return True
             Else
                 txtCodigoServTerceiro.Clear()
                 txtDescrServTerceiros.Clear()
                 ' An unknown id clears the code and description and puts focus back on the code.
                 txtCodigoServTerceiro.Select()
+                Rst.Close()
                 Return False
             End If
         Else
@@ -165,6 +169,7 @@ Partial Public Class frmOrcamento
                     If rst.Fields("qtde").Value > 0 Then
                         MsgBox("Já existe um orçamento com este identificação!" & vbCrLf & vbCrLf & "Por favor, informe outro código.", vbExclamation)
                         txtCodigoOrcamentoString.Select()
+                        rst.Close()
                         Exit Sub
                     End If
                     rst.Close()
@@ -306,7 +311,9 @@ Partial Public Class frmOrcamento
             If Not blnNovoRegistro Then
                 sql &= " where id=" & txtCodigoORC.Text
             End If
-            Executar(sql, True, True, 0)
+            If Not Executar(sql, True, True, 0) Then
+                Exit Sub
+            End If
 
             ' The generated id is read right after the insert. The deletion and the project link
             ' below use it through txtCodigoORC.
@@ -391,7 +398,7 @@ Partial Public Class frmOrcamento
 
                                 rst.MoveNext()
                                 If Not rst.EOF Then
-                                    If rst.AbsolutePosition + 1 = rst.RecordCount Then
+                                    If rst.AbsolutePosition < rst.RecordCount Then
                                         mListaProjetos = mListaProjetos & ", "
                                     Else
                                         mListaProjetos = mListaProjetos & " e "
