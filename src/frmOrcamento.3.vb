@@ -62,6 +62,7 @@ Partial Public Class frmOrcamento
                     rs.MoveNext()
                 Loop
             End If
+            rs.Close()
         End If
 
     End Sub
@@ -166,7 +167,7 @@ Partial Public Class frmOrcamento
         If Consultar(strSQL, rs) Then
             ' With no matching row, or a NULL average cost, the line is saved with price 0 and an
             ' empty unit.
-            If rs.RecordCount > 0 And Not IsDBNull(rs.Fields("preco_medio").Value) Then
+            If rs.RecordCount > 0 AndAlso Not IsDBNull(rs.Fields("preco_medio").Value) Then
                 pValorUnitario = rs.Fields("preco_medio").Value
                 pUnidade = rs.Fields("unidade").Value
             End If
@@ -277,6 +278,7 @@ Partial Public Class frmOrcamento
                 End If
 
             End If
+            rs.Close()
         End If
     End Sub
 
@@ -284,6 +286,7 @@ Partial Public Class frmOrcamento
         Dim objItem As New ListViewItem
         Dim strSQL As String
         Dim rs As New Recordset
+        Dim encontrado As Boolean = False
 
         strSQL = "SELECT `id_descricao`, `descricao`, `almox`, `homem_hora_aplicacao`, `homem_hora_retirada` FROM `estrutura` WHERE `id` = " & codigo & " "
 
@@ -321,6 +324,7 @@ Partial Public Class frmOrcamento
 
         If Consultar(strSQL, rs) Then
             If rs.RecordCount > 0 Then
+                encontrado = True
 
                 If tipo = "EA" Then
                     objItem = listEstruAplicada.Items.Add(Format(codigo, "00000"))
@@ -345,6 +349,11 @@ Partial Public Class frmOrcamento
             End If
         End If
 
+        If Not encontrado Then
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+            Exit Sub
+        End If
+
         If tipo = "EA" Then
             SalvarEstruturaDet(txtCodigoORC.Text, codigo, rs.Fields("id_descricao").Value, pQtde, tipo, rs.Fields("almox").Value.ToString, pPonto)
 
@@ -363,6 +372,7 @@ Partial Public Class frmOrcamento
             txtCodigoEstruRetirada.Select()
         End If
 
+        rs.Close()
     End Sub
 
 #End Region
