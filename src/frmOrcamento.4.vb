@@ -272,7 +272,11 @@ Partial Public Class frmOrcamento
             ' Suppressing the key stops the Enter from also reaching KeyPress and the default
             ' handling.
             e.SuppressKeyPress = True
-            LocalizarMaterialAplicado(txtCodigoMaterialAplicado.Text)
+            If cmbTipoMaterialAplicado.SelectedIndex > -1 Then
+                LocalizarMaterialAplicado(txtCodigoMaterialAplicado.Text)
+            Else
+                cmbTipoMaterialAplicado.Select()
+            End If
         ElseIf e.KeyCode = Keys.F3 Then
             ' The search needs a warehouse, because the lookup it calls back filters on the first
             ' two characters of that selection.
