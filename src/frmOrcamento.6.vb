@@ -68,28 +68,30 @@ Partial Public Class frmOrcamento
                                 rsVariavel.MoveNext()
                             End While
 
-                            ' The first pass moved both cursors, so they are rewound before
-                            ' comparing quantities.
-                            rsEstrutura.MoveFirst()
-                            rsVariavel.MoveFirst()
+                            ' Quantities are compared only when the first pass found no differing
+                            ' material. It moved both cursors, so they are rewound first.
+                            If rsEstrutura.EOF Then
+                                rsEstrutura.MoveFirst()
+                                rsVariavel.MoveFirst()
 
-                            While Not rsEstrutura.EOF
-                                ' The budgeted quantity should equal the structure count times the
-                                ' per-unit quantity, e.g. 4 × 0.125 = 0.5. Both sides are rounded
-                                ' to 5 decimals so tiny floating-point differences do not trigger
-                                ' a prompt.
-                                If CDbl(Math.Round(rsOrcamento.Fields("quantidade").Value * rsEstrutura.Fields("quantidade").Value, 5)) <> CDbl(Math.Round(rsVariavel.Fields("quantidade").Value, 5)) Then
-                                    If MsgBox("Um ou mais materiais da estrutura " & IIf(rsOrcamento.Fields("tipo").Value.ToString = "EA", "aplicada", "retirada") & " código " & Format(rsOrcamento.Fields("id_variavel").Value, "00000") & " (ponto " & rsOrcamento.Fields("ponto").Value & ") que foram orçados estão com o quantitativo diferente do que consta no cadastro da estrutura!" & ControlChars.NewLine & ControlChars.NewLine & "Deseja atualizar a estrutura orçada?", vbQuestion + vbYesNo) = vbYes Then
-                                        addEstruturaList(rsOrcamento.Fields("id_variavel").Value, rsOrcamento.Fields("tipo").Value, rsOrcamento.Fields("ponto").Value, rsOrcamento.Fields("quantidade").Value)
-                                        modPrincipal.GravaRastreamento("A estrutura " & Format(rsOrcamento.Fields("id_variavel").Value, "00000") & " (Tipo " & rsOrcamento.Fields("tipo").Value & ", ponto " & rsOrcamento.Fields("ponto").Value & ") foi reimportada no orçamento " & txtCodigoOrcamentoString.Text & " durante o reprocessamento.")
+                                While Not rsEstrutura.EOF
+                                    ' The budgeted quantity should equal the structure count times the
+                                    ' per-unit quantity, e.g. 4 × 0.125 = 0.5. Both sides are rounded
+                                    ' to 5 decimals so tiny floating-point differences do not trigger
+                                    ' a prompt.
+                                    If CDbl(Math.Round(rsOrcamento.Fields("quantidade").Value * rsEstrutura.Fields("quantidade").Value, 5)) <> CDbl(Math.Round(rsVariavel.Fields("quantidade").Value, 5)) Then
+                                        If MsgBox("Um ou mais materiais da estrutura " & IIf(rsOrcamento.Fields("tipo").Value.ToString = "EA", "aplicada", "retirada") & " código " & Format(rsOrcamento.Fields("id_variavel").Value, "00000") & " (ponto " & rsOrcamento.Fields("ponto").Value & ") que foram orçados estão com o quantitativo diferente do que consta no cadastro da estrutura!" & ControlChars.NewLine & ControlChars.NewLine & "Deseja atualizar a estrutura orçada?", vbQuestion + vbYesNo) = vbYes Then
+                                            addEstruturaList(rsOrcamento.Fields("id_variavel").Value, rsOrcamento.Fields("tipo").Value, rsOrcamento.Fields("ponto").Value, rsOrcamento.Fields("quantidade").Value)
+                                            modPrincipal.GravaRastreamento("A estrutura " & Format(rsOrcamento.Fields("id_variavel").Value, "00000") & " (Tipo " & rsOrcamento.Fields("tipo").Value & ", ponto " & rsOrcamento.Fields("ponto").Value & ") foi reimportada no orçamento " & txtCodigoOrcamentoString.Text & " durante o reprocessamento.")
+                                        End If
+
+                                        Exit While
                                     End If
 
-                                    Exit While
-                                End If
-
-                                rsEstrutura.MoveNext()
-                                rsVariavel.MoveNext()
-                            End While
+                                    rsEstrutura.MoveNext()
+                                    rsVariavel.MoveNext()
+                                End While
+                            End If
                         End If
                     Else
                         If MsgBox("A quantidade de materiais da estrutura " & IIf(rsOrcamento.Fields("tipo").Value.ToString = "EA", "aplicada", "retirada") & " código " & Format(rsOrcamento.Fields("id_variavel").Value, "00000") & " (ponto " & rsOrcamento.Fields("ponto").Value & ") que foram orçados é diferente da quantidade de materiais que constam no cadastro da estrutura!" & ControlChars.NewLine & ControlChars.NewLine & "Deseja atualizar a estrutura orçada?", vbQuestion + vbYesNo) = vbYes Then
@@ -109,6 +111,7 @@ Partial Public Class frmOrcamento
                     rsOrcamento.MoveNext()
                 End While
             End If
+            rsOrcamento.Close()
         End If
 
     End Sub
