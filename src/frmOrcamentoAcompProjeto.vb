@@ -41,6 +41,7 @@ Public Class frmOrcamentoAcompProjeto
                 lvObs.Items(lvObs.Items.Count - 1).BackColor = IIf(lvObs.Items.Count Mod 2 = 1, Color.White, Color.FromArgb(240, 240, 240))
                 mRs.MoveNext()
             Loop
+            mRs.Close()
         End If
 
     End Sub
@@ -245,7 +246,7 @@ Public Class frmOrcamentoAcompProjeto
 
     Private Sub btFiltros_Click(sender As Object, e As EventArgs) Handles btFiltros.Click
         Dim frm As New frmOrcamentoAcompProjetoFiltro(auxIdColaborador, auxNomeColaborador, auxPrazo, statusAtivo)
-        If frm.ShowDialog(Me) = DialogResult.OK Then
+        If frm.ShowDialog(Me) = DialogResult.OK AndAlso statusAtivo <> "" Then
             Pesquisar(statusAtivo)
         End If
 
