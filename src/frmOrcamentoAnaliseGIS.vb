@@ -21,9 +21,11 @@ Public Class frmOrcamentoAnaliseGIS
             Dim frmAguarde As New frmAguarde
             frmAguarde.Show(Me)
 
-            Call PesquisarMaterial()
-
-            frmAguarde.Close()
+            Try
+                Call PesquisarMaterial()
+            Finally
+                frmAguarde.Close()
+            End Try
 
         Else
 
@@ -386,6 +388,8 @@ Public Class frmOrcamentoAnaliseGIS
 
                 End If
             End With
+
+            rs.Close()
 
         End If
 
