@@ -227,7 +227,14 @@ Public Class frmOrcamentoImportacao
                 homem_hora = GetValorCampoTabela("homem_hora_retirada", "servico", "id=" & id_servico, 0)
             End If
             sql &= "descricao='" & SetStringMySql(itm.SubItems(1).Text, True) & "',"
-            sql &= "quantidade=" & SetDoubleMySql(CDbl(itm.SubItems(2).Text)) & ","
+            Dim quantidade As Double
+            Try
+                quantidade = CDbl(itm.SubItems(2).Text)
+            Catch ex As Exception
+                erro += 1
+                Continue For
+            End Try
+            sql &= "quantidade=" & SetDoubleMySql(quantidade) & ","
             sql &= "valor_unitario=" & SetDoubleMySql(homem_hora) & ","
             ' MySQL evaluates SET assignments left to right, so quantidade and valor_unitario must
             ' be assigned before this line. For example, 3 × 2.5 gives 7.5, and with a man-hour
@@ -293,7 +300,14 @@ Public Class frmOrcamentoImportacao
             End If
             sql &= "descricao='" & SetStringMySql(itm.SubItems(1).Text, True) & "',"
             sql &= "almox='" & cmbAlmox.SelectedItem.ToString & "',"
-            sql &= "quantidade=" & SetDoubleMySql(CDbl(itm.SubItems(3).Text)) & ","
+            Dim quantidade As Double
+            Try
+                quantidade = CDbl(itm.SubItems(3).Text)
+            Catch ex As Exception
+                erro += 1
+                Continue For
+            End Try
+            sql &= "quantidade=" & SetDoubleMySql(quantidade) & ","
             sql &= "valor_unitario=" & SetDoubleMySql(preco_medio) & ","
             sql &= "valor_total=quantidade*valor_unitario,"
             sql &= "unidade='" & SetStringMySql(itm.SubItems(2).Text, True) & "',"
