@@ -59,26 +59,31 @@ Public Class frmPCMSolicitacaoCompra
         ' box.
         limpar()
 
-        If Consultar(SQL, rst, True, False) Then
-            If rst.RecordCount > 0 Then
-                ' Zero-padded to five digits, so 42 shows as "00042".
-                txtCodigoPCM.Text = Format(codigo, "00000")
-                ' A missing PCM date is shown as DataAtiva.
-                txtDataPCM.Text = IIf(IsDBNull(rst.Fields("data").Value), DataAtiva, rst.Fields("data").Value)
-                txtPrazoCotacao.Text = IIf(IsDBNull(rst.Fields("prazo_cotacao").Value), "", rst.Fields("prazo_cotacao").Value)
-                txtAplicacao.Text = IIf(IsDBNull(rst.Fields("descricao").Value), "", rst.Fields("descricao").Value) & " - " & IIf(IsDBNull(rst.Fields("destino").Value), "", rst.Fields("destino").Value)
-                txtData.Text = GetValorCampoTabela("data_solicitada", "pcm_cotacao", "id_pcm=" & txtCodigoPCM.Text, "")
-                rst.Close()
+        Try
+            If Consultar(SQL, rst, True, False) Then
+                If rst.RecordCount > 0 Then
+                    ' Zero-padded to five digits, so 42 shows as "00042".
+                    txtCodigoPCM.Text = Format(codigo, "00000")
+                    ' A missing PCM date is shown as DataAtiva.
+                    txtDataPCM.Text = IIf(IsDBNull(rst.Fields("data").Value), DataAtiva, rst.Fields("data").Value)
+                    txtPrazoCotacao.Text = IIf(IsDBNull(rst.Fields("prazo_cotacao").Value), "", rst.Fields("prazo_cotacao").Value)
+                    txtAplicacao.Text = IIf(IsDBNull(rst.Fields("descricao").Value), "", rst.Fields("descricao").Value) & " - " & IIf(IsDBNull(rst.Fields("destino").Value), "", rst.Fields("destino").Value)
+                    txtData.Text = GetValorCampoTabela("data_solicitada", "pcm_cotacao", "id_pcm=" & txtCodigoPCM.Text, "")
+                    rst.Close()
 
 
+                End If
             End If
-        End If
+        Finally
+            If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
+        End Try
     End Sub
 
     Private Sub txtCodigoPCM_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtCodigoPCM.KeyDown
         If txtCodigoPCM.Text <> "" And e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
-            LocalizarPCM(txtCodigoPCM.Text)
+            Dim codigoDigitado As Integer
+            If Integer.TryParse(txtCodigoPCM.Text, codigoDigitado) Then LocalizarPCM(codigoDigitado)
         ElseIf e.KeyCode = Keys.F3 Then
             Dim TelaPesquisa As New frmPesquisaSimples
 
@@ -120,13 +125,15 @@ Public Class frmPCMSolicitacaoCompra
         sql += "data_solicitada='" & Format(CDate(txtData.Text), "yyyy-MM-dd") & "' "
         sql += "where id_pcm=" & codigoPCM
         Try
-            Executar(sql, True, True, 0)
-            MsgBox("Salvo com sucesso!", MsgBoxStyle.Information, "Salvo!")
-            ' The trail row is written only after the update succeeds. Backslashes and quotes in
-            ' the user name are doubled so they stay inside the SQL string.
-            Executar("INSERT INTO `pcm_rastreamento` (`id_pcm`, `data`, `descricao`, `id_usuario`, `nome_usuario`) VALUES ('" & codigoPCM & "', CURRENT_TIMESTAMP, 'Alterado envio para Compra " & txtData.Text & "', '" & usuario.id & "', '" & usuario.nome.Replace("\", "\\").Replace("'", "''") & "')", True, True, 0)
+            If Executar(sql, True, True, 0) Then
+                ' The trail row is written only after the update succeeds. Backslashes and quotes in
+                ' the user name are doubled so they stay inside the SQL string.
+                If Executar("INSERT INTO `pcm_rastreamento` (`id_pcm`, `data`, `descricao`, `id_usuario`, `nome_usuario`) VALUES ('" & codigoPCM & "', CURRENT_TIMESTAMP, 'Alterado envio para Compra " & txtData.Text & "', '" & usuario.id & "', '" & usuario.nome.Replace("\", "\\").Replace("'", "''") & "')", True, True, 0) Then
+                    MsgBox("Salvo com sucesso!", MsgBoxStyle.Information, "Salvo!")
+                End If
+            End If
         Catch ex As Exception
-            MsgBox("Não existe autorização de compras para este PCM!", MsgBoxStyle.Critical, "Atenção!")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Atenção!")
             Exit Sub
         End Try
 
