@@ -77,6 +77,7 @@ Public Class frmPesqClassMaterial
                 txtCodigo.Text = Format(id, "00000")
                 txtDescrMaterial.Text = r.Fields("descricao").Value & ""
             End If
+            r.Close()
         End If
     End Sub
 
