@@ -39,8 +39,8 @@ Public Class frmPesquisaContabilidade
         Dim strSQL$
         Dim rst As New Recordset
 
-        ' Always reads the row for the first of the start month, so the opening balance ignores
-        ' the chosen start day.
+        ' Reads the row for the first of the start month, then adds the entries from the first of
+        ' the month up to the day before the chosen start day.
         strSQL$ = "select SALDOANTERIOR from " & strBD_Contab & ".ctb_saldos where PERIODO='" & Format$(txtDataInicio.Value, "yyyy-MM-") & "01'"
         strSQL$ = strSQL$ & " AND conta='" & Replace(Replace(conta, "\", "\\"), "'", "''") & "'"
 
@@ -50,6 +50,17 @@ Public Class frmPesquisaContabilidade
             If rst.RecordCount > 0 Then
                 If Not IsDBNull(rst.Fields("SALDOANTERIOR").Value) Then
                     SaldoAnterior = rst.Fields("SALDOANTERIOR").Value
+                End If
+            End If
+        End If
+
+        Dim rstMov As New Recordset
+        strSQL$ = "select sum(if(tipo_lcto='D',valor,-valor)) as MOVIMENTO from " & strBD_Contab & ".ctb_diario_header h, " & strBD_Contab & ".ctb_diario_details d " & _
+                  "where h.id_header=d.id_header and nr_conta=? and data_lcto >= ? and data_lcto < ?"
+        If modMySQL.Consultar(strSQL$, New Object() {conta, Format$(txtDataInicio.Value, "yyyy-MM-") & "01", Format$(txtDataInicio.Value, "yyyy-MM-dd")}, rstMov, True, False) Then
+            If rstMov.RecordCount > 0 Then
+                If Not IsDBNull(rstMov.Fields("MOVIMENTO").Value) Then
+                    SaldoAnterior = SaldoAnterior + CDbl(rstMov.Fields("MOVIMENTO").Value)
                 End If
             End If
         End If
@@ -91,62 +102,63 @@ Public Class frmPesquisaContabilidade
         If modMySQL.Consultar(strSQL$, rst, True, False) Then
             Me.Enabled = False
             frmAguarde.Show(Me)
+            Try
+                Do While Not rst.EOF
+                    cont = cont + 1
+                    'Verifica na tabela de diário se lançamento foi conciliado
+                    ConciliarDiario(CDbl(rst.Fields("valor").Value), id_docto, tipo_docto, data_docto)
 
-            Do While Not rst.EOF
-                cont = cont + 1
-                'Verifica na tabela de diário se lançamento foi conciliado
-                ConciliarDiario(CDbl(rst.Fields("valor").Value), id_docto, tipo_docto, data_docto)
+                    'data
+                    If id_docto > 0 Then
+                        ' Image 1 marks a reconciled entry.
+                        lview = lvContab.Items.Add(Format$(rst.Fields("data_lcto").Value, "dd/MM/yyyy"), 1)
+                    Else
+                        lview = lvContab.Items.Add(Format$(rst.Fields("data_lcto").Value, "dd/MM/yyyy"), 0)
+                    End If
 
-                'data
-                If id_docto > 0 Then
-                    ' Image 1 marks a reconciled entry.
-                    lview = lvContab.Items.Add(Format$(rst.Fields("data_lcto").Value, "dd/MM/yyyy"), 1)
-                Else
-                    lview = lvContab.Items.Add(Format$(rst.Fields("data_lcto").Value, "dd/MM/yyyy"), 0)
-                End If
+                    'cod_ident
+                    If rst.Fields("cod_ident").Value = "4" Then
+                        lview.SubItems.Add("Vida")
+                    ElseIf rst.Fields("cod_ident").Value = "6" Then
+                        lview.SubItems.Add("Almox")
+                    Else
+                        lview.SubItems.Add(rst.Fields("cod_ident").Value)
+                    End If
 
-                'cod_ident
-                If rst.Fields("cod_ident").Value = "4" Then
-                    lview.SubItems.Add("Vida")
-                ElseIf rst.Fields("cod_ident").Value = "6" Then
-                    lview.SubItems.Add("Almox")
-                Else
-                    lview.SubItems.Add(rst.Fields("cod_ident").Value)
-                End If
+                    'desc_hp
+                    lview.SubItems.Add(rst.Fields("desc_hp").Value)
 
-                'desc_hp
-                lview.SubItems.Add(rst.Fields("desc_hp").Value)
+                    ' Any type other than "D" counts as a credit. Debits raise the balance and credits
+                    ' lower it, e.g. opening 100, debit 30, credit 50 gives 80.
+                    If rst.Fields("tipo_lcto").Value = "D" Then
+                        lview.SubItems.Add(Format$(rst.Fields("valor").Value, "Standard"))
+                        lview.SubItems.Add("0,00")
+                        deb = deb + rst.Fields("valor").Value
+                        saldo = saldo + rst.Fields("valor").Value
+                    Else
+                        lview.SubItems.Add("0,00")
+                        lview.SubItems.Add(Format$(rst.Fields("valor").Value, "Standard"))
+                        cred = cred + rst.Fields("valor").Value
+                        saldo = saldo - rst.Fields("valor").Value
+                    End If
+                    lview.SubItems.Add(Format$(saldo, "Standard"))
 
-                ' Any type other than "D" counts as a credit. Debits raise the balance and credits
-                ' lower it, e.g. opening 100, debit 30, credit 50 gives 80.
-                If rst.Fields("tipo_lcto").Value = "D" Then
-                    lview.SubItems.Add(Format$(rst.Fields("valor").Value, "Standard"))
-                    lview.SubItems.Add("0,00")
-                    deb = deb + rst.Fields("valor").Value
-                    saldo = saldo + rst.Fields("valor").Value
-                Else
-                    lview.SubItems.Add("0,00")
-                    lview.SubItems.Add(Format$(rst.Fields("valor").Value, "Standard"))
-                    cred = cred + rst.Fields("valor").Value
-                    saldo = saldo - rst.Fields("valor").Value
-                End If
-                lview.SubItems.Add(Format$(saldo, "Standard"))
-
-                lview.SubItems.Add(rst.Fields("id_header").Value)
-                lview.SubItems.Add(rst.Fields("nr_lote").Value)
-                ' Only reconciled rows fill the last three columns.
-                If id_docto > 0 Then
-                    lview.SubItems.Add(Format$(id_docto, "00000"))
-                    lview.SubItems.Add(tipo_docto)
-                    lview.SubItems.Add(Format$(data_docto, "dd/MM/yyyy"))
-                End If
-                ' Filtrar keeps in the list the reconciled rows, the others, or both, as its items are checked.
-                If Not If(id_docto > 0, ConciliadosToolStripMenuItem.Checked, NãoConciliadosToolStripMenuItem.Checked) Then lview.Remove()
-                rst.MoveNext()
-            Loop
-
-            Me.Enabled = True
-            frmAguarde.Close()
+                    lview.SubItems.Add(rst.Fields("id_header").Value)
+                    lview.SubItems.Add(rst.Fields("nr_lote").Value)
+                    ' Only reconciled rows fill the last three columns.
+                    If id_docto > 0 Then
+                        lview.SubItems.Add(Format$(id_docto, "00000"))
+                        lview.SubItems.Add(tipo_docto)
+                        lview.SubItems.Add(Format$(data_docto, "dd/MM/yyyy"))
+                    End If
+                    ' Filtrar keeps in the list the reconciled rows, the others, or both, as its items are checked.
+                    If Not If(id_docto > 0, ConciliadosToolStripMenuItem.Checked, NãoConciliadosToolStripMenuItem.Checked) Then lview.Remove()
+                    rst.MoveNext()
+                Loop
+            Finally
+                Me.Enabled = True
+                frmAguarde.Close()
+            End Try
         End If
 
         ' These are written even when the query fails, showing zero totals and the opening
