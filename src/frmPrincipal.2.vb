@@ -691,28 +691,40 @@ Partial Public Class frmPrincipal
             ' The notice box is 341x66 pixels, 10 pixels from the right edge and 89 from the top.
             ' Its left edge is at ClientSize.Width - 351, so it moves with the right side when the
             ' form is resized.
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(242, 242, 242)), (Me.ClientSize.Width - 341) - 10, 89, 341, 66)
+            Dim brFundo As New SolidBrush(Color.FromArgb(242, 242, 242))
+            e.Graphics.FillRectangle(brFundo, (Me.ClientSize.Width - 341) - 10, 89, 341, 66)
+            brFundo.Dispose()
             ' This lighter 65-pixel strip at the left of the box forms the icon area, spanning
             ' Width - 351 to Width - 286.
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(250, 250, 250)), (Me.ClientSize.Width - 341) - 10, 89, 65, 66)
+            Dim brIcone As New SolidBrush(Color.FromArgb(250, 250, 250))
+            e.Graphics.FillRectangle(brIcone, (Me.ClientSize.Width - 341) - 10, 89, 65, 66)
+            brIcone.Dispose()
             ' The divider lies at Width - 287, 64 pixels from the box's left edge, which is the
             ' last column of the lighter strip. It runs from y 89 to 154.
-            e.Graphics.DrawLine(New Pen(New SolidBrush(Color.FromArgb(225, 225, 225)), 1), (Me.ClientSize.Width - 277) - 10, 89, (Me.ClientSize.Width - 277) - 10, 89 + 65)
+            Dim penDivisor As New Pen(Color.FromArgb(225, 225, 225), 1)
+            e.Graphics.DrawLine(penDivisor, (Me.ClientSize.Width - 277) - 10, 89, (Me.ClientSize.Width - 277) - 10, 89 + 65)
+            penDivisor.Dispose()
             ' The rectangle is 340x65 because a 1-pixel pen draws one pixel past the given width
             ' and height. That makes the outline cover exactly the 341x66 area filled above. If
             ' the size is changed, the fill, the strip, the divider and this outline all need to
             ' move together.
-            e.Graphics.DrawRectangle(New Pen(New SolidBrush(Color.FromArgb(160, 160, 160)), 1), (Me.ClientSize.Width - 341) - 10, 89, (341 - 1), 65)
+            Dim penBorda As New Pen(Color.FromArgb(160, 160, 160), 1)
+            e.Graphics.DrawRectangle(penBorda, (Me.ClientSize.Width - 341) - 10, 89, (341 - 1), 65)
+            penBorda.Dispose()
 
             ' The icon sits 13 pixels inside the box, at Width - 338 against the left edge at
             ' Width - 351, and 13 pixels below the top, at y 102 against 89. Both text lines start
             ' at Width - 277, 10 pixels right of the divider.
             e.Graphics.DrawImage(icon_linkcenter, (Me.ClientSize.Width - 338), 102, icon_linkcenter.Width, icon_linkcenter.Height)
 
-            e.Graphics.DrawString("LinkCenter", New Font("Arial Black", 10, FontStyle.Bold), New SolidBrush(Color.Black), Me.ClientSize.Width - 277, 94)
+            Dim fonteTitulo As New Font("Arial Black", 10, FontStyle.Bold)
+            e.Graphics.DrawString("LinkCenter", fonteTitulo, Brushes.Black, Me.ClientSize.Width - 277, 94)
+            fonteTitulo.Dispose()
             ' The message width is not measured. Text longer than the space left of the 10-pixel
             ' margin runs past the box's right border.
-            e.Graphics.DrawString("Existem solicitações de medidores pendentes.", New Font("Segoe UI", 9, FontStyle.Regular), New SolidBrush(Color.Black), Me.ClientSize.Width - 277, 115)
+            Dim fonteTexto As New Font("Segoe UI", 9, FontStyle.Regular)
+            e.Graphics.DrawString("Existem solicitações de medidores pendentes.", fonteTexto, Brushes.Black, Me.ClientSize.Width - 277, 115)
+            fonteTexto.Dispose()
         End If
     End Sub
 
