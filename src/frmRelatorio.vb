@@ -10,6 +10,8 @@ Public Class frmRelatorio
     Dim pTotalPaginas As Integer
 
     Private Sub frmRelatorio_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        cryRpt.Close()
+        cryRpt.Dispose()
         ' Owner must be set when this form is shown, or this line throws on close.
         Me.Owner.BringToFront()
         MyBase.Dispose()
