@@ -131,7 +131,7 @@ Public Class frmRelatorioConsumoMateriais
                     ' the same key add into one detail row instead of creating separate ones.
                     id_tmp_rel_matconsumido_det = GetValorCampoTabela("id",
                                                                       "tmp_rel_matconsumido_det",
-                                                                      "id_material=" & rst.Fields("id_material_destino").Value & " and anomes=" & rst.Fields("anomes").Value & " and subordem='" & TextoSql(rst.Fields("subordem").Value) & "'",
+                                                                      "id_material=" & rst.Fields("id_material_destino").Value & " and anomes=" & rst.Fields("anomes").Value & " and subordem='" & TextoSql(rst.Fields("subordem").Value) & "' and id_usuario=" & usuario.id,
                                                                       0)
                     If id_tmp_rel_matconsumido_det = 0 Then
                         sql = "insert into tmp_rel_matconsumido_det set "
