@@ -66,6 +66,8 @@ Public Class frmRelatorioDifComUcAlmoxVida
                     rp.Load(My.Application.Info.DirectoryPath & "\Report\repDifComUcAlmoxVida.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `repDifComUcAlmoxVida.rpt`!", MsgBoxStyle.Critical)
+                    rst.Close()
+                    rp.Dispose()
                     Exit Sub
                 End Try
 
@@ -76,6 +78,9 @@ Public Class frmRelatorioDifComUcAlmoxVida
                 Dim frmRel As New frmRelatorio
                 frmRel.cryRpt = rp
                 frmRel.Show(Me)
+            Else
+                rst.Close()
+                rp.Dispose()
             End If
         End If
     End Sub
@@ -115,6 +120,7 @@ Public Class frmRelatorioDifComUcAlmoxVida
             End While
 
             lbDifQtde.Text = lvMateriais.Items.Count
+            rst.Close()
         End If
     End Sub
 
