@@ -50,7 +50,12 @@ Public Class frmRelatorioEntradaNaoEfetivada
                 fApresentar.Show(Me)
             Else
                 MsgBox("Não existem DRMs não efetivadas no período informado.", MsgBoxStyle.Information)
+                rsCab.Close()
+                rptDoc.Dispose()
             End If
+        Else
+            If rsCab.State = ADODB.ObjectStateEnum.adStateOpen Then rsCab.Close()
+            rptDoc.Dispose()
         End If
     End Sub
 
