@@ -27,7 +27,12 @@ Public Class frmRelatorioEntradaPorMaterial
         ' Enter looks up a typed code; F3 opens the search only while the box is empty.
         If Trim(txtCodigo.Text) <> "" Then
             If e.KeyCode = Keys.Enter Then
-                LocalizarMaterial(txtCodigo.Text)
+                If IsNumeric(txtCodigo.Text) Then
+                    LocalizarMaterial(txtCodigo.Text)
+                Else
+                    txtDescr.Text = ""
+                    txtCodigo.Text = ""
+                End If
             End If
         Else
             If e.KeyCode = Keys.F3 Then
