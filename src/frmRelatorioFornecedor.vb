@@ -63,6 +63,8 @@ Public Class frmRelatorioFornecedor
                     Rpt.Load(My.Application.Info.DirectoryPath & "\Report\repFornecedor.rpt")
                 Catch ex As Exception
                     MsgBox("Não foi possível localizar o arquivo `repFornecedor.rpt`!", MsgBoxStyle.Critical)
+                    R.Close()
+                    Rpt.Dispose()
                     Exit Sub
                 End Try
 
@@ -77,6 +79,9 @@ Public Class frmRelatorioFornecedor
                 ' Modeless, so Imp returns at once and the wait window closes while the preview
                 ' stays open.
                 frm.Show(Me)
+            Else
+                R.Close()
+                Rpt.Dispose()
             End If
 
         End If
