@@ -10,6 +10,7 @@ Public Class frmRelatorioGerencial
     Private Sub Processar()
         Me.Enabled = False
         frmAguarde.Show(Me)
+        Try
         'Processa todos os relatorios selecionados
         If chkFisicoFinanceiro.Checked Then
             ' This report takes no dates, so it ignores the chosen period.
@@ -43,10 +44,12 @@ Public Class frmRelatorioGerencial
         If chkTransfSucata.Checked Then
             Call frmRelatorioTransfSucata.ProcessarAnalitico(dt1.Value, dt2.Value, True)
         End If
-        ' Reached only after every selected report returns; an exception skips re-enabling and
-        ' closing the wait screen.
+        ' Runs whether or not a selected report throws, so the form is re-enabled and the
+        ' wait screen closed.
+        Finally
         Me.Enabled = True
         frmAguarde.Close()
+        End Try
         MsgBox("Processamento dos relatórios concluído!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Relatórios Gerenciais")
     End Sub
 
