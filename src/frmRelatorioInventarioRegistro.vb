@@ -19,13 +19,14 @@ Public Class frmRelatorioInventarioRegistro
         Dim rsCabec As New Recordset
         Dim rs As New Recordset
         Dim rpt As New ReportDocument
+        Dim dblPagInicial As Double = 0
 
         If Not IsNumeric(txtPag.Text) Then
             txtPag.Text = 0
         Else
-            ' The box is overwritten with the page before the first one, for example 5 becomes 4,
-            ' and the report reads this value back as pPaginaInicial.
-            txtPag.Text = CDbl(txtPag.Text) - 1
+            ' The page before the first one is kept, for example 5 becomes 4,
+            ' and the report reads this value as pPaginaInicial.
+            dblPagInicial = CDbl(txtPag.Text) - 1
         End If
 
         strSQL = "SELECT * "
@@ -47,7 +48,7 @@ Public Class frmRelatorioInventarioRegistro
                 ' repeats the date as dd/MM/yyyy and the book number.
                 rpt.Subreports("repCabecPadraoPaisagem.rpt").SetDataSource(getCabecalhoRelatorio("Registro de Inventário - Data base: " & Format(txtData.Value, "dd/MM/yyyy") & " - Livro: " & txtLivro.Text, getRegional(intRegional, False, False), ""))
                 rpt.SetDataSource(rsCabec)
-                rpt.SetParameterValue("pPaginaInicial", CDbl(txtPag.Text))
+                rpt.SetParameterValue("pPaginaInicial", dblPagInicial)
 
                 Dim frmRel As New frmRelatorio
                 frmRel.cryRpt = rpt
@@ -78,11 +79,13 @@ Public Class frmRelatorioInventarioRegistro
 
         frmAguarde.Show(Me)
 
-        Imprimir()
+        Try
+            Imprimir()
+        Finally
+            Me.Enabled = True
 
-        Me.Enabled = True
-
-        frmAguarde.Close()
+            frmAguarde.Close()
+        End Try
 
     End Sub
 
