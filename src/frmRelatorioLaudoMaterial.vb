@@ -243,6 +243,7 @@ Public Class frmRelatorioLaudoMaterial
         ' The form stays disabled while frmAguarde shows, so no second search can start; the
         ' re-enable further down must always run.
         Me.Enabled = False
+        Try
         frmMsg.Show(Me)
         Dim qtdeOrig As Double = 0
         Dim qtdeDest As Double = 0
@@ -250,6 +251,7 @@ Public Class frmRelatorioLaudoMaterial
         ' The list is cleared first, so a failed or empty query leaves it empty instead of showing
         ' the previous results.
         lv.Items.Clear()
+        lblTotal.Text = ""
         If Consultar(sql, rs, True, False) Then
             regs = rs.RecordCount
             If regs > 0 Then
@@ -284,8 +286,11 @@ Public Class frmRelatorioLaudoMaterial
             End If
         End If
 
+        Finally
         frmMsg.Close()
         Me.Enabled = True
+        If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+        End Try
 
     End Sub
 
