@@ -48,6 +48,8 @@ Public Class frmRelatorioServico
                     cryRpt.Load(My.Application.Info.DirectoryPath & "\Report\repServico.rpt")
                 Catch e As Exception
                     MsgBox("Não foi possível localizar o arquivo `repServico.rpt`!", MsgBoxStyle.Critical)
+                    cryRpt.Dispose()
+                    rst.Close()
                     Exit Sub
                 End Try
 
@@ -59,6 +61,9 @@ Public Class frmRelatorioServico
                 Dim frmR As New frmRelatorio
                 frmR.cryRpt = cryRpt
                 frmR.Show(Me)
+            Else
+                rst.Close()
+                cryRpt.Dispose()
             End If
         End If
     End Sub
