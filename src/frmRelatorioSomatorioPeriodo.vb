@@ -82,11 +82,12 @@ Public Class frmRelatorioSomatorioPeriodo
         sSQL += "AND `data` BETWEEN '" & Format(pDataInicial, "yyyy-MM-dd") & "' AND '" & Format(pDataFinal, "yyyy-MM-dd") & "' "
 
         If Consultar(sSQL, adoDiario, True, False) Then
+            Dim dValor As Double = 0
             If adoDiario.RecordCount > 0 Then
-                Return CDbl(adoDiario.Fields("valor").Value)
-            Else
-                Return 0
+                dValor = CDbl(adoDiario.Fields("valor").Value)
             End If
+            adoDiario.Close()
+            Return dValor
         Else
             Return 0
         End If
