@@ -38,6 +38,9 @@ Public Class frmRelatorioTransfSaldo
                     obj.cryRpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                     ' One copy, no collation, and page range 0 to 0 prints every page.
                     obj.cryRpt.PrintToPrinter(1, False, 0, 0)
+                    rpt.Close()
+                    rpt.Dispose()
+                    obj.Dispose()
                 Else
                     obj.Show(Me)
                 End If
@@ -60,6 +63,9 @@ Public Class frmRelatorioTransfSaldo
                     obj.cryRpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
                     obj.cryRpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                     obj.cryRpt.PrintToPrinter(1, False, 0, 0)
+                    rpt.Close()
+                    rpt.Dispose()
+                    obj.Dispose()
                 End If
             End If
         End If
