@@ -52,10 +52,17 @@ Public Class frmRelatorioTransfSucata
                     rpt.cryRpt.PrintOptions.PaperSize = PaperSize.PaperA4
                     ' One copy, not collated. Pages 0 to 0 print every page.
                     rpt.cryRpt.PrintToPrinter(1, False, 0, 0)
+                    cryRpt.Close()
+                    cryRpt.Dispose()
+                    rpt.Dispose()
+                    FecharRecordset(rec)
+                    FecharRecordset(rec2)
                 Else
                     Call rpt.Show(Me)
                 End If
             Else
+                FecharRecordset(rec)
+                FecharRecordset(rec2)
                 If diretoParaImp Then
                     'imprime relatorio informando que não existem movimentacoes para os periodos informados...
                     Try
@@ -71,9 +78,16 @@ Public Class frmRelatorioTransfSucata
                     rpt.cryRpt.PrintOptions.PaperOrientation = PaperOrientation.Portrait
                     rpt.cryRpt.PrintOptions.PaperSize = PaperSize.PaperA4
                     rpt.cryRpt.PrintToPrinter(1, False, 0, 0)
+                    cryRpt.Close()
+                    rpt.Dispose()
                 End If
+                cryRpt.Dispose()
             End If
         End If
+    End Sub
+
+    Private Sub FecharRecordset(ByVal rs As Recordset)
+        If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
     End Sub
 
     Private Sub btImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btImprimir.Click
@@ -81,9 +95,12 @@ Public Class frmRelatorioTransfSucata
         If rbAnalitico.Checked = True Then
             Me.Enabled = False
             frmAguarde.Show(Me)
-            ProcessarAnalitico(dt1.Value, dt2.Value)
-            Me.Enabled = True
-            frmAguarde.Close()
+            Try
+                ProcessarAnalitico(dt1.Value, dt2.Value)
+            Finally
+                Me.Enabled = True
+                frmAguarde.Close()
+            End Try
         Else
             frmTransferenciaParaSucata.Imprimir(0, dt1.Value, dt2.Value)
         End If
