@@ -63,6 +63,9 @@ Public Class frmRelatorioTransfalmox
                     frm.cryRpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Landscape
                     frm.cryRpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                     frm.cryRpt.PrintToPrinter(1, False, 0, 0)
+                    m_Report.Close()
+                    m_Report.Dispose()
+                    frm.Dispose()
                 Else
                     frm.Show(Me)
                 End If
@@ -83,6 +86,9 @@ Public Class frmRelatorioTransfalmox
                     frm.cryRpt.PrintOptions.PaperOrientation = CrystalDecisions.Shared.PaperOrientation.Portrait
                     frm.cryRpt.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.PaperA4
                     frm.cryRpt.PrintToPrinter(1, False, 0, 0)
+                    m_Report.Close()
+                    m_Report.Dispose()
+                    frm.Dispose()
                 End If
 
             End If
