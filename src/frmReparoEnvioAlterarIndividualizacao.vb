@@ -10,12 +10,16 @@ Public Class frmReparoEnvioAlterarIndividualizacao
     ''' </summary>
     Dim id_saida As Integer
     Dim data_saida As Date
+    Dim id_reparo_localizado As Integer
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
         Me.Close()
     End Sub
 
     Private Sub btImprimir_Click(sender As Object, e As EventArgs) Handles btAlterar.Click
+        ' A code typed without Enter is looked up first, so the exit passed on is that repair's.
+        If Val(txtCodigoEPR.Text) <> id_reparo_localizado Then LocalizarEPR(Val(txtCodigoEPR.Text))
+        If id_reparo_localizado = 0 Then Exit Sub
         Dim f As New frmSaidaIndividualizacao
         f.id_reparo = txtCodigoEPR.Text
         f.natureza = "Reparo"
@@ -56,6 +60,7 @@ Public Class frmReparoEnvioAlterarIndividualizacao
         Dim rs As New Recordset
 
         ' Cleared first so an unknown code leaves both boxes empty.
+        id_reparo_localizado = 0
         txtCodigoEPR.Clear()
         txtDescricaoEPR.Clear()
 
@@ -73,9 +78,11 @@ Public Class frmReparoEnvioAlterarIndividualizacao
                     txtDescricaoEPR.Text = "<DESCRIÇÃO NÃO INFORMADA>"
                 End If
                 data_saida = modPrincipal.GetValorCampoTabela("`data_saida`", "`saida`", "`id` = " & id_saida, Now)
+                id_reparo_localizado = pIdEPR
 
             End If
         End If
+        If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
 
         ' Selecting all lets the next typed code replace the current one.
         txtCodigoEPR.Select()
