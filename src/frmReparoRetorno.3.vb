@@ -136,6 +136,7 @@ Partial Class frmReparoRetorno
                 pComboBox.SelectedIndex = 0
 
             End If
+            vRs.Close()
 
         End If
 
@@ -231,9 +232,9 @@ Partial Class frmReparoRetorno
         txtValorResidual.Clear()
         txtCustoReparo.Clear()
 
-        vSql = "SELECT `descricao`, `valor_unitario`, `valor_reparo` "
-        vSql += "FROM `entrada_det` "
-        vSql += "WHERE `id_entrada` = " & Val(txtCodigoAux.Text) & " "
+        vSql = "SELECT `descricao_material` AS `descricao`, `valor_unitario`, `valor_reparo` "
+        vSql += "FROM `reparo_det` "
+        vSql += "WHERE `id_reparo` = " & Val(txtCodigoAux.Text) & " "
         vSql += "AND `id_material` = " & pIdMaterial & " "
 
         If Consultar(vSql, vRs, True, False) = True Then
@@ -242,7 +243,7 @@ Partial Class frmReparoRetorno
 
                 txtCodigoMaterial.Text = Format(pIdMaterial, "00000")
                 txtDescricao.Text = vRs.Fields("descricao").Value.ToString
-                ' The unit value of the entry detail is shown as the residual value used in the
+                ' The unit value of the repair detail is shown as the residual value used in the
                 ' line total.
                 txtValorResidual.Text = Format(vRs.Fields("valor_unitario").Value, "Standard")
                 txtCustoReparo.Text = Format(vRs.Fields("valor_reparo").Value, "Standard")
