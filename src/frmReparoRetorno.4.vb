@@ -74,6 +74,7 @@ Partial Public Class frmReparoRetorno
                           "valor_total = laudo_det.valor_total_origem / laudo_det.quantidade_origem " & _
                           "WHERE reparo_det.id_material = laudo_det.id_material_origem " & _
                           "AND reparo.id_laudo = laudo_det.id " & _
+                          "AND reparo_det.id_reparo = reparo.id " & _
                           "AND laudo_det.id = " & idLaudo, True, True, 0)
             End If
         End If
@@ -176,7 +177,7 @@ Partial Public Class frmReparoRetorno
 
                 sql = "SELECT `id_entrada` "
                 sql &= "FROM `reparo_det` "
-                sql &= "WHERE `id_reparo` = " & pId & " "
+                sql &= "WHERE `id_reparo` = " & rsLocalizar.Fields("id_reparo").Value & " "
                 sql &= "GROUP BY `id_entrada` "
                 sql &= "ORDER BY `id_entrada` "
 
@@ -238,7 +239,7 @@ Partial Public Class frmReparoRetorno
                                            idEntrada, _
                                            rsLocalizar.Fields("quantidade_retornada").Value, _
                                            IIf(idEntrada = "Nova", "", idEntrada), _
-                                           IIf(idEntrada = "Nova", "", IIf(IsDBNull(dataAtual), "", Format(dataAtual, "dd/MM/yyyy"))), _
+                                           IIf(idEntrada = "Nova", "", IIf(dataAtual = Nothing, "", Format(dataAtual, "dd/MM/yyyy"))), _
                                            rsLocalizar.Fields("id_det").Value)
 
                         ' Only lines with nothing returned yet stay editable, and only their entry
@@ -280,7 +281,7 @@ Partial Public Class frmReparoRetorno
                                            idEntrada, _
                                            rsLocalizar.Fields("quantidade_retornada").Value, _
                                            IIf(idEntrada = "Nova", "", idEntrada), _
-                                           IIf(idEntrada = "Nova", "", IIf(IsDBNull(dataAtual), "", Format(dataAtual, "dd/MM/yyyy"))), _
+                                           IIf(idEntrada = "Nova", "", IIf(dataAtual = Nothing, "", Format(dataAtual, "dd/MM/yyyy"))), _
                                            rsLocalizar.Fields("id_det").Value)
 
                         If rsLocalizar.Fields("quantidade_retornada").Value = 0 Then
@@ -308,6 +309,7 @@ Partial Public Class frmReparoRetorno
                 ' The entry nature list is loaded only when the lookup returned lines.
                 CarregaComboEntrada(cmbNaturezaEntrada)
             End If
+            rsLocalizar.Close()
         End If
 
         txtTotalEntrada.Text = Format(soma2, "Standard")
