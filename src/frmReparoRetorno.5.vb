@@ -40,7 +40,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                 While rsCarrega.EOF = False
                     id_entrada = rsCarrega.Fields("id_entrada").Value
 
-                    If rsCarrega.Fields("almox_destino").Value.ToString Then
+                    If rsCarrega.Fields("almox_destino").Value.ToString = "OB" Then
                         strSQL = "SELECT id_material, SUM(quantidade_saida) AS quantidade_saida, (SUM(valor_unitario) / SUM(quantidade_saida)) AS valor_unitario, SUM(valor_reparo) AS valor_reparo, SUM(valor_total) AS valor_total "
                     Else
                         strSQL = "SELECT id_material_sucata AS id_material, SUM(quantidade_sucata) AS quantidade_saida, (SUM(valor_total_sucata) / SUM(quantidade_sucata)) AS valor_unitario, 0 AS valor_reparo, SUM(valor_total_sucata) AS valor_total "
@@ -50,37 +50,45 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                     strSQL += "WHERE id_reparo = " & txtCodigoAux.Text & " "
                     strSQL += "AND id_entrada = " & rsCarrega.Fields("id_entrada").Value & " "
 
-                    If rsCarrega.Fields("almox_destino").Value.ToString Then
+                    If rsCarrega.Fields("almox_destino").Value.ToString = "OB" Then
                         strSQL += "GROUP BY id_material "
                     Else
                         strSQL += "GROUP BY id_material_sucata "
                     End If
 
+                    Dim materiaisAtualizados As New System.Collections.Generic.List(Of String)
                     If Consultar(strSQL, rsCarrega2, True, False) Then
-                        strSQL = "UPDATE entrada_det SET "
-                        strSQL += "quantidade=" & SetDoubleMySql(rsCarrega2.Fields("quantidade_saida").Value) & ", "
-                        strSQL += "valor_reparo=" & SetDoubleMySql(rsCarrega2.Fields("valor_reparo").Value) & ", "
-                        strSQL += "valor_unitario=" & SetDoubleMySql(rsCarrega2.Fields("valor_unitario").Value) & ", "
-                        strSQL += "valor_total=" & SetDoubleMySql(rsCarrega2.Fields("valor_total").Value) & ", "
-                        strSQL += "valor_efetivo=valor_total, "
-                        strSQL += "uc=(select uc from material where material.id=" & rsCarrega2.Fields("id_material").Value & ") "
-                        strSQL += "WHERE id_entrada = " & rsCarrega.Fields("id_entrada").Value & " "
-                        strSQL += "AND id_material = " & rsCarrega2.Fields("id_material").Value & " "
+                        While rsCarrega2.EOF = False
+                            strSQL = "UPDATE entrada_det SET "
+                            strSQL += "quantidade=" & SetDoubleMySql(rsCarrega2.Fields("quantidade_saida").Value) & ", "
+                            strSQL += "valor_reparo=" & SetDoubleMySql(rsCarrega2.Fields("valor_reparo").Value) & ", "
+                            strSQL += "valor_unitario=" & SetDoubleMySql(rsCarrega2.Fields("valor_unitario").Value) & ", "
+                            strSQL += "valor_total=" & SetDoubleMySql(rsCarrega2.Fields("valor_total").Value) & ", "
+                            strSQL += "valor_efetivo=valor_total, "
+                            strSQL += "uc=(select uc from material where material.id=" & rsCarrega2.Fields("id_material").Value & ") "
+                            strSQL += "WHERE id_entrada = " & rsCarrega.Fields("id_entrada").Value & " "
+                            strSQL += "AND id_material = " & rsCarrega2.Fields("id_material").Value & " "
 
-                        Executar(strSQL, True, True, 0)
+                            Executar(strSQL, True, True, 0)
+                            materiaisAtualizados.Add(rsCarrega2.Fields("id_material").Value.ToString)
+                            rsCarrega2.MoveNext()
+                        End While
+                        rsCarrega2.Close()
                     End If
 
                     Dim frmConsultaEntrada As New frmEntrada
                     frmConsultaEntrada.LocalizarEntrada(id_entrada, False, False)
 
                     If frmConsultaEntrada.EfetivarEntrada(False, False, True, False) Then
-                        strSQL = "UPDATE reparo_det SET "
-                        strSQL += "`quantidade_retornada` = 1 "
-                        strSQL += "WHERE `id_reparo` = " & txtCodigoAux.Text & " "
-                        strSQL += "AND `id_material` = " & rsCarrega2.Fields("id_material").Value & " "
-                        strSQL += "AND `id_entrada` = " & rsCarrega.Fields("id_entrada").Value & " "
+                        For Each idMaterial As String In materiaisAtualizados
+                            strSQL = "UPDATE reparo_det SET "
+                            strSQL += "`quantidade_retornada` = 1 "
+                            strSQL += "WHERE `id_reparo` = " & txtCodigoAux.Text & " "
+                            strSQL += "AND `id_material` = " & idMaterial & " "
+                            strSQL += "AND `id_entrada` = " & rsCarrega.Fields("id_entrada").Value & " "
 
-                        Executar(strSQL, True, True, 0)
+                            Executar(strSQL, True, True, 0)
+                        Next
                     End If
 
                     rsCarrega.MoveNext()
@@ -160,14 +168,22 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                                     strSQL += "AND ("
                                     For Each DataGridViewRow As DataGridViewRow In Me.DataGridView1.Rows
                                         If DataGridViewRow.Cells("Column1").Value And DataGridViewRow.Cells("Column9").Value = idEntradaExistente Then
-                                            strSQL += "(`id_material` = " & DataGridViewRow.Cells("Column2").Value & " "
+                                            If rbDestinoAlmoxarifado.Checked Then
+                                                strSQL += "(`id_material` = " & DataGridViewRow.Cells("Column2").Value & " "
+                                            Else
+                                                strSQL += "(`id_material_sucata` = " & DataGridViewRow.Cells("Column2").Value & " "
+                                            End If
                                             strSQL += "AND `id_sub` = " & DataGridViewRow.Cells("Column3").Value & ") OR "
                                         End If
                                     Next
                                     strSQL = Microsoft.VisualBasic.Left(strSQL, strSQL.Length - 3)
                                     strSQL += ") "
                                     strSQL += "AND `quantidade_retornada` = 0 "
-                                    strSQL += "GROUP BY `id_material` "
+                                    If rbDestinoAlmoxarifado.Checked Then
+                                        strSQL += "GROUP BY `id_material` "
+                                    Else
+                                        strSQL += "GROUP BY `id_material_sucata` "
+                                    End If
 
                                     If Consultar(strSQL, rsCarrega2, True, False) Then
                                         While rsCarrega2.EOF = False
@@ -184,6 +200,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                                             strSQL += "`uc` = (SELECT `uc` FROM `material` WHERE `material`.`id` = " & rsCarrega2.Fields("id_material").Value & ") "
 
                                             If Executar(strSQL, True, True, 0) = False Then
+                                                blnSucesso = False
                                             End If
                                             rsCarrega2.MoveNext()
                                         End While
@@ -326,6 +343,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                                     strSQL += "`uc` = (SELECT `uc` FROM `material` WHERE `material`.`id` = " & rsCarrega2.Fields("id_material").Value & ") "
 
                                     If Executar(strSQL, True, True, 0) = False Then
+                                        blnSucesso = False
                                     End If
                                     rsCarrega2.MoveNext()
                                 End While
@@ -368,8 +386,8 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
         End If
 
         If rbDestinoSucata.Checked Then
-            Executar("UPDATE `diario` SET `tipo_ordem` = 'ODI' WHERE id_docto='" & TextoSql(rsCarrega.Fields("id_laudo").Value.ToString) & "' AND tipo='E' AND natureza = 'Reparo'", True, True, 0)
-            rsCarrega.Close()
+            Executar("UPDATE `diario` SET `tipo_ordem` = 'ODI' WHERE id_docto='" & TextoSql(If(Reprocessamento, GetValorCampoTabela("`id_laudo`", "`reparo`", "`id` = " & txtCodigoAux.Text, 0).ToString, rsCarrega.Fields("id_laudo").Value.ToString)) & "' AND tipo='E' AND natureza = 'Reparo'", True, True, 0)
+            If Reprocessamento = False Then rsCarrega.Close()
         End If
 
         'Verifica se alguma entrada ficou vazia (sem materiais), e a cancela:
@@ -385,7 +403,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                     strSQL += "WHERE `id` = " & idEntradaExistente & " "
 
                     If Executar(strSQL, True, True, 0) Then
-                        GravaRastreamento("DRM N.º " & Format(Convert.ToInt32(txtCodigo.Text), "00000") & " inutilizada na Data Ativa: " & Format(DataAtiva, "dd/MM/yyyy"))
+                        GravaRastreamento("DRM N.º " & Format(Convert.ToInt32(idEntradaExistente), "00000") & " inutilizada na Data Ativa: " & Format(DataAtiva, "dd/MM/yyyy"))
                     End If
 
                     strSQL = "INSERT INTO `cancelamento` SET "
@@ -398,6 +416,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                     strSQL += "`id_usuario` = " & usuario.id
 
                     If Executar(strSQL, True, True, 0) = False Then
+                        blnSucesso = False
                     End If
                 End If
                 rsCarrega.Close()
