@@ -151,6 +151,7 @@ Public Class frmReparoRetornoSucata
                 rsGrupo.MoveNext()
 
             End While
+            rsGrupo.Close()
 
         End If
 
