@@ -101,6 +101,7 @@ Partial Public Class frmSaidaRequisicao
                 End If
                 Me.txtCodigoMat.Focus()
             End If
+            rs.Close()
         End If
     End Sub
 
@@ -255,8 +256,8 @@ Partial Public Class frmSaidaRequisicao
 
         sql_localizar = "SELECT `id`,`ordem`, `subordem`, `descricao`,`id_vida`, `tipo_instalacao` "
         sql_localizar = sql_localizar & "FROM `ordem` "
-        sql_localizar = sql_localizar & "WHERE `ordem`='" & EscaparSql(Me.txtOrdem.Text) & "' and `subordem`='" & _
-            EscaparSql(Me.txtSubOrdem.Text) & "'"
+        sql_localizar = sql_localizar & "WHERE `ordem`='" & EscaparSql(ordem) & "' and `subordem`='" & _
+            EscaparSql(subordem) & "'"
         If Not modelo_ordem Is Nothing Then
             MontaSQL_Modelo_Ordem(sql_localizar, modelo_ordem, False, False)
         End If
