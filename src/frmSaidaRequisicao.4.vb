@@ -394,15 +394,9 @@ Partial Public Class frmSaidaRequisicao
                 Exit Sub
             End If
         End If
-        ' The row is added to the list before the database is written, so it appears even if the
-        ' lookup fails. A material already on the requisition gets a second list row, while its
-        ' database row is updated in place.
-        lsMaterialRequisitado = listRequisicao.Items.Add(Format(CInt(txtCodigoMat.Text), "00000"))
-        lsMaterialRequisitado.SubItems.Add(txtDescrMat.Text)
-        lsMaterialRequisitado.SubItems.Add(txtMatUnid.Text)
-        lsMaterialRequisitado.SubItems.Add(Format(txtQuantRequisitada.Text, "Standard"))
-        lsMaterialRequisitado.SubItems.Add(txtTipoUC.Text)
-        txtTotalItens.Text = listRequisicao.Items.Count
+        ' The list is changed only after the database is written. A material already on the
+        ' requisition had its list row removed by the caller (AdicionarMaterial), so its row is
+        ' added again here with the new quantity, as its database row is updated in place.
         Dim strSql As String
 
         Dim rsLocInsercao As New ADODB.Recordset
@@ -436,6 +430,12 @@ Partial Public Class frmSaidaRequisicao
             End If
             ' Runs only when the existence lookup succeeded, so a failed lookup writes nothing.
             Executar(strSql, True, True, 0)
+            lsMaterialRequisitado = listRequisicao.Items.Add(Format(CInt(txtCodigoMat.Text), "00000"))
+            lsMaterialRequisitado.SubItems.Add(txtDescrMat.Text)
+            lsMaterialRequisitado.SubItems.Add(txtMatUnid.Text)
+            lsMaterialRequisitado.SubItems.Add(Format(txtQuantRequisitada.Text, "Standard"))
+            lsMaterialRequisitado.SubItems.Add(txtTipoUC.Text)
+            txtTotalItens.Text = listRequisicao.Items.Count
         End If
         txtCodigoMat.Text = ""
         txtDescrMat.Text = ""
