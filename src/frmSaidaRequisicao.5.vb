@@ -111,6 +111,7 @@ Partial Public Class frmSaidaRequisicao
             Catch ex As Exception
                 LocalizarIdOrcamento = 0
             End Try
+            rs.Close()
         Else
             LocalizarIdOrcamento = 0
         End If
@@ -202,8 +203,7 @@ Partial Public Class frmSaidaRequisicao
             Salvar = False
             Exit Function
         End If
-        ' Only a failed query aborts here. If the query succeeds but returns no row, the order,
-        ' suborder and type stay empty and the save goes on.
+        ' A failed query or a query that returns no row aborts the save here.
         If txtIdOrdem.Text.Length > 0 Then
             intIdOrdem = CInt(txtIdOrdem.Text)
             L = "select `ordem`, `subordem`, `tipo` from `ordem` where id=" & intIdOrdem
@@ -212,6 +212,11 @@ Partial Public Class frmSaidaRequisicao
                     strOrdem = rs.Fields("ordem").Value
                     strSubOrdem = rs.Fields("subordem").Value
                     tipo_ordem = rs.Fields("tipo").Value
+                Else
+                    MsgBox("Ordem não localizada: " & txtIdOrdem.Text, MsgBoxStyle.Critical)
+                    rs.Close()
+                    Salvar = False
+                    Exit Function
                 End If
             Else
                 MsgBox("Ordem não localizada: " & txtIdOrdem.Text, MsgBoxStyle.Critical)
@@ -244,6 +249,8 @@ Partial Public Class frmSaidaRequisicao
             rs.Close()
         Else
             MsgBox("Problemas ao consultar Natureza." & L, MsgBoxStyle.Critical)
+            Salvar = False
+            Exit Function
         End If
         ' The MySQL "INSERT ... SET" form takes the same column list as UPDATE, so one list serves
         ' both. An empty txtCodigoAux means a new record.
@@ -400,6 +407,10 @@ Partial Public Class frmSaidaRequisicao
                     MsgBox("Ocorreu um erro ao gravar o registro de reparo!", MsgBoxStyle.Critical)
                 End If
             End If
+        Else
+            MsgBox("Ocorreu um erro ao gravar o registro da saída!", MsgBoxStyle.Critical)
+            Salvar = False
+            Exit Function
         End If
         btImprimir.Enabled = True
         If MostrarMsgConcluido Then
