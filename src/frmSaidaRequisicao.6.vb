@@ -100,6 +100,7 @@ Partial Public Class frmSaidaRequisicao
                 itemListView.SubItems.Add(Format(qtdRequeridaMaterial, "Standard"))
                 rsMateriaisPontos.MoveNext()
             Loop
+            rsMateriaisPontos.Close()
 
         End If
 
@@ -143,6 +144,7 @@ Partial Public Class frmSaidaRequisicao
                             txtEndereço.Text = ""
                             txtDescricaoObra.Text = ""
                         End If
+                        rsSatelite.Close()
                     Else
                         ' Caso contrário, limpa os dados das caixas
                         txtBeneficiado.Text = ""
