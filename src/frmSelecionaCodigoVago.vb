@@ -43,6 +43,7 @@ Public Class frmSelecionaCodigoVago
                     rst.MoveNext()
                 Loop
             End If
+            rst.Close()
         End If
 
         quant = 0
