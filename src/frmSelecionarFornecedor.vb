@@ -13,7 +13,7 @@ Public Class frmSelecionarFornecedor
             item = ltFornec.Items.Add(Format(rst.Fields("id_fornecedor").Value, "00000"))
             item.SubItems.Add(rst.Fields("nome_fornecedor").Value & "")
             ' No column header shows this subitem; it is read back as the contact.
-            item.SubItems.Add(rst.Fields("contactb").Value)
+            item.SubItems.Add(rst.Fields("contactb").Value & "")
             rst.MoveNext()
         Loop
     End Sub
