@@ -334,7 +334,7 @@ Public Class frmSolicitacaoMaterial
 
     ' A new request gets its code from the last inserted id, and later item inserts use it as the
     ' key.
-    If (txtCodigo.Text = "") Then
+    If (Salvar AndAlso txtCodigo.Text = "") Then
       txtCodigo.Text = getLastInsertID("solicitacao")
     End If
     txtCodigo.Focus()
@@ -553,6 +553,7 @@ Public Class frmSolicitacaoMaterial
         Item.Remove()
       End If
     Next
+    SomarList()
 
     cSQL = ""
     cSQL = "SELECT `material`.`descricao`, `unidade` "
