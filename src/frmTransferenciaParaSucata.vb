@@ -66,7 +66,7 @@ Public Class frmTransferenciaParaSucata
             Return
         End If
 
-        If txtQtdeOrigem.Text = 0 Then
+        If txtQtdeOrigem.Text = 0 OrElse Convert.ToDouble(txtQtdeOrigem.Text) > Convert.ToDouble(txtSaldoFisicoOrigem.Text) Then
             MsgBox("A quantidade a transferir deve ser maior que 0 e menor ou igual a " & txtSaldoFisicoOrigem.Text & "!", MsgBoxStyle.Critical)
             txtQtdeOrigem.Focus()
             txtQtdeOrigem.SelectAll()
@@ -216,6 +216,7 @@ Public Class frmTransferenciaParaSucata
             If oRs.RecordCount > 0 Then
                 valor = oRs.Fields("valor_deb").Value - oRs.Fields("valor_cred").Value
             End If
+            oRs.Close()
         End If
 
         If Convert.ToDouble(txtValorDiferenca.Text) > 0 Then
@@ -306,7 +307,7 @@ Public Class frmTransferenciaParaSucata
                 Loop
             End If
             oRs.Close()
-            cmbDiferenca.SelectedIndex = 0
+            If cmbDiferenca.Items.Count > 0 Then cmbDiferenca.SelectedIndex = 0
         End If
 
         sSQL = "select * from natureza where tipo='Entre Almox' and almox='MS' and movimento='T' and regional=" & intRegional
@@ -404,7 +405,7 @@ Public Class frmTransferenciaParaSucata
                     txtSaldoFisicoDestino.Text = "0"
                     txtPrecoMedioDestino.Text = "0"
 
-                    sSQL = "select preco_medio,saldo_fisico from material_detalhe where id=" & txtCodigoDestino.Text & " and almox='" & Mid(txtAlmoxDestino.Text, 1, 2) & "'"
+                    sSQL = "select preco_medio,saldo_fisico from material_detalhe where id=" & txtCodigoDestino.Text & " and almox='" & Mid(txtAlmoxDestino.Text, 1, 2) & "' and regional=" & intRegional
 
                     If consultar(sSQL, oRs1) Then
 
