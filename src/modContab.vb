@@ -250,8 +250,8 @@ GravaNovaLinha:
         sSQL = sSQL & "GROUP BY YEAR(`data`), MONTH(`data`) "
         sSQL = sSQL & "ORDER BY `data` "
 
-        ' If the lookup fails or the range has no entries, no messages are built and True is
-        ' returned.
+        ' If the range has no entries, no messages are built and True is returned. A failed
+        ' lookup returns False.
         If modMySQL.Consultar(sSQL, rs, False, False) Then
             If rs.RecordCount > 0 Then
                 Do While Not rs.EOF
@@ -273,6 +273,8 @@ GravaNovaLinha:
             End If
         Else
             '** falha ao consultar
+            MsgBox("Erro ao consultar os lotes no sistema contábil!" & vbNewLine & vbNewLine & "Verifique os problemas encontrados e tente novamente.", MsgBoxStyle.Critical)
+            Return False
         End If
 
         If mensagem_lote_fechado <> "" Or mensagem_lote_nao_existe <> "" Then
@@ -336,12 +338,15 @@ GravaNovaLinha:
             If rs.RecordCount > 0 Then
                 ' Only A counts as open. A missing batch or a failed lookup also returns False.
                 If rs("ABERTO_FECHADO").Value.ToString = "A" Then
+                    rs.Close()
                     Return True
                 Else
+                    rs.Close()
                     Return False
                 End If
             Else
                 '** nao achou lote
+                rs.Close()
                 Return False
             End If
         Else
@@ -369,12 +374,15 @@ GravaNovaLinha:
         If modMySQL.Consultar(sSQL, rs, False, False) Then
             If rs.RecordCount > 0 Then
                 If rs("status").Value.ToString = "A" Then
+                    rs.Close()
                     Return True
                 Else
+                    rs.Close()
                     Return False
                 End If
             Else
                 '** nao achou lote
+                rs.Close()
                 Return False
             End If
         Else
@@ -397,8 +405,10 @@ GravaNovaLinha:
             ' COUNT always returns one row, so the field can be read without checking EOF.
             If rs("qtde").Value = 0 Then
                 '** nao existe lote
+                rs.Close()
                 Return False
             Else
+                rs.Close()
                 Return True
             End If
         Else
