@@ -15,13 +15,15 @@ Module modFTP
             reqFTP.UseBinary = True
 
             ' Abre o arquivo
-            Dim fs As New FileStream(arg_Path_Arquivo, FileMode.Open)
-            Dim br As New BinaryReader(fs)
-            ' The whole file is held in memory; a length above Integer.MaxValue overflows here and
-            ' ends in the Catch.
-            Dim arquivo_bts() As Byte = br.ReadBytes(CType(fs.Length, Integer))
-            br.Close()
-            fs.Close()
+            Dim arquivo_bts() As Byte
+            Using fs As New FileStream(arg_Path_Arquivo, FileMode.Open)
+                Dim br As New BinaryReader(fs)
+                ' The whole file is held in memory; a length above Integer.MaxValue overflows here and
+                ' ends in the Catch.
+                arquivo_bts = br.ReadBytes(CType(fs.Length, Integer))
+                br.Close()
+                fs.Close()
+            End Using
 
             ' Must be set before GetRequestStream starts the upload.
             reqFTP.ContentLength = arquivo_bts.Length
@@ -30,9 +32,10 @@ Module modFTP
             reqFTP.Credentials = New NetworkCredential(arg_Usuario, arg_Senha)
 
             ' Envia arquivo para o servidor FTP
-            Dim RqStream As Stream = reqFTP.GetRequestStream
-            RqStream.Write(arquivo_bts, 0, arquivo_bts.Length)
-            RqStream.Close()
+            Using RqStream As Stream = reqFTP.GetRequestStream
+                RqStream.Write(arquivo_bts, 0, arquivo_bts.Length)
+                RqStream.Close()
+            End Using
 
             ' Errors the server reports for the upload surface at this call.
             Dim resp As FtpWebResponse = reqFTP.GetResponse
