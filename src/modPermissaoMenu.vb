@@ -1,6 +1,7 @@
 Public Module modPermissaoMenu
   Dim menuId As Integer = 0
   Dim menuLevel As Integer = 0
+  Dim menuFalhou As Boolean = False
 
   ''' <summary>
   ''' Deletes all of this system's menu rows, then reinserts the whole tree. If the delete fails,
@@ -17,10 +18,11 @@ Public Module modPermissaoMenu
       ' Counters restart so ids run from 1 on every call.
       menuId = 0
       menuLevel = 0
+      menuFalhou = False
 
       GetMenuItems(menuStrip)
 
-      If mostrarConfirmacao Then
+      If mostrarConfirmacao AndAlso Not menuFalhou Then
         MsgBox("Menus atualizados com sucesso!", MsgBoxStyle.Information)
       End If
     End If
@@ -64,7 +66,9 @@ Public Module modPermissaoMenu
     strSQL &= "`name` = '" & Replace(Replace(name, "\", "\\"), "'", "''") & "', "
     strSQL &= "`text` = '" & Replace(Replace(text, "\", "\\"), "'", "''") & "' "
 
-    Executar(strSQL, True, True, 0)
+    If Not Executar(strSQL, True, True, 0) Then
+      menuFalhou = True
+    End If
   End Sub
 
   ''' <summary>
