@@ -213,8 +213,8 @@ Partial Module modPrincipal
                         sql = sql & "From entrada_det_transp_venc "
                         sql = sql & "WHERE id_entrada =" & id
                         Executar(sql, True, True, 0)
-                        sql = ""
-                        rsTMP.MoveNext()
+                        ' This single INSERT ... SELECT already writes one row per due date of the entry.
+                        Exit While
                     End While
                 End If
             End If
