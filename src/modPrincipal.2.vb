@@ -49,7 +49,7 @@ Partial Module modPrincipal
         ' keeps "12".
         If Len(vlr) = 4 Then
             If Val(Right(vlr, 2)) > 50 Then
-                vlr = Format((Val(vlr / 100) + 1), "00")
+                vlr = Format((Int(Val(vlr / 100)) + 1), "00")
             Else
                 vlr = Left(vlr, 2)
             End If
@@ -460,7 +460,7 @@ Partial Module modPrincipal
                 historico = rst.Fields("historico").Value
 
                 If nrdocto <> "" Then historico = Replace(historico, "[NRDOCTO]", nrdocto)
-                If Not IsDBNull(data) Then historico = Replace(historico, "[DATA]", Format(data, "dd/MM/yyyy"))
+                If data <> "" Then historico = Replace(historico, "[DATA]", Format(data, "dd/MM/yyyy"))
                 ' "Standard" gives group separators and two decimal places in the current culture.
                 If valor <> 0 Then historico = Replace(historico, "[VALOR]", Format(valor, "Standard"))
 
@@ -639,6 +639,7 @@ Partial Module modPrincipal
                 cmb.SelectedIndex = -1 'não seleciona nenhum item
 
             End If
+            rst.Close()
         End If
 
     End Sub
