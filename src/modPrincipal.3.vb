@@ -400,12 +400,19 @@ Partial Module modPrincipal
         FileMode.Open, FileAccess.Read)
 
         ' informa o nome do arquivo compactado
-        Dim d As New FileStream(nome_arq_destino,
-        FileMode.Create, FileAccess.Write)
+        Dim d As FileStream
+        Try
+            d = New FileStream(nome_arq_destino,
+            FileMode.Create, FileAccess.Write)
+        Catch
+            s.Close()
+            Throw
+        End Try
 
         ' informa o tipo de operação
         Dim GZ As New System.IO.Compression.GZipStream(d,
         System.IO.Compression.CompressionMode.Compress, True)
+        Dim concluido As Boolean = False
 
         Try
             ' Upper bound 4096 gives 4097 bytes; each read uses only 4096 of them.
@@ -418,6 +425,7 @@ Partial Module modPrincipal
                 If readed = 0 Then Exit Do
                 GZ.Write(plainBytes, 0, readed)
             Loop
+            concluido = True
         Catch ex As Exception
             GravaErro("Erro ao compactar arquivo, mensagem: " & ex.Message, "")
             MsgBox("Erro ao compactar o arquivo! " & ex.Message, MsgBoxStyle.Critical, "Erro!")
@@ -427,7 +435,7 @@ Partial Module modPrincipal
             GZ.Close()
             s.Close()
             d.Close()
-            If apagar_arq_origem Then
+            If apagar_arq_origem AndAlso concluido Then
                 Kill(nome_arq_origem)
             End If
         End Try
@@ -441,12 +449,19 @@ Partial Module modPrincipal
         FileMode.Open, FileAccess.Read)
 
         ' informa o nome do arquivo descompactado
-        Dim d As New FileStream(nome_arq_destino,
-        FileMode.Create, FileAccess.Write)
+        Dim d As FileStream
+        Try
+            d = New FileStream(nome_arq_destino,
+            FileMode.Create, FileAccess.Write)
+        Catch
+            s.Close()
+            Throw
+        End Try
 
         ' informa o tipo de operação
         Dim GZ As New System.IO.Compression.GZipStream(s,
         System.IO.Compression.CompressionMode.Decompress, True)
+        Dim concluido As Boolean = False
 
         Try
             Dim plainBytes() As Byte = New Byte(4096) {}
@@ -458,14 +473,16 @@ Partial Module modPrincipal
                 If readed = 0 Then Exit Do
                 d.Write(plainBytes, 0, readed)
             Loop
+            concluido = True
         Catch ex As Exception
             GravaErro("Erro ao descompactar arquivo, mensagem: " & ex.Message, "")
             MsgBox("Erro ao descompactar o arquivo! " & ex.Message, MsgBoxStyle.Critical, "Erro!")
         Finally
-            ' s is closed directly; GZ was created with leaveOpen True over it.
+            ' GZ is closed first; it was created with leaveOpen True over s, so s is closed directly.
+            GZ.Close()
             s.Close()
             d.Close()
-            If apagar_arq_origem Then
+            If apagar_arq_origem AndAlso concluido Then
                 Kill(nome_arq_origem)
             End If
         End Try
