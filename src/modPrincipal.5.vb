@@ -35,7 +35,7 @@ Partial Module modPrincipal
     Public Function SetDoubleMySql(pDouble As Double) As String
         'Transforma um Double para o formato
         '   da MySQL
-        Return Replace(Replace(Convert.ToString(pDouble), ".", ""), ",", ".")
+        Return Convert.ToString(pDouble, System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Public Function SetStringMySql(pString As String, Optional pTrim As Boolean = False) As String
@@ -142,6 +142,9 @@ Partial Module modPrincipal
                                  Optional pProxyPass As String = "") As String
 
         'Function que efetua o download de um arquivo da Internet
+        Dim HttpWResp As HttpWebResponse = Nothing
+        Dim myStream As Stream = Nothing
+        Dim fstr As FileStream = Nothing
         Try
             ServicePointManager.SecurityProtocol =
                 SecurityProtocolType.Tls12
@@ -164,13 +167,23 @@ Partial Module modPrincipal
             End Select
 
             'Efetua a chamada à Internet e recupera o Stream do arquivo solicitado
-            Dim HttpWResp As HttpWebResponse = DirectCast(httpReq.GetResponse(), HttpWebResponse)
-            Dim myStream As Stream = HttpWResp.GetResponseStream()
+            HttpWResp = DirectCast(httpReq.GetResponse(), HttpWebResponse)
+            myStream = HttpWResp.GetResponseStream()
 
             myStream.ReadTimeout = 10000
 
+            'Quando o tamanho não é informado, lê o Stream para a memória
+            Dim tamanho As Long = HttpWResp.ContentLength
+            If tamanho < 0 Then
+                Dim ms As New MemoryStream()
+                myStream.CopyTo(ms)
+                ms.Position = 0
+                myStream = ms
+                tamanho = ms.Length
+            End If
+
             'Define o buffer de leitura do Stream
-            Dim myBuffer As Byte() = New Byte(CInt(HttpWResp.ContentLength)) {}
+            Dim myBuffer As Byte() = New Byte(CInt(tamanho)) {}
             Dim total As Integer = myBuffer.Length
             Dim byteIndex As Integer = 0
 
@@ -218,7 +231,7 @@ Partial Module modPrincipal
             End While
 
             'Grava o arquivo no disco
-            Dim fstr As New FileStream(pArquivoDestino, FileMode.Create, FileAccess.Write)
+            fstr = New FileStream(pArquivoDestino, FileMode.Create, FileAccess.Write)
             fstr.Write(myBuffer, 0, byteIndex)
             myStream.Close()
             fstr.Close()
@@ -226,6 +239,10 @@ Partial Module modPrincipal
             Return ""
         Catch ex As Exception
             Return ex.Message
+        Finally
+            If fstr IsNot Nothing Then fstr.Close()
+            If myStream IsNot Nothing Then myStream.Close()
+            If HttpWResp IsNot Nothing Then HttpWResp.Close()
         End Try
     End Function
 
