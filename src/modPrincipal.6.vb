@@ -83,7 +83,7 @@ Partial Module modPrincipal
                     ' MySQL assigns SET columns left to right, so the average price is computed
                     ' from the already updated balances. Keep the two balance assignments before
                     ' this one.
-                    SQL = SQL & "preco_medio = saldo_financeiro / saldo_fisico "
+                    SQL = SQL & "preco_medio = COALESCE(saldo_financeiro / NULLIF(saldo_fisico, 0), 0) "
                     SQL = SQL & "WHERE id = " & Rst.Fields("id_material").Value & " "
                     SQL = SQL & "AND almox ='" & Rst.Fields("almox").Value & "' "
                     SQL = SQL & "AND regional = " & intRegional & " "
