@@ -93,10 +93,10 @@ Partial Module modPrincipal
 
             If idLancamento <> "" Then
                 validaEdicao = False
-                ' The send is refused when either the payable or any of its due dates is marked
-                ' 'S'. The explicit ROLLBACK closes the transaction opened above before this early
+                ' The send is refused when any payable of the invoice or any of their due dates is
+                ' marked 'S'. The explicit ROLLBACK closes the transaction opened above before this early
                 ' return, because the catch block does not run on this path.
-                If GetValorCampoTabela("finalizado", strBD_Financeiro & ".pagar", "idLancamento=" & idLancamento, "") = "S" Or GetValorCampoTabela("finalizado", strBD_Financeiro & ".vencimentos", "finalizado = 'S' and idLancamentos=" & idLancamento, "") = "S" Then
+                If GetValorCampoTabela("finalizado", strBD_Financeiro & ".pagar", "finalizado = 'S' and id_origem=" & id, "") = "S" Or GetValorCampoTabela("finalizado", strBD_Financeiro & ".vencimentos", "finalizado = 'S' and idLancamentos IN (select idlancamento from " & strBD_Financeiro & ".pagar where id_origem = " & id & ")", "") = "S" Then
                     executar("ROLLBACK;", True, True, 0)
                     MsgBox("Favor verificar com o Financeiro, os detalhes desta nota fiscal já finalizada!", MsgBoxStyle.Exclamation)
                     Return False
@@ -230,7 +230,7 @@ Partial Module modPrincipal
                 strSQL += "'" & usuario.id & "' AS IdUsuario, "
                 strSQL += "CURRENT_TIMESTAMP AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
                 If origem = "SERVICOS" Then
-                    strSQL += "From entrada_det_custo a INNER JOIN financeiro_melvodex.pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
+                    strSQL += "From entrada_det_custo a INNER JOIN " & strBD_Financeiro & ".pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
                     strSQL += "WHERE a.valor = b.`ValorDocumento`  "
                     strSQL += "AND a.id_entrada = " & id
                 Else
@@ -254,7 +254,7 @@ Partial Module modPrincipal
                 strSQL += "CURRENT_TIMESTAMP AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
 
                 If origem = "SERVICOS" Then
-                    strSQL += "From entrada_det_custo a INNER JOIN financeiro_melvodex.pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
+                    strSQL += "From entrada_det_custo a INNER JOIN " & strBD_Financeiro & ".pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
                     strSQL += "WHERE a.valor = b.`ValorDocumento`  "
                     strSQL += "AND a.id_entrada = " & id
                     ' The DOC payable is left out of this half because the first half already
@@ -371,6 +371,16 @@ Partial Module modPrincipal
 
                 rsLancamento.Close()
             Else
+                Dim data_inclusao_original As Date = GetValorCampoTabela("DataInclusao", strBD_Financeiro & ".pagarvalor", "IdLancamento=" & idLancamento, Now)
+                Dim idsLancamentoAntigos As String = idLancamento
+                If Consultar("SELECT IdLancamento FROM " & strBD_Financeiro & ".pagar WHERE id_origem = ?", New Object() {CLng(id)}, rsLancamento, True, False) Then
+                    Do While Not rsLancamento.EOF
+                        idsLancamentoAntigos = idsLancamentoAntigos & "," & rsLancamento.Fields("IdLancamento").Value
+                        rsLancamento.MoveNext()
+                    Loop
+                End If
+                rsLancamento.Close()
+
                 'deleta os custos originais e reinsere os custos da edição
                 executar("DELETE from " & strBD_Financeiro & ".pagarvalor where IdLancamento IN (select idlancamento from " & strBD_Financeiro & ".pagar where id_origem = " & id & ")", True, True, 0)
                 executar("DELETE from " & strBD_Financeiro & ".vencimentos where idLancamentos IN (select idlancamento from " & strBD_Financeiro & ".pagar where id_origem = " & id & ")", True, True, 0)
@@ -466,13 +476,13 @@ Partial Module modPrincipal
 
                 '============================================lançamento de impostos============================================================
                 If origem = "SERVICOS" Then
-                    Dim data_inclusao As Date = GetValorCampoTabela("DataInclusao", strBD_Financeiro & ".pagarvalor", "IdLancamento=" & idLancamento, Now)
+                    Dim data_inclusao As Date = data_inclusao_original
 
                     strSQL = "SELECT (Select MIN(IdLancamento) FROM " & strBD_Financeiro & ".pagar where id_origem = " & id & ") As IdLancamento,  id_custo AS IdChave, descricao_custo  AS Custo, sinal AS Sinal, case when valor is null then 0 else valor end As Valor, "
 
                     strSQL += "'" & usuario.id & "' AS IdUsuario, "
                     strSQL += "'" & Format(data_inclusao, "yyyy-MM-dd") & "' AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
-                    strSQL += "From entrada_det_custo a INNER JOIN financeiro_melvodex.pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
+                    strSQL += "From entrada_det_custo a INNER JOIN " & strBD_Financeiro & ".pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
                     strSQL += "WHERE a.valor = b.`ValorDocumento`  "
                     strSQL += "AND a.id_entrada = " & id
 
@@ -484,7 +494,7 @@ Partial Module modPrincipal
                     strSQL += "'" & usuario.id & "' AS IdUsuario, "
                     strSQL += "'" & Format(data_inclusao, "yyyy-MM-dd") & "' AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
 
-                    strSQL += "From entrada_det_custo a INNER JOIN financeiro_melvodex.pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
+                    strSQL += "From entrada_det_custo a INNER JOIN " & strBD_Financeiro & ".pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
                     strSQL += "WHERE a.valor = b.`ValorDocumento`  "
                     strSQL += "AND a.id_entrada = " & id
                     strSQL += " AND a.tipo_custo <> 'DOC' "
@@ -518,18 +528,18 @@ Partial Module modPrincipal
                     End If
                     rsLancamento.Close()
                 Else
-                    'update tabela pagarvalor
-                    strSQL = "Update " & strBD_Financeiro & ".pagarvalor p, entrada e SET "
-                    strSQL = strSQL & "IdChave = '1', "
-                    strSQL = strSQL & "Custo = 'VALOR DOCUMENTO', "
-                    strSQL = strSQL & "Sinal = '+', "
-                    strSQL = strSQL & "IdLancamento = " & idLancamento & ", "
-                    strSQL = strSQL & "Valor = e.valor_nf, "
-                    strSQL = strSQL & "p.IdUsuario= '" & usuario.id & "', "
-                    strSQL = strSQL & "p.DataAlteracao = CURRENT_TIMESTAMP "
+                    'insere tabela pagarvalor
+                    strSQL = "INSERT INTO " & strBD_Financeiro & ".pagarvalor (IdChave, Custo, Sinal, IdLancamento, Valor, IdUsuario, DataInclusao, DataAlteracao) SELECT "
+                    strSQL = strSQL & "'1', "
+                    strSQL = strSQL & "'VALOR DOCUMENTO', "
+                    strSQL = strSQL & "'+', "
+                    strSQL = strSQL & "(SELECT MIN(IdLancamento) FROM " & strBD_Financeiro & ".pagar WHERE id_origem = e.id), "
+                    strSQL = strSQL & "e.valor_nf, "
+                    strSQL = strSQL & "?, "
+                    strSQL = strSQL & "?, CURRENT_TIMESTAMP "
 
-                    strSQL = strSQL & "WHERE p.idLancamento = " & idLancamento & " and e.id= " & id
-                    executar(strSQL, True, True, 0)
+                    strSQL = strSQL & "FROM entrada e WHERE e.id = ?"
+                    executar(strSQL, New Object() {usuario.id, Format(data_inclusao_original, "yyyy-MM-dd"), CLng(id)}, True, True, 0)
                 End If
                 strSQL = ""
 
@@ -571,12 +581,12 @@ Partial Module modPrincipal
                 strSQL = strSQL & "p.IdCentroCusto = '" & textoSQL(IIf(id_centro2 = "", 0, id_centro2)) & "', "
                 strSQL = strSQL & "p.Codigo = '" & textoSQL(strCentroCusto2) & "', "
                 strSQL = strSQL & "p.Descricao = '" & textoSQL(descricaoCentroCusto) & "', "
-                ' idLancamento still holds the id read before the old payables were deleted.
-                strSQL = strSQL & "p.IdLancamento = " & idLancamento & ", "
+                ' The row moves from the deleted payables to the highest new payable of the invoice.
+                strSQL = strSQL & "p.IdLancamento = (SELECT MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar WHERE id_origem = " & id & "), "
                 strSQL = strSQL & "p.IdUsuario= '" & usuario.Id & "', "
                 strSQL = strSQL & "p.DataAlteracao = CURRENT_TIMESTAMP "
 
-                strSQL = strSQL & "WHERE p.idLancamento = " & idLancamento
+                strSQL = strSQL & "WHERE p.idLancamento IN (" & idsLancamentoAntigos & ")"
                 executar(strSQL, True, True, 0)
                 strSQL = ""
             End If
@@ -605,8 +615,8 @@ Partial Module modPrincipal
                 ' installments hang on the first payable of the invoice.
                 strSQL = strSQL & "Select (SELECT MIN(IdLancamento) FROM " & strBD_Financeiro & ".pagar WHERE id_origem = " & id & ") AS IdLancamento, "
             Else
-                ' On a resend, this uses the id found before the old payables were deleted.
-                strSQL = strSQL & "Select '" & idLancamento & "' AS IdLancamento, "
+                ' On a resend, the installments hang on the first of the new payables.
+                strSQL = strSQL & "Select (SELECT MIN(IdLancamento) FROM " & strBD_Financeiro & ".pagar WHERE id_origem = " & id & ") AS IdLancamento, "
             End If
 
             strSQL = strSQL & "data_vencimento As DataVencimento, "
@@ -660,8 +670,8 @@ Partial Module modPrincipal
             strSQL = strSQL & "'" & usuario.id & "' AS IdUsuario, "
             strSQL = strSQL & "CURRENT_TIMESTAMP AS DataInclusao, "
             strSQL = strSQL & "CURRENT_TIMESTAMP AS DataAlteracao "
-            ' The join again uses the schema written literally here, not strBD_Financeiro.
-            strSQL = strSQL & "FROM entrada_det_custo a INNER JOIN financeiro_melvodex.pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
+            ' The join reads the payables from strBD_Financeiro.
+            strSQL = strSQL & "FROM entrada_det_custo a INNER JOIN " & strBD_Financeiro & ".pagar b ON(a.id_entrada = b.id_origem AND a.`tipo_custo` = b.`tipo_custo`) "
             strSQL = strSQL & "Where a.valor = b.`ValorDocumento` AND a.tipo_custo <> 'DOC' "
             strSQL = strSQL & "AND a.id_entrada = " & id
 
