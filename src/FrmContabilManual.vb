@@ -362,9 +362,13 @@ Public Class FrmContabilManual
         End If
 
 
-        MsgBox("Contas excluídas com sucesso.", MsgBoxStyle.Information, "Confirmação")
         sql = "COMMIT;"
-        Executar(sql, True, True, 0)
+        If Not Executar(sql, True, True, 0) Then
+            sql = "ROLLBACK;"
+            Executar(sql, True, True, 0)
+            Exit Sub
+        End If
+        MsgBox("Contas excluídas com sucesso.", MsgBoxStyle.Information, "Confirmação")
 
     End Sub
 
