@@ -192,11 +192,11 @@ Partial Public Class FrmEntradaCombustivel
                                 If remetente IsNot Nothing Then
                                     logradouroFornecedor = remetente.SelectSingleNode("nfe:xLgr", namespaces).InnerText
                                     numeroFornecedor = remetente.SelectSingleNode("nfe:nro", namespaces).InnerText
-                                    Dim xCpl As XmlNode = protNoFelino.SelectSingleNode("nfe:xCpl", namespaces)
+                                    Dim xCpl As XmlNode = remetente.SelectSingleNode("nfe:xCpl", namespaces)
                                     If xCpl IsNot Nothing Then
                                         complementoFornecedor = xCpl.InnerText
                                     End If
-                                    Dim xBairro As XmlNode = protNoFelino.SelectSingleNode("nfe:xBairro", namespaces)
+                                    Dim xBairro As XmlNode = remetente.SelectSingleNode("nfe:xBairro", namespaces)
                                     If xBairro IsNot Nothing Then
                                         bairroFornecedor = xBairro.InnerText
                                     End If
@@ -372,7 +372,7 @@ Partial Public Class FrmEntradaCombustivel
         strSQL = "SELECT `id`, `uf`, `nome` FROM `fornecedor` " & vbNewLine
         ' Separators are stripped from the stored CNPJ so that a formatted value such as
         ' "11.222.333/0001-44" matches the digits-only CNPJ from the XML.
-        strSQL += "WHERE REPLACE(REPLACE(REPLACE(`cnpj`, '.', ''),'-',''),'/','') = '" & Replace(cnpjFornecedor, "'", "''") & "' "
+        strSQL += "WHERE REPLACE(REPLACE(REPLACE(`cnpj`, '.', ''),'-',''),'/','') = '" & Replace(cnpjFornecedor, "'", "''") & "' and fornecedor=1 "
 
         If Consultar(strSQL, rsLocal, True, False) Then
             ' Returns True only when a matching row exists. ufRemetente is left unchanged
@@ -421,11 +421,11 @@ Partial Public Class FrmEntradaCombustivel
             End If
         End If
 
-        ' The new id is MAX(id) + 1, or 1 when the query fails or returns no row.
+        ' The new id is MAX(id) + 1, or 1 when the query fails or the table is empty.
         strSQL = "SELECT MAX(`id`) codigo FROM `fornecedor`"
 
         If Consultar(strSQL, rsLocal, True, False) Then
-            If rsLocal.RecordCount > 0 Then
+            If rsLocal.RecordCount > 0 AndAlso Not IsDBNull(rsLocal.Fields("codigo").Value) Then
                 intCodFornecedor = rsLocal.Fields("codigo").Value + 1
             Else
                 intCodFornecedor = 1
@@ -452,17 +452,17 @@ Partial Public Class FrmEntradaCombustivel
         strSQL += "`tipo`=''," & vbNewLine
         strSQL += "`fornecedor`=1," & vbNewLine
         strSQL += "`cliente`=0," & vbNewLine
-        strSQL += "`nome` = '" & Replace(NomeRemetente, "'", "''") & "', " & vbNewLine
-        strSQL += "`cnpj` = '" & Replace(CnpjFornecedorFormatado, "'", "''") & "', " & vbNewLine
-        strSQL += "`ie` = '" & Replace(IeRemetente, "'", "''") & "', " & vbNewLine
-        strSQL += "`endereco` = '" & Replace(logradouroRemetente, "'", "''") & "', " & vbNewLine
-        strSQL += "`numero` = '" & Replace(numeroRemetente, "'", "''") & "', " & vbNewLine
-        strSQL += "`cep` = '" & Replace(cepRemetente, "'", "''") & "', " & vbNewLine
-        strSQL += "`complemento` = '" & Replace(complementoRemetente, "'", "''") & "', " & vbNewLine
-        strSQL += "`bairro` = '" & Replace(bairroRemetente, "'", "''") & "', " & vbNewLine
-        strSQL += "`id_municipio` = '" & Replace(municipioRemetente, "'", "''") & "', " & vbNewLine
-        strSQL += "`municipio` = '" & Replace(nomeMunicipioRemetente, "'", "''") & "', " & vbNewLine
-        strSQL += "`uf` = '" & Replace(ufRemetente, "'", "''") & "', " & vbNewLine
+        strSQL += "`nome` = '" & EscaparTextoSql(NomeRemetente) & "', " & vbNewLine
+        strSQL += "`cnpj` = '" & EscaparTextoSql(CnpjFornecedorFormatado) & "', " & vbNewLine
+        strSQL += "`ie` = '" & EscaparTextoSql(IeRemetente) & "', " & vbNewLine
+        strSQL += "`endereco` = '" & EscaparTextoSql(logradouroRemetente) & "', " & vbNewLine
+        strSQL += "`numero` = '" & EscaparTextoSql(numeroRemetente) & "', " & vbNewLine
+        strSQL += "`cep` = '" & EscaparTextoSql(cepRemetente) & "', " & vbNewLine
+        strSQL += "`complemento` = '" & EscaparTextoSql(complementoRemetente) & "', " & vbNewLine
+        strSQL += "`bairro` = '" & EscaparTextoSql(bairroRemetente) & "', " & vbNewLine
+        strSQL += "`id_municipio` = '" & EscaparTextoSql(municipioRemetente) & "', " & vbNewLine
+        strSQL += "`municipio` = '" & EscaparTextoSql(nomeMunicipioRemetente) & "', " & vbNewLine
+        strSQL += "`uf` = '" & EscaparTextoSql(ufRemetente) & "', " & vbNewLine
         strSQL += "`id_uf` = '" & idUFFornecedor & "', " & vbNewLine
         strSQL += "`data_cadastro` = '" & dataCadastro & "', " & vbNewLine
         strSQL += "`sistema` = 'compras', " & vbNewLine
