@@ -132,6 +132,35 @@ Public Class IntegracoesTests
     End Sub
 
     <Fact>
+    Public Sub LancamentoDeCustosDeVeiculoRegravadoMantemCodigoVeiculoObservacoesEProdutos()
+        Dim custo As Integer = id + 50000
+        Sql("INSERT INTO veiculos.tipo_custo (id, descricao) VALUES (" & id Mod 90 + 10 & ", 'Pneus " & id & "')", "DELETE FROM veiculos.tipo_custo WHERE id = " & id Mod 90 + 10)
+        Sql("INSERT INTO veiculos.veiculo (id, descricao, placa) VALUES (" & id & ", 'Caminhão', 'ABC1D23')", "DELETE FROM veiculos.veiculo WHERE id = " & id)
+        ' The cost edited here is not the highest one.
+        Sql("INSERT INTO veiculos.custo_outros (id, data, id_tipo_custo, descricao_tipo_custo, valor, id_veiculo, descricao_veiculo, observacoes) VALUES " &
+            "(" & custo & ", '2026-12-10', " & id Mod 90 + 10 & ", '" & Format(id Mod 90 + 10, "00") & " - Pneus " & id & "', 350, " & id & ", 'Caminhão (ABC1D23) ', 'Troca dos quatro pneus'), " &
+            "(" & custo + 1 & ", '2026-12-10', " & id Mod 90 + 10 & ", '" & Format(id Mod 90 + 10, "00") & " - Pneus " & id & "', 80, " & id & ", 'Caminhão (ABC1D23) ', '')",
+            "DELETE FROM veiculos.custo_outros WHERE id_veiculo = " & id & " OR id IN (" & custo & ", " & custo + 1 & ")")
+        Sql("INSERT INTO veiculos.custo_outros_det (id_custo, id_produto, descricao_produto, unidade_produto, quantidade_produto, valor_unitario_produto, valor_total_produto) " &
+            "VALUES (" & custo & ", 7, 'Pneu', 'UN', 4, 87.5, 350)", "DELETE FROM veiculos.custo_outros_det WHERE id_custo = " & custo)
+        Using drm As New frmEntradaDRM
+            drm.Show()
+            drm.TabControl1.SelectedTab = drm.TabPage7
+            drm.txtLancCustosVeic.PerformClick()
+            Dim tela = drm.OwnedForms.OfType(Of frmLancamentoCusto).Single()
+            tela.txtCodigo.Text = CStr(custo)
+            Enter(tela.txtCodigo)
+            Assert.Equal(1, tela.lvProdutos.Items.Count)
+            Assert.Equal("Troca dos quatro pneus", tela.txtObservacoes.Text)
+            tela.dtpDataLancamento.Value = New Date(2026, 12, 10)
+            Assert.Equal({"Custo gravado com sucesso!"}, Mensagens(Sub() tela.btSalvar.PerformClick()))
+            ' Saved again under its own number, for its vehicle, with its observations: its products still belong to it.
+            Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM veiculos.custo_outros WHERE id = " & custo & " AND id_veiculo = " & id & " AND observacoes = 'Troca dos quatro pneus'")))
+            Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM veiculos.custo_outros WHERE id_veiculo = " & id)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LancamentoDeCombustivelGravaEListaOAbastecimento()
         Sql("INSERT INTO veiculos.veiculo (id, descricao, placa, km) VALUES (" & id & ", 'Caminhão', 'ABC1D23', 45000)", "DELETE FROM veiculos.veiculo WHERE id = " & id)
         Dim requisicao As Integer = Inserir("INSERT INTO veiculos.requisicao (data, id_veiculo, descricao_requisitante, descricao_motorista) VALUES ('2026-12-09', " & id & ", 'Setor de obras', 'João')", "veiculos.requisicao")
