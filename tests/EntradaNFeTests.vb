@@ -230,6 +230,49 @@ Public Class EntradaNFeTests
     End Sub
 
     <Fact>
+    Public Sub EntradaNFe_XmlDeFornecedorNovo_GravaComplementoEBairroEODescontoDeCadaItem()
+        Sql("INSERT INTO config_xml_drml (aliq_pis, aliq_cofins, id_material, descricao_material, cst_icms, descricao_cfop_dentro, descricao_cfop_fora, codigo_centro_custo) " &
+            "VALUES (1.65, 7.6, " & id & ", 'Energia elétrica', '40', 1253, 2253, 7)")
+        Dim cnpj As String = Format(id, "00000000") & "000199"
+        Dim numero As String = CStr(id)
+        Dim arquivo As String = Path.Combine(Path.GetTempPath(), "nfe" & id & ".xml")
+        File.WriteAllText(arquivo,
+            "<nfeProc xmlns=""http://www.portalfiscal.inf.br/nfe""><NFe><infNFe>" &
+            "<ide><nNF>" & numero & "</nNF><serie>1</serie><dhEmi>2026-03-09T10:00:00-03:00</dhEmi></ide>" &
+            "<emit><CNPJ>" & cnpj & "</CNPJ><xNome>Comercializadora Nova</xNome><enderEmit><xLgr>Rua Direita</xLgr><nro>10</nro><xCpl>Sala 2</xCpl>" &
+            "<xBairro>Centro</xBairro><cMun>3550308</cMun><xMun>São Paulo</xMun><UF>SP</UF><CEP>01001000</CEP></enderEmit></emit>" &
+            "<dest><enderDest><UF>SP</UF></enderDest></dest>" &
+            "<det><prod><NCM>27160000</NCM><qCom>100</qCom><vUnCom>0.60</vUnCom><vProd>60.00</vProd><vDesc>12.50</vDesc></prod></det>" &
+            "<det><prod><NCM>27160000</NCM><qCom>100</qCom><vUnCom>0.60</vUnCom><vProd>60.00</vProd></prod></det>" &
+            "<total><ICMSTot><vNF>107.50</vNF></ICMSTot></total>" &
+            "<cobr><dup><nDup>001</nDup><dVenc>2026-04-10</dVenc><vDup>107.50</vDup></dup></cobr>" &
+            "</infNFe></NFe></nfeProc>")
+        Try
+            Using frm As FrmEntradaNFe = AbrirEntradaNFe()
+                Responder(Sub() frm.ToolStripButton7.PerformClick(), dialogo:=frm.ofd, arquivo:=arquivo)
+                Assert.Equal("Comercializadora Nova", frm.txtDescrFornecedor.Text)
+                Assert.Equal(2, frm.listMaterial.Items.Count)
+                frm.cmbAlmox.SelectedIndex = frm.cmbAlmox.FindString(almox)
+                frm.TxtCodigoCentroCusto.Text = "7"
+                frm.txtChaveEletronica.Text = ""
+
+                Assert.Contains("Registro salvo e efetivado com sucesso!", Responder(Sub() frm.ToolStripButton4.PerformClick()))
+                Dim entrada As Integer = CInt(frm.txtCodigoAux.Text)
+                entradas.Add(entrada)
+
+                ' The supplier the import created keeps the note's complement and district.
+                Assert.Equal("Sala 2", Valor("SELECT complemento FROM fornecedor WHERE id = " & frm.txtCodigoFornecedor.Text))
+                Assert.Equal("Centro", Valor("SELECT bairro FROM fornecedor WHERE id = " & frm.txtCodigoFornecedor.Text))
+                ' Each item keeps its own discount: 12,50 on the first, none on the second.
+                Assert.Equal("12.5000;0.0000", Valor("SELECT GROUP_CONCAT(desconto_item ORDER BY id SEPARATOR ';') FROM entrada_det WHERE id_entrada = " & entrada))
+            End Using
+        Finally
+            File.Delete(arquivo)
+            Sql("DELETE FROM fornecedor WHERE REPLACE(REPLACE(REPLACE(cnpj, '.', ''), '-', ''), '/', '') = '" & cnpj & "'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EntradaNFe_SalvarSemFornecedorENumero_AvisaENaoGrava()
         Dim antes As Object = Valor("SELECT MAX(id) FROM entrada")
         Using frm As FrmEntradaNFe = AbrirEntradaNFe()
