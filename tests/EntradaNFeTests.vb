@@ -396,6 +396,30 @@ Public Class EntradaNFeTests
     End Sub
 
     <Fact>
+    Public Sub EditorFiscal_AlterarTransporteDeEntradaSemOrigemEDestino_GravaOFrete()
+        InserirDrm()
+        Sql("UPDATE entrada SET id_origem = NULL, id_destino = NULL WHERE id = " & id)
+        Sql("INSERT INTO entrada_det_transp (id_entrada, id_transportador, nome, nr_conhecimento, serie_transp, chave_eletronica_transp, cfop, cst, modalidade, id_tipo_nota, descr_nota, data_nf, valor_frete) " &
+            "VALUES (" & id & ", " & id & ", 'Distribuidora Teste', '100', '1', '', '1355', '00', '0', '2', 'NF-e', '2026-03-09', 50)")
+        Try
+            Using frm As New FrmEditorFiscalDRM(id)
+                frm.Show()
+                frm.TabControl1.SelectedTab = frm.TabPage2
+                frm.listTransp.Items(0).Selected = True
+                Responder(Sub() frm.btAlterar.PerformClick(), "Yes")
+                Assert.Equal("100", frm.txtNrConhecimentoFrete.Text)
+                frm.txtNrConhecimentoFrete.Text = "200"
+
+                Assert.Equal({"Transporte atualizado com sucesso."}, Responder(Sub() frm.btAddTransp.PerformClick()))
+
+                Assert.Equal("200", Valor("SELECT nr_conhecimento FROM entrada_det_transp WHERE id_entrada = " & id))
+            End Using
+        Finally
+            Sql("DELETE FROM entrada_det_transp WHERE id_entrada = " & id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EditorFiscal_Button1SemMaterialSelecionado_AvisaENaoPreenche()
         InserirDrm()
         Using frm As New FrmEditorFiscalDRM(id)
