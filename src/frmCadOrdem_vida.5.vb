@@ -328,7 +328,7 @@ Partial Public Class frmCadOrdem_vida
 
     Private Sub txtId_programa_LostFocus(sender As Object, e As EventArgs) Handles txtId_programa.LostFocus
 
-        If Len(Trim(txtId_programa.Text)) > 0 Then
+        If Len(Trim(txtId_programa.Text)) > 0 AndAlso IsNumeric(txtId_programa.Text) Then
             txtId_programa.Text = txtId_programa.Text
             BuscaDadosPrograma(CInt(txtId_programa.Text))
         Else
@@ -478,7 +478,7 @@ Partial Public Class frmCadOrdem_vida
     End Sub
 
     Private Sub txtId_item_orc_LostFocus(sender As Object, e As EventArgs) Handles txtId_item_orc.LostFocus
-        If Len(Trim(txtId_item_orc.Text)) > 0 Then
+        If Len(Trim(txtId_item_orc.Text)) > 0 AndAlso IsNumeric(txtId_item_orc.Text) Then
             txtId_item_orc.Text = Formatar(txtId_item_orc.Text, "######", True)
             BuscaDadosItemOrc(CInt(txtId_item_orc.Text))
         Else
@@ -534,7 +534,7 @@ Partial Public Class frmCadOrdem_vida
 
     Private Sub txtId_contrato_LostFocus(sender As Object, e As EventArgs) Handles txtId_contrato.LostFocus
 
-        If Len(Trim(txtId_contrato.Text)) > 0 Then
+        If Len(Trim(txtId_contrato.Text)) > 0 AndAlso IsNumeric(txtId_contrato.Text) Then
             txtId_contrato.Text = txtId_contrato.Text
             BuscaDadosContrato(CInt(txtId_contrato.Text))
         Else
