@@ -296,6 +296,21 @@ Public Class ComprasECadastrosTests
         f.Close()
     End Sub
 
+    ''' An order that has costs posted on it is not deleted: its mirror in the Almox stays too.
+    <Fact>
+    Public Sub OrdemVida_ComCustosLancados_NaoEExcluida()
+        BancoVida()
+        Dim codigo As String = NovoTipoOrdem()
+        Dim f As frmCadOrdem_vida = NovaOrdemVida(codigo, "001", "Com custos " & sufixo)
+        f.btSalvar.PerformClick()
+        Inserir("INSERT INTO vida.lan_custo (cod_ordem, sub_ordem, modelo_ordem, valor) VALUES ('" & codigo & "', '001', 'ODC', 10)", "DELETE FROM vida.lan_custo WHERE id_lan_custo = {id}")
+        Dim textos As List(Of String) = Mensagens(Sub() f.btExcluir.PerformClick(), "Yes")
+        Assert.StartsWith("Não foi possível excluir o espelho.", textos.Last())
+        Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM vida.cad_ordem WHERE cod_ordem = '" & codigo & "'")))
+        Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM ordem WHERE ordem = '" & codigo & "'")))
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub Fornecedor_CodigoIBGEDaCidadeGravado()
         Dim uf As Integer = 90 + sufixo Mod 9
