@@ -172,6 +172,48 @@ Public Class SchemaJobsTests
         Assert.Equal("D", Valor("SELECT tipo FROM contabilizacao_item WHERE id_contabilizacao = " & id & " AND conta = '" & conta & "'"))
     End Sub
 
+    ''' A rule of a warehouse with a two-letter code: the natureza chosen brings its own accounts, and
+    ''' a second save changes the same rule.
+    <Fact>
+    Public Sub ContabilizacaoComAsContasDaNaturezaSalvaDuasVezes()
+        Dim almox As String = NovoAlmox()
+        Dim conta As String = "9.8." & sufixo
+        ' The screen finds the natureza by the first three characters of its entry: an id below 1000.
+        Dim idNatureza As Integer
+        Do
+            idNatureza = New Random().Next(100, 1000)
+        Loop While CLng(Valor("SELECT COUNT(*) FROM natureza WHERE id = " & idNatureza)) > 0
+        Executar("INSERT INTO natureza (id, descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES (" & idNatureza & ", 'Compra " & sufixo & "', 'Compras', '" & almox & "', 'E', 1, '1.1.01.001', '2.1.01.002')",
+                 "DELETE FROM natureza WHERE id = " & idNatureza)
+        Executar("INSERT INTO ctb_plano_contas (conta, conta_impressao, tipo, grau) VALUES ('" & conta & "', '" & conta & "', 'A', 7)",
+                 "DELETE FROM ctb_plano_contas WHERE conta = '" & conta & "'")
+        Executar("INSERT INTO contab.plano_contas (conta_impressao, descricao, tipo, grau) VALUES ('" & conta & "', 'Conta teste', 'A', 7)",
+                 "DELETE FROM contab.plano_contas WHERE conta_impressao = '" & conta & "'")
+        limpeza.Add("DELETE FROM contabilizacao_item WHERE conta = '" & conta & "'")
+        limpeza.Add("DELETE FROM contabilizacao WHERE almox = '" & almox & "'")
+        Dim id As Integer
+        Using f As New frmCadastroContabilizacao
+            FecharMensagens(Sub() f.Show())
+            f.cmbAlmox.SelectedItem = f.cmbAlmox.Items.Cast(Of String).First(Function(i) i.StartsWith(almox & " - "))
+            f.cmbNatureza.SelectedItem = f.cmbNatureza.Items.Cast(Of String).First(Function(i) i.EndsWith("Compra " & sufixo))
+            Assert.Equal("1.1.01.001", f.txtContaDebito.Text)
+            Assert.Equal("2.1.01.002", f.txtContaCredito.Text)
+            f.txtDescr_hp.Text = "Compras de material"
+            f.txtFiltro.Text = conta
+            f.btFiltrar.PerformClick()
+            f.cbxTipo.SelectedItem = "DÉBITO"
+            f.lvFiltro.Items(0).Checked = True
+            FecharMensagens(Sub() f.btSalvar.PerformClick())
+            id = CInt(Valor("SELECT id FROM contabilizacao WHERE almox = '" & almox & "'"))
+            Assert.Equal(Format(id, "00000"), f.txtId.Text)
+
+            f.txtDescr_hp.Text = "Compras alteradas"
+            FecharMensagens(Sub() f.btSalvar.PerformClick())
+        End Using
+        Assert.Equal("Compras alteradas|1.1.01.001|2.1.01.002", Valor("SELECT CONCAT_WS('|', historico, debito, credito) FROM contabilizacao WHERE id = " & id))
+        Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM contabilizacao_item WHERE id_contabilizacao = " & id & " AND conta = '" & conta & "' AND tipo = 'D'")))
+    End Sub
+
     ''' A material of its own with a balance in each almox named (almox, saldo físico, preço médio).
     Private Function NovoMaterial(descricao As String, unidade As String, ParamArray saldos() As Object) As Integer
         Dim id As Integer = 900000 + New Random().Next(99999)
