@@ -235,6 +235,32 @@ Public Class CadastrosTests
         f.Close()
     End Sub
 
+    ''' A structure imported from another keeps each material's own description, in the list and in
+    ''' the rows that the new structure saves.
+    <Fact>
+    Public Sub Estrutura_ImportadaDeOutraESalva_GuardaADescricaoDosMateriais()
+        Dim origem, destino As Integer
+        Dim almox As String = NovoAlmoxComMateriais(origem, destino)
+        limpeza.Add("DELETE d FROM estrutura_det d JOIN estrutura e ON e.id = d.id WHERE e.id_descricao LIKE '%-" & sufixo & "'")
+        Executar("INSERT INTO estrutura (id_descricao, descricao, almox, homem_hora_aplicacao, homem_hora_retirada, regional) VALUES ('K1-" & sufixo & "', 'Kit teste " & sufixo & "', '" & almox & "', 2, 1, 1)",
+                 "DELETE FROM estrutura WHERE id_descricao LIKE '%-" & sufixo & "'")
+        Dim kit As Integer = CInt(Valor("SELECT id FROM estrutura WHERE id_descricao = 'K1-" & sufixo & "'"))
+        Executar("INSERT INTO estrutura_det (id, id_material, descricao, unidade, almox, uc, quantidade) VALUES (" & kit & ", " & origem & ", 'Cruzeta teste', 'PC', '" & almox & "', 0, 3)", "")
+
+        Dim f As New frmCadastroEstrutura
+        f.Show(dono)
+        f.btImportar.PerformClick()
+        Dim importar As frmImportarEstrutura = f.OwnedForms.OfType(Of frmImportarEstrutura)().Single()
+        importar.txtPesquisa.Text = "K1-" & sufixo
+        importar.btImportar.PerformClick()
+        Assert.Equal("Cruzeta teste", f.listMaterial.Items(0).SubItems(1).Text)
+
+        f.txtCodigoDescr.Text = "K2-" & sufixo
+        Assert.Equal({"Estrutura gravada com sucesso!"}, Mensagens(Sub() f.btSalvar.PerformClick()).ToArray())
+        Assert.Equal("Cruzeta teste", Valor("SELECT d.descricao FROM estrutura_det d JOIN estrutura e ON e.id = d.id WHERE e.id_descricao = 'K2-" & sufixo & "'"))
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub Fornecedor_CadastradoComContatoLocalizadoAlteradoEExcluido()
         Dim contato As Integer
