@@ -132,6 +132,41 @@ Public Class SchemaJobsTests
         End Using
     End Sub
 
+    ''' A street looked up, then another city looked up by its code: the street's address stays.
+    <Fact>
+    Public Sub LogradouroVistoEOutraCidadeProcurada_ARuaGuardaOEndereco()
+        Dim cidade As String = "Cidade " & sufixo
+        Dim outra As String = "Outra " & sufixo
+        Executar("INSERT INTO logra_cidade (descricao, estado) VALUES ('" & cidade & "', 'MG'), ('" & outra & "', 'SP')",
+                 "DELETE FROM logra_cidade WHERE descricao IN ('" & cidade & "', '" & outra & "')")
+        Dim idCidade As Integer = CInt(Valor("SELECT id FROM logra_cidade WHERE descricao = '" & cidade & "'"))
+        Dim idOutra As Integer = CInt(Valor("SELECT id FROM logra_cidade WHERE descricao = '" & outra & "'"))
+        Executar("INSERT INTO logra_bairro (id_cidade, descricao, descricao_cidade) VALUES (" & idCidade & ", 'Centro', '" & cidade & "')",
+                 "DELETE FROM logra_bairro WHERE id_cidade = " & idCidade)
+        Dim idBairro As Integer = CInt(Valor("SELECT id FROM logra_bairro WHERE id_cidade = " & idCidade))
+        Dim endereco As String = "Rua Direita - 35500-000, Centro - " & cidade & "/MG"
+        Executar("INSERT INTO logra_rua (id_cidade, id_bairro, descricao, cep, descricao_completa, descricao_cidade, descricao_bairro) VALUES (" &
+                 idCidade & ", " & idBairro & ", 'Rua Direita', '35500-000', '" & endereco & "', '" & cidade & "', 'Centro')",
+                 "DELETE FROM logra_rua WHERE id_cidade = " & idCidade)
+        Dim idRua As Integer = CInt(Valor("SELECT id FROM logra_rua WHERE id_cidade = " & idCidade))
+        Dim enter As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using f As New frmCadastroLogradouro
+            f.Show()
+            Assert.Empty(FecharMensagens(
+                Sub()
+                    f.txtCodigoCidade.Text = idCidade.ToString
+                    f.txtCodigoBairro.Text = idBairro.ToString
+                    f.txtCodigoRua.Text = idRua.ToString
+                    enter.Invoke(f.txtCodigoRua, {New KeyEventArgs(Keys.Enter)})
+                    Assert.Equal("Rua Direita", f.txtDescricaoRua.Text)
+                    f.txtCodigoCidade.Text = idOutra.ToString
+                    enter.Invoke(f.txtCodigoCidade, {New KeyEventArgs(Keys.Enter)})
+                    Assert.Equal(outra, f.txtDescricaoCidade.Text)
+                End Sub))
+        End Using
+        Assert.Equal(endereco, Valor("SELECT descricao_completa FROM logra_rua WHERE id = " & idRua))
+    End Sub
+
     <Fact>
     Public Sub ContabilizacaoDeServicosGravaARegraESuasContas()
         Dim almox As String = "Q" & Format(sufixo Mod 1000, "000")
