@@ -534,9 +534,10 @@ Partial Public Class frmCadOrdem_vida
 
     Private Sub txtId_contrato_LostFocus(sender As Object, e As EventArgs) Handles txtId_contrato.LostFocus
 
-        If Len(Trim(txtId_contrato.Text)) > 0 AndAlso IsNumeric(txtId_contrato.Text) Then
+        Dim intId As Integer
+        If Len(Trim(txtId_contrato.Text)) > 0 AndAlso Integer.TryParse(Trim(txtId_contrato.Text), intId) Then
             txtId_contrato.Text = txtId_contrato.Text
-            BuscaDadosContrato(CInt(txtId_contrato.Text))
+            BuscaDadosContrato(intId)
         Else
             txtDescr_contrato.Text = ""
         End If
