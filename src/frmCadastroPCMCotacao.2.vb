@@ -181,9 +181,9 @@ Partial Public Class frmCadastroPCMCotacao
         strSQL = "SELECT `nome`, `email`, `email_alternativo` FROM `fornecedor_contato` WHERE `id` = " & dblCodigoContato & " "
         If Consultar(strSQL, rs) Then
             If rs.RecordCount > 0 Then
-                strContato = rs.Fields("nome").Value
-                strEmail = rs.Fields("email").Value
-                strEmailAlternativo = rs.Fields("email_alternativo").Value
+                strContato = rs.Fields("nome").Value & ""
+                strEmail = rs.Fields("email").Value & ""
+                strEmailAlternativo = rs.Fields("email_alternativo").Value & ""
             End If
             rs.Close()
         End If

@@ -299,7 +299,7 @@ Partial Public Class frmCadastroPCMCotacao
                 stSQL = "SELECT `nome`, `email`, `email_alternativo` FROM `fornecedor_contato` WHERE `id` = " & IDContato & " "
                 If modMySQL.Consultar(stSQL, rs, True, False) Then
                     If rs.RecordCount > 0 Then
-                        Email = rs("email").Value
+                        Email = rs("email").Value & ""
                     End If
                     rs.Close()
                 End If
@@ -373,9 +373,9 @@ Partial Public Class frmCadastroPCMCotacao
                     stSQL = "SELECT `nome`, `email`, `email_alternativo` FROM `fornecedor_contato` WHERE `id` = " & IDContato & " "
                     If modMySQL.Consultar(stSQL, rsSQL, True, False) Then
                         If rsSQL.RecordCount > 0 Then
-                            NomeF = rsSQL("nome").Value
-                            Email = rsSQL("email").Value
-                            EmailC = rsSQL("email_alternativo").Value
+                            NomeF = rsSQL("nome").Value & ""
+                            Email = rsSQL("email").Value & ""
+                            EmailC = rsSQL("email_alternativo").Value & ""
                         End If
                         rsSQL.Close()
                     End If
