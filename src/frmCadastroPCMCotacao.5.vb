@@ -261,7 +261,7 @@ Partial Public Class frmCadastroPCMCotacao
                 ' unsaved edit shows up in the PDF. The ICMS value on the next line comes from the
                 ' stored quote.
                 cryRpt.SetParameterValue("aliqIcmsDif", txtAliqDif.Text)
-                cryRpt.SetParameterValue("valorIcmsDif", rsPcmCotacao.Fields("dif_aliq_icms_valor").Value)
+                cryRpt.SetParameterValue("valorIcmsDif", If(IsDBNull(rsPcmCotacao.Fields("dif_aliq_icms_valor").Value), 0.0, rsPcmCotacao.Fields("dif_aliq_icms_valor").Value))
                 Try
                     ' On failure the error is shown and logged, and the routine ends without opening
                     ' the viewer or offering the email.
