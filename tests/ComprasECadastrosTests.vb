@@ -196,6 +196,29 @@ Public Class ComprasECadastrosTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub PCM_QuantidadeDecimalDeItemJaListadoGravada()
+        Dim fornecedor As Integer
+        Dim pcm As Integer = NovoPcm(fornecedor)
+        Dim setor As Integer = Inserir("INSERT INTO setor (descricao) VALUES ('Setor teste " & sufixo & "')", "DELETE FROM setor WHERE id = {id}")
+        Inserir("INSERT INTO centro_custo (descricao, id_setor) VALUES ('Centro teste " & sufixo & "', " & setor & ")", "DELETE FROM centro_custo WHERE id = {id}")
+        Assert.True(modMySQL.Executar("UPDATE pcm SET id_setor = " & setor & " WHERE id = " & pcm, False, False, 0))
+
+        Dim f As New frmCadastroPCM
+        f.Show(dono)
+        f.txtCodigoPCM.Text = pcm.ToString
+        Tecla(f.txtCodigoPCM, Keys.Enter)
+        Assert.Equal(2, f.listMaterial.Items.Count)
+        ' The listed Poste gets a quantity of one and a half.
+        f.txtCodigoMat.Text = "4712"
+        f.txtQuantMaterial.Text = "1,5"
+        f.btAddMaterial.PerformClick()
+        Assert.Equal("1,50", f.listMaterial.Items(1).SubItems(5).Text)
+        Mensagens(Sub() f.btSalvar.PerformClick())
+        Assert.Equal(1.5, CDbl(Valor("SELECT quantidade_pedida FROM pcm_det WHERE id_pcm = " & pcm & " AND id_material = 4712")))
+        f.Close()
+    End Sub
+
     ''' An ODC order type of the Vida database, and the cleaning of the orders saved under it.
     Private Function NovoTipoOrdem() As String
         Dim codigo As String = "C" & sufixo
