@@ -157,6 +157,24 @@ Public Class ComprasECadastrosTests
     End Sub
 
     <Fact>
+    Public Sub Cotacao_QuantidadeDecimalDoPCMAtualizadaNaCotacao()
+        Inserir("INSERT INTO enderecos_entrega_almox (nome, endereco_completo) VALUES ('Almox', 'Rua A, 1')", "DELETE FROM enderecos_entrega_almox WHERE id = {id}")
+        Dim pcm As Integer
+        Dim f As frmCadastroPCMCotacao = NovaCotacaoNaTela(pcm)
+        f.cmbLocal_Entrega.SelectedIndex = f.cmbLocal_Entrega.Items.Count - 1
+        f.btAddFornecedor.PerformClick()
+        Assert.Equal(2.0, CDbl(Valor("SELECT quantidade FROM pcm_cotacao_det WHERE id_pcm = " & pcm & " AND id_material = 4712")))
+
+        ' The PCM asks for two and a half Postes after the quote was made.
+        Assert.True(modMySQL.Executar("UPDATE pcm_det SET quantidade_pedida = 2.5 WHERE id_pcm = " & pcm & " AND id_material = 4712", False, False, 0))
+        f.txtCodigoPCM.Text = pcm.ToString
+        Tecla(f.txtCodigoPCM, Keys.Enter)
+        Assert.Equal({"Valores Atualizados!"}, Mensagens(Sub() f.btAtualizarQtd.PerformClick()).ToArray())
+        Assert.Equal(2.5, CDbl(Valor("SELECT quantidade FROM pcm_cotacao_det WHERE id_pcm = " & pcm & " AND id_material = 4712")))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub PCM_PesquisadoComRequisicaoOrdemTodosENenhum()
         Dim fornecedor As Integer
         Dim pcm As Integer = NovoPcm(fornecedor)
