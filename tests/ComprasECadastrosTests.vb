@@ -175,6 +175,24 @@ Public Class ComprasECadastrosTests
     End Sub
 
     <Fact>
+    Public Sub Cotacao_ConfirmarPrecoSemMaterial_AvisaENadaMuda()
+        Inserir("INSERT INTO enderecos_entrega_almox (nome, endereco_completo) VALUES ('Almox', 'Rua A, 1')", "DELETE FROM enderecos_entrega_almox WHERE id = {id}")
+        Dim pcm As Integer
+        Dim f As frmCadastroPCMCotacao = NovaCotacaoNaTela(pcm)
+        f.cmbLocal_Entrega.SelectedIndex = f.cmbLocal_Entrega.Items.Count - 1
+        f.btAddFornecedor.PerformClick()
+        f.listFornec.Items(0).Selected = True
+
+        ' Confirmar pressed on the cleared materials tab, the zero price accepted.
+        f.TabControl1.SelectedTab = f.TabPage2
+        Assert.Equal("", f.txtCodigoMaterial.Text)
+        Assert.Equal({"Nenhum material selecionado."}, Mensagens(Sub() f.btConfirmarPrecoMat.PerformClick(), "Yes").ToArray())
+        Assert.Equal(2, f.listMaterial.Items.Count)
+        Assert.Equal(0.0, CDbl(Valor("SELECT SUM(valor_total) FROM pcm_cotacao_det WHERE id_pcm = " & pcm)))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub PCM_PesquisadoComRequisicaoOrdemTodosENenhum()
         Dim fornecedor As Integer
         Dim pcm As Integer = NovoPcm(fornecedor)
