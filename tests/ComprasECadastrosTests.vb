@@ -193,6 +193,45 @@ Public Class ComprasECadastrosTests
     End Sub
 
     <Fact>
+    Public Sub Cotacao_PdfExportadoParaContatoSemEmailAlternativo()
+        Inserir("INSERT INTO enderecos_entrega_almox (nome, endereco_completo) VALUES ('Almox', 'Rua A, 1')", "DELETE FROM enderecos_entrega_almox WHERE id = {id}")
+        Dim pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "cotacao" & sufixo)
+        IO.Directory.CreateDirectory(pasta)
+        Inserir("INSERT INTO configuracao (parametro, valor) VALUES ('sistema.caminhoExportacaoCotacao', '" & pasta & "')", "DELETE FROM configuracao WHERE parametro = 'sistema.caminhoExportacaoCotacao'")
+        Dim contato As Integer = Inserir("INSERT INTO fornecedor_contato (nome, email) VALUES ('Contato teste', 'compras@example.com')", "DELETE FROM fornecedor_contato WHERE id = {id}")
+        Dim pcm As Integer
+        Dim f As frmCadastroPCMCotacao = NovaCotacaoNaTela(pcm)
+        Assert.True(modMySQL.Executar("UPDATE fornecedor SET id_contato = " & contato & " WHERE id = " & CInt(f.txtCodigoFornecedor.Text), False, False, 0))
+        f.cmbLocal_Entrega.SelectedIndex = f.cmbLocal_Entrega.Items.Count - 1
+        f.btAddFornecedor.PerformClick()
+        f.listFornec.Items(0).Selected = True
+
+        ' The folder is confirmed and the e-mail declined.
+        Dim textos As New List(Of String)
+        Using relogio As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each janela As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If janela.Tag IsNot Nothing OrElse Not janela.Modal Then Continue For
+                        janela.Tag = "respondida"
+                        Dim botao As IButtonControl = janela.AcceptButton
+                        If janela.GetType().Name = "MessageBoxForm" Then
+                            textos.Add(CStr(janela.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(janela)))
+                            botao = janela.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "No")
+                        End If
+                        If botao IsNot Nothing Then janela.BeginInvoke(New Action(AddressOf botao.PerformClick))
+                    Next
+                End Sub
+            relogio.Start()
+            f.btExportarPDF.PerformClick()
+        End Using
+        Assert.True(IO.File.Exists(IO.Path.Combine(pasta, "PCM_No_" & Format(pcm, "00000") & " - Fornecedor teste " & sufixo & ".pdf")))
+        Assert.Equal({"O fornecedor selecionado possui email de contato cadastrado." & vbCrLf & vbCrLf & "Deseja enviar a Planilha de Cotações?"}, textos.ToArray())
+        f.Close()
+        IO.Directory.Delete(pasta, True)
+    End Sub
+
+    <Fact>
     Public Sub PCM_PesquisadoComRequisicaoOrdemTodosENenhum()
         Dim fornecedor As Integer
         Dim pcm As Integer = NovoPcm(fornecedor)
