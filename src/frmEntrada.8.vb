@@ -477,14 +477,14 @@ Partial Public Class frmEntrada
                     sql1 = sql1 & "`data_hora_usuario`='" & Format(Now(), "yyyy-MM-dd HH:mm:ss") & "'," & vbCrLf
                     sql1 = sql1 & "`id_usuario`=" & usuario.id & " " & vbCrLf
                     Executar(sql1, True, True, 0)
+                    ' The new lan_custo id and a comma are appended, so repeated calls build a
+                    ' list such as "12,15,". This line is skipped when an exception is thrown,
+                    ' which leaves the caller's list unchanged.
+                    id_retorno_vida = id_retorno_vida & getLastInsertID(nome_banco & ".`lan_custo`") & ","
                 End If
             Else
                 exportarVidaODI = False
             End If
-            ' The new lan_custo id and a comma are appended, so repeated calls build a list such
-            ' as "12,15,". This line is skipped when an exception is thrown, which leaves the
-            ' caller's list unchanged.
-            id_retorno_vida = id_retorno_vida & getLastInsertID(nome_banco & ".`lan_custo`") & ","
 
             Return exportarVidaODI
 
