@@ -4,8 +4,9 @@ Imports System.Threading
 
 ''' The payable that an entry's effecting exports (exportarFinanceiro) when a DRM saved without due
 ''' dates is effected through Compras > Efetivação de Recebimento de Materiais, cancelled through
-''' Entradas > Cancelamento (which keeps its payable) and effected again. Rows are seeded in
-''' almox_matriz and in the databases the seeded settings name, and removed afterwards.
+''' Entradas > Cancelamento (which keeps its payable) and effected again; and the diário's ICMS of
+''' an effected purchase. Rows are seeded in almox_matriz and in the databases the seeded settings
+''' name, and removed afterwards.
 Public Class EntradaPagarTests
     Implements IDisposable
 
@@ -90,6 +91,23 @@ Public Class EntradaPagarTests
         End Using
         Assert.Equal("5960|5960|5960", Valor("SELECT CONCAT_WS('|', p.ValorDocumento, (SELECT SUM(ValorDocumento) FROM financeiro_melvodex.vencimentos WHERE IdLancamentos = p.IdLancamento), " &
                                                       "(SELECT SUM(Valor) FROM financeiro_melvodex.pagarvalor WHERE IdLancamento = p.IdLancamento)) FROM financeiro_melvodex.pagar p WHERE id_origem = " & entrada))
+    End Sub
+
+    ''' A purchase of two items, the first marked not to count its ICMS (the DRM's "Não contabilizar"):
+    ''' the diário takes the ICMS of the second alone.
+    <Fact>
+    Public Sub ItemQueNaoContabilizaICMS_ODiarioLevaOICMSDosOutrosItens()
+        Sql("INSERT INTO material (id, descricao, unidade) VALUES (" & id + 1 & ", 'Poste " & id & "', 'UN')", "DELETE FROM material WHERE id = " & id + 1)
+        limpeza.Add("DELETE FROM material_detalhe WHERE id = " & id + 1)
+        Sql("INSERT INTO entrada (data_drm, data_nf, almox, natureza, id_natureza, numero_nf, serie_nf, id_fornecedor, nome_fornecedor, valor_nf, regional, historico_nf, conta_deb, conta_cred, conta_deb_fornec, conta_cred_fornec, conta_deb_icms, conta_cred_icms) " &
+            "SELECT '" & Format(modPrincipal.DataAtiva, "yyyy-MM-dd") & "', '" & Format(modPrincipal.DataAtiva, "yyyy-MM-dd") & "', '" & almox & "', 'Compras', id, '" & id & "', '1', " & id & ", 'Fornecedor " & id & "', 1000, 1, 'Compra de cabos e postes', conta_deb, conta_cred, conta_deb, conta_cred, conta_deb, conta_cred FROM natureza WHERE almox = '" & almox & "'")
+        Dim entrada As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, valor_total_semimposto, icms, nao_contabilizar_icms) VALUES " &
+            "(" & entrada & ", " & id & ", 'Cabo', 'M', 10, 60, 600, 600, 72, 1), (" & entrada & ", " & id + 1 & ", 'Poste', 'UN', 1, 400, 400, 352, 48, 0)")
+        Using principal As New frmPrincipal
+            Efetivar(principal, entrada)
+        End Using
+        Assert.Equal(48D, CDec(Valor("SELECT SUM(valor_icms) FROM diario WHERE tipo = 'E' AND id_docto = " & entrada)))
     End Sub
 
 End Class
