@@ -4,9 +4,9 @@ Imports System.Threading
 
 ''' The payable that an entry's effecting exports (exportarFinanceiro) when a DRM saved without due
 ''' dates is effected through Compras > Efetivação de Recebimento de Materiais, cancelled through
-''' Entradas > Cancelamento (which keeps its payable) and effected again; and the diário's ICMS of
-''' an effected purchase. Rows are seeded in almox_matriz and in the databases the seeded settings
-''' name, and removed afterwards.
+''' Entradas > Cancelamento (which keeps its payable) and effected again; the diário's ICMS of an
+''' effected purchase; and a return effected in the purchasing mode. Rows are seeded in almox_matriz
+''' and in the databases the seeded settings name, and removed afterwards.
 Public Class EntradaPagarTests
     Implements IDisposable
 
@@ -108,6 +108,31 @@ Public Class EntradaPagarTests
             Efetivar(principal, entrada)
         End Using
         Assert.Equal(48D, CDec(Valor("SELECT SUM(valor_icms) FROM diario WHERE tipo = 'E' AND id_docto = " & entrada)))
+    End Sub
+
+    ''' In the purchasing mode an entry of a nature other than Compras, in a warehouse other than OB,
+    ''' ME, MS and EP, is effected on its DRM's date.
+    <Fact>
+    Public Sub ModoCompras_DevolucaoEfetivadaNaDataDaDRM()
+        Sql("INSERT INTO natureza (tipo, almox, movimento, regional, conta_deb, conta_cred, descricao, preco_medio) VALUES ('Devolução', '" & almox & "', 'E', 1, '" & contas(0) & "', '" & contas(1) & "', 'Devolução " & id & "', 1)")
+        Sql("INSERT INTO entrada (data_drm, almox, natureza, id_natureza, numero_nf, id_fornecedor, nome_fornecedor, valor_nf, regional, conta_deb, conta_cred) " &
+            "SELECT '2026-12-09', '" & almox & "', tipo, id, '', " & id & ", 'Fornecedor " & id & "', 0, 1, conta_deb, conta_cred FROM natureza WHERE almox = '" & almox & "' AND tipo = 'Devolução'")
+        Dim entrada As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, valor_total_semimposto) VALUES (" & entrada & ", " & id & ", 'Cabo', 'M', 2, 596, 1192, 1192)")
+        Global.Almox.My.MyProject.Forms.frmPrincipal.almox_compras_projeto = "compras"
+        Try
+            Using principal As New frmPrincipal
+                principal.EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem.PerformClick()
+                Using tela As frmEntrada = Application.OpenForms.OfType(Of frmEntrada)().Last()
+                    tela.txtCodigo.Text = CStr(entrada)
+                    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tela.txtCodigo, {New KeyEventArgs(Keys.Enter)})
+                    Responder(Sub() tela.btEfetivar.PerformClick(), "No")
+                End Using
+            End Using
+        Finally
+            Global.Almox.My.MyProject.Forms.frmPrincipal.almox_compras_projeto = "almox"
+        End Try
+        Assert.Equal(New Date(2026, 12, 9), CDate(Valor("SELECT data_entrada FROM entrada WHERE id = " & entrada)))
     End Sub
 
 End Class
