@@ -2,9 +2,10 @@ Imports System.Globalization
 Imports System.Reflection
 Imports System.Threading
 
-''' The DRM (frmEntradaDRM) as the menu opens it: a new DRM from Novo to Salvar, an existing one
-''' found, changed and emptied, Inutilizar with its history, Imprimir, Importar from the PCM, Fechar,
-''' and Salvar refused without a supplier. Each test seeds its rows in almox_matriz and removes them.
+''' The DRM (frmEntradaDRM) as the menu opens it: a new DRM from Novo to Salvar, a material removed
+''' from a new DRM before it is saved, an existing one found, changed and emptied, Inutilizar with
+''' its history, Imprimir, Importar from the PCM, Fechar, and Salvar refused without a supplier.
+''' Each test seeds its rows in almox_matriz and removes them.
 Public Class EntradaDRMTests
     Implements IDisposable
 
@@ -325,6 +326,31 @@ Public Class EntradaDRMTests
         Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM entrada_det WHERE id_entrada = " & id)))
         Assert.Equal("Entrada efetivada", frm.lblStatusDescr.Text)
         Assert.False(frm.btSalvar.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub NovaDRM_MaterialRemovidoAntesDeSalvar_SaiDaListaSemMensagem()
+        Abrir()
+        frm.btNovo.PerformClick()
+        frm.cmbAlmox.SelectedIndex = frm.cmbAlmox.FindString(almox & " - ")
+        frm.cmbNatureza.SelectedIndex = frm.cmbNatureza.FindStringExact("Compras")
+        frm.TabControl1.SelectedTab = frm.TabPage3
+        For Each material As Integer In {id, id + 1}
+            frm.txtCodigoMaterial.Text = CStr(material)
+            Enter(frm.txtCodigoMaterial)
+            frm.txtQtdeMaterial.Text = "2"
+            frm.txtValorTotalItemMaterial.Text = "100"
+            Evento(frm.txtValorTotalItemMaterial, "OnLostFocus", EventArgs.Empty)
+            frm.btAddMaterial.PerformClick()
+        Next
+        Assert.Equal(200.0, CDbl(frm.txtValorTotalMaterial.Text))
+
+        frm.listMaterial.Items(0).Selected = True
+        Dim caixas = Responder(DialogResult.OK, Sub() frm.btDelMaterial.PerformClick())
+
+        Assert.Empty(caixas)
+        Assert.Equal({Format(id + 1, "00000")}, frm.listMaterial.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+        Assert.Equal(100.0, CDbl(frm.txtValorTotalMaterial.Text))
     End Sub
 
 End Class
