@@ -1,8 +1,9 @@
 Imports System.Globalization
 Imports System.Threading
 
-''' Entry forms (DRM, entrada, combustível, editor fiscal, serviços): one test per job, on rows seeded
-''' in almox_matriz and removed afterwards. The program runs under pt-BR (comma decimals).
+''' Entry forms (DRM, entrada, combustível, editor fiscal, serviços, controle individual): one test
+''' per job, on rows seeded in almox_matriz and removed afterwards. The program runs under pt-BR
+''' (comma decimals).
 Public Class EntryFormsTests
     Implements IDisposable
 
@@ -157,6 +158,47 @@ Public Class EntryFormsTests
         Assert.True(FrmEntradaCombustivel.validaCamposChaveEletronica(mensagem, chave & "1234567890", New Date(2026, 3, 9), "11.222.333/0001-44", "2 - NF-e", "35", "1", "123"), mensagem)
         Assert.False(FrmEntradaCombustivel.validaCamposChaveEletronica(mensagem, chave & "1234567890", New Date(2026, 3, 9), "11.222.333/0001-44", "2 - NF-e", "35", "1", "124"))
         Assert.Contains("numero da nota", mensagem)
+    End Sub
+
+    ''' Auxiliares > Controle Individual > Entradas: a material of a family under individual control,
+    ''' received in two entries, gets its own units in each, one per unit received.
+    <Fact>
+    Public Sub ControleIndividual_MaterialEmDuasEntradas_CadaUmaGanhaSuasUnidades()
+        Dim familia As Integer
+        Do
+            familia = New Random().Next(10, 59)
+        Loop Until CInt(Valor("SELECT COUNT(*) FROM familia WHERE id = " & familia)) = 0 _
+            And CInt(Valor("SELECT COUNT(*) FROM material WHERE id BETWEEN " & familia & "000 AND " & familia & "999")) = 0
+        Dim material As Integer = familia * 1000 + 1
+        Dim entradas As Integer() = {id + 2, id + 3}
+        Try
+            Sql("INSERT INTO familia (id, descricao, controle_individual) VALUES (" & familia & ", 'Medidores teste', 1)")
+            Sql("INSERT INTO material (id, descricao, unidade, uc) VALUES (" & material & ", 'Medidor teste', 'UN', 1)")
+            For Each entrada As Integer In entradas
+                Sql("INSERT INTO entrada (id, data_drm, data_entrada, almox, natureza, id_fornecedor, nome_fornecedor, regional) VALUES (" & entrada & ", '2026-03-10', '2026-03-10', '03', 'Compras', " & id & ", 'Fornecedor Teste', 1)")
+                Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade) VALUES (" & entrada & ", " & material & ", 'Medidor teste', 'UN', " & entrada - id & ")")
+            Next
+
+            Using principal As New frmPrincipal
+                principal.EntradasToolStripMenuItem2.PerformClick()
+                Dim tela As frmEntradaControleIndividual = principal.OwnedForms.OfType(Of frmEntradaControleIndividual)().Single()
+                For Each entrada As Integer In entradas
+                    tela.txtCodigoEntrada.Text = CStr(entrada)
+                    GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela.txtCodigoEntrada, {New KeyEventArgs(Keys.Enter)})
+                    tela.lsMaterial.Items(0).Selected = True
+                    Assert.Equal(entrada - id, tela.lsMatIndiv.Items.Count)
+                Next
+                tela.Close()
+            End Using
+
+            Assert.Equal("2:2,3:3", Valor("SELECT GROUP_CONCAT(CONCAT(id_docto - " & id & ", ':', n) ORDER BY id_docto) FROM (SELECT id_docto, COUNT(*) AS n FROM material_indiv WHERE id_material = " & material & " AND tipo_docto = 'E' GROUP BY id_docto) u"))
+        Finally
+            Sql("DELETE FROM material_indiv WHERE id_material = " & material)
+            Sql("DELETE FROM entrada_det WHERE id_entrada IN (" & String.Join(", ", entradas) & ")")
+            Sql("DELETE FROM entrada WHERE id IN (" & String.Join(", ", entradas) & ")")
+            Sql("DELETE FROM material WHERE id = " & material)
+            Sql("DELETE FROM familia WHERE id = " & familia)
+        End Try
     End Sub
 
 End Class
