@@ -106,7 +106,7 @@ Partial Public Class frmFabricacao
         End If
         '--Registro de transação 
         strSQL += "`id_setor` = " & txtIdSetor.Text & ", "
-        strSQL += "`id_centrocusto` = " & Strings.Left(cmbCentroCusto.SelectedItem.ToString, 3) & ", "
+        strSQL += "`id_centrocusto` = " & Split(cmbCentroCusto.SelectedItem.ToString, " - ")(0) & ", "
         strSQL += "`data_drm` = '" & Format(txtDataDocumento.Value, "yyyy-MM-dd") & "', "
         strSQL += "`id_usuario_drm` = " & usuario.id & ", "
         strSQL += "`almox` = 'OB', "
@@ -203,7 +203,7 @@ Partial Public Class frmFabricacao
         strSQL += "`id_setor` = " & txtIdSetor.Text & ", "
         strSQL += "`natureza` = '" & EscaparTexto(natTipo) & "', "
         'Centro de custos
-        strSQL += "`id_centro_custo` = " & Strings.Left(cmbCentroCusto.SelectedItem.ToString, 3) & ", "
+        strSQL += "`id_centro_custo` = " & Split(cmbCentroCusto.SelectedItem.ToString, " - ")(0) & ", "
         strSQL += "`tipo_ordem` = '" & EscaparTexto(txtTipoOrdem.Text) & "' "
         If txtCodigoSaida.Text <> "" Then strSQL += "WHERE `id` = " & txtCodigoSaida.Text & " "
         If Executar(strSQL) Then
