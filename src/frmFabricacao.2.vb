@@ -67,7 +67,7 @@ Partial Public Class frmFabricacao
                     msg &= "`valor_total` = " & SetDoubleMySql(item.SubItems(7).Text) & ", "
                     msg &= "`uc` = " & item.SubItems(4).Text & " "
                     If Executar(msg, True, True, 0) Then
-                        Executar("UPDATE `fabricacao` SET `descricao` = 'FABRICAÇÃO DE " & EscaparTexto(txtDescricaoEstrutura.Text) & " (" & EscaparTexto(txtIdentEstrutura.Text) & ")', `id_estrutura` = " & txtCodigoEstrutura.Text & ", `ident_estrutura` = '" & EscaparTexto(txtIdentEstrutura.Text) & "', `descricao_estrutura` = '" & EscaparTexto(txtDescricaoEstrutura.Text) & "' WHERE `id` = " & txtCodigo.Text & " ", True, True, 0)
+                        Executar("UPDATE `fabricacao` SET `descricao` = 'FABRICAÇÃO DE " & EscaparTexto(txtDescricaoEstrutura.Text) & " (" & EscaparTexto(txtIdentEstrutura.Text) & ")', `id_estrutura` = " & txtCodigoEstrutura.Text & ", `ident_estrutura` = '" & EscaparTexto(txtIdentEstrutura.Text) & "', `descricao_estrutura` = '" & EscaparTexto(txtDescricaoEstrutura.Text) & "' WHERE `id` = " & txtCodigoPrincipal.Text & " ", True, True, 0)
                     End If
                 Next item
 
@@ -127,9 +127,9 @@ Partial Public Class frmFabricacao
                         ImpEntrada(txtCodigoEntrada.Text, txtCodigoPrincipal.Text)
                     End If
 
-                    Executar("UPDATE `fabricacao` SET `data_efetivacao` = '" & Format(DataAtiva, "yyyy-MM-dd") & "' WHERE `id` = " & txtCodigo.Text & " ", True, True, 0)
+                    Executar("UPDATE `fabricacao` SET `data_efetivacao` = '" & Format(DataAtiva, "yyyy-MM-dd") & "' WHERE `id` = " & txtCodigoPrincipal.Text & " ", True, True, 0)
 
-                    LocalizarFabricacao(txtCodigo.Text, False)
+                    LocalizarFabricacao(txtCodigoPrincipal.Text, False)
 
                     Executar("delete from ordem_proc where id_docto=" & txtCodigoPrincipal.Text & " and data_docto='" & Format(DataAtiva, "yyyy-MM-dd") & "' and tipo='F' and regional=" & intRegional, True, True, 0)
 
