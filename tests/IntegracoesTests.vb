@@ -241,9 +241,9 @@ Public Class IntegracoesTests
             End Using
             Assert.Equal({"Arquivo exportado com sucesso!"}, textos)
             Dim linhas As String() = IO.File.ReadAllLines(IO.Path.Combine(pasta, "NF_2026-12-01_2026-12-31_.TXT"))
-            ' The header sums the IPI of the items whose IPI counts in the ICMS base; the item adds its ICMS to its value.
+            ' The header sums the items' IPI; the item adds its ICMS to its value.
             Assert.Contains("|777|777|05/12/2026|04/12/2026|", linhas(0))
-            Assert.Contains("|1|1,00|5,00|", linhas(0))
+            Assert.Contains("|1|5,00|5,00|", linhas(0))
             Assert.StartsWith("2|" & id & "|||85444900|0|12,00|||M|10,00|", linhas(1))
             Assert.Contains("|130,00|5,00|", linhas(1))
             tela.Close()
