@@ -13,6 +13,7 @@ Public Class IntegracoesTests
     Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private ReadOnly id As Integer = 960000 + New Random().Next(1, 9999)
     Private ReadOnly limpeza As New List(Of String)
+    Private ReadOnly conexao As String() = {modPrincipal.mySqlHostName, modPrincipal.mySqlPort, modPrincipal.mySqlUserName, modPrincipal.mySqlPassWord, modPrincipal.strBancoDados}
 
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
@@ -29,7 +30,22 @@ Public Class IntegracoesTests
         For i As Integer = limpeza.Count - 1 To 0 Step -1
             modMySQL.Executar(limpeza(i), False, False, 0)
         Next
+        modPrincipal.mySqlHostName = conexao(0)
+        modPrincipal.mySqlPort = conexao(1)
+        modPrincipal.mySqlUserName = conexao(2)
+        modPrincipal.mySqlPassWord = conexao(3)
+        modPrincipal.strBancoDados = conexao(4)
         Thread.CurrentThread.CurrentCulture = culturaAnterior
+    End Sub
+
+    ''' What the login and the choice of company set: the connection that the return's safety
+    ''' backup hands on to mysqldump.
+    Private Shared Sub ConexaoDoLogin()
+        modPrincipal.mySqlHostName = BancoTeste.Servidor
+        modPrincipal.mySqlPort = "3306"
+        modPrincipal.mySqlUserName = BancoTeste.Usuario
+        modPrincipal.mySqlPassWord = BancoTeste.Senha
+        modPrincipal.strBancoDados = "almox_matriz"
     End Sub
 
     ''' Runs comando; desfazer, when given, runs when the test ends (in reverse order).
@@ -266,6 +282,7 @@ Public Class IntegracoesTests
         ' A regional of its own, so that only its balances and closings go back.
         modPrincipal.intRegional = 90 + id Mod 9
         modPrincipal.strNomeEmpresa = "matriz"
+        ConexaoDoLogin()
         modPrincipal.DataAtiva = New Date(2026, 12, 10)
         Dim foto As String = "material_matriz_" & modPrincipal.intRegional & "_20261205"
         Sql("CREATE TABLE almox.`" & foto & "` LIKE material_detalhe", "DROP TABLE IF EXISTS almox.`" & foto & "`")
