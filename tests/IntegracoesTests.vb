@@ -307,6 +307,36 @@ Public Class IntegracoesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub RetornarFechamentoAnteriorDesfazAsDevolucoesDasSaidasDepoisDoDia()
+        modPrincipal.intRegional = 90 + id Mod 9
+        modPrincipal.strNomeEmpresa = "matriz"
+        ConexaoDoLogin()
+        modPrincipal.DataAtiva = New Date(2026, 12, 10)
+        Dim foto As String = "material_matriz_" & modPrincipal.intRegional & "_20261205"
+        Sql("CREATE TABLE almox.`" & foto & "` LIKE material_detalhe", "DROP TABLE IF EXISTS almox.`" & foto & "`")
+        Sql("INSERT INTO fechamento_diario (regional, data_ativa) VALUES (" & modPrincipal.intRegional & ", '2026-12-10')", "DELETE FROM fechamento_diario WHERE regional = " & modPrincipal.intRegional)
+        ' An exit of the 7th, 2 of whose 5 units came back by a return entry of the 8th.
+        Dim saida As Integer = Inserir("INSERT INTO saida (data_requisicao, data_saida, almox, natureza, id_regional) VALUES ('2026-12-07', '2026-12-07', 'OB', 'Normal', " & modPrincipal.intRegional & ")", "saida")
+        Sql("INSERT INTO saida_det (id_saida, id_material, descricao, unidade, quantidade_requisitada, quantidade_saida, quantidade_devolvida) VALUES (" & saida & ", " & id & ", 'Cabo', 'M', 5, 5, 2)",
+            "DELETE FROM saida_det WHERE id_saida = " & saida)
+        Dim entrada As Integer = Inserir("INSERT INTO entrada (data_entrada, almox, natureza, regional, id_saida) VALUES ('2026-12-08', 'OB', 'Devolução', " & modPrincipal.intRegional & ", " & saida & ")", "entrada")
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade) VALUES (" & entrada & ", " & id & ", 'Cabo', 'M', 2)", "DELETE FROM entrada_det WHERE id_entrada = " & entrada)
+        Using principal As New frmPrincipal
+            Dim tela = PeloMenu(Of frmFechamentoDiarioVoltarDia)(principal, "RetornarFechamentoAnteriorToolStripMenuItem1")
+            tela.txtMesAno.Value = New Date(2026, 12, 1)
+            tela.btPesquisar.PerformClick()
+            tela.listDia.Items(0).Selected = True
+            Dim textos = Mensagens(Sub() tela.btProcessar.PerformClick())
+            Assert.Contains(textos, Function(t) t.StartsWith("Retorno concluído com sucesso!"))
+            tela.Close()
+        End Using
+        ' Both go back to unposted, and the exit no longer counts the units returned.
+        Assert.True(IsDBNull(Valor("SELECT data_saida FROM saida WHERE id = " & saida)))
+        Assert.True(IsDBNull(Valor("SELECT data_entrada FROM entrada WHERE id = " & entrada)))
+        Assert.Equal(0.0, CDbl(Valor("SELECT quantidade_devolvida FROM saida_det WHERE id_saida = " & saida)))
+    End Sub
+
     ''' A supplier, a purchase natureza, the accounts of the chart (contab) and a local order that
     ''' points at its order in Vida: what a DRM of Compras rests on. Returns the natureza and the order.
     Private Function PrepararCompra(almox As String) As Integer()
