@@ -496,6 +496,35 @@ Public Class SchemaJobsTests
     End Sub
 
     <Fact>
+    Public Sub FechamentoDiarioGuardaOSaldoAnteriorDeUmAlmoxSemMovimentoNoDia()
+        Dim regional As Integer = 90000 + sufixo Mod 10000
+        Dim almox As String = NovoAlmox()
+        Executar("INSERT INTO regional (id, descricao) VALUES (" & regional & ", 'Regional teste')", "DELETE FROM regional WHERE id = " & regional)
+        ' The closing of the 4th left the almox with 100,00, and nothing moves it on the 5th.
+        Executar("INSERT INTO fechamento_diario (regional, data_fechada, data_ativa, almox, saldo) VALUES (" & regional & ", '2026-12-04', '2026-12-05', '" & almox & "', 100)",
+                 "DELETE FROM fechamento_diario WHERE regional = " & regional)
+        Executar("INSERT INTO plano_contas (almox, conta, regional) VALUES ('" & almox & "', '1.1.5." & sufixo & "', " & regional & ")", "DELETE FROM plano_contas WHERE regional = " & regional)
+        Executar("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, saldo_financeiro, preco_medio) VALUES (4711, '" & almox & "', " & regional & ", 10, 100, 10)",
+                 "DELETE FROM material_detalhe WHERE regional = " & regional)
+        For Each foto As String In {"material_matriz_" & regional & "_20261205", "material_transito_matriz_" & regional & "_20261205"}
+            limpeza.Add("DROP TABLE IF EXISTS `almox`.`" & foto & "`")
+        Next
+        modPrincipal.intRegional = regional
+        modPrincipal.strNomeEmpresa = "matriz"
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmFechamentoDiario
+            FecharMensagens(Sub() f.Show(dono))
+            FecharMensagens(Sub() f.btAnalisar.PerformClick())
+            FecharMensagens(Sub() f.btProcessar.PerformClick())
+            Assert.Equal("06/12/2026", f.txtDataFechamento.Text)
+            f.Close()
+        End Using
+        Assert.Equal(100.0, CDbl(Valor("SELECT saldo_anterior FROM fechamento_diario WHERE regional = " & regional & " AND almox = '" & almox & "' AND data_ativa = '2026-12-06'")))
+        Assert.Equal(100.0, CDbl(Valor("SELECT saldo FROM fechamento_diario WHERE regional = " & regional & " AND almox = '" & almox & "' AND data_ativa = '2026-12-06'")))
+    End Sub
+
+    <Fact>
     Public Sub ConsumoDeMateriaisListaAsSaidasDaFamilia()
         Dim gerador As New Random()
         Dim familia As Integer
