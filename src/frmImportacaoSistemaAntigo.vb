@@ -152,7 +152,7 @@ Public Class frmImportacaoSistemaAntigo
             tbl = "DELETE FROM `material` WHERE LEFT(LPAD(`id`, 5, '0'), 2) IN ("
 
             For Each f In listFamiliasAlmoxWin.CheckedItems
-                tbl &= "'" & textoSql(Microsoft.VisualBasic.Left(f, 2)) & "', "
+                tbl &= "'" & Format(CInt(Split(CStr(f), " - ")(0)), "00") & "', "
             Next
 
             tbl = Microsoft.VisualBasic.Left(tbl, tbl.Length - 2)
@@ -163,7 +163,7 @@ Public Class frmImportacaoSistemaAntigo
             tbl = "DELETE FROM `material_detalhe` WHERE LEFT(LPAD(`id`, 5, '0'), 2) IN ("
 
             For Each f In listFamiliasAlmoxWin.CheckedItems
-                tbl &= "'" & textoSql(Microsoft.VisualBasic.Left(f, 2)) & "', "
+                tbl &= "'" & Format(CInt(Split(CStr(f), " - ")(0)), "00") & "', "
             Next
 
             tbl = Microsoft.VisualBasic.Left(tbl, tbl.Length - 2)
