@@ -391,6 +391,28 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    ''' A nature numbered past 999: the document and its journal rows get that nature and its account.
+    <Fact>
+    Public Sub AlterarNaturezaGravaANaturezaEscolhidaNoDocumentoENoDiario()
+        Dim idNatureza As Integer = 8700000 + New Random().Next(99999)
+        Apagar("INSERT INTO natureza (id, descricao, tipo, almox, movimento, regional, conta_cred) VALUES (" & idNatureza & ", 'Natureza anterior', 'Natureza teste', 'ZN', 'E', 1, '2.2.2.01'), (" & idNatureza + 1 & ", 'Natureza nova', 'Natureza teste', 'ZN', 'E', 1, '2.2.2.02')")
+        Dim idEntrada As Integer = Inserir("INSERT INTO entrada (data_drm, almox, natureza, id_natureza, conta_cred, regional) VALUES ('2026-12-05', 'ZN', 'Natureza teste', " & idNatureza & ", '2.2.2.01', 1)")
+        Try
+            Apagar("INSERT INTO diario (id_docto, id_natureza, data, tipo, valor, almox, regional, conta_cred) VALUES (" & idEntrada & ", " & idNatureza & ", '2026-12-05', 'E', 10, 'ZN', 1, '2.2.2.01')")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmManutencaoConta)(principal, "AlterarNaturezaDeDocumentosToolStripMenuItem")
+                tela.LocalizarEntrada(idEntrada)
+                tela.cmbNatureza.SelectedIndex = tela.cmbNatureza.FindString(idNatureza + 1 & " - ")
+                Responder(Sub() tela.btSalvar.PerformClick(), "Yes")
+                tela.Close()
+            End Using
+            Assert.Equal(idNatureza + 1 & "/2.2.2.02", CStr(Valor("SELECT CONCAT_WS('/', id_natureza, conta_cred) FROM entrada WHERE id = " & idEntrada)))
+            Assert.Equal(idNatureza + 1 & "/2.2.2.02", CStr(Valor("SELECT CONCAT_WS('/', id_natureza, conta_cred) FROM diario WHERE tipo = 'E' AND id_docto = " & idEntrada)))
+        Finally
+            Apagar("DELETE FROM diario WHERE tipo = 'E' AND id_docto = " & idEntrada, "DELETE FROM entrada WHERE id = " & idEntrada, "DELETE FROM natureza WHERE id IN (" & idNatureza & ", " & idNatureza + 1 & ")", "ALTER TABLE natureza AUTO_INCREMENT = 1")
+        End Try
+    End Sub
+
     ''' An almox with one material of 10 in stock, for the inventory tests.
     Private Shared Function PrepararInventario(almox As String) As Integer
         Dim idMaterial As Integer = 940000 + New Random().Next(9999)
