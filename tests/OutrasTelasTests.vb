@@ -413,6 +413,33 @@ Public Class OutrasTelasTests
         End Try
     End Sub
 
+    ''' A line changed to UC on one entry, then another entry's code typed without Enter: Salvar
+    ''' writes the change to the entry that was loaded and leaves the typed one alone.
+    <Fact>
+    Public Sub AlterarComUcGravaNoDocumentoCarregado()
+        Dim idMaterial As Integer = 8710000 + New Random().Next(99999)
+        Apagar("INSERT INTO material (id, descricao, unidade, uc) VALUES (" & idMaterial & ", 'Medidor teste', 'UN', 0)")
+        Dim idCarregada As Integer = Inserir("INSERT INTO entrada (data_entrada, almox, natureza, regional) VALUES ('2026-12-05', 'ZU', 'Compras', 1)")
+        Dim idDigitada As Integer = Inserir("INSERT INTO entrada (data_entrada, almox, natureza, regional) VALUES ('2026-12-05', 'ZU', 'Compras', 1)")
+        Try
+            Apagar("INSERT INTO entrada_det (id_entrada, id_material, descricao, quantidade, uc) VALUES (" & idCarregada & ", " & idMaterial & ", 'Medidor teste', 1, 0), (" & idDigitada & ", " & idMaterial & ", 'Medidor teste', 1, 0)")
+            Using principal As New frmPrincipal
+                Dim tela = AbrirPeloMenu(Of frmManutencaoComUc)(principal, "MenuFerramentasAlterarComUcDocumentos")
+                tela.cmbTipo.SelectedItem = "Entrada"
+                tela.LocalizarEntrada(idCarregada)
+                tela.lvMateriais.Items(0).Selected = True
+                tela.cMenuUc.PerformClick()
+                tela.txtCodigo.Text = Format(idDigitada, "00000")
+                Responder(Sub() tela.btSalvar.PerformClick())
+                tela.Close()
+            End Using
+            Assert.Equal(1, CInt(Valor("SELECT uc FROM entrada_det WHERE id_entrada = " & idCarregada)))
+            Assert.Equal(0, CInt(Valor("SELECT uc FROM entrada_det WHERE id_entrada = " & idDigitada)))
+        Finally
+            Apagar("DELETE FROM entrada_det WHERE id_entrada IN (" & idCarregada & ", " & idDigitada & ")", "DELETE FROM entrada WHERE id IN (" & idCarregada & ", " & idDigitada & ")", "DELETE FROM material WHERE id = " & idMaterial)
+        End Try
+    End Sub
+
     ''' An almox with one material of 10 in stock, for the inventory tests.
     Private Shared Function PrepararInventario(almox As String) As Integer
         Dim idMaterial As Integer = 940000 + New Random().Next(9999)
