@@ -68,6 +68,44 @@ Public Class ConciliacaoTests
         End Try
     End Sub
 
+    ''' Searched from the 4th, the opening balance is the month's plus the entries of the 1st to the
+    ''' 3rd, and the list holds only the entries from the 4th on.
+    <Fact>
+    Public Sub SaldoAnteriorSomaOsLancamentosDoMesAntesDoInicio()
+        Dim limpeza As String() = {
+            "DELETE FROM contab.ctb_diario_details WHERE id_header IN (91903, 91904)",
+            "DELETE FROM contab.ctb_diario_header WHERE id_header IN (91903, 91904)",
+            "DELETE FROM contab.ctb_saldos WHERE conta = '9.9.9.02'",
+            "DELETE FROM plano_contas WHERE almox = 'ZD'",
+            "DELETE FROM configuracao WHERE parametro = 'integracao.bd.contab' AND descricao = 'teste'"}
+        For Each comando In limpeza
+            modMySQL.Executar(comando, False, False, 0)
+        Next
+        Try
+            Sql("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('integracao.bd.contab', 'contab', 'teste')")
+            Sql("INSERT INTO plano_contas (almox, conta) VALUES ('ZD', '9.9.9.02')")
+            Sql("INSERT INTO contab.ctb_saldos (PERIODO, conta, SALDOANTERIOR) VALUES ('2026-12-01', '9.9.9.02', 1000)")
+            Sql("INSERT INTO contab.ctb_diario_header (id_header, nr_lote, data_lcto, cod_ident) VALUES (91903, 'L2', '2026-12-03', '6'), (91904, 'L2', '2026-12-04', '6')")
+            Sql("INSERT INTO contab.ctb_diario_details (id_header, nr_conta, desc_hp, valor, tipo_lcto) VALUES (91903, '9.9.9.02', 'Antes do início', 111.11, 'D'), (91904, '9.9.9.02', 'No início', 222.22, 'C')")
+
+            Using principal As New frmPrincipal
+                principal.ConciliaçãoAlmoxXVidaXContábilToolStripMenuItem.PerformClick()
+                Dim tela As frmPesquisaContabilidade = principal.OwnedForms.OfType(Of frmPesquisaContabilidade)().Single()
+                tela.cmbConta.SelectedItem = "ZD - 9.9.9.02"
+                tela.txtDataInicio.Value = New Date(2026, 12, 4)
+                tela.btPesquisar.PerformClick()
+                Assert.Equal({"No início"}, Historicos(tela))
+                Assert.Equal("1.111,11", tela.lblSaldoAnterior.Text)
+                Assert.Equal("888,89", tela.lblSaldoAtual.Text)
+                tela.Close()
+            End Using
+        Finally
+            For Each comando In limpeza
+                modMySQL.Executar(comando, False, False, 0)
+            Next
+        End Try
+    End Sub
+
     Private Shared Function Historicos(tela As frmPesquisaContabilidade) As String()
         Return tela.lvContab.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text).ToArray()
     End Function
