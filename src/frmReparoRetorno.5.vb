@@ -121,7 +121,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                             strSQL += "`data_drm` = '" & Format(DataAtiva, "yyyy-MM-dd") & "', "
                             strSQL += "`id_usuario_drm` = " & usuario.id & ", "
                             strSQL += "`almox` = '" & TextoSql(txtAlmox.Text) & "', "
-                            strSQL += "`id_natureza` = " & Microsoft.VisualBasic.Left(cmbNaturezaEntrada.Text, 3) & ", "
+                            strSQL += "`id_natureza` = " & Split(cmbNaturezaEntrada.Text, "-")(0) & ", "
                             strSQL += "`natureza` = 'Reparo', "
 
                             If GroupBox7.Enabled = True Then
@@ -268,7 +268,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                             strSQL += "`almox` = 'MS', "
                         End If
 
-                        strSQL += "`id_natureza` = " & Microsoft.VisualBasic.Left(cmbNaturezaEntrada.Text, 3) & ", "
+                        strSQL += "`id_natureza` = " & Split(cmbNaturezaEntrada.Text, "-")(0) & ", "
                         strSQL += "`natureza` = 'Reparo', "
 
                         If GroupBox7.Enabled = True Then

@@ -180,9 +180,9 @@ Partial Public Class frmReparoRetorno
 
         mSQL = "SELECT `conta_cred`, `conta_deb` "
         mSQL &= "FROM `natureza` "
-        ' The natureza id is taken from the first three characters of the combo text, so every
-        ' item must begin with its three-character id; for "012 - Compra" the filter is id = 012.
-        mSQL &= "WHERE `id` = " & Mid(cmbNaturezaEntrada.Text, 1, 3) & " "
+        ' The natureza id is the combo text before its first "-"; for "012-Compra" the filter is
+        ' id = 012.
+        mSQL &= "WHERE `id` = " & Split(cmbNaturezaEntrada.Text, "-")(0) & " "
 
         If Consultar(mSQL, rst, True, False) Then
             If rst.RecordCount > 0 Then
