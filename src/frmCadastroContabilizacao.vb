@@ -220,9 +220,9 @@ Public Class frmCadastroContabilizacao
         Dim sql As String
         If cmbAlmox.SelectedIndex = -1 Then Exit Sub
 
-        ' The natureza id is the first three characters of the combo text and the store code the
-        ' first two. Only entry movements ('E') of the current regional are matched.
-        sql = "SELECT `id`,`conta_deb`,`conta_cred`,`descricao` FROM natureza WHERE `id` = '" & EscaparSql(Mid(cmbNatureza.Text, 1, 3))
+        ' The natureza id is the combo text before its first "-" and the store code the first two
+        ' characters. Only entry movements ('E') of the current regional are matched.
+        sql = "SELECT `id`,`conta_deb`,`conta_cred`,`descricao` FROM natureza WHERE `id` = '" & EscaparSql(Trim(Split(cmbNatureza.Text, "-")(0)))
         sql += "' AND `almox` = '" & EscaparSql(Strings.Left(cmbAlmox.Text, 2))
         sql += "' AND `movimento` = 'E' "
         sql += "and regional=" & intRegional
