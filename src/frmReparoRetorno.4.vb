@@ -58,7 +58,7 @@ Partial Public Class frmReparoRetorno
 
     Public Sub LocalizarReparo(ByVal pId As Integer, ByVal tipo As String, Optional ByVal ReProcessamento As Boolean = False, Optional ByVal pSomenteMateriais As Boolean = False)
         ' A repair with no report gives 0 here and skips the value update.
-        Dim idLaudo As Double = GetValorCampoTabela("id_laudo", "reparo", "id=" & pId, 0)
+        Dim idLaudo As Double = GetValorCampoTabela("id_laudo", "reparo", IIf(tipo = "E", "id=", "id_saida=") & pId, 0)
 
         ' O processamento abaixo replica os valores de custo do material em processo de reparo no motivo detalhado
 

@@ -431,7 +431,7 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
         End If
 
         If Reprocessamento = False Then
-            LocalizarReparo(CInt(txtCodigoAux.Text), Microsoft.VisualBasic.Left(cmbTipo.Text, 1), False, False)
+            LocalizarReparo(CInt(txtCodigo.Text), Microsoft.VisualBasic.Left(cmbTipo.Text, 1), False, False)
         End If
     End Sub
 
