@@ -232,7 +232,11 @@ Partial Public Class frmReparoRetorno : Inherits System.Windows.Forms.Form
                                             strSQL += "`id_usuario_entrada` = " & usuario.id & ", "
                                             strSQL += "`data_hora_entrada` = '" & Format(Now(), "yyyy-MM-dd HH:mm:ss") & "' "
                                             strSQL += "WHERE `id_reparo` = " & txtCodigoAux.Text & " "
-                                            strSQL += "AND `id_material` = " & DataGridViewRow.Cells("Column2").Value & " "
+                                            If rbDestinoAlmoxarifado.Checked Then
+                                                strSQL += "AND `id_material` = " & DataGridViewRow.Cells("Column2").Value & " "
+                                            Else
+                                                strSQL += "AND `id_material_sucata` = " & DataGridViewRow.Cells("Column2").Value & " "
+                                            End If
                                             strSQL += "AND `id_sub` = " & DataGridViewRow.Cells("Column3").Value & " "
 
                                             Executar(strSQL, True, True, 0)
