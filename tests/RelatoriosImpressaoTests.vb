@@ -202,6 +202,29 @@ Public Class RelatoriosImpressaoTests
     End Sub
 
     <Fact>
+    Public Sub ConsumoDeMateriaisDeixaALinhaDeOutroUsuario()
+        Sql("INSERT INTO familia (id, descricao) VALUES (" & Familia & ", 'Família T932')")
+        limpar.Add("DELETE FROM familia WHERE id = " & Familia)
+        limpar.Add("DELETE FROM tmp_rel_matconsumido WHERE id_usuario = 1")
+        limpar.Add("DELETE FROM tmp_rel_matconsumido_det WHERE id_usuario = 1")
+        ' Another user's run of the same family and month left its line of Mat1 in sub-order 01.
+        Dim outra = Inserir("tmp_rel_matconsumido_det", "id_usuario, id_material, descricao, quantidade_saida, subordem, anomes", "2, " & Mat1 & ", 'Poste', 9, '01', 202612")
+        Dim s = Inserir("saida", "data_requisicao, data_saida, almox, natureza, ordem, subordem, id_ordem, id_regional", "'2026-12-15', '2026-12-15', 'Y7', 'Normal', 'T932', '01', 1, 1")
+        limpar.Add("DELETE FROM saida_det WHERE id_saida = " & s)
+        Sql("INSERT INTO saida_det (id_saida, id_material, descricao, quantidade_saida) VALUES (" & s & ", " & Mat1 & ", 'Poste', 4)")
+
+        Using principal As New frmPrincipal
+            Dim tela = Abrir(Of frmRelatorioConsumoMateriais)(principal, Function(p) p.ConsumoDeMateriaisToolStripMenuItem)
+            tela.cmbFamilia.SelectedIndex = tela.cmbFamilia.FindString(Familia & " - ")
+            FecharMensagens(Sub() tela.btImprimir.PerformClick())
+
+            Assert.Empty(mensagens)
+            Assert.Equal({4.0}, RelatorioAberto().Dados(0).Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("quantidade_saida"))).ToArray())
+        End Using
+        Assert.Equal("2|9", Valor("SELECT CONCAT(id_usuario, '|', quantidade_saida) FROM tmp_rel_matconsumido_det WHERE id = " & outra))
+    End Sub
+
+    <Fact>
     Public Sub NotasDaVersaoMostramOHistoricoComSeusAcentos()
         ' The build puts historico.txt beside the program; xunit runs a shadow copy of it elsewhere.
         Dim historico As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "historico.txt")
