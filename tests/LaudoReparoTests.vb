@@ -479,4 +479,34 @@ Public Class LaudoReparoTests
         alterar.Close()
     End Sub
 
+    <Fact>
+    Public Sub RetornoReparo_ValoresDoLaudoSoNasLinhasDoProprioReparo()
+        ' A laudo sent to repair (R) whose line values the return copies into its repair's lines.
+        Dim material As Integer = 9400000 + New Random().Next(99999)
+        Dim laudo As Integer = Inserir("INSERT INTO laudo (data, descricao, enviado_para, regional) VALUES ('2026-12-04', 'Laudo R " & sufixo & "', 'R', 1)", "")
+        limpeza.Add("DELETE FROM laudo WHERE id = " & laudo)
+        Inserir("INSERT INTO laudo_det (id, id_material_origem, quantidade_origem, valor_origem, valor_total_origem) VALUES (" & laudo & ", " & material & ", 2, 100, 300)",
+                "DELETE FROM laudo_det WHERE id = " & laudo)
+        ' Its repair, and another repair (of no laudo) of the same material.
+        Dim reparos As New List(Of Integer)
+        For Each idLaudo As Integer In {laudo, 0}
+            Dim reparo As Integer = Inserir("INSERT INTO reparo (data, data_envio, id_saida, id_laudo, almox, regional) VALUES ('2026-12-04', '2026-12-04', 0, " & idLaudo & ", 'OB', 1)", "")
+            limpeza.Add("DELETE FROM reparo WHERE id = " & reparo)
+            Inserir("INSERT INTO reparo_det (id_reparo, id_sub, id_material, descricao_material, quantidade_saida, valor_unitario, valor_total) VALUES (" & reparo & ", 1, " & material & ", 'Religador " & sufixo & "', 1, 7, 7)",
+                    "DELETE FROM reparo_det WHERE id_reparo = " & reparo)
+            reparos.Add(reparo)
+        Next
+
+        Dim retorno As New frmReparoRetorno
+        retorno.Show(dono)
+        retorno.txtCodigo.Text = reparos(0).ToString
+        Tecla(retorno.txtCodigo, Keys.Enter)
+        Assert.Equal(1, retorno.DataGridView1.Rows.Count)
+        ' The laudo's unit value (100 / 2) and total (300 / 2) in its repair's line ...
+        Assert.Equal("50|150", Valor("SELECT CONCAT(valor_unitario, '|', valor_total) FROM reparo_det WHERE id_reparo = " & reparos(0)))
+        ' ... and the other repair's line as it was.
+        Assert.Equal("7|7", Valor("SELECT CONCAT(valor_unitario, '|', valor_total) FROM reparo_det WHERE id_reparo = " & reparos(1)))
+        retorno.Close()
+    End Sub
+
 End Class
