@@ -509,4 +509,18 @@ Public Class LaudoReparoTests
         retorno.Close()
     End Sub
 
+    <Fact>
+    Public Sub AlterarIdentificacao_SemEPRNaoAbreAIdentificacao()
+        Dim alterar As New frmReparoEnvioAlterarIndividualizacao
+        alterar.Show(dono)
+        Dim abertas As New List(Of Form)
+        Mensagens(Sub() alterar.btAlterar.PerformClick(),
+                  Sub(d)
+                      abertas.Add(d)
+                      d.Close()
+                  End Sub)
+        Assert.Empty(abertas)
+        alterar.Close()
+    End Sub
+
 End Class
