@@ -135,4 +135,26 @@ Public Class EntradaPagarTests
         Assert.Equal(New Date(2026, 12, 9), CDate(Valor("SELECT data_entrada FROM entrada WHERE id = " & entrada)))
     End Sub
 
+    ''' A DRM with two due dates of its transport: the transport's payable (exportarFinanceiroTransp)
+    ''' gets one due date for each of them.
+    <Fact>
+    Public Sub DRMComDoisVencimentosDoTransporte_Efetivada_ContaAPagarDoTransporteTemOsDoisVencimentos()
+        Sql("INSERT INTO entrada (data_drm, data_nf, almox, natureza, id_natureza, numero_nf, serie_nf, id_fornecedor, nome_fornecedor, valor_nf, regional, historico_nf, conta_deb, conta_cred, conta_deb_fornec, conta_cred_fornec) " &
+            "SELECT '" & Format(modPrincipal.DataAtiva, "yyyy-MM-dd") & "', '" & Format(modPrincipal.DataAtiva, "yyyy-MM-dd") & "', '" & almox & "', 'Compras', id, '" & id & "', '1', " & id & ", 'Fornecedor " & id & "', 5960, 1, 'Compra de cabos', conta_deb, conta_cred, conta_deb, conta_cred FROM natureza WHERE almox = '" & almox & "'")
+        Dim entrada As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, valor_total_semimposto) VALUES (" & entrada & ", " & id & ", 'Cabo', 'M', 10, 596, 5960, 5960)")
+        Dim vencimento As String = Format(modPrincipal.DataAtiva.AddDays(30), "yyyy-MM-dd")
+        Sql("INSERT INTO entrada_det_transp_venc (id_entrada, numero_nf, data_vencimento, valor, fornecedor) VALUES (" & entrada & ", '" & id & "', '" & vencimento & "', 30, " & id & "), (" & entrada & ", '" & id & "', '" & vencimento & "' + INTERVAL 30 DAY, 20, " & id & ")",
+            "DELETE FROM entrada_det_transp_venc WHERE id_entrada = " & entrada)
+        For Each tabela As String In {"vencimentos` WHERE `IdLancamentos", "pagarvalor` WHERE `IdLancamento"}
+            limpeza.Add("DELETE FROM financeiro_melvodex.`" & tabela & "` IN (SELECT IdLancamento FROM financeiro_melvodex.pagar WHERE id_origemtransp = " & entrada & ")")
+        Next
+        limpeza.Add("DELETE FROM financeiro_melvodex.pagar WHERE id_origemtransp = " & entrada)
+        Using principal As New frmPrincipal
+            Efetivar(principal, entrada)
+        End Using
+        Assert.Equal("50|2|50", Valor("SELECT CONCAT_WS('|', p.ValorDocumento, (SELECT COUNT(*) FROM financeiro_melvodex.vencimentos WHERE IdLancamentos = p.IdLancamento), " &
+                                      "(SELECT SUM(ValorPagar) FROM financeiro_melvodex.vencimentos WHERE IdLancamentos = p.IdLancamento)) FROM financeiro_melvodex.pagar p WHERE id_origemtransp = " & entrada))
+    End Sub
+
 End Class
