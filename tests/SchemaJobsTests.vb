@@ -399,6 +399,31 @@ Public Class SchemaJobsTests
     End Sub
 
     <Fact>
+    Public Sub TransferenciaParaSucataAcimaDoSaldoNaoEGravada()
+        Dim almox As String = NovoAlmox()
+        Dim origem As Integer = NovoMaterial("Transformador teste", "UN", almox, 3, 100)
+        Dim sucata As Integer = NovoMaterial("Sucata teste", "UN", "MS", 0, 10)
+        Executar("INSERT INTO natureza (descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES ('Sucata teste " & sufixo & "', 'Para Sucata', 'MS', 'T', 1, '3.9.1', '3.9.2'), " &
+                 "('Sucata transf " & sufixo & "', 'Entre Almox', 'MS', 'T', 1, '1.1.9', '1.1.1')", "DELETE FROM natureza WHERE descricao IN ('Sucata teste " & sufixo & "', 'Sucata transf " & sufixo & "')")
+        limpeza.Add("DELETE FROM transf_sucata WHERE id_origem = " & origem)
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaParaSucata
+            f.Show(dono)
+            f.cmbAlmox.SelectedItem = f.cmbAlmox.Items.Cast(Of Object).First(Function(i) CStr(i).StartsWith(almox & " - "))
+            f.LocalizarMaterialOrigem(origem)
+            f.txtQtdeOrigem.Text = "5"
+            f.LocalizarMaterialDestino(sucata)
+            ' 5 asked of a balance of 3: refused, and nothing leaves the warehouse.
+            Assert.Equal({"A quantidade a transferir deve ser maior que 0 e menor ou igual a 3!"}, FecharMensagens(Sub() f.btSalvar.PerformClick()))
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM transf_sucata WHERE id_origem = " & origem)))
+            Assert.Equal({3.0, 300.0, 100.0}, Saldo(origem, almox))
+            ' Closing takes the focus off the quantity, which warns of it again.
+            FecharMensagens(Sub() f.Close())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FabricacaoCanceladaDevolveOsMateriaisEGravaOsCancelamentos()
         Dim almox As String = NovoAlmox()
         ' The structure made by the fabrication is the only one in stock, so cancelling empties it.
