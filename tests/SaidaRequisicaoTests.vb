@@ -289,6 +289,23 @@ Public Class SaidaRequisicaoTests
     End Sub
 
     <Fact>
+    Public Sub NovaRM_ComOrdemQueNaoExiste_NaoESalva()
+        Dim frm As frmSaidaRequisicao = AbrirRM()
+        frm.btNovo.PerformClick()
+        frm.cmbAlmoxarifado.SelectedIndex = frm.cmbAlmoxarifado.FindString(Almox)
+        frm.cmbTipo.SelectedIndex = frm.cmbTipo.FindString("Normal")
+        frm.txtIdSetor.Text = idSetor
+        Tecla(frm.txtIdSetor, Keys.Enter)
+        ' An order code typed (not looked up) that no order has.
+        Dim semOrdem As Integer = 2000000000 + idMat
+        frm.txtIdOrdem.Text = semOrdem
+        Assert.Equal({"Ordem não localizada: " & semOrdem}, Responder(Sub() frm.btSalvar.PerformClick(), "Yes"))
+        Assert.Equal("", frm.txtCodigoAux.Text)
+        Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM saida WHERE id_ordem = " & semOrdem)))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub OrdemVida_PorCodigoEPesquisa_VemParaAOrdemDoAlmox()
         Sql("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('integracao.bd.vida', 'vida', 'RM teste')")
         Sql("INSERT INTO vida.cad_ordem (id_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem) VALUES (" & idMat & ", 'V" & idMat & "', '02', 'Ordem Vida RM', 'ODD')")
