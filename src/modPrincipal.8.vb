@@ -80,6 +80,10 @@ Partial Module modPrincipal
 
             MessageBox.Show("Ocorreu o Erro: " & Err.Description & " - Rotina: sCarregaComboGeral", "Aviso de Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
+        Finally
+
+            If oRs.State <> ADODB.ObjectStateEnum.adStateClosed Then oRs.Close()
+
         End Try
     End Sub
 
@@ -148,6 +152,11 @@ Partial Module modPrincipal
         Catch ex As Exception
 
             MessageBox.Show("Ocorreu o Erro: " & Err.Description & " - Rotina: sCarregaComboGeral", "Aviso de Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+        Finally
+
+            If oRs2.State <> ADODB.ObjectStateEnum.adStateClosed Then oRs2.Close()
+            If oRs.State <> ADODB.ObjectStateEnum.adStateClosed Then oRs.Close()
 
         End Try
     End Sub
