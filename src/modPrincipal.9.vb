@@ -115,7 +115,7 @@ Partial Module modPrincipal
                 'ENVIA E FINALIZA TABELA PAGAR
                 Executar(strConta, True, True, 0)
 
-                ' id_lancamento_pagar is used by the automatic cost-centre split below.
+                ' id_lancamento_pagar links the value, cost-centre and due-date rows below to this payable.
                 id_lancamento_pagar = getLastInsertID(strBD_Financeiro & ".pagar") 'VERIFICA O ID DO LANÇAMENTO INSERIDO
 
                 strConta = ""
@@ -133,10 +133,8 @@ Partial Module modPrincipal
                 strConta = strConta & ") "
 
                 strConta = strConta & "Select '1' As IdChave, 'VALOR DOCUMENTO' As Custo, '+' As Sinal, "
-                ' IdLancamento comes from the highest IdLancamento in pagar, not from
-                ' id_lancamento_pagar. The value written therefore depends on that maximum when
-                ' the statement runs.
-                strConta = strConta & "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, valor As Valor, "
+                ' IdLancamento comes from id_lancamento_pagar, the payable just inserted.
+                strConta = strConta & id_lancamento_pagar & " As IdLancamento, valor As Valor, "
                 strConta = strConta & "'" & usuario.id & "' AS IdUsuario, "
                 strConta = strConta & "CURRENT_TIMESTAMP AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
                 strConta = strConta & " From entrada_det_custo "
@@ -222,7 +220,7 @@ Partial Module modPrincipal
                         strConta = strConta & "'" & IIf(strIdCentroCusto = "", 0, strIdCentroCusto) & "' As IdCentroCusto, "
                         strConta = strConta & "'" & escaparTextoSQL(strCodCentroCusto) & "' As codigo , "
                         strConta = strConta & "'" & escaparTextoSQL(strDescCentroCusto) & "' As descricao, "
-                        strConta = strConta & "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, "
+                        strConta = strConta & id_lancamento_pagar & " As IdLancamento, "
                         strConta = strConta & " " & Replace(Replace(Valor_tributo, ".", ""), ",", ".") & " As ValorCentroCusto, "
                         strConta = strConta & " '" & usuario.id & "' AS IdUsuario, "
                         strConta = strConta & "CURRENT_TIMESTAMP AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
@@ -413,9 +411,8 @@ Partial Module modPrincipal
             strConta = strConta & ") "
 
             If IncluindoPagar = True Then
-                ' Inserting reads the highest IdLancamento in pagar, and updating uses the known
-                ' id_lancamento_pagar.
-                strConta = strConta & "Select (SELECT MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) AS IdLancamento, "
+                ' Inserting and updating both use the known id_lancamento_pagar.
+                strConta = strConta & "Select " & id_lancamento_pagar & " AS IdLancamento, "
             Else
                 strConta = strConta & "Select '" & id_lancamento_pagar & "' AS IdLancamento, "
             End If
