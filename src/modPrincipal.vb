@@ -337,8 +337,9 @@ Partial Module modPrincipal
             cnSuporte.ConnectionString = "Driver={MySQL ODBC 3.51 Driver};Server=suporte.example;Port=3306;Database=registro_erros;User=<DB_USER>;Password=<DB_PASSWORD>;Option=3;"
             cnSuporte.Open()
             cnSuporte.Execute("INSERT INTO `erro` SET " & f_sSql)
-            cnSuporte.Close()
         Catch ex As Exception
+        Finally
+            If cnSuporte.State <> ADODB.ObjectStateEnum.adStateClosed Then cnSuporte.Close()
         End Try
     End Sub
     Public Function validaCnpj(cnpj As String) As Boolean
