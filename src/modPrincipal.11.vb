@@ -120,13 +120,13 @@ Partial Module modPrincipal
 
                 If origem = "SERVICOS" Then
                     sSQL = sSQL & "SELECT id_custo AS IdChave, descricao_custo  AS Custo, sinal AS Sinal, "
-                    sSQL = sSQL & "(Select MAX(IdLancamento) FROM " & Modulos.classPrincipal.strBD_Financeiro & ".pagar) As IdLancamento, valor As valor, "
+                    sSQL = sSQL & idLancamento & " As IdLancamento, valor As valor, "
                 ElseIf origem = "SERVICOS_M" Then
                     sSQL = sSQL & "Select '1' As IdChave, 'VALOR DOCUMENTO' As Custo, '+' As Sinal, "
-                    sSQL = sSQL & "(Select MAX(IdLancamento) FROM " & Modulos.classPrincipal.strBD_Financeiro & ".pagar) As IdLancamento, valor, "
+                    sSQL = sSQL & idLancamento & " As IdLancamento, valor, "
                 Else
                     sSQL = sSQL & "Select '1' As IdChave, 'VALOR DOCUMENTO' As Custo, '+' As Sinal, "
-                    sSQL = sSQL & "(Select MAX(IdLancamento) FROM " & Modulos.classPrincipal.strBD_Financeiro & ".pagar) As IdLancamento, CASE WHEN valor_total_financeiro = 0 THEN valor_nf ELSE valor_total_financeiro END AS Valor, "
+                    sSQL = sSQL & idLancamento & " As IdLancamento, CASE WHEN valor_total_financeiro = 0 THEN valor_nf ELSE valor_total_financeiro END AS Valor, "
                 End If
 
 
@@ -245,7 +245,7 @@ Partial Module modPrincipal
                         sSQL = sSQL & "'" & EscaparTextoSQL(CentroCusto) & "' As codigo , "
                         sSQL = sSQL & "'" & EscaparTextoSQL(descCentroCusto) & "' As descricao, "
                         sSQL = sSQL & "2 As tabela, "
-                        sSQL = sSQL & "(Select MAX(IdLancamento) FROM " & Modulos.classPrincipal.strBD_Financeiro & ".pagar) As IdLancamento, "
+                        sSQL = sSQL & idLancamento & " As IdLancamento, "
                         If origem = "SERVICOS" Or origem = "SERVICOS_M" Then
                             sSQL = sSQL & "valor_nf AS ValorCentroCusto, "
                         Else
@@ -290,7 +290,7 @@ Partial Module modPrincipal
                                     sSQL = sSQL & "`Descricao`='" & EscaparTextoSQL(rsCentroCusto("descricao").Value) & "',"
 
                                     sSQL = sSQL & "`tabela`=2,"
-                                    sSQL = sSQL & "`IdLancamento`=(Select MAX(IdLancamento) FROM " & Modulos.classPrincipal.strBD_Financeiro & ".pagar),"
+                                    sSQL = sSQL & "`IdLancamento`=" & idLancamento & ","
                                     sSQL = sSQL & "`ValorCentroCusto`=" & Replace(rsCentroCusto("valor_nf").Value, ",", ".") & ", "
                                     sSQL = sSQL & "`idusuario`=" & usuario.id & ", "
                                     sSQL = sSQL & "`dataInclusao`= CURRENT_TIMESTAMP "
@@ -342,7 +342,7 @@ Partial Module modPrincipal
                                     sSQL = sSQL & "`Descricao`='" & EscaparTextoSQL(rsCentroCusto("descricao").Value) & "',"
 
                                     sSQL = sSQL & "`tabela`=2,"
-                                    sSQL = sSQL & "`IdLancamento`=(Select MAX(IdLancamento) FROM " & Modulos.classPrincipal.strBD_Financeiro & ".pagar),"
+                                    sSQL = sSQL & "`IdLancamento`=" & idLancamento & ","
                                     sSQL = sSQL & "`ValorCentroCusto`=" & Replace(vlrc, ",", ".") & ", "
                                     sSQL = sSQL & "`idusuario`=" & usuario.id & ", "
                                     sSQL = sSQL & "`dataInclusao`= CURRENT_TIMESTAMP "
@@ -588,7 +588,7 @@ Partial Module modPrincipal
             sSQL = sSQL & ") "
 
             If resp = True Then
-                sSQL = sSQL & "Select (SELECT MAX(IdLancamento) FROM " & Modulos.classPrincipal.strBD_Financeiro & ".pagar) AS IdLancamento, "
+                sSQL = sSQL & "Select " & idLancamento & " AS IdLancamento, "
             Else
                 sSQL = sSQL & "Select '" & idLancamento & "' AS IdLancamento, "
             End If
