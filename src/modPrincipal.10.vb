@@ -90,6 +90,7 @@ Partial Module modPrincipal
                 sql = sql & "From entrada "
                 sql = sql & "WHERE id = " & id
                 Executar(sql, True, True, 0)
+                idLancamento = getLastInsertID(strBD_Financeiro & ".pagar") 'ID DO LANÇAMENTO INSERIDO
                 sql = ""
                 'pagarValor
                 sql = "INSERT INTO "
@@ -104,9 +105,8 @@ Partial Module modPrincipal
                 sql = sql & "DataAlteracao "
                 sql = sql & ") "
                 sql = sql & "Select '1' As IdChave, 'VALOR DOCUMENTO' As Custo, '+' As Sinal, "
-                ' The key is the highest IdLancamento in pagar, which is expected to be the row
-                ' inserted just above in this transaction.
-                sql = sql & "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, '" & SetDoubleMySql(valorDocumentoNota) & "' As Valor, "
+                ' The key is idLancamento, the payable inserted just above.
+                sql = sql & idLancamento & " As IdLancamento, '" & SetDoubleMySql(valorDocumentoNota) & "' As Valor, "
                 sql = sql & "'" & usuario.id & "' AS IdUsuario, "
                 sql = sql & "CURRENT_TIMESTAMP AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
                 sql = sql & "From entrada "
@@ -189,7 +189,7 @@ Partial Module modPrincipal
                         If inserir = True Then
                             ' A new payable takes the id just created; an existing one keeps its
                             ' own id.
-                            sql = sql & "Select (SELECT MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) AS IdLancamento, "
+                            sql = sql & "Select " & idLancamento & " AS IdLancamento, "
                         Else
                             sql = sql & "Select '" & idLancamento & "' AS IdLancamento, "
                         End If
