@@ -305,10 +305,12 @@ Public Class EntradaNFeTests
             Using relogio As New Windows.Forms.Timer With {.Interval = 50}
                 AddHandler relogio.Tick,
                     Sub()
-                        aberto = Application.OpenForms.OfType(Of FrmEditorFiscalDRM)().FirstOrDefault()
-                        If aberto IsNot Nothing Then
-                            fornecedor = aberto.txtDescrFornecedor.Text
-                            aberto.Close()
+                        ' A tick that comes after the close must not reset aberto.
+                        Dim editor = Application.OpenForms.OfType(Of FrmEditorFiscalDRM)().FirstOrDefault()
+                        If editor IsNot Nothing Then
+                            aberto = editor
+                            fornecedor = editor.txtDescrFornecedor.Text
+                            editor.Close()
                         End If
                     End Sub
                 relogio.Start()
