@@ -49,7 +49,7 @@ Partial Public Class frmEntradaNFServicos
         ' The month-closing check applies only when the screen runs in "compras" mode.
         If frmPrincipal.almox_compras_projeto = "compras" Then
             If (VerificarFechamento(sMsgFech) = False) Then
-                MsgBox(sMsgFech, 48, "Informação requerida")
+                MsgBox(sMsgFech, MsgBoxStyle.Exclamation, "Informação requerida")
                 Exit Sub
             End If
         End If
@@ -785,7 +785,7 @@ Partial Public Class frmEntradaNFServicos
                     If salvarRegistroReinf4020(msg_val) = False Then
                         MsgBox("Salvo com Sucesso! ", MsgBoxStyle.Information, "Sucesso!")
                         If msg_val <> "Sem informação de tributos" Then
-                            MsgBox(msg_val, 48, "Atenção")
+                            MsgBox(msg_val, MsgBoxStyle.Exclamation, "Atenção")
                         End If
                     Else
                         MsgBox("Salvo com Sucesso!", MsgBoxStyle.Information, "Sucesso!")
