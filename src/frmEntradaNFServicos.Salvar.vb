@@ -753,7 +753,7 @@ Partial Public Class frmEntradaNFServicos
                                         ' When contabiliza.pcc.pagamento is "S", lines whose code
                                         ' equals one of the four codes from buscarCodigoPCC are
                                         ' not exported here.
-                                        If CInt(pIR) <> CInt(lsvitem.Items(contaCusto).SubItems(0).Text) And CInt(pCSLL) <> CInt(lsvitem.Items(contaCusto).SubItems(0).Text) And CInt(pCOFINS) <> CInt(lsvitem.Items(contaCusto).SubItems(0).Text) And CInt(pPIS) <> CInt(lsvitem.Items(contaCusto).SubItems(0).Text) Then
+                                        If pIR <> CInt(lsvitem.Items(contaCusto).SubItems(0).Text) And pCSLL <> CInt(lsvitem.Items(contaCusto).SubItems(0).Text) And pCOFINS <> CInt(lsvitem.Items(contaCusto).SubItems(0).Text) And pPIS <> CInt(lsvitem.Items(contaCusto).SubItems(0).Text) Then
                                             exportarFinanceiro_tributos(txtCodigoAux.Text, Me.dtLancamento.Value, CDbl(lsvitem.Items(contaCusto).SubItems(0).Text), CDbl(lsvitem.Items(contaCusto).SubItems(5).Text), txtNumeroNF.Text, lsvitem.Items(contaCusto).SubItems(3).Text, SetStringMySql(txtDescricaoFornecedor.Text, False))
                                         End If
                                     Else
