@@ -564,8 +564,7 @@ Partial Public Class frmEntradaNFServicos
                     txtCodigoAux.Text = auto_inc_uc
                     ' "DRS" in the history gets total_entrada appended. This is the MAX id read
                     ' from `entrada`, not the id just assigned.
-                    Dim novoHistorico = Replace(txtHistoricoNF.Text, "DRS", "DRS " & total_entrada)
-                    txtHistoricoNF.Text = novoHistorico
+                    txtHistoricoNF.Text = Replace(txtHistoricoNF.Text, "DRS", "DRS " & total_entrada)
                 End If
 
                 'Gravar itens - MATERIAL
