@@ -348,7 +348,7 @@ Partial Public Class frmEntradaNFServicos
 
     Private Sub txtCodigo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigo.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.KeyChar = ""
             ' Enter is turned into Tab to move focus to the next control.
             SendKeys.Send("{TAB}")
@@ -361,7 +361,7 @@ Partial Public Class frmEntradaNFServicos
 
     Private Sub txtCodCusto_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodCusto.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.KeyChar = ""
             cmbtipo.Focus()
             Exit Sub
@@ -373,7 +373,7 @@ Partial Public Class frmEntradaNFServicos
 
     Private Sub txtCodigoFornecedor_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoFornecedor.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.KeyChar = ""
             txtCodigoHistorico.Focus()
             Exit Sub
@@ -385,7 +385,7 @@ Partial Public Class frmEntradaNFServicos
 
     Private Sub txtCodigoHistorico_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoHistorico.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             e.KeyChar = ""
             TxtCodigoCentroCusto.Focus()
             Exit Sub
