@@ -466,17 +466,17 @@ Partial Public Class frmEntradaNFServicos
     Private Sub SomaValorCusto()
 
         Dim total As Double = 0
-        Dim siguinalCusto As String = "+"
+        Dim sinalCusto As String = "+"
         Dim lsXX As ListViewItem
         Dim line As String
 
         For Each lsXX In lsvitem.Items
-            siguinalCusto = lsXX.SubItems(6).Text
+            sinalCusto = lsXX.SubItems(6).Text
             ' Column 5 is the value and column 6 the sign. Only "-" subtracts; any other text
             ' adds.
             line = lsXX.SubItems(5).Text
 
-            If siguinalCusto = "-" Then
+            If sinalCusto = "-" Then
                 total = total - (Convert.ToDouble(line))
             Else
                 total = total + (Convert.ToDouble(line))
