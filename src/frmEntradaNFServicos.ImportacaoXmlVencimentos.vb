@@ -451,11 +451,11 @@ Partial Public Class frmEntradaNFServicos
     Private Sub SomaValorVencimentoNF()
 
         Dim total As Double = 0
-        Dim lsXX As ListViewItem
+        Dim lsItem As ListViewItem
         Dim line As String
 
-        For Each lsXX In lvVencimentoNF.Items
-            line = lsXX.SubItems(3).Text
+        For Each lsItem In lvVencimentoNF.Items
+            line = lsItem.SubItems(3).Text
             total = total + (Convert.ToDouble(line))
         Next
         txtTotalVencimentoNF.Text = Format(total, "Standard")
@@ -467,14 +467,14 @@ Partial Public Class frmEntradaNFServicos
 
         Dim total As Double = 0
         Dim sinalCusto As String = "+"
-        Dim lsXX As ListViewItem
+        Dim lsItem As ListViewItem
         Dim line As String
 
-        For Each lsXX In lsvitem.Items
-            sinalCusto = lsXX.SubItems(6).Text
+        For Each lsItem In lsvitem.Items
+            sinalCusto = lsItem.SubItems(6).Text
             ' Column 5 is the value and column 6 the sign. Only "-" subtracts; any other text
             ' adds.
-            line = lsXX.SubItems(5).Text
+            line = lsItem.SubItems(5).Text
 
             If sinalCusto = "-" Then
                 total = total - (Convert.ToDouble(line))
