@@ -253,7 +253,7 @@ Partial Public Class frmEntradaNFServicos
         sql += "WHERE substring(evento,1,6) = 'R-4020' "
         sql += "AND identificador = '" & CStr(id_pagamento_beneficiario_juridico) & "' "
         sql += "AND info_complementar = '" & CStr(ano_mes) & "' "
-        sql += "AND status = '" & CStr(status) & "' "
+        sql += "AND status = '" & status & "' "
 
         Consultar(sql, rst)
 
