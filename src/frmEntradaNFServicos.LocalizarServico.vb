@@ -235,10 +235,8 @@ Partial Public Class frmEntradaNFServicos
 
 
                 If Not IsDBNull(Rst.Fields("id_tipo_nota").Value) Then
-                    Dim strTexto As Object
                     ' Tipo nota items are matched as "id - description".
-                    strTexto = Rst.Fields("id_tipo_nota").Value & " - " & Rst.Fields("descr_nota").Value
-                    cmbTipoNotaFiscal.SelectedIndex = cmbTipoNotaFiscal.FindString(strTexto)
+                    cmbTipoNotaFiscal.SelectedIndex = cmbTipoNotaFiscal.FindString(Rst.Fields("id_tipo_nota").Value & " - " & Rst.Fields("descr_nota").Value)
                 End If
 
                 ' Runs after the manual accounting checkbox is set from the row.
