@@ -57,7 +57,7 @@ Partial Public Class frmEntradaNFServicos
     End Sub
 
     'Com contabilização manual as contas dos custos não são geradas pela tela
-    Private Sub verificarConabilizacaoManual()
+    Private Sub verificarContabilizacaoManual()
         btContabilizar.Enabled = Not chkContabilManual.Checked
         txtCredito.Enabled = Not chkContabilManual.Checked
         txtDebito.Enabled = Not chkContabilManual.Checked
@@ -449,7 +449,7 @@ Partial Public Class frmEntradaNFServicos
     End Sub
 
     Private Sub chkContabilManual_CheckedChanged(sender As Object, e As EventArgs) Handles chkContabilManual.CheckedChanged
-        verificarConabilizacaoManual()
+        verificarContabilizacaoManual()
         btAddManual.Enabled = chkContabilManual.Checked
     End Sub
 

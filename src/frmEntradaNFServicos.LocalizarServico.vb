@@ -240,7 +240,7 @@ Partial Public Class frmEntradaNFServicos
                 End If
 
                 ' Runs after the manual accounting checkbox is set from the row.
-                Call verificarConabilizacaoManual()
+                Call verificarContabilizacaoManual()
 
                 ' The child lists are loaded by the invoice id, not from this recordset.
                 Call carregarMateriais(codigo)
