@@ -6,9 +6,9 @@ Partial Public Class frmEntradaNFServicos
         Dim retorno As Boolean = True
         Dim CompetenciaVencimentoBase As String = ""
 
-        Dim mes_emissao As String
-        Dim mes_vencimento As String
-        Dim comp_emissao As String
+        Dim data_emissao As String
+        Dim ano_mes As String
+        Dim comp_vencimento As String
 
         Dim Data_emiss_doc, Data_venc_doc As DateTime
 
@@ -22,14 +22,14 @@ Partial Public Class frmEntradaNFServicos
             Exit For
         Next
 
-        mes_emissao = Format(dtLancamento.Value, "yyyy-MM-dd")
+        data_emissao = Format(dtLancamento.Value, "yyyy-MM-dd")
         Data_venc_doc = DateTime.Parse(CompetenciaVencimentoBase)
-        comp_emissao = Format(Data_venc_doc, "yyyyMM")
+        comp_vencimento = Format(Data_venc_doc, "yyyyMM")
         data_ultimo = Data_venc_doc.ToString("dd")
-        ano = comp_emissao.Substring(0, 4)
-        mes = comp_emissao.Substring(4, 2)
-        Data_emiss_doc = DateTime.Parse(mes_emissao)
-        mes_vencimento = Format(Data_emiss_doc, "yyyyMM")
+        ano = comp_vencimento.Substring(0, 4)
+        mes = comp_vencimento.Substring(4, 2)
+        Data_emiss_doc = DateTime.Parse(data_emissao)
+        ano_mes = Format(Data_emiss_doc, "yyyyMM")
 
         Dim codigoNatureza As String = ""
         Dim idNatureza As String = ""
@@ -65,7 +65,7 @@ Partial Public Class frmEntradaNFServicos
         End If
 
 
-        If CDbl(mes_vencimento) = CDbl(comp_emissao) Then
+        If CDbl(ano_mes) = CDbl(comp_vencimento) Then
 
             Dim idUltimoDocumento As Integer
 
@@ -75,13 +75,13 @@ Partial Public Class frmEntradaNFServicos
             sql_fiscal += "`cnpjBenef`='" + DesFormatar(Me.txtCNPJFornec.Text) + "'," & vbCrLf
             sql_fiscal += "`nmBenef`='" + Replace(Me.txtDescricaoFornecedor.Text.Trim, "'", "''") + "'," & vbCrLf
             sql_fiscal += "`natRend`=" + codigoNatureza + "," & vbCrLf
-            sql_fiscal += "`dtFG`='" + mes_emissao + "'," & vbCrLf
+            sql_fiscal += "`dtFG`='" + data_emissao + "'," & vbCrLf
             sql_fiscal += "`vlrBruto`=" + vlrBruto + ", " & vbCrLf
             sql_fiscal += "`nrProc`=''," & vbCrLf
             sql_fiscal += "`nrInscAdv`=''," & vbCrLf
             sql_fiscal += "`nifBenef`=''," & vbCrLf
             sql_fiscal += "`id_nat_rendimento`=" + idNatureza + "," & vbCrLf
-            sql_fiscal += "`ano_mes`=" + mes_vencimento + ", " & vbCrLf
+            sql_fiscal += "`ano_mes`=" + ano_mes + ", " & vbCrLf
             sql_fiscal += "`vlrBase`=" + baseIR + ", " & vbCrLf
             sql_fiscal += "`vlrImposto`=" + impostoIR + ", " & vbCrLf
             sql_fiscal += "`vlrBaseAgregada`=" + baseAgregada + ", " & vbCrLf
@@ -99,7 +99,7 @@ Partial Public Class frmEntradaNFServicos
                 retorno = False
             Else
                 idUltimoDocumento = getLastInsertID(base_fiscal + ".pagamento_beneficiario_juridico")
-                If Not salvaFiscalReinf4020(idUltimoDocumento, mes_vencimento, mensagem) Then
+                If Not salvaFiscalReinf4020(idUltimoDocumento, ano_mes, mensagem) Then
 
                     retorno = False
                 Else
@@ -118,13 +118,13 @@ Partial Public Class frmEntradaNFServicos
             sql_fiscal += "`cnpjBenef`='" + DesFormatar(Me.txtCNPJFornec.Text) + "'," & vbCrLf
             sql_fiscal += "`nmBenef`='" + Replace(Me.txtDescricaoFornecedor.Text.Trim, "'", "''") + "'," & vbCrLf
             sql_fiscal += "`natRend`=" + codigoNatureza + "," & vbCrLf
-            sql_fiscal += "`dtFG`='" + mes_emissao + "'," & vbCrLf
+            sql_fiscal += "`dtFG`='" + data_emissao + "'," & vbCrLf
             sql_fiscal += "`vlrBruto`=" + vlrBruto + ", " & vbCrLf
             sql_fiscal += "`nrProc`=''," & vbCrLf
             sql_fiscal += "`nrInscAdv`=''," & vbCrLf
             sql_fiscal += "`nifBenef`=''," & vbCrLf
             sql_fiscal += "`id_nat_rendimento`=" + idNatureza + "," & vbCrLf
-            sql_fiscal += "`ano_mes`=" + mes_vencimento + ", " & vbCrLf
+            sql_fiscal += "`ano_mes`=" + ano_mes + ", " & vbCrLf
             sql_fiscal += "`vlrBase`=" + baseIR + ", " & vbCrLf
             sql_fiscal += "`vlrImposto`=" + impostoIR + ", " & vbCrLf
             sql_fiscal += "`vlrBaseAgregada`=0, " & vbCrLf
@@ -143,7 +143,7 @@ Partial Public Class frmEntradaNFServicos
             Else
                 Dim idUltimoDocumento As Integer
                 idUltimoDocumento = getLastInsertID(base_fiscal + ".pagamento_beneficiario_juridico")
-                If Not salvaFiscalReinf4020(idUltimoDocumento, mes_vencimento, mensagem) Then
+                If Not salvaFiscalReinf4020(idUltimoDocumento, ano_mes, mensagem) Then
 
                     retorno = False
                 Else
@@ -154,7 +154,7 @@ Partial Public Class frmEntradaNFServicos
                     '   Vamos salvar o outro, causando o paradoxo de outro documento, com a mesma serie/numero.
 
                     mes_comp_venc = ano + "-" + mes + "-" + data_ultimo
-                    mes_vencimento = ano + mes
+                    ano_mes = ano + mes
 
                     sql_fiscal = "INSERT INTO `" + base_fiscal + "`.`pagamento_beneficiario_juridico` SET " & vbCrLf
                     sql_fiscal += "`cnpjBenef`='" + DesFormatar(Me.txtCNPJFornec.Text) + "'," & vbCrLf
@@ -166,7 +166,7 @@ Partial Public Class frmEntradaNFServicos
                     sql_fiscal += "`nrInscAdv`=''," & vbCrLf
                     sql_fiscal += "`nifBenef`=''," & vbCrLf
                     sql_fiscal += "`id_nat_rendimento`=" + idNatureza + "," & vbCrLf
-                    sql_fiscal += "`ano_mes`=" + mes_vencimento + ", " & vbCrLf
+                    sql_fiscal += "`ano_mes`=" + ano_mes + ", " & vbCrLf
                     sql_fiscal += "`vlrBase`=0, " & vbCrLf
                     sql_fiscal += "`vlrImposto`=0, " & vbCrLf
                     sql_fiscal += "`vlrBaseAgregada`=" + baseAgregada + ", " & vbCrLf
@@ -185,7 +185,7 @@ Partial Public Class frmEntradaNFServicos
                     Else
 
                         idUltimoDocumento = getLastInsertID(base_fiscal + ".pagamento_beneficiario_juridico")
-                        If Not salvaFiscalReinf4020(idUltimoDocumento, mes_vencimento, mensagem) Then
+                        If Not salvaFiscalReinf4020(idUltimoDocumento, ano_mes, mensagem) Then
                             retorno = False
                         Else
 
