@@ -594,7 +594,7 @@ Public Class frmFechamentoDiario
     End Function
 #End Region
 
-    Private Sub btNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btProcessar.Click
+    Private Sub btProcessar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btProcessar.Click
 
         If DateSerial(Year(Convert.ToDateTime(txtDataFechamento.Text)), Month(Convert.ToDateTime(txtDataFechamento.Text)) + 1, 0) = Convert.ToDateTime(txtDataFechamento.Text) Then
             Call Fechamento()
