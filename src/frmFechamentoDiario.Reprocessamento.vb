@@ -10,7 +10,7 @@ Partial Class frmFechamentoDiario
     ''' </summary>
     Friend Function ReprocessarFechamento(ByVal data As Date) As Integer
         Dim rs As New Recordset
-        Dim dblSaldoAnterior, dblEntradas, dblSaidas As Double
+        Dim dblSaldoAnterior, dblCredito, dblDebito As Double
         Dim linhas As Integer = 0
 
         txtDataFechamento.Text = Format(data, "dd/MM/yyyy")
@@ -18,14 +18,14 @@ Partial Class frmFechamentoDiario
         If Consultar("SELECT `id`, `almox` FROM `fechamento_diario` WHERE `data_fechada` = ? AND `regional` = ? AND `almox` <> ''",
                      New Object() {data.Date, intRegional}, rs, True, False) Then
             While Not rs.EOF
-                dblSaidas = 0
-                dblEntradas = 0
+                dblDebito = 0
+                dblCredito = 0
                 dblSaldoAnterior = 0
                 ' The same slots as Fechamento: the first collects the entries (written to debito),
                 ' the second the exits (written to credito).
-                LocalizarValoresLanctos(dblSaidas, dblEntradas, dblSaldoAnterior, rs.Fields("almox").Value)
+                LocalizarValoresLanctos(dblDebito, dblCredito, dblSaldoAnterior, rs.Fields("almox").Value)
                 If Executar("UPDATE `fechamento_diario` SET `saldo_anterior` = ?, `debito` = ?, `credito` = ? WHERE `id` = ?",
-                            New Object() {dblSaldoAnterior, dblSaidas, dblEntradas, rs.Fields("id").Value}, True, True, 0) Then linhas += 1
+                            New Object() {dblSaldoAnterior, dblDebito, dblCredito, rs.Fields("id").Value}, True, True, 0) Then linhas += 1
                 rs.MoveNext()
             End While
             rs.Close()

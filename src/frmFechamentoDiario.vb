@@ -160,7 +160,7 @@ Public Class frmFechamentoDiario
         Dim sqlLocal, sqlCria As String
         Dim recLocal As New Recordset
         Dim dataAtual As Date
-        Dim dblSaldoAnterior, dblEntradas, dblSaidas As Double
+        Dim dblSaldoAnterior, dblCredito, dblDebito As Double
 
         ' This is checked before any CDate on the text box.
         If Not IsDate(txtDataFechamento.Text) Then
@@ -235,14 +235,14 @@ Public Class frmFechamentoDiario
                 Do While Not recLocal.EOF
 
                     'Para cada almoxarifado, serão verificados os débitos e créditos e o saldo anterior para inserir na tabela fechamento_diario
-                    dblSaidas = 0
-                    dblEntradas = 0
+                    dblDebito = 0
+                    dblCredito = 0
                     dblSaldoAnterior = 0
                     ' The first ByRef slot collects entries plus incoming transfers and the second
-                    ' collects outgoings, outgoing transfers and rateio. So dblSaidas ends up
-                    ' holding the entry total and is written to `debito`, and dblEntradas is
+                    ' collects outgoings, outgoing transfers and rateio. So dblDebito ends up
+                    ' holding the entry total and is written to `debito`, and dblCredito is
                     ' written to `credito`.
-                    LocalizarValoresLanctos(dblSaidas, dblEntradas, dblSaldoAnterior, recLocal.Fields("almox").Value)
+                    LocalizarValoresLanctos(dblDebito, dblCredito, dblSaldoAnterior, recLocal.Fields("almox").Value)
 
                     sqlLocal = "INSERT INTO `fechamento_diario` SET "
                     sqlLocal &= "`data_fechada` = '" & Format(CDate(txtDataFechamento.Text), "yyyy-MM-dd") & "', "
@@ -254,8 +254,8 @@ Public Class frmFechamentoDiario
                     sqlLocal &= "`saldo` = " & Replace(Replace((recLocal.Fields("saldo").Value), ".", ""), ",", ".") & ", "
                     sqlLocal &= "`conta` = '" & TextoSql(LocalizarConta(recLocal.Fields("almox").Value)) & "',"
                     sqlLocal &= "`saldo_anterior`=" & Replace(Replace(Convert.ToString(dblSaldoAnterior), ".", ""), ",", ".") & ","
-                    sqlLocal &= "`debito`=" & Replace(Replace(Convert.ToString(dblSaidas), ".", ""), ",", ".") & ","
-                    sqlLocal &= "`credito`=" & Replace(Replace(Convert.ToString(dblEntradas), ".", ""), ",", ".") & ","
+                    sqlLocal &= "`debito`=" & Replace(Replace(Convert.ToString(dblDebito), ".", ""), ",", ".") & ","
+                    sqlLocal &= "`credito`=" & Replace(Replace(Convert.ToString(dblCredito), ".", ""), ",", ".") & ","
                     sqlLocal &= "`regional` = " & intRegional & " "
 
                     ' A failed insert ends the closing here. Later almox and the zero-balance rows
