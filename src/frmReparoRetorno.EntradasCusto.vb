@@ -157,8 +157,8 @@ Partial Class frmReparoRetorno
             txtCustoReparo.SelectAll()
         Else
 
-            Dim vAux1 As Double = 0
-            Dim vAux2 As Double = 0
+            Dim vTotalCustoReparo As Double = 0
+            Dim vTotalEntrada As Double = 0
 
             Dim vSql As String = ""
 
@@ -188,13 +188,13 @@ Partial Class frmReparoRetorno
                 ' Totals add up only checked rows. They are summed in the same pass, so the row
                 ' just updated counts with its new cost.
                 If vLinha.Cells.Item("Column1").Value Then
-                    vAux1 += vLinha.Cells.Item("Column7").Value
-                    vAux2 += vLinha.Cells.Item("Column8").Value
+                    vTotalCustoReparo += vLinha.Cells.Item("Column7").Value
+                    vTotalEntrada += vLinha.Cells.Item("Column8").Value
                 End If
             Next
 
-            txtTotalCustoReparo.Text = Format(vAux1, "Standard")
-            txtTotalEntrada.Text = Format(vAux2, "Standard")
+            txtTotalCustoReparo.Text = Format(vTotalCustoReparo, "Standard")
+            txtTotalEntrada.Text = Format(vTotalEntrada, "Standard")
 
             ' Clearing the material fields means the next save needs a material to be located
             ' again.
