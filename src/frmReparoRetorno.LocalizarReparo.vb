@@ -109,8 +109,8 @@ Partial Public Class frmReparoRetorno
 
         Dim rsLocalizar As New ADODB.Recordset
         Dim itmX As New ListViewItem
-        Dim soma1 As Double = 0
-        Dim soma2 As Double = 0
+        Dim somaCustoReparo As Double = 0
+        Dim somaEntrada As Double = 0
 
         ' The grid is cleared even when nothing is found, so the totals below fall to 0.00 and the
         ' commit button is disabled.
@@ -261,12 +261,12 @@ Partial Public Class frmReparoRetorno
                             DataGridView1.Rows(DataGridView1.RowCount - 1).DefaultCellStyle.ForeColor = Color.Gray
                         End If
 
-                        ' The totals include locked, already returned lines too. soma2 adds
+                        ' The totals include locked, already returned lines too. somaEntrada adds
                         ' residual value plus repair cost per line and does not multiply by
                         ' quantity. For example, 120.00 residual and 30.00 repair add 30.00 to
-                        ' soma1 and 150.00 to soma2.
-                        soma1 += rsLocalizar.Fields("valor_reparo").Value
-                        soma2 += rsLocalizar.Fields("valor_unitario").Value + rsLocalizar.Fields("valor_reparo").Value
+                        ' somaCustoReparo and 150.00 to somaEntrada.
+                        somaCustoReparo += rsLocalizar.Fields("valor_reparo").Value
+                        somaEntrada += rsLocalizar.Fields("valor_unitario").Value + rsLocalizar.Fields("valor_reparo").Value
 
                     Else
 
@@ -299,8 +299,8 @@ Partial Public Class frmReparoRetorno
 
                         ' Scrap lines carry no repair cost, so they add nothing to the repair
                         ' total and only their scrap total to the entry total.
-                        soma1 += 0
-                        soma2 += rsLocalizar.Fields("valor_total_sucata").Value
+                        somaCustoReparo += 0
+                        somaEntrada += rsLocalizar.Fields("valor_total_sucata").Value
 
                     End If
 
@@ -312,8 +312,8 @@ Partial Public Class frmReparoRetorno
             rsLocalizar.Close()
         End If
 
-        txtTotalEntrada.Text = Format(soma2, "Standard")
-        txtTotalCustoReparo.Text = Format(soma1, "Standard")
+        txtTotalEntrada.Text = Format(somaEntrada, "Standard")
+        txtTotalCustoReparo.Text = Format(somaCustoReparo, "Standard")
 
         ' Commit is allowed only if at least one row is still editable. An empty grid or a fully
         ' returned repair keeps it disabled.
