@@ -46,8 +46,8 @@ Partial Public Class frmReparoRetorno
         'verificando se existe material selecionado com data maior que a ativa
         'ou com data menor que a ativa
 
-        Dim str As String = ""
-        Dim str2 As String = ""
+        Dim strDatasAnteriores As String = ""
+        Dim strDatasPosteriores As String = ""
 
         For Each r As DataGridViewRow In DataGridView1.Rows
             If r.Cells("Column1").Value Then
@@ -59,10 +59,10 @@ Partial Public Class frmReparoRetorno
                     If Convert.ToDateTime(r.Cells("Column12").Value) <> DataAtiva Then
                         Select Case Convert.ToDateTime(r.Cells("Column12").Value)
                             Case Is > DataAtiva
-                                str2 &= " ● A data original de entrada do material " & r.Cells("Column2").Value & "-" &
+                                strDatasPosteriores &= " ● A data original de entrada do material " & r.Cells("Column2").Value & "-" &
                                     r.Cells("Column3").Value & " é maior do que a data ativa no sistema." & vbNewLine
                             Case Is < DataAtiva
-                                str &= " ● A data original de entrada do material " & r.Cells("Column2").Value & "-" &
+                                strDatasAnteriores &= " ● A data original de entrada do material " & r.Cells("Column2").Value & "-" &
                                     r.Cells("Column3").Value & " é menor do que a data ativa no sistema." & vbNewLine
                             Case Else
 
@@ -74,17 +74,17 @@ Partial Public Class frmReparoRetorno
 
         Dim msg As String = ""
 
-        If str2 <> "" Or str <> "" Then
+        If strDatasPosteriores <> "" Or strDatasAnteriores <> "" Then
             msg &= "Problemas encontrados:" & vbNewLine & vbNewLine
             ' Earlier dates are listed before later ones when both kinds exist.
-            If str2 <> "" And str <> "" Then
-                msg &= str & vbNewLine & str2 & vbNewLine
+            If strDatasPosteriores <> "" And strDatasAnteriores <> "" Then
+                msg &= strDatasAnteriores & vbNewLine & strDatasPosteriores & vbNewLine
             Else
-                If str2 <> "" And str = "" Then
-                    msg &= str2 & vbNewLine
+                If strDatasPosteriores <> "" And strDatasAnteriores = "" Then
+                    msg &= strDatasPosteriores & vbNewLine
                 Else
-                    If str2 = "" And str <> "" Then
-                        msg &= str & vbNewLine
+                    If strDatasPosteriores = "" And strDatasAnteriores <> "" Then
+                        msg &= strDatasAnteriores & vbNewLine
                     Else
 
                     End If
