@@ -396,7 +396,7 @@ Partial Public Class frmEntradaDRM
         Dim id_Vencimento As Integer
         Dim id_lancamento As Integer
         Dim msg As String
-        Dim CD_F As String = modPrincipal.getConfig("integracao.bd.financeiro", "")
+        Dim BD_FINANCEIRO As String = modPrincipal.getConfig("integracao.bd.financeiro", "")
         Dim BD_VIDA As String = modPrincipal.getConfig("integracao.bd.vida", "")
         Dim ID_LAN_CUSTO_STR As String
 
@@ -408,7 +408,7 @@ Partial Public Class frmEntradaDRM
 
             ' The approval check runs before the transaction opens, so a refusal changes nothing.
             ' The message shows the ids of the approved installment found.
-            If verificarAprovado(CD_F, idEntrada, id_Vencimento, id_lancamento) = True Then
+            If verificarAprovado(BD_FINANCEIRO, idEntrada, id_Vencimento, id_lancamento) = True Then
                 msg = "Não é possivel realizar o estorno dessa DRM." & vbCrLf
                 msg &= "O Status dessa DRM for igual a Aprovado." & vbCrLf
                 msg &= "Ou se estiver já pago no Financeiro" & vbCrLf
@@ -427,16 +427,16 @@ Partial Public Class frmEntradaDRM
 
             modMySQL.Executar("DELETE FROM `diario_compras` WHERE `id_docto` = " & idEntrada, True, True, 0)
 
-            strSQL = "SELECT `idLancamento` FROM " & CD_F & ".pagar WHERE `id_origem` = " & idOrigem
+            strSQL = "SELECT `idLancamento` FROM " & BD_FINANCEIRO & ".pagar WHERE `id_origem` = " & idOrigem
             If modMySQL.Consultar(strSQL, AXrs, True, False) Then
                 If AXrs.RecordCount > 0 Then
                     While Not AXrs.EOF
                         ' For each payable found, its installments, header, cost-centre split and
                         ' value rows are deleted.
-                        modMySQL.Executar("DELETE FROM `" & CD_F & "`.`vencimentos` WHERE `IdLancamentos` = " & AXrs.Fields("idLancamento").Value, True, True, 0)
-                        modMySQL.Executar("DELETE FROM `" & CD_F & "`.`pagar` WHERE `IdLancamento` = " & AXrs.Fields("idLancamento").Value, True, True, 0)
-                        modMySQL.Executar("DELETE FROM `" & CD_F & "`.`pagarcentrocusto` WHERE `IdLancamento` = " & AXrs.Fields("idLancamento").Value, True, True, 0)
-                        modMySQL.Executar("DELETE FROM `" & CD_F & "`.`pagarvalor` WHERE `IdLancamento` = " & AXrs.Fields("idLancamento").Value, True, True, 0)
+                        modMySQL.Executar("DELETE FROM `" & BD_FINANCEIRO & "`.`vencimentos` WHERE `IdLancamentos` = " & AXrs.Fields("idLancamento").Value, True, True, 0)
+                        modMySQL.Executar("DELETE FROM `" & BD_FINANCEIRO & "`.`pagar` WHERE `IdLancamento` = " & AXrs.Fields("idLancamento").Value, True, True, 0)
+                        modMySQL.Executar("DELETE FROM `" & BD_FINANCEIRO & "`.`pagarcentrocusto` WHERE `IdLancamento` = " & AXrs.Fields("idLancamento").Value, True, True, 0)
+                        modMySQL.Executar("DELETE FROM `" & BD_FINANCEIRO & "`.`pagarvalor` WHERE `IdLancamento` = " & AXrs.Fields("idLancamento").Value, True, True, 0)
                         AXrs.MoveNext()
                     End While
                 End If
