@@ -33,7 +33,7 @@ Partial Public Class frmEntradaDRM
         Dim valor_imp As Double
         Dim valor_imp1 As Double
         Dim valor_icms As Double
-        Dim valor_cred_imp_transp As Double
+        Dim valor_lancamento As Double
 
         Dim conta_cred_imp_transp As String = ""
         Dim conta_deb_imp_transp As String = ""
@@ -174,25 +174,25 @@ Partial Public Class frmEntradaDRM
                 ' "S", net freight, freight taxes and IPI are added when positive. For example,
                 ' goods 1000, freight 90, freight taxes 10 and IPI 50 give 1150. ICMS and
                 ' valor_imp are never added.
-                valor_cred_imp_transp = total_debito
+                valor_lancamento = total_debito
 
                 If soma_transportes = "S" Then
 
                     If valor_frete > 0 Then
 
-                        valor_cred_imp_transp = valor_cred_imp_transp + valor_frete
+                        valor_lancamento = valor_lancamento + valor_frete
 
                     End If
 
                     If valor_imp1 > 0 Then
 
-                        valor_cred_imp_transp = valor_cred_imp_transp + valor_imp1
+                        valor_lancamento = valor_lancamento + valor_imp1
 
                     End If
 
                     If valor_ipi > 0 Then
 
-                        valor_cred_imp_transp = valor_cred_imp_transp + valor_ipi
+                        valor_lancamento = valor_lancamento + valor_ipi
 
                     End If
 
@@ -210,8 +210,8 @@ Partial Public Class frmEntradaDRM
                 sSQL &= "`historico` = '" & TextoSQL(NFe) & "', " & vbNewLine
                 ' CStr follows the current culture's decimal separator, and MySQL needs a dot, so
                 ' a comma is swapped for one.
-                sSQL &= "`valor` = " & Replace(CStr(valor_cred_imp_transp), ",", ".") & ", " & vbNewLine
-                sSQL &= "`valor_integracao` = " & Replace(CStr(valor_cred_imp_transp), ",", ".") & ", " & vbNewLine
+                sSQL &= "`valor` = " & Replace(CStr(valor_lancamento), ",", ".") & ", " & vbNewLine
+                sSQL &= "`valor_integracao` = " & Replace(CStr(valor_lancamento), ",", ".") & ", " & vbNewLine
                 sSQL &= "`almox` = '" & TextoSQL(rsEntrDRM.Fields("almox").Value) & "', " & vbNewLine
                 sSQL &= "`conta_cred` = '" & TextoSQL(rsEntrDRM.Fields("conta_cred").Value) & "', " & vbNewLine
                 sSQL &= "`conta_deb` = '" & TextoSQL(rsEntrDRM.Fields("conta_deb").Value) & "', " & vbNewLine
