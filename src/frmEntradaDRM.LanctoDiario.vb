@@ -31,7 +31,7 @@ Partial Public Class frmEntradaDRM
 
         Dim valor_ipi As Double
         Dim valor_imp As Double
-        Dim valor_imp1 As Double
+        Dim valor_imp_transp As Double
         Dim valor_icms As Double
         Dim valor_lancamento As Double
 
@@ -110,15 +110,15 @@ Partial Public Class frmEntradaDRM
                 valor_ipi = CDbl(rsEntrDRM.Fields("ipi").Value)
                 valor_imp = CDbl(rsEntrDRM.Fields("valorDifal").Value + rsEntrDRM.Fields("valorFecp").Value + rsEntrDRM.Fields("valorIcmsSubst").Value)
                 valor_icms = CDbl(rsEntrDRM.Fields("valorICMS").Value)
-                valor_imp1 = CDbl(rsEntrDRM.Fields("valorDifalFrete").Value + rsEntrDRM.Fields("valorFecpFrete").Value + rsEntrDRM.Fields("valorICMSSubstFrete").Value)
+                valor_imp_transp = CDbl(rsEntrDRM.Fields("valorDifalFrete").Value + rsEntrDRM.Fields("valorFecpFrete").Value + rsEntrDRM.Fields("valorICMSSubstFrete").Value)
                 valor_frete = CDbl(rsEntrDRM.Fields("valor_frete").Value)
                 ' valor_frete becomes freight net of its taxes, for example freight 100 with difal
-                ' 5, fecp 1 and subst 4 gives valor_imp1 10 and valor_frete 90.
-                valor_frete = valor_frete - valor_imp1
+                ' 5, fecp 1 and subst 4 gives valor_imp_transp 10 and valor_frete 90.
+                valor_frete = valor_frete - valor_imp_transp
 
                 ' The freight-tax accounts are only looked up when freight taxes are positive;
                 ' otherwise both stay "" and are written empty.
-                If valor_imp1 > 0 Then
+                If valor_imp_transp > 0 Then
 
                     If Not IsDBNull(rsEntrDRM.Fields("conta_cred_imp_transp").Value) Then
 
@@ -184,9 +184,9 @@ Partial Public Class frmEntradaDRM
 
                     End If
 
-                    If valor_imp1 > 0 Then
+                    If valor_imp_transp > 0 Then
 
-                        valor_lancamento = valor_lancamento + valor_imp1
+                        valor_lancamento = valor_lancamento + valor_imp_transp
 
                     End If
 
@@ -232,7 +232,7 @@ Partial Public Class frmEntradaDRM
                 sSQL &= "`valor_ipi` = " & Replace(CStr(valor_ipi), ",", ".") & ", " & vbNewLine
                 sSQL &= "`valor_imp` = " & Replace(CStr(valor_imp), ",", ".") & ", " & vbNewLine
                 sSQL &= "`valor_transp` = " & Replace(CStr(valor_frete), ",", ".") & ", " & vbNewLine
-                sSQL &= "`valor_imp_transp` = " & Replace(CStr(valor_imp1), ",", ".") & ", " & vbNewLine
+                sSQL &= "`valor_imp_transp` = " & Replace(CStr(valor_imp_transp), ",", ".") & ", " & vbNewLine
                 sSQL &= "`valor_icms` = " & Replace(CStr(valor_icms), ",", ".") & ", " & vbNewLine
                 sSQL &= "`conta_cred_icms` = '" & TextoSQL(rsEntrDRM.Fields("conta_cred_icms").Value) & "', " & vbNewLine
                 sSQL &= "`conta_deb_icms` = '" & TextoSQL(rsEntrDRM.Fields("conta_deb_icms").Value) & "', " & vbNewLine
