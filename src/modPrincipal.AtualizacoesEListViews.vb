@@ -320,7 +320,7 @@ Partial Module modPrincipal
     ''' </summary>
     Public Sub AtualizaDetCalssVida(id_det_reparo As Double)
         Dim sql As String
-        Dim ultversao As String
+        Dim nomeBD_VIDA As String
         Dim rs As New ADODB.Recordset
         Dim rs_det As New ADODB.Recordset
         Dim rs_desc As New ADODB.Recordset
@@ -328,14 +328,14 @@ Partial Module modPrincipal
 
         sql = ""
 
-        ultversao = getConfig("integracao.bd.vida", "")
-        If ultversao = "" Then
+        nomeBD_VIDA = getConfig("integracao.bd.vida", "")
+        If nomeBD_VIDA = "" Then
             Exit Sub
         End If
         ' Backticks are doubled so the configured schema name stays inside its quoted identifier.
-        ultversao = Replace(ultversao, "`", "``")
+        nomeBD_VIDA = Replace(nomeBD_VIDA, "`", "``")
 
-        sql = "UPDATE `reparo_det` `r`, `" & ultversao & "`.`material` `v` SET "
+        sql = "UPDATE `reparo_det` `r`, `" & nomeBD_VIDA & "`.`material` `v` SET "
         ' An empty forma_cadast in the registry is stored as 'M'.
         sql = sql & "`r`.`forma_imobil` = IF(`v`.`forma_cadast` = '', 'M', `v`.`forma_cadast`), "
         sql = sql & "`r`.`id_tipo_uc` = `v`.`tipo_uc`, "
@@ -349,7 +349,7 @@ Partial Module modPrincipal
         sql = sql & "AND `r`.`id` = " & id_det_reparo & " "
         Executar(sql, True, True, 0)
 
-        sql = "UPDATE `reparo` `r`, `reparo_det` `d`, `" & ultversao & "`.`cad_ordem` `v` SET "
+        sql = "UPDATE `reparo` `r`, `reparo_det` `d`, `" & nomeBD_VIDA & "`.`cad_ordem` `v` SET "
         sql = sql & "`d`.`ti` = `v`.`id_tipo_instalacao` "
         sql = sql & "WHERE `r`.`ordem` = `v`.`cod_ordem` "
         sql = sql & "AND `r`.`subordem` = `v`.`sub_ordem` "
