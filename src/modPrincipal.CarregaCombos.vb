@@ -112,19 +112,19 @@ Partial Module modPrincipal
                     ' list empty.
                     oCombo.Items.Clear()
 
-                    Dim nx As String
+                    Dim sSQLItens As String
 
-                    nx = ""
-                    nx = " select * "
+                    sSQLItens = ""
+                    sSQLItens = " select * "
 
-                    nx = nx & " from contabilizacao_item "
+                    sSQLItens = sSQLItens & " from contabilizacao_item "
 
-                    nx = nx & " where id_contabilizacao = " & oRs.Fields("id").Value & ""
+                    sSQLItens = sSQLItens & " where id_contabilizacao = " & oRs.Fields("id").Value & ""
 
 
-                    nx = nx & " order by id "
+                    sSQLItens = sSQLItens & " order by id "
 
-                    If Consultar(nx, oRs2, True, False) Then
+                    If Consultar(sSQLItens, oRs2, True, False) Then
                         If oRs2.RecordCount > 0 Then
 
                             While Not oRs2.EOF
