@@ -350,7 +350,7 @@ Partial Module modPrincipal
             ' The lot is the MMyyyy part of the date: characters 4-5 and 7-10 of dd/MM/yyyy. The
             ' code tipo_N with N padded to five digits (ENT and 42 give ENT_00042) must stay equal
             ' to the one built in LanctoDiarioApagar, or that delete cannot find this header.
-            insereCTBCabecalho(database, id_header, Mid(Format(data, "dd/MM/yyyy"), 4, 2) + Mid(Format(data, "dd/MM/yyyy"), 7, 4), data, CStr(6), tipo & "_" & Format(id_documento, "00000"))
+            insereCTBCabecalho(database, id_header, Mid(Format(data, "dd/MM/yyyy"), 4, 2) + Mid(Format(data, "dd/MM/yyyy"), 7, 4), data, "6", tipo & "_" & Format(id_documento, "00000"))
 
             ' "deb" books only the debit side and any other non-empty value only the credit side.
             ' Empty books both with the same amount, keeping the entry balanced.
