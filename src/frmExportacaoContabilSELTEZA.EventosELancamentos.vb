@@ -149,7 +149,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
     Private Sub MarcaDoctoComoExportado(ByVal id_docto As Object, ByVal tipo As Object)
         For Each tabela As String In {"diario", "diario_compras"}
             Executar("UPDATE `" & tabela & "` SET `data_exportacao` = ? WHERE `id_docto` = ? AND `tipo` = ?",
-                     New Object() {CDate(DataAtiva).Date, CLng(id_docto), tipo.ToString}, True, True, 0)
+                     New Object() {DataAtiva.Date, CLng(id_docto), tipo.ToString}, True, True, 0)
         Next
     End Sub
 
