@@ -159,7 +159,7 @@ Partial Public Class frmPrincipal
     Private Sub frmPrincipal_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' In ADODB a State of 1 means the connection is open. Close is called only in that state,
         ' so a connection that was never opened or is already closed is left alone.
-        If classMySQL.dbConnection.State = 1 Then classMySQL.dbConnection.Close()
+        If classMySQL.dbConnection.State = ADODB.ObjectStateEnum.adStateOpen Then classMySQL.dbConnection.Close()
     End Sub
 
     Private Sub EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EfetivaçãoDeRecebimentoDeMateriaisToolStripMenuItem.Click, EntradaToolStripMenuItem.Click, btEntrada.Click
