@@ -199,10 +199,9 @@ Partial Public Class frmPrincipal
     End Sub
 
     ''' <summary>
-    ''' This handler belongs to btNFServicos despite its name. It opens the same screen as
-    ''' ToolStripMenuItem1.
+    ''' It opens the same screen as ToolStripMenuItem1.
     ''' </summary>
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles btNFServicos.Click
+    Private Sub btNFServicos_Click(sender As Object, e As EventArgs) Handles btNFServicos.Click
         Dim frmX As New frmEntradaNFServicos
         frmX.Show(Me)
     End Sub
