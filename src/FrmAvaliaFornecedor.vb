@@ -15,7 +15,7 @@ Partial Public Class FrmAvaliaFornecedor
 
         'OBJETO PRINCIPAL DO RELATORIO
         Dim oRpt As New ReportDocument
-        Dim num_doc As String = ""
+        Dim strSQL As String = ""
 
         'COMPONENTES DO RELATORIO
         Dim rc_rel As New Recordset
@@ -31,10 +31,10 @@ Partial Public Class FrmAvaliaFornecedor
         mes = System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.GetMonthName(dtpDataAvaliacao.Value.Month)
 
         'MONTAGEM DO SQL
-        num_doc = "SELECT municipio, nome FROM empresa LIMIT 1"
+        strSQL = "SELECT municipio, nome FROM empresa LIMIT 1"
 
         'VERIFICA SE A QUERY RETORNOU ALGUM REGISTRO
-        If Consultar(num_doc, rc_rel, True, False) Then
+        If Consultar(strSQL, rc_rel, True, False) Then
             'VERIFICA SE O RECORDSET POSSUI ALGUM REGISTRO
             If rc_rel.RecordCount > 0 Then
                 'APONTA PARA O MUNICIPIO CONFIGURADO NA TABELA EMPRESA
@@ -50,33 +50,33 @@ Partial Public Class FrmAvaliaFornecedor
         'MONTAGEM DO SQL
         '2020-01-15 ADICIONADO A COLUNA MEDIAS NO SQL
 
-        num_doc = "SELECT id, id_pcm, descricao_pcm, id_fornecedor, descricao_fornecedor, mes_ano, numero_nf, data_entrada, '" & Replace(Replace(empresa, "\", "\\"), "'", "''") & "' AS empresa, " & vbNewLine
+        strSQL = "SELECT id, id_pcm, descricao_pcm, id_fornecedor, descricao_fornecedor, mes_ano, numero_nf, data_entrada, '" & Replace(Replace(empresa, "\", "\\"), "'", "''") & "' AS empresa, " & vbNewLine
         ' Unknown evaluation type codes pass through unchanged.
-        num_doc += "CASE tipo_avaliacao WHEN 'F' THEN 'Fornecedor' WHEN 'M' THEN 'Mês' WHEN 'N' THEN 'Nota' WHEN 'P' THEN 'Pedido' ELSE tipo_avaliacao END AS tipo_avaliacao," & vbNewLine
+        strSQL += "CASE tipo_avaliacao WHEN 'F' THEN 'Fornecedor' WHEN 'M' THEN 'Mês' WHEN 'N' THEN 'Nota' WHEN 'P' THEN 'Pedido' ELSE tipo_avaliacao END AS tipo_avaliacao," & vbNewLine
         ' Ratings 1 to 4 become labels. Any other value, including 0 or NULL, prints as "Não se
         ' Aplica".
-        num_doc += "CASE questao01 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao01," & vbNewLine
-        num_doc += "CASE questao02 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao02," & vbNewLine
-        num_doc += "CASE questao03 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao03," & vbNewLine
-        num_doc += "CASE questao04 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao04," & vbNewLine
-        num_doc += "CASE questao05 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao05," & vbNewLine
-        num_doc += "CASE questao06 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao06," & vbNewLine
-        num_doc += "CASE questao07 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao07," & vbNewLine
-        num_doc += "CASE questao08 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao08," & vbNewLine
-        num_doc += "CASE questao09 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao09," & vbNewLine
-        num_doc += "CASE questao10 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao10," & vbNewLine
+        strSQL += "CASE questao01 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao01," & vbNewLine
+        strSQL += "CASE questao02 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao02," & vbNewLine
+        strSQL += "CASE questao03 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao03," & vbNewLine
+        strSQL += "CASE questao04 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao04," & vbNewLine
+        strSQL += "CASE questao05 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao05," & vbNewLine
+        strSQL += "CASE questao06 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao06," & vbNewLine
+        strSQL += "CASE questao07 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao07," & vbNewLine
+        strSQL += "CASE questao08 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao08," & vbNewLine
+        strSQL += "CASE questao09 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao09," & vbNewLine
+        strSQL += "CASE questao10 WHEN 1 THEN 'Ruim' WHEN 2 THEN 'Regular' WHEN 3 THEN 'Bom' WHEN 4 THEN 'Ótimo' ELSE 'Não se Aplica' END AS questao10," & vbNewLine
         ' The signature line is assembled here, not in the report. With municipio "M", day 5 and a
         ' month name of "março", it reads "M, 5 de Março de " plus the year. Quotes are doubled
         ' and backslashes escaped because the value goes inside an SQL string literal.
-        num_doc += "CONCAT('" & Replace(Replace(municipio, "\", "\\"), "'", "''") & ", " & dtpDataAvaliacao.Value.Day & " de " & StrConv(mes, VbStrConv.ProperCase) & " de " & dtpDataAvaliacao.Value.Year & "') AS  data_extenso, " & vbNewLine
-        num_doc += "justificativa01, justificativa02, justificativa03, justificativa04, justificativa05, justificativa06, justificativa07, " & vbNewLine
-        num_doc += "justificativa08, justificativa09, justificativa10, data_avaliacao, assinatura, resultado, pontuacao, media, quantidadeValidas " & vbNewLine
+        strSQL += "CONCAT('" & Replace(Replace(municipio, "\", "\\"), "'", "''") & ", " & dtpDataAvaliacao.Value.Day & " de " & StrConv(mes, VbStrConv.ProperCase) & " de " & dtpDataAvaliacao.Value.Year & "') AS  data_extenso, " & vbNewLine
+        strSQL += "justificativa01, justificativa02, justificativa03, justificativa04, justificativa05, justificativa06, justificativa07, " & vbNewLine
+        strSQL += "justificativa08, justificativa09, justificativa10, data_avaliacao, assinatura, resultado, pontuacao, media, quantidadeValidas " & vbNewLine
         ' Val turns empty or non-numeric text into 0, so the query still runs. If no row matches,
         ' nothing is shown and no message appears.
-        num_doc += "FROM avaliacao_fornecedor WHERE id = " & Val(txtCodigoID.Text)
+        strSQL += "FROM avaliacao_fornecedor WHERE id = " & Val(txtCodigoID.Text)
 
         'VERIFICA SE FOI ENCONTRADO O ARQUIVO, SE NÃO ENVIA UMA MENSAGEM DE ERRO
-        If Consultar(num_doc, rc_rel, True, False) Then
+        If Consultar(strSQL, rc_rel, True, False) Then
 
             'VERIFICA SE EXISTE DADOS PARA EXIBIR EM RELATORIO
             If rc_rel.RecordCount > 0 Then
