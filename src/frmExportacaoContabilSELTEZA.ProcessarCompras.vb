@@ -27,7 +27,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
             Dim lotes() As Integer
             ' DateDiff counts month boundaries crossed and ignores the day. For example, dt1 15
             ' Jan 2024 and dt2 10 Mar 2024 give 2, so the loop fills 202401 and 202402. Each row
-            ' still verifies its own month's batch at 196 or 571.
+            ' still verifies its own month's batch in the loop below.
             Dim nr_meses As Integer = DateDiff(DateInterval.Month, dt1.Value, dt2.Value)
             If nr_meses > 0 Then
                 Dim data_temp As Date = dt1.Value
@@ -50,13 +50,13 @@ Partial Public Class frmExportacaoContabilSELTEZA
 
         Dim count_err As Integer = 0
 
-        ' Everything from here up to 677 is meant to be one unit: COMMIT or ROLLBACK at the end
+        ' Everything from here up to the end is meant to be one unit: COMMIT or ROLLBACK at the end
         ' settles the delete, the inserts and the export marks together.
         Executar("START TRANSACTION", True, True, 0)
         ' Clears earlier exports of this range (id_origem 7, the same origin as tipo below), so a
         ' rerun does not post the same entries twice. Backticks in the database name are doubled
         ' to keep it a single quoted identifier. This is the only statement whose result feeds
-        ' count_err, so the decision at 677 rests on it alone.
+        ' count_err, so the decision at the end rests on it alone.
         If Not Executar("DELETE FROM `" & dbname.Replace("`", "``") & "`.`diario` where `data` between '" & Format(dt1.Value, "yyyy-MM-dd") & "' and '" & Format(dt2.Value, "yyyy-MM-dd") & "' and `id_origem`=7", True, True, 0) Then
             count_err += 1
         End If
@@ -106,19 +106,19 @@ Partial Public Class frmExportacaoContabilSELTEZA
         SQL_tmp &= "`conta_debito_transporte_destino`, `conta_credito_transporte_destino`, `valor_transporte_destino`,  " & vbCrLf
         ' These placeholders stand in for the diario-only columns, so both SELECTs return the same
         ' number of columns in the same order. UNION ALL pairs columns by position, not by name.
-        ' The sistema literal tells the loop at 171 which source a row came from.
+        ' The sistema literal tells the loop below which source a row came from.
         SQL_tmp &= "'' `conta_deb`, '' `conta_cred`, '' `conta_deb1`, '' `conta_cred1`, '' `conta_deb_imp`, '' `conta_cred_imp`, " & vbCrLf
         SQL_tmp &= "0 valor_imp, '' `conta_deb_transp`, '' `conta_cred_transp`, 0 valor_transp, " & vbCrLf
         SQL_tmp &= "'' `conta_deb_imp_transp`, '' `conta_cred_imp_transp`, 0 valor_imp_transp, 0 `valor`,  " & vbCrLf
         SQL_tmp &= "'' `conta_deb_icms`, '' `conta_cred_icms`, 0 `valor_icms_diario`, 'compras' sistema  " & vbCrLf
         SQL_tmp &= "FROM `diario_compras`  " & vbCrLf
         ' Format drops the time of day from the pickers, and BETWEEN includes both ends, so whole
-        ' days from dt1 through dt2 are read. This is the same range the delete at 48 clears.
+        ' days from dt1 through dt2 are read. This is the same range the delete above clears.
         SQL_tmp = SQL_tmp & "WHERE `data` BETWEEN '" & Format(dt1.Value, "yyyy-MM-dd") & "' AND '" & Format(dt2.Value, "yyyy-MM-dd") & "'" & vbCrLf
         'Excluindo as devoluções
         If chkODR.Checked = False Then
             ' Return rows of tipo CR are left out unless ODR is checked. The same rule is repeated
-            ' for the diario side at 144.
+            ' for the diario side below.
             SQL_tmp &= "AND `tipo` <> 'CR' " & vbCrLf
         End If
         'Filtro Compras/ODs
@@ -203,7 +203,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
         If Consultar(SQL_tmp, o, True, False) Then
             If o.RecordCount > 0 Then
 
-                ' Maximum equals the row count and Value rises once per row at 661, so Value never
+                ' Maximum equals the row count and Value rises once per row at the loop's end, so Value never
                 ' passes Maximum.
                 pgb.Maximum = o.RecordCount
 
@@ -243,7 +243,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
                         'depois que o lote está pronto verificamos e criamos nescessário
                         Dim lotes() As Integer = {CInt(Format(data, "yyyyMM"))}
                         ' Exit Do stops at this row but still falls through to the COMMIT/ROLLBACK
-                        ' choice at 677, which looks only at count_err. Lines already written for
+                        ' choice at the end, which looks only at count_err. Lines already written for
                         ' earlier rows stay in the transaction.
                         If Not VerificaLote(lotes, True) Then Exit Do
                         cod_lote = getLote(lotes(0), numero_lote, descricao_lote)
@@ -252,7 +252,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
                         ' VB keeps a loop-body local declared without an initializer across
                         ' iterations. ultimo_cabecalho therefore still holds the count saved after
                         ' this document's header, and later rows of the same document restore
-                        ' qtd_itens to it at 205 instead of writing another header.
+                        ' qtd_itens to it below instead of writing another header.
                         Dim ultimo_cabecalho As Integer
                         If cod_entidade_ultimo <> id_docto_atual Then
                             SetCabecalho(qtd_itens, cod_lote, numero_lote, descricao_lote, data, tipo, nr_documento)
@@ -635,7 +635,7 @@ Partial Public Class frmExportacaoContabilSELTEZA
                         If Not IsDBNull(o.Fields("valor_imp_transp").Value) Then
                             valor_transp_imp = o.Fields("valor_imp_transp").Value
                         End If
-                        ' This is the freight plus its tax, posted on the main accounts at 643: 50
+                        ' This is the freight plus its tax, posted on the main accounts below: 50
                         ' + 9 gives 59.
                         valor_transp_tot = valor_transp + valor_transp_imp
 
