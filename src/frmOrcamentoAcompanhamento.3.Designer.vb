@@ -1,4 +1,0 @@
-Partial Class frmOrcamentoAcompanhamento
-    Inherits System.Windows.Forms.Form
-
-End Class
