@@ -1,4 +1,0 @@
-Partial Class frmSaidaRequisicao
-    Inherits System.Windows.Forms.Form
-
-End Class
