@@ -26,11 +26,10 @@ Partial Public Class frmOrcamento
         End If
         Dim sql As String = ""
         Dim Rst As New Recordset
-        Dim mCodigo As String = id
 
         sql = "SELECT `descricao`,`tipo_linha` "
         sql = sql & "FROM `servico` "
-        sql = sql & "WHERE `id` = " & mCodigo & " "
+        sql = sql & "WHERE `id` = " & id & " "
 
         If Consultar(sql, Rst, True, False) Then
             If Rst.RecordCount > 0 Then
