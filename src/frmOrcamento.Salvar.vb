@@ -56,7 +56,7 @@ Partial Public Class frmOrcamento
                 End If
 
                 ' The code is padded to five digits, so 42 shows as "00042".
-                txtCodigoServTerceiro.Text = (Format(CInt(id), "00000"))
+                txtCodigoServTerceiro.Text = (Format(id, "00000"))
                 txtDescrServTerceiros.Text = Rst.Fields("descricao").Value.ToString
 
                 ' The default quantity applies only when the service is not already in the chosen
