@@ -27,12 +27,10 @@ Partial Public Class frmOrcamento
         strSQL = "SELECT * FROM `orcamento_proc` WHERE `id_orcamento` = " & pCodigoOrcamento & " ORDER BY `id` "
 
         Dim rs As New Recordset
-        Dim OK As Boolean
 
         listTotais.Items.Clear()
-        OK = modMySQL.Consultar(strSQL, rs)
 
-        If OK Then
+        If modMySQL.Consultar(strSQL, rs) Then
             If rs.RecordCount > 0 Then
                 Do While Not rs.EOF
                     Select Case rs.Fields("tipo").Value
