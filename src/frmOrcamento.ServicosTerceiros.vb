@@ -238,7 +238,6 @@ Partial Public Class frmOrcamento
 
         Dim sSQL As String = ""
         Dim rs2 As New Recordset
-        Dim NomePres As String = ""
 
         listServTerceirosAplicado.Items.Clear()
         listServTerceirosRetirado.Items.Clear()
