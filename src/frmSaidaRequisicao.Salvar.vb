@@ -298,7 +298,6 @@ Partial Public Class frmSaidaRequisicao
         If txtCodigoAux.Text <> "" Then
             L = L & "WHERE `id` = " & CInt(txtCodigoAux.Text) & " "
         End If
-        Dim Incluir As Boolean = (txtCodigoAux.Text = "")
         If Executar(L, True, True, 0) Then
             If txtCodigoAux.Text = "" Then
                 ' txtCodigoAux now holds the new id, so any later save on this form becomes an
