@@ -52,12 +52,12 @@ Partial Public Class frmSaidaRequisicao
                 ' The account list is filtered by almoxarifado and type, so it must be loaded
                 ' after both combos are set above.
                 PesquisaContas()
-                Dim h_c As Integer = 0
+                Dim i As Integer = 0
                 ' Each entry starts with the id padded to five digits, for example "00012 :: ...",
                 ' so Val of the first five characters gives 12. If nothing matches, the last entry
                 ' stays selected.
-                For h_c = 0 To cmbConta.Items.Count - 1
-                    cmbConta.SelectedIndex = h_c
+                For i = 0 To cmbConta.Items.Count - 1
+                    cmbConta.SelectedIndex = i
                     If Val(Mid(cmbConta.SelectedItem.ToString(), 1, 5)) = rsCadastro("id_natureza").Value Then
                         Exit For
                     End If
@@ -109,8 +109,8 @@ Partial Public Class frmSaidaRequisicao
                     LocalizarCentroCusto(txtIdSetor.Text)
                     If cmbCentroCusto.Items.Count > 0 Then
 
-                        For h_c = 0 To cmbCentroCusto.Items.Count - 1
-                            cmbCentroCusto.SelectedIndex = h_c
+                        For i = 0 To cmbCentroCusto.Items.Count - 1
+                            cmbCentroCusto.SelectedIndex = i
                             ' Only the first three characters of the cost-centre text are compared
                             ' with id_centro_custo. If nothing matches, the last entry stays
                             ' selected.
