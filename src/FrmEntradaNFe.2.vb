@@ -1,4 +1,0 @@
-Partial Public Class FrmEntradaNFe
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class FrmEntradaNFe
-    Inherits System.Windows.Forms.Form
-
-End Class
