@@ -1,4 +1,4 @@
-' Plain layout for FrmEntradaCombustivel: creates the controls that FRMENTRADACOMBUSTIVEL.vb declares,
+' Plain layout for FrmEntradaCombustivel: creates the controls that FrmEntradaCombustivel.vb declares,
 ' grouped by the data they hold. Written for this project; the form shipped without one.
 Partial Class FrmEntradaCombustivel
     Inherits System.Windows.Forms.Form
