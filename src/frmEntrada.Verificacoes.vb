@@ -264,7 +264,7 @@ Partial Public Class frmEntrada
         ' A picker left at this value counts as an unset date. Focus returns to it and nothing is
         ' posted.
         If dtpDataEntrada.Value = "01/01/2000 00:00" Then
-            MsgBox("Verifique a data da entrada", 48)
+            MsgBox("Verifique a data da entrada", MsgBoxStyle.Exclamation)
             dtpDataEntrada.Focus()
         Else
             Call EfetivarEntrada(False, False, True, True)
