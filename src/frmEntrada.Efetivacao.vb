@@ -1251,7 +1251,7 @@ Partial Public Class frmEntrada
                 Consulta &= "natureza = 'Fabricação', "
                 Consulta &= "conta_cred = '" & TextoSql(strContaCustoFabricacao_Credito) & "', "
                 Consulta &= "conta_deb = '" & TextoSql(strContaCustoFabricacao_Debito) & "' "
-                Consulta &= "WHERE `id` = " & CInt(idLancamento) & " "
+                Consulta &= "WHERE `id` = " & idLancamento & " "
                 Executar(Consulta)
 
             End If
