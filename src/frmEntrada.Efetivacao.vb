@@ -145,9 +145,9 @@ Partial Public Class frmEntrada
             Dim strRetornoVida As String
             Dim strOperacao As String
 
-            Dim strConfigFECP As String
+            Dim strCreditaICMS As String
             Dim strSomarImp As String
-            Dim strTrataPrecoMedio As String
+            Dim strDifalObras As String
             Dim strCalculoImpostos As String
             Dim strSiglaEmpresa As String
             Dim strSomaImpostoProduto As String
@@ -264,11 +264,11 @@ Partial Public Class frmEntrada
             strRetornoVida = ""
             strOperacao = ""
 
-            strConfigFECP = getConfig("credita.icms")
+            strCreditaICMS = getConfig("credita.icms")
 
             strSomarImp = getConfig("diario.valor.total.material")
 
-            strTrataPrecoMedio = getConfig("difal.obras")
+            strDifalObras = getConfig("difal.obras")
 
             strCalculoImpostos = getConfig("calculo.impostos.config")
 
@@ -634,7 +634,7 @@ Partial Public Class frmEntrada
                         ' DIFAL counts toward the other credits for OB. For other warehouses it
                         ' counts unless difal.obras is "N".
                         If txtAlmox.Text <> "OB" Then
-                            If strTrataPrecoMedio = "N" Then
+                            If strDifalObras = "N" Then
                                 dblValOutrosCred = CDbl(txtValorFECP.Text) + CDbl(txtValorICMS_Subst.Text)
                             Else
                                 dblValOutrosCred = CDbl(txtValorFECP.Text) + CDbl(txtValorDIFAL.Text) + CDbl(txtValorICMS_Subst.Text)
@@ -763,7 +763,7 @@ Partial Public Class frmEntrada
                             If intNegocio = 3 And rs("icms").Value > 0 Then
                                 'Verifica por qual Almox. a empresa deve diminuir o valor do ICMS do total do material no momento da entrada.
                                 If StrAlmox = "OB" Then
-                                    If strTrataPrecoMedio = "S" Then
+                                    If strDifalObras = "S" Then
                                         dblValorTotal = dblValorTotal + rs("valordifal").Value
                                     End If
                                     dblValorTotal = dblValorTotal - rs("icms").Value
@@ -1144,7 +1144,7 @@ Partial Public Class frmEntrada
                 ' For warehouses other than OB, DIFAL joins the substitution taxes only when
                 ' difal.obras is "S". OB always includes it.
                 If txtAlmox.Text <> "OB" Then
-                    If strTrataPrecoMedio = "S" Then
+                    If strDifalObras = "S" Then
                         dblValImpostosSubst = CDbl(txtValorICMS_Subst.Text) + CDbl(txtValorDIFAL.Text) + CDbl(txtValorFECP.Text)
                     Else
                         dblValImpostosSubst = CDbl(txtValorICMS_Subst.Text) + CDbl(txtValorFECP.Text)
@@ -1195,7 +1195,7 @@ Partial Public Class frmEntrada
                 End If
 
                 'Caso o parâmetro de crédito de ICMS esteja ativo, lança o total do material descontado.
-                If strConfigFECP = "S" Then
+                If strCreditaICMS = "S" Then
                     If strNatureza = "Compras" Then
                         dblValMaterial = CDbl(txtValorTotalMaterial.Text) - CDbl(txtValorTotalDesconto.Text)
                     End If
