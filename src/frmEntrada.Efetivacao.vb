@@ -94,7 +94,7 @@ Partial Public Class frmEntrada
             Dim dblSaidaMaterial As Double
             Dim intChkInfoManual As Integer
             Dim intTransito As Integer
-            Dim dblValMaterialTransOrig As Double
+            Dim dblIdLaudo As Double
 
             Dim StrAlmox As String
 
@@ -219,7 +219,7 @@ Partial Public Class frmEntrada
             dblSaidaMaterial = 0
             intChkInfoManual = 0
             intTransito = 0
-            dblValMaterialTransOrig = 0
+            dblIdLaudo = 0
 
             StrAlmox = ""
 
@@ -345,7 +345,7 @@ Partial Public Class frmEntrada
                     ' account numbers.
                     strContaCred = Replace(Replace(rs("conta_cred").Value.ToString, "/n", ""), "/r", "")
                     strContaDeb = Replace(Replace(rs("conta_deb").Value.ToString, "/n", ""), "/r", "")
-                    dblValMaterialTransOrig = rs("id_laudo").Value
+                    dblIdLaudo = rs("id_laudo").Value
                     StrAlmox = rs("almox").Value.ToString
                     intChkInfoManual = rs("chk_info_manual").Value
                     strHistorico = IIf(Not IsDBNull(rs("historico_nf").Value), rs("historico_nf").Value, "")
@@ -698,8 +698,8 @@ Partial Public Class frmEntrada
                                 If dblSaidaMaterial > 0 And blnProcReparo = False Then
                                     dblValorUnitario = GetValorCampoTabela("valor_unitario", "saida_det", "id_saida=" & dblSaidaMaterial & " and id_material =" & rs("id_material").Value, 0)
                                 Else
-                                    dblValorUnitario = GetValorCampoTabela("valor_origem", "laudo_det", "id=" & dblValMaterialTransOrig & " and id_material_origem =" & rs("id_material").Value, 0)
-                                    dblSaidaMaterial = GetValorCampoTabela("id", "reparo", "id_laudo=" & dblValMaterialTransOrig, 0)
+                                    dblValorUnitario = GetValorCampoTabela("valor_origem", "laudo_det", "id=" & dblIdLaudo & " and id_material_origem =" & rs("id_material").Value, 0)
+                                    dblSaidaMaterial = GetValorCampoTabela("id", "reparo", "id_laudo=" & dblIdLaudo, 0)
                                     blnProcReparo = True
                                 End If
 
@@ -987,13 +987,13 @@ Partial Public Class frmEntrada
 
                         'Atualiza o registro do detalhe do laudo de desativação
                         '************************************************************************************************************************************
-                        If strNatureza = "Desativação" And dblValMaterialTransOrig > 0 Then
+                        If strNatureza = "Desativação" And dblIdLaudo > 0 Then
                             ' valor_total_destino is computed from the valor_destino set just
                             ' before it, because the assignments are applied from left to right.
                             Tabela = "UPDATE `laudo_det` SET "
                             Tabela &= "`valor_destino` = " & Replace(Replace(dblValorUnitario, ".", ""), ",", ".") & ", "
                             Tabela &= "`valor_total_destino` = `valor_destino` * `quantidade_destino` "
-                            Tabela &= "WHERE `id` = " & dblValMaterialTransOrig & " "
+                            Tabela &= "WHERE `id` = " & dblIdLaudo & " "
                             Tabela &= "AND `id_material_destino` = " & rs("id_material").Value & " "
 
                             If Not Executar(Tabela) Then
@@ -1078,7 +1078,7 @@ Partial Public Class frmEntrada
                 Dim dblSucata As Double = 0
                 Dim valorTotalReparo As Double = 0
 
-                If dblValMaterialTransOrig > 0 Then
+                If dblIdLaudo > 0 Then
                     Dim rsEntReparo As New ADODB.Recordset
 
                     ' COALESCE gives 0 when the receipt has no scrap items in the repair.
