@@ -63,8 +63,8 @@ Partial Public Class frmEntrada
             Dim dblValboletoTotal As Double
             Dim dblValFrete As Double
 
-            Dim dblPercDifalCalc As Double
-            Dim dblValDifalCalc As Double
+            Dim dblPercCustoODC As Double
+            Dim dblValCustoODCItem As Double
 
             Dim dblValMatFrete As Double
             Dim dblPercFrete As Double
@@ -189,8 +189,8 @@ Partial Public Class frmEntrada
             dblValboletoTotal = 0
             dblValFrete = 0
 
-            dblPercDifalCalc = 0
-            dblValDifalCalc = 0
+            dblPercCustoODC = 0
+            dblValCustoODCItem = 0
 
             dblValMatFrete = 0
 
@@ -729,9 +729,9 @@ Partial Public Class frmEntrada
                         ' Example: an item of 200.00 in a total of 1,000.00 with an order cost of
                         ' 50.00 gets 0.2 × 50.00 = 10.00, so the item becomes 210.00.
                         If dblValCustoODC > 0 Then
-                            dblPercDifalCalc = dblValorTotal / dblValMatFrete
-                            dblValDifalCalc = (dblPercDifalCalc * dblValCustoODC)
-                            dblValorTotal = dblValorTotal + dblValDifalCalc
+                            dblPercCustoODC = dblValorTotal / dblValMatFrete
+                            dblValCustoODCItem = (dblPercCustoODC * dblValCustoODC)
+                            dblValorTotal = dblValorTotal + dblValCustoODCItem
                         End If
 
                         dblPercFrete = 0
