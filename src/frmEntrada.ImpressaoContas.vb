@@ -424,7 +424,7 @@ Partial Public Class frmEntrada
             Dim sel1 As String
             Dim sql1 As String
             Dim nome_banco As String = getConfig("integracao.bd.vida", "")
-            Dim rstVeiculo As New ADODB.Recordset
+            Dim rstOrdem As New ADODB.Recordset
             Dim dblValorOrdem As Double
 
             'VERIFICA O VALOR DA ORDEM CONSIDERANDO OU NÃO O ICMS
@@ -442,17 +442,17 @@ Partial Public Class frmEntrada
 
             'PREENCHE INFO DA ORDEM
             sel1 = "SELECT * FROM `" & nome_banco & "`.`cad_ordem` WHERE `id_ordem` = '" & EscaparSql(id_espelho) & "'"
-            If Consultar(sel1, rstVeiculo, True, False) Then
-                If rstVeiculo.RecordCount > 0 Then
+            If Consultar(sel1, rstOrdem, True, False) Then
+                If rstOrdem.RecordCount > 0 Then
 
                     'PREENCHE GRADE DA ENTRADA DO CUSTO
                     sql1 = "insert into `" & nome_banco & "`.`lan_custo` set " & vbCrLf
-                    sql1 = sql1 & "`id_tipo_ordem`=" & rstVeiculo.Fields("id_tipo_ordem").Value & "," & vbCrLf
-                    sql1 = sql1 & "`cod_ordem`='" & EscaparSql(rstVeiculo.Fields("cod_ordem").Value) & "'," & vbCrLf
-                    sql1 = sql1 & "`sub_ordem`='" & EscaparSql(rstVeiculo.Fields("sub_ordem").Value) & "'," & vbCrLf
-                    sql1 = sql1 & "`modelo_ordem`='" & EscaparSql(rstVeiculo.Fields("modelo_ordem").Value) & "'," & vbCrLf
-                    sql1 = sql1 & "`conta`='" & EscaparSql(rstVeiculo.Fields("cod_conta").Value) & "'," & vbCrLf
-                    sql1 = sql1 & "`titulo`='" & EscaparSql(rstVeiculo.Fields("descricao").Value) & "'," & vbCrLf
+                    sql1 = sql1 & "`id_tipo_ordem`=" & rstOrdem.Fields("id_tipo_ordem").Value & "," & vbCrLf
+                    sql1 = sql1 & "`cod_ordem`='" & EscaparSql(rstOrdem.Fields("cod_ordem").Value) & "'," & vbCrLf
+                    sql1 = sql1 & "`sub_ordem`='" & EscaparSql(rstOrdem.Fields("sub_ordem").Value) & "'," & vbCrLf
+                    sql1 = sql1 & "`modelo_ordem`='" & EscaparSql(rstOrdem.Fields("modelo_ordem").Value) & "'," & vbCrLf
+                    sql1 = sql1 & "`conta`='" & EscaparSql(rstOrdem.Fields("cod_conta").Value) & "'," & vbCrLf
+                    sql1 = sql1 & "`titulo`='" & EscaparSql(rstOrdem.Fields("descricao").Value) & "'," & vbCrLf
                     ' Double-to-string follows the current culture, so a pt-BR decimal comma is
                     ' turned into the dot SQL expects, e.g. 820,5 becomes 820.5.
                     sql1 = sql1 & "`valor`=" & Replace(dblValorOrdem, ",", ".") & "," & vbCrLf
