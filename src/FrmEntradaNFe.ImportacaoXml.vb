@@ -173,20 +173,20 @@ Partial Public Class FrmEntradaNFe
                     If Not root Is Nothing Then
 
                         ' busca numero da nota e informações gerais
-                        Dim essential As XmlNode = root.SelectSingleNode("nfe:ide", nsmgr)
-                        If Not essential Is Nothing Then
-                            txtNumeroNF.Text = essential.SelectSingleNode("nfe:nNF", nsmgr).InnerText
-                            MskEmissao.Text = Date.Parse(essential.SelectSingleNode("nfe:dhEmi", nsmgr).InnerText)
-                            MskRecebimento.Text = Date.Parse(essential.SelectSingleNode("nfe:dhEmi", nsmgr).InnerText)
-                            txtSerieNf.Text = essential.SelectSingleNode("nfe:serie", nsmgr).InnerText
+                        Dim ide As XmlNode = root.SelectSingleNode("nfe:ide", nsmgr)
+                        If Not ide Is Nothing Then
+                            txtNumeroNF.Text = ide.SelectSingleNode("nfe:nNF", nsmgr).InnerText
+                            MskEmissao.Text = Date.Parse(ide.SelectSingleNode("nfe:dhEmi", nsmgr).InnerText)
+                            MskRecebimento.Text = Date.Parse(ide.SelectSingleNode("nfe:dhEmi", nsmgr).InnerText)
+                            txtSerieNf.Text = ide.SelectSingleNode("nfe:serie", nsmgr).InnerText
                             ' Index 1 is the second row loaded by carregarTipoNota, which sorts by
                             ' id.
                             cmbTipoNotaFiscal.SelectedIndex = 1
                         End If
 
-                        Dim essentialdestin As XmlNode = root.SelectSingleNode("nfe:dest", nsmgr)
-                        If Not essentialdestin Is Nothing Then
-                            Dim enderDest As XmlNode = essentialdestin.SelectSingleNode("nfe:enderDest", nsmgr)
+                        Dim dest As XmlNode = root.SelectSingleNode("nfe:dest", nsmgr)
+                        If Not dest Is Nothing Then
+                            Dim enderDest As XmlNode = dest.SelectSingleNode("nfe:enderDest", nsmgr)
                             If Not enderDest Is Nothing Then
                                 nodeUfdestinatario = enderDest.SelectSingleNode("nfe:UF", nsmgr).InnerText
                             End If
