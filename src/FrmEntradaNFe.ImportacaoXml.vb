@@ -13,7 +13,7 @@ Partial Public Class FrmEntradaNFe
 
     Private Sub importarNota(Optional ByVal caminho As String = "")
 
-        Dim dateTimeSave As New frmAguarde
+        Dim aguarde As New frmAguarde
 
         Dim dataAtual As Date = Date.Now
         ' Rebuilds the date as yyyy-MM-dd by character position (1-2 day, 4-5 month, 7-10 year).
@@ -105,7 +105,7 @@ Partial Public Class FrmEntradaNFe
                 mensagemAviso = mensagemAviso & "Importação cancelada, configure as informações na tela de configuração."
                 MsgBox(mensagemAviso, MsgBoxStyle.Information, "aviso")
                 Enabled = True
-                dateTimeSave.Close()
+                aguarde.Close()
                 Exit Sub
             End If
             rsConfiguracao.Close()
@@ -429,13 +429,13 @@ Partial Public Class FrmEntradaNFe
             End If
 
             Enabled = True
-            dateTimeSave.Close()
+            aguarde.Close()
 
 
         Catch ex As Exception
 
             Enabled = True
-            dateTimeSave.Close()
+            aguarde.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Atenção")
 
         End Try
