@@ -485,27 +485,27 @@ Partial Public Class FrmEntradaNFe
 
     Private Sub carregarTipoNota()
 
-        Dim sqlmaterial As String
-        Dim rsmaterial As New ADODB.Recordset
+        Dim sqlTipoNota As String
+        Dim rsTipoNota As New ADODB.Recordset
 
-        sqlmaterial = "select * from tipo_nota order by id"
+        sqlTipoNota = "select * from tipo_nota order by id"
 
         cmbTipoNotaFiscal.Items.Clear()
 
-        If Consultar(sqlmaterial, rsmaterial) Then
+        If Consultar(sqlTipoNota, rsTipoNota) Then
 
 
-            If rsmaterial.RecordCount > 0 Then
-                While Not rsmaterial.EOF
+            If rsTipoNota.RecordCount > 0 Then
+                While Not rsTipoNota.EOF
 
                     ' Items are "id - descricao" in id order. importarNota relies on this order
                     ' when it selects index 1.
-                    cmbTipoNotaFiscal.Items.Add(rsmaterial.Fields("id").Value & " - " & rsmaterial.Fields("descricao").Value)
+                    cmbTipoNotaFiscal.Items.Add(rsTipoNota.Fields("id").Value & " - " & rsTipoNota.Fields("descricao").Value)
 
-                    rsmaterial.MoveNext()
+                    rsTipoNota.MoveNext()
                 End While
             End If
-            rsmaterial.Close()
+            rsTipoNota.Close()
         End If
     End Sub
 
