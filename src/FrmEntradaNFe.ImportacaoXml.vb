@@ -624,13 +624,13 @@ Partial Public Class FrmEntradaNFe
         Dim Datx As String = Mid(dataAtual, 7, 4) + "-" + Mid(dataAtual, 4, 2) + "-" + Mid(dataAtual, 1, 2)
 
 
-        Dim TamanhoStringNomeBanco = 0
+        Dim tamanhoNumero = 0
 
         ' The street number is cut to 10 characters before the insert.
         If numeroRemetente <> "" Then
-            TamanhoStringNomeBanco = Len(numeroRemetente)
+            tamanhoNumero = Len(numeroRemetente)
 
-            If TamanhoStringNomeBanco > 10 Then
+            If tamanhoNumero > 10 Then
                 numeroRemetente = numeroRemetente.Substring(0, 10)
             End If
         End If
