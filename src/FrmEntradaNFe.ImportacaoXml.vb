@@ -18,7 +18,7 @@ Partial Public Class FrmEntradaNFe
         Dim dataAtual As Date = Date.Now
         ' Rebuilds the date as yyyy-MM-dd by character position (1-2 day, 4-5 month, 7-10 year).
         ' This only holds when the date's string form is dd/MM/yyyy.
-        Dim Datx As String = Mid(dataAtual, 7, 4) + "-" + Mid(dataAtual, 4, 2) + "-" + Mid(dataAtual, 1, 2)
+        Dim dataAtualSql As String = Mid(dataAtual, 7, 4) + "-" + Mid(dataAtual, 4, 2) + "-" + Mid(dataAtual, 1, 2)
 
         Dim pathXml As String
         Dim myXmlDocument As New XmlDocument
@@ -621,7 +621,7 @@ Partial Public Class FrmEntradaNFe
         Dim cod_uf As Integer
 
         Dim dataAtual As Date = Date.Now
-        Dim Datx As String = Mid(dataAtual, 7, 4) + "-" + Mid(dataAtual, 4, 2) + "-" + Mid(dataAtual, 1, 2)
+        Dim dataAtualSql As String = Mid(dataAtual, 7, 4) + "-" + Mid(dataAtual, 4, 2) + "-" + Mid(dataAtual, 1, 2)
 
 
         Dim tamanhoNumero = 0
@@ -681,8 +681,8 @@ Partial Public Class FrmEntradaNFe
         strSQL = strSQL & "`municipio` = '" & EscaparTexto(nomeMunicipioRemetente) & "', " & vbCrLf
         strSQL = strSQL & "`uf` = '" & EscaparTexto(ufRemetente) & "', " & vbCrLf
         strSQL = strSQL & "`id_uf` = '" & cod_uf & "', " & vbCrLf
-        ' Datx holds the current date as yyyy-MM-dd, built by position as in importarNota.
-        strSQL = strSQL & "`data_cadastro` = '" & Datx & "', " & vbCrLf
+        ' dataAtualSql holds the current date as yyyy-MM-dd, built by position as in importarNota.
+        strSQL = strSQL & "`data_cadastro` = '" & dataAtualSql & "', " & vbCrLf
         strSQL = strSQL & "`sistema` = 'compras', " & vbCrLf
         strSQL = strSQL & "`ativo`=1 "
 
