@@ -16,7 +16,7 @@ Partial Public Class FrmEntradaCombustivel
         Dim dtEntrada As String = CStr(Mid(dt, 7, 4)) & "-" & Mid(dt, 4, 2) & "-" & Mid(dt, 1, 2)
         Dim caminhoXML As String
         Dim xmlDoc As New XmlDocument()
-        Dim protNoFelino As XmlNode
+        Dim nodeInfNFe As XmlNode
         Dim namespaces = New XmlNamespaceManager(xmlDoc.NameTable)
 
         Dim cnpjFornecedor As String
@@ -84,13 +84,13 @@ Partial Public Class FrmEntradaCombustivel
                 ' This unprefixed path matches only infNFe elements with no namespace. A file that
                 ' declares the NFe namespace falls through to the Else branch, which does the full
                 ' import.
-                protNoFelino = xmlDoc.SelectSingleNode("//NFe/infNFe")
+                nodeInfNFe = xmlDoc.SelectSingleNode("//NFe/infNFe")
 
-                If protNoFelino IsNot Nothing Then
+                If nodeInfNFe IsNot Nothing Then
 
-                    txtNumeroNF.Text = protNoFelino.SelectSingleNode("ide/nNF").InnerText
-                    MskEmissao.Text = CStr(DateTime.Parse(protNoFelino.SelectSingleNode("ide/dhEmi").InnerText))
-                    txtValorTotalNF.Text = protNoFelino.SelectSingleNode("total/ICMSTot/vNF").InnerText
+                    txtNumeroNF.Text = nodeInfNFe.SelectSingleNode("ide/nNF").InnerText
+                    MskEmissao.Text = CStr(DateTime.Parse(nodeInfNFe.SelectSingleNode("ide/dhEmi").InnerText))
+                    txtValorTotalNF.Text = nodeInfNFe.SelectSingleNode("total/ICMSTot/vNF").InnerText
 
                 Else
                     ' Earlier items and due entries are cleared before a new file is loaded, so
@@ -108,11 +108,11 @@ Partial Public Class FrmEntradaCombustivel
 
                     chk_exportarContabilidade.Checked = True
 
-                    protNoFelino = xmlDoc.SelectSingleNode("//nfe:NFe/nfe:infNFe", namespaces)
+                    nodeInfNFe = xmlDoc.SelectSingleNode("//nfe:NFe/nfe:infNFe", namespaces)
 
-                    If protNoFelino IsNot Nothing Then
+                    If nodeInfNFe IsNot Nothing Then
 
-                        Dim ide As XmlNode = protNoFelino.SelectSingleNode("nfe:ide", namespaces)
+                        Dim ide As XmlNode = nodeInfNFe.SelectSingleNode("nfe:ide", namespaces)
                         If ide IsNot Nothing Then
                             txtNumeroNF.Text = ide.SelectSingleNode("nfe:nNF", namespaces).InnerText
                             MskEmissao.Text = CStr(DateTime.Parse(ide.SelectSingleNode("nfe:dhEmi", namespaces).InnerText))
@@ -131,7 +131,7 @@ Partial Public Class FrmEntradaCombustivel
                             cmbAlmox.SelectedIndex = cmbAlmox.FindString("03 - ")
                         End If
 
-                        Dim destinoUF As XmlNode = protNoFelino.SelectSingleNode("nfe:dest", namespaces)
+                        Dim destinoUF As XmlNode = nodeInfNFe.SelectSingleNode("nfe:dest", namespaces)
                         Dim enderDest As XmlNode
                         If destinoUF IsNot Nothing Then
 
@@ -141,7 +141,7 @@ Partial Public Class FrmEntradaCombustivel
                             End If
                         End If
 
-                        Dim valores As XmlNode = protNoFelino.SelectSingleNode("nfe:total/nfe:ICMSTot", namespaces)
+                        Dim valores As XmlNode = nodeInfNFe.SelectSingleNode("nfe:total/nfe:ICMSTot", namespaces)
                         If valores IsNot Nothing Then
                             ''val total nota
                             txtValorTotalNF.Text = valores.SelectSingleNode("nfe:vNF", namespaces).InnerText
@@ -180,7 +180,7 @@ Partial Public Class FrmEntradaCombustivel
                             End If
                         End If
 
-                        Dim emitente As XmlNode = protNoFelino.SelectSingleNode("nfe:emit", namespaces)
+                        Dim emitente As XmlNode = nodeInfNFe.SelectSingleNode("nfe:emit", namespaces)
                         If emitente IsNot Nothing Then
                             cnpjFornecedor = emitente.SelectSingleNode("nfe:CNPJ", namespaces).InnerText
                             ' buscarFornecedor fills ufFornecedor and loads the existing supplier.
