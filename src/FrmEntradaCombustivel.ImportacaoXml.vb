@@ -260,11 +260,11 @@ Partial Public Class FrmEntradaCombustivel
                             tipoIcms = "090"
 
                             'BC do PIS
-                            Dim codIcmsBC As XmlNode = node.SelectSingleNode("nfe:imposto/nfe:PIS/nfe:PISOutr/nfe:CST", namespaces)
+                            Dim nodeCstPIS As XmlNode = node.SelectSingleNode("nfe:imposto/nfe:PIS/nfe:PISOutr/nfe:CST", namespaces)
 
-                            If Not codIcmsBC Is Nothing Then
-                                If Not String.IsNullOrEmpty(codIcmsBC.InnerText) Then
-                                    cstPIS = codIcmsBC.InnerText
+                            If Not nodeCstPIS Is Nothing Then
+                                If Not String.IsNullOrEmpty(nodeCstPIS.InnerText) Then
+                                    cstPIS = nodeCstPIS.InnerText
                                 End If
                             End If
 
@@ -274,11 +274,11 @@ Partial Public Class FrmEntradaCombustivel
                             valorPIS = CDbl(valorBC) * CDbl(aliquotaPIS) / 100
 
                             'BC do cofins
-                            Dim codIcmsBCCofins As XmlNode = node.SelectSingleNode("nfe:imposto/nfe:COFINS/nfe:COFINSOutr/nfe:CST", namespaces)
+                            Dim nodeCstCofins As XmlNode = node.SelectSingleNode("nfe:imposto/nfe:COFINS/nfe:COFINSOutr/nfe:CST", namespaces)
 
-                            If Not codIcmsBCCofins Is Nothing Then
-                                If Not String.IsNullOrEmpty(codIcmsBCCofins.InnerText) Then
-                                    cstCofins = codIcmsBCCofins.InnerText
+                            If Not nodeCstCofins Is Nothing Then
+                                If Not String.IsNullOrEmpty(nodeCstCofins.InnerText) Then
+                                    cstCofins = nodeCstCofins.InnerText
                                 End If
 
                             End If
