@@ -13,7 +13,7 @@ Partial Public Class FrmEntradaCombustivel
         Dim dt As Date = Date.Now()
         ' Assumes Date.Now prints as dd/MM/yyyy. Characters 7-10 give the year, 4-5 the month and
         ' 1-2 the day, joined as yyyy-MM-dd. Any other culture format produces a garbled value.
-        Dim dtEntrada As String = CStr(Mid(dt, 7, 4)) & "-" & Mid(dt, 4, 2) & "-" & Mid(dt, 1, 2)
+        Dim dtEntrada As String = Mid(dt, 7, 4) & "-" & Mid(dt, 4, 2) & "-" & Mid(dt, 1, 2)
         Dim caminhoXML As String
         Dim xmlDoc As New XmlDocument()
         Dim nodeInfNFe As XmlNode
@@ -408,7 +408,7 @@ Partial Public Class FrmEntradaCombustivel
         Dim dt As Date = Date.Now()
         ' Same culture-dependent slicing as in importarNota. The text must start with dd/MM/yyyy
         ' for the yyyy-MM-dd result to be valid.
-        Dim dataCadastro As String = CStr(Mid(dt, 7, 4)) & "-" & Mid(dt, 4, 2) & "-" & Mid(dt, 1, 2)
+        Dim dataCadastro As String = Mid(dt, 7, 4) & "-" & Mid(dt, 4, 2) & "-" & Mid(dt, 1, 2)
         Dim numeroTamanho As Integer = 0
 
         'verificações regra do SEI ******************
