@@ -278,15 +278,15 @@ Partial Public Class FrmEntradaCombustivel
     Private Sub buscarID_ordem_Vida(ByRef id_ordem As Integer, id_espelho As Integer)
         'Buscando o id da ordem no Vida
         Dim strSQL As String
-        Dim rsFornecedor As New ADODB.Recordset
+        Dim rsOrdem As New ADODB.Recordset
 
         id_ordem = 0
         strSQL = "SELECT * FROM `ordem` WHERE `id` = " & id_espelho
-        If Consultar(strSQL, rsFornecedor, True, False) Then
-            If rsFornecedor.RecordCount > 0 Then
-                id_ordem = CInt(rsFornecedor.Fields("id_vida").Value)
+        If Consultar(strSQL, rsOrdem, True, False) Then
+            If rsOrdem.RecordCount > 0 Then
+                id_ordem = CInt(rsOrdem.Fields("id_vida").Value)
             End If
-            rsFornecedor.Close()
+            rsOrdem.Close()
         End If
 
     End Sub
