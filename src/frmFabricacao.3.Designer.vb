@@ -1,4 +1,0 @@
-Partial Class frmFabricacao
-    Inherits System.Windows.Forms.Form
-
-End Class
