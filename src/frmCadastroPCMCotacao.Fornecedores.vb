@@ -23,14 +23,14 @@ Partial Public Class frmCadastroPCMCotacao
         ' This value is the SMTP host, not a port. It is applied to the client only when
         ' email.autenticacao is "S". Otherwise the SmtpClient keeps the host and port from its own
         ' default configuration.
-        Dim porta_smtp As String = getConfig("email.endereco.smtp", "")
-        If Trim(porta_smtp) = "" Then
+        Dim endereco_smtp As String = getConfig("email.endereco.smtp", "")
+        If Trim(endereco_smtp) = "" Then
             MsgBox("Endereço SMTP não configurado, deve-se criar a configuração com a propriedade email.endereco.smtp e tentar novamente.", MsgBoxStyle.Critical)
             Exit Sub
         End If
         Dim client As New SmtpClient()
-        Dim servidor_email As String = modPrincipal.getConfig("email.endereco.email", "")
-        If Trim(servidor_email) = "" Then
+        Dim email_remetente As String = modPrincipal.getConfig("email.endereco.email", "")
+        If Trim(email_remetente) = "" Then
             MsgBox("Endereço de Email da Empresa não configurado, deve-se criar a configuração com a propriedade email.endereco.email e tentar novamente.", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -43,7 +43,7 @@ Partial Public Class frmCadastroPCMCotacao
         Dim corpo_email As String = modPrincipal.getConfig("email.corpo_email", "")
         Dim email As New MailMessage()
         If modPrincipal.getConfig("email.autenticacao", "") = "S" Then
-            client.Host = porta_smtp
+            client.Host = endereco_smtp
             client.UseDefaultCredentials = False
             client.Credentials = New NetworkCredential(modPrincipal.getConfig("email.autenticacao.usuario", ""), modPrincipal.getConfig("email.autenticacao.senha", ""))
             ' When authentication is on, email.porta must hold an integer, because CInt of an
@@ -55,7 +55,7 @@ Partial Public Class frmCadastroPCMCotacao
                 client.EnableSsl = False
             End If
         End If
-        email.From = New MailAddress(servidor_email)
+        email.From = New MailAddress(email_remetente)
         email.IsBodyHtml = True
         If Trim(assunto) <> "" Then
             email.Subject = assunto
@@ -74,7 +74,7 @@ Partial Public Class frmCadastroPCMCotacao
             email.CC.Add(email2 + "," + email1)
         End If
 
-        email.Bcc.Add(New MailAddress(servidor_email))
+        email.Bcc.Add(New MailAddress(email_remetente))
 
         lblStatusEmail.Text = "Anexando planilha de cotações... " + nome_arquivo
         email.Attachments.Add(New Attachment(nome_arquivo))
