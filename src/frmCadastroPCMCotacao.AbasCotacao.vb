@@ -61,7 +61,7 @@ Partial Public Class frmCadastroPCMCotacao
 
         ' The material is removed and then re-added, so an edited item replaces its old row before
         ' the list is summed.
-        Call delMateriaList(CDbl(txtCodigoMaterial.Text))
+        Call delMaterialList(CDbl(txtCodigoMaterial.Text))
 
         'Insere o item na lista de materiais
         Call addMaterial(CInt(txtItem.Text), CInt(txtCodigoMaterial.Text), txtNomeMaterial.Text, txtMarcaMat.Text, CDbl(txtPercICMSMat.Text), CDbl(txtPercIPIMat.Text), CDbl(txtValorUnitMaterial.Text), CDbl(txtQuantidade.Text), CDbl(txtValorTotalMat.Text), txtUnidade.Text)

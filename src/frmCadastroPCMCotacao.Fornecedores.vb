@@ -98,7 +98,7 @@ Partial Public Class frmCadastroPCMCotacao
     ''' Saves the current supplier's quote and then adds or updates its row in listFornec. It
     ''' reloads that quote's items, or seeds them from the PCM items the first time.
     ''' </summary>
-    Private Sub addFornectTransp()
+    Private Sub addFornecTransp()
         Dim existe As Integer = -1
         Dim qrF As New ADODB.Recordset
         Dim qr As String
@@ -303,7 +303,7 @@ Partial Public Class frmCadastroPCMCotacao
         Pesquisa.Show(Me)
     End Sub
     Private Sub btAddFornecedor_Click(sender As Object, e As EventArgs) Handles btAddFornecedor.Click
-        addFornectTransp()
+        addFornecTransp()
     End Sub
     Private Sub btDelFornecedor_Click(sender As Object, e As EventArgs) Handles btDelFornecedor.Click
         DelFornecTransp()
@@ -326,7 +326,7 @@ Partial Public Class frmCadastroPCMCotacao
             txtUnidade.Text = item.SubItems(9).Text
         Next
     End Sub
-    Private Sub delMateriaList(codigo As Double)
+    Private Sub delMaterialList(codigo As Double)
         For Each item As ListViewItem In listMaterial.Items
             ' Val compares numerically, so "00042" matches 42. Every row with that code is
             ' removed.

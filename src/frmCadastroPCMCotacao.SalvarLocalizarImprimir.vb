@@ -176,7 +176,7 @@ Partial Public Class frmCadastroPCMCotacao
     End Function
 
     ''' <summary>
-    ''' Loads a PCM and the quotes of its suppliers (listFornec, columns as addFornectTransp fills them).
+    ''' Loads a PCM and the quotes of its suppliers (listFornec, columns as addFornecTransp fills them).
     ''' </summary>
     Public Sub LocalizarPCM(ByVal codigo As Integer)
         Dim rs As New Recordset
