@@ -130,7 +130,7 @@ Partial Public Class frmCadastroPCMCotacao
         End If
 
         Dim strArquivo As String = ""
-        Dim i As Double = 0
+        Dim dblTotalQtdes As Double = 0
         Dim dblLinhaAtual As Double = 2
         Dim dblLinhaInicial As Double = 0
         Dim rs As Recordset = New Recordset
@@ -351,7 +351,7 @@ Partial Public Class frmCadastroPCMCotacao
                 xlsFile.Worksheets(0).Cells("I" & dblLinhaAtual.ToString).Formula = "=(1+(G" & dblLinhaAtual.ToString & "/100+H" & dblLinhaAtual.ToString & "/100))*(F" & dblLinhaAtual.ToString & "*E" & dblLinhaAtual.ToString & ")"
                 dblLinhaAtual = dblLinhaAtual + 1
                 ' Running sum of quantities, written to the totals row.
-                i = i + CDbl(LI.SubItems(8).Text)
+                dblTotalQtdes = dblTotalQtdes + CDbl(LI.SubItems(8).Text)
             Next
 
             ' The totals row leaves column A empty, which is what ends the import loop.
@@ -362,7 +362,7 @@ Partial Public Class frmCadastroPCMCotacao
             xlsFile.Worksheets(0).Cells("D" & dblLinhaAtual.ToString).Value = "Total Qtdes:"
             xlsFile.Worksheets(0).Cells("E" & dblLinhaAtual.ToString).Style.Font.Size = 240
             xlsFile.Worksheets(0).Cells("E" & dblLinhaAtual.ToString).Style.Font.Weight = ExcelFont.BoldWeight
-            xlsFile.Worksheets(0).Cells("E" & dblLinhaAtual.ToString).Value = i
+            xlsFile.Worksheets(0).Cells("E" & dblLinhaAtual.ToString).Value = dblTotalQtdes
             xlsFile.Worksheets(0).Cells("H" & dblLinhaAtual.ToString).Style.Font.Size = 240
             xlsFile.Worksheets(0).Cells("H" & dblLinhaAtual.ToString).Style.Font.Weight = ExcelFont.BoldWeight
             xlsFile.Worksheets(0).Cells("H" & dblLinhaAtual.ToString).Value = "Total:"
