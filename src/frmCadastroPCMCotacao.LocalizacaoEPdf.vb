@@ -5,7 +5,7 @@ Partial Public Class frmCadastroPCMCotacao
     Inherits System.Windows.Forms.Form
 
     Private Sub localizaCotacao()
-        Dim sServer = ""
+        Dim sSQL = ""
         Dim rsForn As New ADODB.Recordset
         Dim rsMat As New ADODB.Recordset
         Dim item As ListViewItem
@@ -21,13 +21,13 @@ Partial Public Class frmCadastroPCMCotacao
         Next
 
         If txtCodigoCotacao.Text <> "" Then
-            sServer = "SELECT `data_cotacao`, `id_fornecedor`, `nome_fornecedor`, `id_transportador`, `nome_transportador`, `modalidade_frete`, `valor_frete`, `condicoes`, `observacoes`, `garantia`, `local_entrega`, `validade`, `prazo_entrega`, `dif_aliq_icms_aliq`, `dif_aliq_icms_valor`, `substituicao_tributaria`, `fecp`, `id_local_entrega` "
-            sServer = sServer & "FROM `pcm_cotacao` "
+            sSQL = "SELECT `data_cotacao`, `id_fornecedor`, `nome_fornecedor`, `id_transportador`, `nome_transportador`, `modalidade_frete`, `valor_frete`, `condicoes`, `observacoes`, `garantia`, `local_entrega`, `validade`, `prazo_entrega`, `dif_aliq_icms_aliq`, `dif_aliq_icms_valor`, `substituicao_tributaria`, `fecp`, `id_local_entrega` "
+            sSQL = sSQL & "FROM `pcm_cotacao` "
             ' Val reads leading digits only: "12" gives 12, "12a" gives 12, "abc" gives 0. The
             ' query therefore always receives a number.
-            sServer = sServer & "WHERE `id` = " & Val(txtCodigoCotacao.Text) & " "
+            sSQL = sSQL & "WHERE `id` = " & Val(txtCodigoCotacao.Text) & " "
 
-            If Consultar(sServer, rsForn, True, False) Then
+            If Consultar(sSQL, rsForn, True, False) Then
                 If rsForn.RecordCount > 0 Then
                     ' Dados do fornecedor
                     txtDataCotacao.Value = IIf(IsDBNull(rsForn.Fields("data_cotacao").Value), Now, rsForn.Fields("data_cotacao").Value)
@@ -70,11 +70,11 @@ Partial Public Class frmCadastroPCMCotacao
                     End If
 
                     ' Dados de materiais
-                    sServer = "SELECT * "
-                    sServer = sServer & "FROM `pcm_cotacao_det` "
-                    sServer = sServer & "WHERE `id_cotacao` = " & Val(txtCodigoCotacao.Text) & " "
+                    sSQL = "SELECT * "
+                    sSQL = sSQL & "FROM `pcm_cotacao_det` "
+                    sSQL = sSQL & "WHERE `id_cotacao` = " & Val(txtCodigoCotacao.Text) & " "
 
-                    If Consultar(sServer, rsMat, True, False) Then
+                    If Consultar(sSQL, rsMat, True, False) Then
                         If rsMat.RecordCount > 0 Then
                             Do While Not rsMat.EOF
                                 ' Only the item number is defaulted on null. The other fields go
@@ -173,7 +173,7 @@ Partial Public Class frmCadastroPCMCotacao
             Exit Sub
         End If
 
-        Dim sServer = ""
+        Dim sSQL = ""
         Dim sEmail = ""
         Dim sNome = ""
         Dim sEmailAlt = ""
@@ -225,12 +225,12 @@ Partial Public Class frmCadastroPCMCotacao
         sConsulta &= " WHERE pcmc.id_fornecedor = f.id"
         sConsulta &= " and pcmc.id=" & Val(txtCodigoCotacao.Text) ' Filtro pela cotação selecionada
 
-        sServer = "SELECT `marca`, `id_cotacao`, `id_material`, `descricao_material`, `unidade`, `quantidade`, `aliquota_icms`, `aliquota_ipi`, `valor_unitario`, `valor_total`, `item` AS `item_seq` "
-        sServer &= "FROM `pcm_cotacao_det` "
-        sServer &= "WHERE `id_cotacao` = " & Val(txtCodigoCotacao.Text) & " "
+        sSQL = "SELECT `marca`, `id_cotacao`, `id_material`, `descricao_material`, `unidade`, `quantidade`, `aliquota_icms`, `aliquota_ipi`, `valor_unitario`, `valor_total`, `item` AS `item_seq` "
+        sSQL &= "FROM `pcm_cotacao_det` "
+        sSQL &= "WHERE `id_cotacao` = " & Val(txtCodigoCotacao.Text) & " "
 
         ' VB And does not short-circuit, so both queries run even when the first one fails.
-        If (Consultar(sConsulta, rsPcmCotacao, True, False) And Consultar(sServer, rsPcmCotacaoDet, True, False)) Then
+        If (Consultar(sConsulta, rsPcmCotacao, True, False) And Consultar(sSQL, rsPcmCotacaoDet, True, False)) Then
             ' The report is built only when the quote has at least one item line. If this block is
             ' skipped, idContatoForn stays 0 and the contact lookup below uses id 0.
             If (rsPcmCotacao.RecordCount > 0 And rsPcmCotacaoDet.RecordCount > 0) Then
@@ -287,8 +287,8 @@ Partial Public Class frmCadastroPCMCotacao
 
 
         ' When no contact was found, or the report block was skipped, this asks for id 0.
-        sServer = "SELECT `nome`, `email`, `email_alternativo` FROM `fornecedor_contato` WHERE `id` = " & idContatoForn & " "
-        If Consultar(sServer, rsContatoForn, True, False) Then
+        sSQL = "SELECT `nome`, `email`, `email_alternativo` FROM `fornecedor_contato` WHERE `id` = " & idContatoForn & " "
+        If Consultar(sSQL, rsContatoForn, True, False) Then
             If rsContatoForn.RecordCount > 0 Then
                 sNome = IIf(IsDBNull(rsContatoForn.Fields("nome").Value), "", rsContatoForn.Fields("nome").Value)
                 sEmail = IIf(IsDBNull(rsContatoForn.Fields("email").Value), "", rsContatoForn.Fields("email").Value)
