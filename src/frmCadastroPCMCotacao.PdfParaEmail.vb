@@ -17,7 +17,7 @@ Partial Public Class frmCadastroPCMCotacao
         Dim sAssunto As String = ""
         Dim sTexto As String = ""
         Dim strPara As String = ""
-        Dim strCC As String = ""
+        Dim sSQLItens As String = ""
         Dim strAnexo As String = ""
 
         Dim rsCotacaoPrincipal As New ADODB.Recordset
@@ -42,13 +42,13 @@ Partial Public Class frmCadastroPCMCotacao
             ' only a quotation whose id is 0 matches.
             sSQL = sSQL & " and pcmc.id=" & idCotacao
 
-            strCC = "SELECT `marca`, `id_cotacao`, `id_material`, `descricao_material`, `unidade`, `quantidade`, `aliquota_icms`, `aliquota_ipi`, `valor_unitario`, `valor_total`, `item` AS `item_seq` "
-            strCC = strCC & "FROM `pcm_cotacao_det` "
-            strCC = strCC & "WHERE `id_cotacao` = " & idCotacao & " "
+            sSQLItens = "SELECT `marca`, `id_cotacao`, `id_material`, `descricao_material`, `unidade`, `quantidade`, `aliquota_icms`, `aliquota_ipi`, `valor_unitario`, `valor_total`, `item` AS `item_seq` "
+            sSQLItens = sSQLItens & "FROM `pcm_cotacao_det` "
+            sSQLItens = sSQLItens & "WHERE `id_cotacao` = " & idCotacao & " "
 
             ' And evaluates both queries even when the first fails. Failure gives no message
             ' here.
-            If Consultar(sSQL, rsCotacaoPrincipal, True, False) And Consultar(strCC, rsCotacaoItens, True, False) Then
+            If Consultar(sSQL, rsCotacaoPrincipal, True, False) And Consultar(sSQLItens, rsCotacaoItens, True, False) Then
 
                 ' A quotation without items is skipped silently, and no file is written.
                 If rsCotacaoPrincipal.RecordCount > 0 And rsCotacaoItens.RecordCount > 0 Then
