@@ -14,9 +14,9 @@ Partial Public Class frmCadastroPCMCotacao
         '# Verifica divergência de quantidades e atualiza pcm_cotacao_det:
         Dim stSQL As String
         Dim rsUpdt As New ADODB.Recordset
-        Dim dblAliqICMS As Double = 0
-        Dim dblAliqIPI As Double = 0
-        Dim dblValICMS As Double = 0
+        Dim dblValorICMS As Double = 0
+        Dim dblValorIPI As Double = 0
+        Dim dblValorICMSDif As Double = 0
         Dim dblValorTotalMat As Double = 0
         Dim stSQL2 As String
         Dim quantidade As String
@@ -51,15 +51,15 @@ Partial Public Class frmCadastroPCMCotacao
                         stSQL2 &= "aliquota_ipi=" & Replace(Replace(rsUpdt("aliquota_ipi").Value, ".", ""), ",", ".") & ", "
                         stSQL2 &= "aliquota_icms_dif=" & Replace(Replace(rsUpdt("aliquota_icms_dif").Value, ".", ""), ",", ".") & ", "
                         stSQL2 &= "base_icms=" & Replace(Replace(dblValorTotalMat, ".", ""), ",", ".") & ", "
-                        dblAliqICMS = (rsUpdt("aliquota_icms").Value / 100) * dblValorTotalMat
-                        dblAliqIPI = (rsUpdt("aliquota_ipi").Value / 100) * dblValorTotalMat
+                        dblValorICMS = (rsUpdt("aliquota_icms").Value / 100) * dblValorTotalMat
+                        dblValorIPI = (rsUpdt("aliquota_ipi").Value / 100) * dblValorTotalMat
                         ' The difference-ICMS base includes the IPI amount. For example, with a
                         ' total of 50 (10 x 5), ICMS 18% gives 9, IPI 10% gives 5, and a
                         ' difference rate of 6% on 55 gives 3.3.
-                        dblValICMS = ((dblValorTotalMat + dblAliqIPI) * rsUpdt("aliquota_icms_dif").Value) / 100
-                        stSQL2 &= "valor_icms=" & Replace(Replace(dblAliqICMS, ".", ""), ",", ".") & ", "
-                        stSQL2 &= "valor_ipi=" & Replace(Replace(dblAliqIPI, ".", ""), ",", ".") & ", "
-                        stSQL2 &= "valor_icms_dif=" & Replace(Replace(dblValICMS, ".", ""), ",", ".") & ", "
+                        dblValorICMSDif = ((dblValorTotalMat + dblValorIPI) * rsUpdt("aliquota_icms_dif").Value) / 100
+                        stSQL2 &= "valor_icms=" & Replace(Replace(dblValorICMS, ".", ""), ",", ".") & ", "
+                        stSQL2 &= "valor_ipi=" & Replace(Replace(dblValorIPI, ".", ""), ",", ".") & ", "
+                        stSQL2 &= "valor_icms_dif=" & Replace(Replace(dblValorICMSDif, ".", ""), ",", ".") & ", "
                     End If
 
                     stSQL2 &= "quantidade=" & Replace(Replace(quantidade, ".", ""), ",", ".") & ", "
