@@ -333,18 +333,18 @@ Partial Public Class frmCadastroPCMCotacao
         '# Nome do Arquivo exportado
         Dim NomeArquivo As String = ""
         '# Caminho da Exportação
-        Dim NpPath As String
+        Dim PastaExportacao As String
         '# Caminho completo do Arquivo
-        Dim CampoPath As String = ""
+        Dim CaminhoArquivo As String = ""
 
         Try
             ' Every supplier is checked before any PDF is exported, so nothing is sent unless all
             ' of them pass.
             If VerificarEmails() Then
                 ' An empty configured path falls back to the application folder.
-                NpPath = IIf(getConfig("sistema.caminhoExportacaoCotacao", "") = "", My.Application.Info.DirectoryPath, getConfig("sistema.caminhoExportacaoCotacao", ""))
+                PastaExportacao = IIf(getConfig("sistema.caminhoExportacaoCotacao", "") = "", My.Application.Info.DirectoryPath, getConfig("sistema.caminhoExportacaoCotacao", ""))
                 SaveFD.ShowNewFolderButton = True
-                SaveFD.SelectedPath = NpPath
+                SaveFD.SelectedPath = PastaExportacao
                 SaveFD.Description = "Selecione uma pasta para salvar as Autorizações a serem enviadas por e-mail."
                 If SaveFD.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                     MsgBox("Operação cancelada!", MsgBoxStyle.Exclamation)
@@ -359,9 +359,9 @@ Partial Public Class frmCadastroPCMCotacao
                     ' extension. For example, PCM 42 and "Loja A/B." give "PCM_No_00042 - Loja
                     ' AB.pdf". CInt throws if the PCM text is not numeric.
                     NomeArquivo = "PCM_No_" & Format(CInt(txtCodigoPCM.Text), "00000") & " - " & Replace(Replace(Replace(listFornecItem.SubItems.Item(1).Text, ".", ""), "\", ""), "/", "") & ".pdf"
-                    CampoPath = SaveFD.SelectedPath & "\" & NomeArquivo
+                    CaminhoArquivo = SaveFD.SelectedPath & "\" & NomeArquivo
                     '# Exportação
-                    ExportaParaEmail(CampoPath, listFornecItem.SubItems.Item(8).Text)
+                    ExportaParaEmail(CaminhoArquivo, listFornecItem.SubItems.Item(8).Text)
 
                     IDContato = fContato(txtCodigoPCM.Text, listFornecItem.SubItems.Item(8).Text)
 
@@ -383,7 +383,7 @@ Partial Public Class frmCadastroPCMCotacao
                     ' The PDF is already exported at this point. The mail goes out only when the
                     ' primary e-mail is filled, with the alternative address passed alongside it.
                     If Len(Trim(Email)) > 0 Then
-                        EnviarEmail(CampoPath, Email, EmailC)
+                        EnviarEmail(CaminhoArquivo, Email, EmailC)
                     End If
                 Next
             Else
