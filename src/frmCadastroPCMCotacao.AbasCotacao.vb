@@ -158,7 +158,7 @@ Partial Public Class frmCadastroPCMCotacao
         'ATUALIZA O TOTAL GERAL E DIFERENCIA DE ICMS NA COTACAO
         Dim rsTotalGeral As Double, SQL As String = ""
         Dim rs As New Recordset
-        Dim rsVfcpAliqDifICMS As Double = 0
+        Dim rsValorIcmsDif As Double = 0
         Dim rsValorExtenso As String = ""
 
         ' Without a selected quote, only the screen totals change.
@@ -179,7 +179,7 @@ Partial Public Class frmCadastroPCMCotacao
 
                     ' NULL values count as 0.
                     rsTotalGeral += IIf(IsDBNull(rs("valor_total").Value), 0, rs("valor_total").Value)
-                    rsVfcpAliqDifICMS += IIf(IsDBNull(rs("valor_icms_dif").Value), 0, rs("valor_icms_dif").Value)
+                    rsValorIcmsDif += IIf(IsDBNull(rs("valor_icms_dif").Value), 0, rs("valor_icms_dif").Value)
 
                     rs.MoveNext()
 
@@ -187,12 +187,12 @@ Partial Public Class frmCadastroPCMCotacao
 
                 ' The amount in words is built from the same sum written to valor_total, so both
                 ' stay consistent.
-                rsValorExtenso = Extenso(rsTotalGeral + rsVfcpAliqDifICMS)
+                rsValorExtenso = Extenso(rsTotalGeral + rsValorIcmsDif)
 
                 SQL = "UPDATE `pcm_cotacao` SET "
-                SQL += "`valor_total` = " & Replace(Replace(rsTotalGeral + rsVfcpAliqDifICMS, ".", ""), ",", ".") & ", "
+                SQL += "`valor_total` = " & Replace(Replace(rsTotalGeral + rsValorIcmsDif, ".", ""), ",", ".") & ", "
                 SQL += "`valor_extenso` = '" & rsValorExtenso & "', "
-                SQL += "`dif_aliq_icms_valor` = " & SetDoubleMySql(rsVfcpAliqDifICMS) & " "
+                SQL += "`dif_aliq_icms_valor` = " & SetDoubleMySql(rsValorIcmsDif) & " "
                 SQL += "WHERE `id` = " & CLng(txtCodigoCotacao.Text) & " "
 
                 Executar(SQL, True, True, 0)
