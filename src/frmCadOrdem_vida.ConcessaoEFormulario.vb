@@ -55,7 +55,7 @@ Partial Public Class frmCadOrdem_vida
                     txtDescr_concessao.Text = ""
                 End If
                 ' A State of 1 is adStateOpen, so only an open recordset is closed.
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub

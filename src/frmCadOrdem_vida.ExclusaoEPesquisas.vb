@@ -52,12 +52,12 @@ Partial Public Class frmCadOrdem_vida
                             "Altere os documentos relacionados a essa obra no Almox e repita a operação.", _
                             MsgBoxStyle.Exclamation, _
                             modPrincipal.gstrTituloMensagem)
-                    If rsc.State = 1 Then rsc.Close()
-                    If rscCodErrado.State = 1 Then rscCodErrado.Close()
+                    If rsc.State = ADODB.ObjectStateEnum.adStateOpen Then rsc.Close()
+                    If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
                     Exit Sub
                 End If
 
-                If rsc.State = 1 Then rsc.Close()
+                If rsc.State = ADODB.ObjectStateEnum.adStateOpen Then rsc.Close()
 
                 'verificar se existem lançamentos de saída para excluir o espelho
                 strSQL = "SELECT id_ordem "
@@ -73,12 +73,12 @@ Partial Public Class frmCadOrdem_vida
                             "Altere os documentos relacionados a essa obra no Almox e repita a operação.", _
                             MsgBoxStyle.Exclamation, _
                             modPrincipal.gstrTituloMensagem)
-                    If rsc.State = 1 Then rsc.Close()
-                    If rscCodErrado.State = 1 Then rscCodErrado.Close()
+                    If rsc.State = ADODB.ObjectStateEnum.adStateOpen Then rsc.Close()
+                    If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
                     Exit Sub
                 End If
 
-                If rsc.State = 1 Then rsc.Close()
+                If rsc.State = ADODB.ObjectStateEnum.adStateOpen Then rsc.Close()
 
                 lngIdOrdemAlmox = lngIdOrdem
                 blnExcluirAlmox = True
@@ -87,7 +87,7 @@ Partial Public Class frmCadOrdem_vida
 
         End If
 
-        If rscCodErrado.State = 1 Then rscCodErrado.Close()
+        If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
         strSQL = "SELECT id_classificacao  " & _
                     "FROM " & banco_vida & ".cad_classificacao " & _
                     "WHERE cod_ordem = " & Chr(34) & pstrOrdemInicial & Chr(34) & " " & _
@@ -104,7 +104,7 @@ Partial Public Class frmCadOrdem_vida
             Exit Sub
         End If
 
-        If rscCodErrado.State = 1 Then rscCodErrado.Close()
+        If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
         strSQL = "SELECT id_lan_custo  " & _
                     "FROM " & banco_vida & ".lan_custo " & _
                     "WHERE cod_ordem = " & Chr(34) & pstrOrdemInicial & Chr(34) & " " & _
@@ -121,7 +121,7 @@ Partial Public Class frmCadOrdem_vida
             Exit Sub
         End If
 
-        If rscCodErrado.State = 1 Then rscCodErrado.Close()
+        If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
 
         If blnExcluirAlmox Then
             GravarNovoRastreamento(banco_almox & ".ordem", _
@@ -316,7 +316,7 @@ Partial Public Class frmCadOrdem_vida
                     txtDescr_programa.Text = ""
                 End If
 
-                If .State = 1 Then .Close() 'Fecha o rascunhador se estiver aberto
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close() 'Fecha o rascunhador se estiver aberto
             End With
 
             'libera o objeto
@@ -414,7 +414,7 @@ Partial Public Class frmCadOrdem_vida
 
                 End If
 
-                If .State = 1 Then .Close() 'Fecha o rascunhador se estiver aberto
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close() 'Fecha o rascunhador se estiver aberto
             End With
 
             'libera o objeto
@@ -467,7 +467,7 @@ Partial Public Class frmCadOrdem_vida
                     txtDescr_item_orc.Text = ""
                 End If
 
-                If .State = 1 Then .Close() 'Fecha o rascunhador se estiver aberto
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close() 'Fecha o rascunhador se estiver aberto
             End With
 
             'libera o objeto
@@ -522,7 +522,7 @@ Partial Public Class frmCadOrdem_vida
                     txtDescr_contrato.Text = ""
                 End If
 
-                If .State = 1 Then .Close() 'Fecha o rascunhador se estiver aberto
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close() 'Fecha o rascunhador se estiver aberto
             End With
 
             'libera o objeto
@@ -576,7 +576,7 @@ Partial Public Class frmCadOrdem_vida
                     txtDescr_engenheiro.Text = ""
                 End If
 
-                If .State = 1 Then .Close() 'Fecha o rascunhador se estiver aberto
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close() 'Fecha o rascunhador se estiver aberto
             End With
 
             'libera o objeto

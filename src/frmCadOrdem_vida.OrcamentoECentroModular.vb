@@ -205,7 +205,7 @@ Partial Public Class frmCadOrdem_vida
                     ' The same recordset is reused for every total, and ADO will not open a
                     ' recordset that is already open, so it is closed after each query (State 1 =
                     ' open).
-                    If rsTotais.State = 1 Then
+                    If rsTotais.State = ADODB.ObjectStateEnum.adStateOpen Then
                         rsTotais.Close()
                     End If
                     '==================================================================================================
@@ -216,7 +216,7 @@ Partial Public Class frmCadOrdem_vida
                             txtPessoal.Text = Format(IIf(String.IsNullOrEmpty(rsTotais.Fields("pessoal").Value.ToString), 0, rsTotais.Fields("pessoal").Value.ToString), "standard")
                         End If
                     End If
-                    If rsTotais.State = 1 Then
+                    If rsTotais.State = ADODB.ObjectStateEnum.adStateOpen Then
                         rsTotais.Close()
                     End If
                     '==================================================================================================
@@ -227,7 +227,7 @@ Partial Public Class frmCadOrdem_vida
                             txtServ_terceiros.Text = Format(IIf(String.IsNullOrEmpty(rsTotais.Fields("serv_terceiro").Value.ToString), 0, rsTotais.Fields("serv_terceiro").Value.ToString), "standard")
                         End If
                     End If
-                    If rsTotais.State = 1 Then
+                    If rsTotais.State = ADODB.ObjectStateEnum.adStateOpen Then
                         rsTotais.Close()
                     End If
                     '==========================================================================================
@@ -246,7 +246,7 @@ Partial Public Class frmCadOrdem_vida
                             End If
                         End If
                     End If
-                    If rsTotais.State = 1 Then
+                    If rsTotais.State = ADODB.ObjectStateEnum.adStateOpen Then
                         rsTotais.Close()
                     End If
                     '==============================================================================================
@@ -262,7 +262,7 @@ Partial Public Class frmCadOrdem_vida
                             End If
                         End If
                     End If
-                    If rsTotais.State = 1 Then
+                    If rsTotais.State = ADODB.ObjectStateEnum.adStateOpen Then
                         rsTotais.Close()
                     End If
                     '==================================================================================================
@@ -344,7 +344,7 @@ Partial Public Class frmCadOrdem_vida
                     txtDescrInstalacao.Text = ""
                     ControlarCentroModular(False)
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
 
