@@ -47,8 +47,8 @@ Partial Public Class frmCadOrdem_vida
                 Consultar(strSQL, rsc)
 
                 If rsc.RecordCount > 0 Then
-                    MsgBox("Não foi possível excluir o espelho. " & Chr(13) & _
-                            "Existe(m) lançamento(s) de entrada vinculado(s) à essa obra no Almox." & Chr(13) & _
+                    MsgBox("Não foi possível excluir o espelho. " & vbCr & _
+                            "Existe(m) lançamento(s) de entrada vinculado(s) à essa obra no Almox." & vbCr & _
                             "Altere os documentos relacionados a essa obra no Almox e repita a operação.", _
                             MsgBoxStyle.Exclamation, _
                             modPrincipal.gstrTituloMensagem)
@@ -68,8 +68,8 @@ Partial Public Class frmCadOrdem_vida
                 Consultar(strSQL, rsc)
 
                 If rsc.RecordCount > 0 Then
-                    MsgBox("Não foi possível excluir o espelho. " & Chr(13) & _
-                            "Existe(m) lançamento(s) de saída vinculado(s) à essa obra no Almox." & Chr(13) & _
+                    MsgBox("Não foi possível excluir o espelho. " & vbCr & _
+                            "Existe(m) lançamento(s) de saída vinculado(s) à essa obra no Almox." & vbCr & _
                             "Altere os documentos relacionados a essa obra no Almox e repita a operação.", _
                             MsgBoxStyle.Exclamation, _
                             modPrincipal.gstrTituloMensagem)
@@ -96,8 +96,8 @@ Partial Public Class frmCadOrdem_vida
         Consultar(strSQL, rscCodErrado)
 
         If rscCodErrado.RecordCount > 0 Then
-            MsgBox("Não foi possível salvar o espelho. " & Chr(13) & _
-                    "Existe(m) lançamento(s) de classificação vinculado(s) à essa obra." & Chr(13) & _
+            MsgBox("Não foi possível salvar o espelho. " & vbCr & _
+                    "Existe(m) lançamento(s) de classificação vinculado(s) à essa obra." & vbCr & _
                     "Altere os documentos relacionados a essa obra no lançamento de custos e repita a operação.", _
                     MsgBoxStyle.Exclamation, _
                     modPrincipal.gstrTituloMensagem)
@@ -113,8 +113,8 @@ Partial Public Class frmCadOrdem_vida
         Consultar(strSQL, rscCodErrado)
 
         If rscCodErrado.RecordCount > 0 Then
-            MsgBox("Não foi possível excluir o espelho. " & Chr(13) & _
-                    "Existe(m) lançamento(s) de custo(s) vinculado(s) à essa obra." & Chr(13) & _
+            MsgBox("Não foi possível excluir o espelho. " & vbCr & _
+                    "Existe(m) lançamento(s) de custo(s) vinculado(s) à essa obra." & vbCr & _
                     "Altere os documentos relacionados à essa obra no lançamento de custos e repita a operação.", _
                     MsgBoxStyle.Exclamation, _
                     modPrincipal.gstrTituloMensagem)

@@ -117,8 +117,8 @@ Partial Public Class frmCadOrdem_vida
                     ' setting. Without it, descricao_obra is used.
                     txtDescricao.Text = rsOrc.Fields(IIf(Len(getConfig("orcamento.titulo", "")) = 0, "descricao_obra", getConfig("orcamento.titulo", ""))).Value
                     ' Only carriage returns are turned into spaces. Line feeds stay in the text.
-                    If InStr(txtDescricao.Text, Chr(13)) Then
-                        txtDescricao.Text = Replace(txtDescricao.Text, Chr(13), " ")
+                    If InStr(txtDescricao.Text, vbCr) Then
+                        txtDescricao.Text = Replace(txtDescricao.Text, vbCr, " ")
                     End If
                     txtBeneficiado.Text = rsOrc.Fields(IIf(Len(getConfig("orcamento.beneficiado", "")) = 0, "beneficiado", getConfig("orcamento.beneficiado", ""))).Value
                     txtEndereco.Text = rsOrc.Fields("descr_logradouro").Value
