@@ -8,7 +8,7 @@ Partial Public Class frmCadOrdem_vida
 
     Private Sub Excluir()
 
-        Dim rscCodErrado As New ADODB.Recordset
+        Dim rscConsulta As New ADODB.Recordset
         Dim rsc As New ADODB.Recordset
         If Len(Trim(txtId_ordem.Text)) = 0 Then
             Exit Sub
@@ -22,7 +22,7 @@ Partial Public Class frmCadOrdem_vida
         End If
 
         Dim strSQL As String
-        Dim lngTeste As Integer
+        Dim lngRegistrosAfetados As Integer
         Dim lngIdOrdemAlmox As Integer = 0
         Dim blnExcluirAlmox As Boolean = False
 
@@ -33,11 +33,11 @@ Partial Public Class frmCadOrdem_vida
                      "WHERE ordem = " & Chr(34) & pstrOrdemInicial & Chr(34) & " " & _
                      "  AND subordem = " & Chr(34) & pstrSubOrdemInicial & Chr(34) & " " & _
                      "  AND tipo = " & Chr(34) & gstrModeloOrdem & Chr(34) & " "
-            Consultar(strSQL, rscCodErrado)
+            Consultar(strSQL, rscConsulta)
 
-            If rscCodErrado.RecordCount > 0 Then
+            If rscConsulta.RecordCount > 0 Then
 
-                Dim lngIdOrdem As Integer = rscCodErrado.Fields("id").Value.ToString
+                Dim lngIdOrdem As Integer = rscConsulta.Fields("id").Value.ToString
                 'verificar se existem lançamentos de entrada para excluir o espelho
                 strSQL = "SELECT id_ordem "
                 strSQL += " FROM " & banco_almox & ".entrada "
@@ -53,7 +53,7 @@ Partial Public Class frmCadOrdem_vida
                             MsgBoxStyle.Exclamation, _
                             modPrincipal.gstrTituloMensagem)
                     If rsc.State = ADODB.ObjectStateEnum.adStateOpen Then rsc.Close()
-                    If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
+                    If rscConsulta.State = ADODB.ObjectStateEnum.adStateOpen Then rscConsulta.Close()
                     Exit Sub
                 End If
 
@@ -74,7 +74,7 @@ Partial Public Class frmCadOrdem_vida
                             MsgBoxStyle.Exclamation, _
                             modPrincipal.gstrTituloMensagem)
                     If rsc.State = ADODB.ObjectStateEnum.adStateOpen Then rsc.Close()
-                    If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
+                    If rscConsulta.State = ADODB.ObjectStateEnum.adStateOpen Then rscConsulta.Close()
                     Exit Sub
                 End If
 
@@ -87,15 +87,15 @@ Partial Public Class frmCadOrdem_vida
 
         End If
 
-        If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
+        If rscConsulta.State = ADODB.ObjectStateEnum.adStateOpen Then rscConsulta.Close()
         strSQL = "SELECT id_classificacao  " & _
                     "FROM " & banco_vida & ".cad_classificacao " & _
                     "WHERE cod_ordem = " & Chr(34) & pstrOrdemInicial & Chr(34) & " " & _
                     "  AND sub_ordem = " & Chr(34) & pstrSubOrdemInicial & Chr(34) & " " & _
                     "  AND modelo_ordem = " & Chr(34) & gstrModeloOrdem & Chr(34) & " "
-        Consultar(strSQL, rscCodErrado)
+        Consultar(strSQL, rscConsulta)
 
-        If rscCodErrado.RecordCount > 0 Then
+        If rscConsulta.RecordCount > 0 Then
             MsgBox("Não foi possível salvar o espelho. " & vbCr & _
                     "Existe(m) lançamento(s) de classificação vinculado(s) à essa obra." & vbCr & _
                     "Altere os documentos relacionados a essa obra no lançamento de custos e repita a operação.", _
@@ -104,15 +104,15 @@ Partial Public Class frmCadOrdem_vida
             Exit Sub
         End If
 
-        If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
+        If rscConsulta.State = ADODB.ObjectStateEnum.adStateOpen Then rscConsulta.Close()
         strSQL = "SELECT id_lan_custo  " & _
                     "FROM " & banco_vida & ".lan_custo " & _
                     "WHERE cod_ordem = " & Chr(34) & pstrOrdemInicial & Chr(34) & " " & _
                     "  AND sub_ordem = " & Chr(34) & pstrSubOrdemInicial & Chr(34) & " " & _
                     "  AND modelo_ordem = " & Chr(34) & gstrModeloOrdem & Chr(34) & " "
-        Consultar(strSQL, rscCodErrado)
+        Consultar(strSQL, rscConsulta)
 
-        If rscCodErrado.RecordCount > 0 Then
+        If rscConsulta.RecordCount > 0 Then
             MsgBox("Não foi possível excluir o espelho. " & vbCr & _
                     "Existe(m) lançamento(s) de custo(s) vinculado(s) à essa obra." & vbCr & _
                     "Altere os documentos relacionados à essa obra no lançamento de custos e repita a operação.", _
@@ -121,7 +121,7 @@ Partial Public Class frmCadOrdem_vida
             Exit Sub
         End If
 
-        If rscCodErrado.State = ADODB.ObjectStateEnum.adStateOpen Then rscCodErrado.Close()
+        If rscConsulta.State = ADODB.ObjectStateEnum.adStateOpen Then rscConsulta.Close()
 
         If blnExcluirAlmox Then
             GravarNovoRastreamento(banco_almox & ".ordem", _
@@ -130,7 +130,7 @@ Partial Public Class frmCadOrdem_vida
 
             strSQL = "DELETE  FROM " & banco_almox & ".ordem " & _
                  "WHERE id = " & lngIdOrdemAlmox
-            Executar(strSQL, True, True, lngTeste)
+            Executar(strSQL, True, True, lngRegistrosAfetados)
         End If
 
         GravarNovoRastreamento("cad_ordem", _
@@ -140,7 +140,7 @@ Partial Public Class frmCadOrdem_vida
         strSQL = "DELETE  FROM " & banco_vida & ".cad_ordem " & _
                     "WHERE id_ordem = " & lngIdOrdemVida
 
-        Executar(strSQL, True, True, lngTeste)
+        Executar(strSQL, True, True, lngRegistrosAfetados)
 
         LimparCamposLocal()
 
