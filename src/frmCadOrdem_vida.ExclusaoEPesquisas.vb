@@ -294,14 +294,14 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Public Sub BuscaDadosPrograma(ByVal astrId As Integer)
+    Public Sub BuscaDadosPrograma(ByVal aintId As Integer)
 
         Dim rsc As New ADODB.Recordset
         Dim strSQL As String 'Instrução SQL
 
         strSQL = "SELECT *  " & _
                     "FROM " & banco_vida & ".cad_programa " & _
-                    "WHERE id_programa = " & astrId
+                    "WHERE id_programa = " & aintId
 
         If Consultar(strSQL, rsc) Then
 
@@ -500,14 +500,14 @@ Partial Public Class frmCadOrdem_vida
 
     End Sub
 
-    Public Sub BuscaDadosContrato(ByVal astrId As Integer)
+    Public Sub BuscaDadosContrato(ByVal aintId As Integer)
 
         Dim rsc As New ADODB.Recordset
         Dim strSQL As String 'Instrução SQL
 
         strSQL = "SELECT *  " & _
                     "FROM " & banco_vida & ".cad_contrato " & _
-                    "WHERE id_contrato = " & astrId
+                    "WHERE id_contrato = " & aintId
 
         If Consultar(strSQL, rsc) Then
 
