@@ -324,10 +324,10 @@ Partial Public Class frmCadOrdem_vida
 
     Public Sub BuscaDadosInstalacao(aintId As Integer)
 
-        Dim lconnOrdem = New ADODB.Recordset
+        Dim lrecInstalacao = New ADODB.Recordset
         Dim strSQL As String = "SELECT *  FROM " & banco_vida & ".cad_tipo_instalacao WHERE id = " & aintId
-        If Consultar(strSQL, lconnOrdem, True, False) Then
-            With lconnOrdem
+        If Consultar(strSQL, lrecInstalacao, True, False) Then
+            With lrecInstalacao
                 If (.RecordCount > 0) Then
                     txtId_tipo_instalacao.Text = IIf(String.IsNullOrEmpty(.Fields("id").Value.ToString), "0", .Fields("id").Value.ToString)
                     txtDescrInstalacao.Text = IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString), "", .Fields("descricao").Value.ToString)
