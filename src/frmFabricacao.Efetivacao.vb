@@ -51,42 +51,42 @@ Partial Public Class frmFabricacao
                     End If
                 End If
 
-                Dim msg As String = ""
+                Dim cSQL As String = ""
                 Executar("DELETE FROM `saida_det` WHERE `id_saida` = " & txtCodigoSaida.Text & " ", True, True, 0)
 
                 For Each item As ListViewItem In lvMateriais.Items
-                    msg = "INSERT INTO `saida_det` SET "
-                    msg &= "`id_saida` = " & txtCodigoSaida.Text & ", "
-                    msg &= "`id_material` = " & item.SubItems(0).Text & ", "
-                    msg &= "`descricao` = '" & EscaparTexto(item.SubItems(1).Text) & "', "
-                    msg &= "`unidade` = '" & EscaparTexto(item.SubItems(2).Text) & "', "
-                    msg &= "`quantidade_requisitada` = " & SetDoubleMySql(item.SubItems(5).Text) & ", "
-                    msg &= "`quantidade_saida` = 0, "
-                    msg &= "`quantidade_devolvida` = 0, "
-                    msg &= "`valor_unitario` = " & SetDoubleMySql(item.SubItems(6).Text) & ", "
-                    msg &= "`valor_total` = " & SetDoubleMySql(item.SubItems(7).Text) & ", "
-                    msg &= "`uc` = " & item.SubItems(4).Text & " "
-                    If Executar(msg, True, True, 0) Then
+                    cSQL = "INSERT INTO `saida_det` SET "
+                    cSQL &= "`id_saida` = " & txtCodigoSaida.Text & ", "
+                    cSQL &= "`id_material` = " & item.SubItems(0).Text & ", "
+                    cSQL &= "`descricao` = '" & EscaparTexto(item.SubItems(1).Text) & "', "
+                    cSQL &= "`unidade` = '" & EscaparTexto(item.SubItems(2).Text) & "', "
+                    cSQL &= "`quantidade_requisitada` = " & SetDoubleMySql(item.SubItems(5).Text) & ", "
+                    cSQL &= "`quantidade_saida` = 0, "
+                    cSQL &= "`quantidade_devolvida` = 0, "
+                    cSQL &= "`valor_unitario` = " & SetDoubleMySql(item.SubItems(6).Text) & ", "
+                    cSQL &= "`valor_total` = " & SetDoubleMySql(item.SubItems(7).Text) & ", "
+                    cSQL &= "`uc` = " & item.SubItems(4).Text & " "
+                    If Executar(cSQL, True, True, 0) Then
                         Executar("UPDATE `fabricacao` SET `descricao` = 'FABRICAÇÃO DE " & EscaparTexto(txtDescricaoEstrutura.Text) & " (" & EscaparTexto(txtIdentEstrutura.Text) & ")', `id_estrutura` = " & txtCodigoEstrutura.Text & ", `ident_estrutura` = '" & EscaparTexto(txtIdentEstrutura.Text) & "', `descricao_estrutura` = '" & EscaparTexto(txtDescricaoEstrutura.Text) & "' WHERE `id` = " & txtCodigoPrincipal.Text & " ", True, True, 0)
                     End If
                 Next item
 
                 Executar("DELETE FROM `entrada_det` WHERE `id_entrada` = " & txtCodigoEntrada.Text & " ", True, True, 0)
 
-                msg = "INSERT INTO `entrada_det` SET "
-                msg &= "`id_entrada` = " & txtCodigoEntrada.Text & ", "
-                msg &= "`id_material` = " & txtCodigoMaterial.Text & ", "
-                msg &= "`descricao` = '" & EscaparTexto(txtDescricaoMaterial.Text) & "', "
-                msg &= "`unidade` = '" & EscaparTexto(txtUnidadeMaterial.Text) & "', "
-                msg &= "`quantidade` = " & SetDoubleMySql(txtQuantidade.Text) & ", "
-                msg &= "`valor_fabricacao` = " & SetDoubleMySql(txtTotalHomemHora.Text) & ", "
-                msg &= "`valor_total` = (SELECT COALESCE(SUM(`valor_total`), 0) FROM `saida_det` WHERE `id_saida` = " & txtCodigoSaida.Text & ") + `valor_fabricacao`, "
-                msg &= "`valor_efetivo` = `valor_total`, "
-                msg &= "`valor_unitario` = (`valor_total` - `valor_fabricacao`) / `quantidade`, "
-                msg &= "`saldo_fisico_anterior` = 0, "
-                msg &= "`saldo_financeiro_anterior` = 0, "
-                msg &= "`uc` = " & txtComUcMaterial.Text & " "
-                Executar(msg, True, True, 0)
+                cSQL = "INSERT INTO `entrada_det` SET "
+                cSQL &= "`id_entrada` = " & txtCodigoEntrada.Text & ", "
+                cSQL &= "`id_material` = " & txtCodigoMaterial.Text & ", "
+                cSQL &= "`descricao` = '" & EscaparTexto(txtDescricaoMaterial.Text) & "', "
+                cSQL &= "`unidade` = '" & EscaparTexto(txtUnidadeMaterial.Text) & "', "
+                cSQL &= "`quantidade` = " & SetDoubleMySql(txtQuantidade.Text) & ", "
+                cSQL &= "`valor_fabricacao` = " & SetDoubleMySql(txtTotalHomemHora.Text) & ", "
+                cSQL &= "`valor_total` = (SELECT COALESCE(SUM(`valor_total`), 0) FROM `saida_det` WHERE `id_saida` = " & txtCodigoSaida.Text & ") + `valor_fabricacao`, "
+                cSQL &= "`valor_efetivo` = `valor_total`, "
+                cSQL &= "`valor_unitario` = (`valor_total` - `valor_fabricacao`) / `quantidade`, "
+                cSQL &= "`saldo_fisico_anterior` = 0, "
+                cSQL &= "`saldo_financeiro_anterior` = 0, "
+                cSQL &= "`uc` = " & txtComUcMaterial.Text & " "
+                Executar(cSQL, True, True, 0)
 
 
                 'Abre a janela de saída e efetiva a mesma
@@ -133,12 +133,12 @@ Partial Public Class frmFabricacao
 
                     Executar("delete from ordem_proc where id_docto=" & txtCodigoPrincipal.Text & " and data_docto='" & Format(DataAtiva, "yyyy-MM-dd") & "' and tipo='F' and regional=" & intRegional, True, True, 0)
 
-                    msg = "insert into ordem_proc set "
-                    msg = msg & "id_docto=" & txtCodigoPrincipal.Text & ","
-                    msg = msg & "data_docto='" & Format(DataAtiva, "yyyy-MM-dd") & "',"
-                    msg = msg & "tipo='F',"
-                    msg = msg & "regional=" & intRegional
-                    Executar(msg, True, True, 0)
+                    cSQL = "insert into ordem_proc set "
+                    cSQL = cSQL & "id_docto=" & txtCodigoPrincipal.Text & ","
+                    cSQL = cSQL & "data_docto='" & Format(DataAtiva, "yyyy-MM-dd") & "',"
+                    cSQL = cSQL & "tipo='F',"
+                    cSQL = cSQL & "regional=" & intRegional
+                    Executar(cSQL, True, True, 0)
 
                     Return True
 
