@@ -159,24 +159,24 @@ Partial Public Class frmFabricacao
         ' configured.
         If e.KeyCode = Keys.F3 Then
             e.SuppressKeyPress = True
-            Dim codVeiculos As String = getConfig("integracao.bd.veiculos", "")
-            If codVeiculos = "" Then
+            Dim dbVeiculos As String = getConfig("integracao.bd.veiculos", "")
+            If dbVeiculos = "" Then
                 MsgBox("A integração com o sistema de veículos não está configurada!", vbOKOnly + vbExclamation)
                 Exit Sub
             End If
-            Call PesquisaColaborador(Me, "LocalizarColaborador", codVeiculos, "")
+            Call PesquisaColaborador(Me, "LocalizarColaborador", dbVeiculos, "")
         End If
     End Sub
     Private Sub txtCodigoColaborador_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoColaborador.KeyPress
         somenteInteger(e.KeyChar, txtCodigoColaborador, False)
     End Sub
     Private Sub btPesquisarColaborador_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisarColaborador.Click
-        Dim codVeiculos As String = getConfig("integracao.bd.veiculos", "")
-        If codVeiculos = "" Then
+        Dim dbVeiculos As String = getConfig("integracao.bd.veiculos", "")
+        If dbVeiculos = "" Then
             MsgBox("A integração com o sistema de veículos não está configurada!", vbOKOnly + vbExclamation)
             Exit Sub
         End If
-        Call PesquisaColaborador(Me, "LocalizarColaborador", codVeiculos, "")
+        Call PesquisaColaborador(Me, "LocalizarColaborador", dbVeiculos, "")
     End Sub
     Private Sub btPesquisarServico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisarServico.Click
         Call PesquisaServico(Me, "LocalizarServico", "")
