@@ -492,12 +492,12 @@ Public Class frmCadastroContabilizacao
         Dim rs As New ADODB.Recordset
         Dim modoAlteracao As Boolean = False
 
-        Dim xxx() As String
+        Dim partesAlmox() As String
         Dim almox As String
         Dim VarNatureza As Object
         ' Only the part before the first hyphen is stored, e.g. "03 - Central" gives "03".
-        xxx = cmbAlmox.Text.Split("-")
-        almox = xxx(0).Trim()
+        partesAlmox = cmbAlmox.Text.Split("-")
+        almox = partesAlmox(0).Trim()
 
         If Len(Trim(txtId.Text)) = 0 Then        ' Se essa transação não foi cadastrada, então inserir um novo registro
             pstrSQL = "INSERT INTO contabilizacao SET "
