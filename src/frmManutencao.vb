@@ -178,10 +178,10 @@ Public Class frmManutencao
         If Consultar(strSQL, rs) Then
             Do While Not rs.EOF
                 ' DBNull.ToString() gives "", so a NULL order string is skipped here as well.
-                If CType(rs("id_orcamento_string").Value, Object).ToString() <> "" Then
+                If rs("id_orcamento_string").Value.ToString() <> "" Then
                     ' dtAcoc is reused across rows; TemDataAcoc sets it on every call, including
                     ' when it returns False.
-                    If TemDataAcoc(CType(rs("tipo_ordem").Value, Object).ToString(), CType(rs("id_orcamento_string").Value, Object).ToString(), dtAcoc) Then
+                    If TemDataAcoc(rs("tipo_ordem").Value.ToString(), rs("id_orcamento_string").Value.ToString(), dtAcoc) Then
                         strSQL = "UPDATE `orcamento_projeto` SET "
                         strSQL = strSQL & "`data_conclusao` = '" & Format(dtAcoc, "yyyy-MM-dd") & "', "
                         strSQL = strSQL & "`status` = 'EX' "
@@ -357,7 +357,7 @@ Public Class frmManutencao
                         ' Exact string match between the database code and the spreadsheet cell.
                         ' Only the first matching row is used; later rows with the same old code
                         ' are never reached because of the Exit Do below.
-                        If (CType(rs("conta_debito").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_debito").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             ' One UPDATE changes every row in the date range that still holds this
@@ -367,7 +367,7 @@ Public Class frmManutencao
                             strSQL = "UPDATE `custo_reparo` SET "
                             strSQL = strSQL & "`conta_debito` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_nf` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_debito` = '" & EscaparSQL(CType(rs("conta_debito").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_debito` = '" & EscaparSQL(rs("conta_debito").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -388,7 +388,7 @@ Public Class frmManutencao
                     ' Codes with no row in the spreadsheet keep their old value. They are only
                     ' recorded in the log, one line per distinct code.
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_debito").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_debito").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -417,13 +417,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_credito").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_credito").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `custo_reparo` SET "
                             strSQL = strSQL & "`conta_credito` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_nf` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_credito` = '" & EscaparSQL(CType(rs("conta_credito").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_credito` = '" & EscaparSQL(rs("conta_credito").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -440,7 +440,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_credito").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_credito").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -473,13 +473,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_deb").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_deb").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `diario` SET "
                             strSQL = strSQL & "`conta_deb` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(CType(rs("conta_deb").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(rs("conta_deb").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -496,7 +496,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_deb").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_deb").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -526,13 +526,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_cred").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_cred").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `diario` SET "
                             strSQL = strSQL & "`conta_cred` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(CType(rs("conta_cred").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(rs("conta_cred").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -549,7 +549,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_cred").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_cred").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -581,13 +581,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_deb").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_deb").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `entrada` SET "
                             strSQL = strSQL & "`conta_deb` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_drm` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(CType(rs("conta_deb").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(rs("conta_deb").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -603,7 +603,7 @@ Public Class frmManutencao
                         Application.DoEvents()
                     Loop
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_deb").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_deb").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -632,13 +632,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_cred").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_cred").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `entrada` SET "
                             strSQL = strSQL & "`conta_cred` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_drm` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(CType(rs("conta_cred").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(rs("conta_cred").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -655,7 +655,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_cred").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_cred").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -687,13 +687,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `fechamento_diario` SET "
                             strSQL = strSQL & "`conta` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_ativa` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta` = '" & EscaparSQL(CType(rs("conta").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta` = '" & EscaparSQL(rs("conta").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -710,7 +710,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -744,7 +744,7 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_ctb").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_ctb").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `fornecedor` SET "
@@ -768,7 +768,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_ctb").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_ctb").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -812,13 +812,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_deb").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_deb").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `laudo` SET "
                             strSQL = strSQL & "`conta_deb` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(CType(rs("conta_deb").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(rs("conta_deb").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -835,7 +835,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_deb").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_deb").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -866,13 +866,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_cred").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_cred").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `laudo` SET "
                             strSQL = strSQL & "`conta_cred` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(CType(rs("conta_cred").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(rs("conta_cred").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -889,7 +889,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_cred").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_cred").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -922,12 +922,12 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_deb").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_deb").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `natureza` SET "
                             strSQL = strSQL & "`conta_deb` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
-                            strSQL = strSQL & "WHERE `conta_deb` = '" & EscaparSQL(CType(rs("conta_deb").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "WHERE `conta_deb` = '" & EscaparSQL(rs("conta_deb").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -944,7 +944,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_deb").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_deb").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -972,12 +972,12 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_cred").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_cred").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `natureza` SET "
                             strSQL = strSQL & "`conta_cred` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
-                            strSQL = strSQL & "WHERE `conta_cred` = '" & EscaparSQL(CType(rs("conta_cred").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "WHERE `conta_cred` = '" & EscaparSQL(rs("conta_cred").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -994,7 +994,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_cred").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_cred").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -1025,7 +1025,7 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             ' The reduced code is the first nine characters of the cleaned new
@@ -1057,7 +1057,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -1089,13 +1089,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_deb").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_deb").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `rateio_odd` SET "
                             strSQL = strSQL & "`conta_deb` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_inicial` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(CType(rs("conta_deb").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(rs("conta_deb").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -1112,7 +1112,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_deb").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_deb").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -1141,13 +1141,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_cred").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_cred").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `rateio_odd` SET "
                             strSQL = strSQL & "`conta_cred` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_inicial` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(CType(rs("conta_cred").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(rs("conta_cred").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -1164,7 +1164,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_cred").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_cred").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -1196,13 +1196,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_deb").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_deb").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `saida` SET "
                             strSQL = strSQL & "`conta_deb` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_requisicao` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(CType(rs("conta_deb").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(rs("conta_deb").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -1219,7 +1219,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_deb").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_deb").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -1248,13 +1248,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_cred").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_cred").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `saida` SET "
                             strSQL = strSQL & "`conta_cred` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_requisicao` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(CType(rs("conta_cred").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(rs("conta_cred").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -1271,7 +1271,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_cred").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_cred").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -1306,13 +1306,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_deb").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_deb").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `transf_almox` SET "
                             strSQL = strSQL & "`conta_deb` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_transferencia` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(CType(rs("conta_deb").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_deb` = '" & EscaparSQL(rs("conta_deb").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -1329,7 +1329,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_deb").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_deb").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
@@ -1359,13 +1359,13 @@ Public Class frmManutencao
                     Dim contaNova As Boolean = False
 
                     Do While arqExcel.Worksheets(0).Cells(iLinha, 0).Value <> ""
-                        If (CType(rs("conta_cred").Value, Object).ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
+                        If (rs("conta_cred").Value.ToString() = arqExcel.Worksheets(0).Cells(iLinha, 0).Value) Then
                             contaNova = True
 
                             strSQL = "UPDATE `transf_almox` SET "
                             strSQL = strSQL & "`conta_cred` = '" & EscaparSQL(arqExcel.Worksheets(0).Cells(iLinha, 1).Value) & "' "
                             strSQL = strSQL & "WHERE `data_transferencia` >= '2015-01-01' "
-                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(CType(rs("conta_cred").Value, Object).ToString()) & "' "
+                            strSQL = strSQL & "AND `conta_cred` = '" & EscaparSQL(rs("conta_cred").Value.ToString()) & "' "
 
                             Executar(strSQL)
 
@@ -1382,7 +1382,7 @@ Public Class frmManutencao
                     Loop
 
                     If Not contaNova Then
-                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & CType(rs("conta_cred").Value, Object).ToString() & "' não foi encontrada" & vbNewLine)
+                        File.AppendAllText(strLogFilePath, "[" & Format(Now(), "HH:mm:ss") & "] A conta correspondente à conta '" & rs("conta_cred").Value.ToString() & "' não foi encontrada" & vbNewLine)
                     End If
                     rs.MoveNext()
 
