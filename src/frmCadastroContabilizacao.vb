@@ -92,7 +92,7 @@ Public Class frmCadastroContabilizacao
                         .MoveNext()
                     Loop
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
 
@@ -346,7 +346,7 @@ Public Class frmCadastroContabilizacao
 
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
 
 
             End With
@@ -373,7 +373,7 @@ Public Class frmCadastroContabilizacao
                     Loop
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
 
             End With
 
@@ -550,7 +550,7 @@ Public Class frmCadastroContabilizacao
                 End If
             End If
 
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         Else
 
             id = txtId.Text

@@ -204,8 +204,8 @@ Public Class frmContabilizacaoExtra
                         .MoveNext()
                     End While
                 End If
-                ' State 1 is adStateOpen; closing only an open recordset avoids an error.
-                If .State = 1 Then .Close()
+                ' Closing only an open recordset avoids an error.
+                If .State = ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
