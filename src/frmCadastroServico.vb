@@ -147,7 +147,7 @@ Public Class frmCadastroServico
     End Sub
 
     Private Sub txtCodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigo.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If txtCodigo.Text.Equals("") Then
                 Limpar()
             Else

@@ -126,8 +126,7 @@ Public Class frmConfiguracoes
 
   Private Sub lvParametros_KeyDown(sender As Object, e As KeyEventArgs) Handles lvParametros.KeyDown
 
-    ' 13 is Enter and 46 is Delete.
-    If e.KeyValue = 13 AndAlso lvParametros.SelectedItems.Count = 1 Then
+    If e.KeyValue = Keys.Enter AndAlso lvParametros.SelectedItems.Count = 1 Then
 
       Me.Enabled = False
 
@@ -135,7 +134,7 @@ Public Class frmConfiguracoes
       frmConfiguracoesEdit.id_parametro = lvParametros.SelectedItems(0).SubItems(0).Text
       frmConfiguracoesEdit.parametro = lvParametros.SelectedItems(0).SubItems(1).Text
       frmConfiguracoesEdit.Show(Me)
-    ElseIf e.KeyValue = 46 Then
+    ElseIf e.KeyValue = Keys.Delete Then
       If lvParametros.SelectedItems.Count = 1 Then
         If MsgBox("Tem certeza de que deseja excluir o parâmetro selecionado?", vbQuestion + vbYesNo) = vbYes Then
           Dim vSQL As String = ""
