@@ -17,12 +17,12 @@ Public Class frmFluxoCompras
         End If
 
         Dim _dataAtual As DateTime = DateTime.Now
-        Dim _DaquiCincoAnos As DateTime = _dataAtual.AddYears(-5)
+        Dim _cincoAnosAtras As DateTime = _dataAtual.AddYears(-5)
 
         ' limpar does not touch the dates, so the start date is set after it and stays at five
         ' years before today.
         limpar()
-        txtDataInicio.Value = _DaquiCincoAnos
+        txtDataInicio.Value = _cincoAnosAtras
 
     End Sub
 
