@@ -123,33 +123,33 @@ Public Class FrmAvaliaFornecedorPeriodo
         End If
     End Sub
     Private Function VerificarCampos(ByRef mensagem As String) As Boolean
-        ' Despite its name, erro stays True only when every check passes. True means the input is
-        ' valid, and mensagem collects every failure, one per line.
-        Dim erro As Boolean = True
+        ' valido stays True only when every check passes; mensagem collects every failure, one
+        ' per line.
+        Dim valido As Boolean = True
 
         'Verifica se foi informado o fornecedor
         If txtCodigoFornecedor.Text.Length <= 0 Then
-            erro = False
+            valido = False
             mensagem = mensagem & "O Campo fornecedor é obrigátorio" & vbNewLine
         End If
 
         If MskAvaliacaoInicial.Text.Length <= 0 Then
-            erro = False
+            valido = False
             mensagem = mensagem & "O data inicial é obrigátorio" & vbNewLine
         ElseIf MskAvaliacaoInicial.Text = "  /  /" Then
-            erro = False
+            valido = False
             mensagem = mensagem & "O data inicial é obrigátorio" & vbNewLine
         End If
 
         If MskAvaliacaoFinal.Text.Length <= 0 Then
-            erro = False
+            valido = False
             mensagem = mensagem & "O data final é obrigátorio" & vbNewLine
         ElseIf MskAvaliacaoFinal.Text = "  /  /" Then
-            erro = False
+            valido = False
             mensagem = mensagem & "O data final é obrigátorio" & vbNewLine
         End If
 
-        If erro Then
+        If valido Then
             Dim dataInicial As Date
             Dim dataFinal As Date
             Dim Resultado As Integer
@@ -162,12 +162,12 @@ Public Class FrmAvaliaFornecedorPeriodo
             Resultado = Date.Compare(dataInicial, dataFinal)
             ' An end date equal to the start date is accepted.
             If Resultado > 0 Then
-                erro = False
+                valido = False
                 mensagem = mensagem & "A data final não pode ser menor que a data inicial" & vbNewLine
             End If
         End If
 
-        Return erro
+        Return valido
     End Function
     Private Sub imprimir()
         Dim strCaminho As String = ""
