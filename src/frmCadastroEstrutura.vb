@@ -604,7 +604,7 @@ Public Class frmCadastroEstrutura
         SomaPrecoMedio()
     End Sub
 
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles btImprimir.Click
+    Private Sub btImprimir_Click(sender As Object, e As EventArgs) Handles btImprimir.Click
         Dim _frmAguarde As New frmAguarde
 
         ' The wait form is modeless and is closed only after Imprimir returns.

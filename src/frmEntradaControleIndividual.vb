@@ -363,7 +363,7 @@ Public Class frmEntradaControleIndividual
     ''' The search form calls Localizar by name and applies the same data_entrada filter that
     ''' Localizar uses.
     ''' </summary>
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles btPesqEntrada.Click
+    Private Sub btPesqEntrada_Click(sender As System.Object, e As System.EventArgs) Handles btPesqEntrada.Click
         Dim f As New frmPesquisaSimples()
         f.p1FormOrigem = Me
         f.p2MetodoOrigem = "Localizar"

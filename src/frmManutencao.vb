@@ -76,7 +76,7 @@ Public Class frmManutencao
         MsgBox("Fim!")
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btGravarValorEfetivoLaudo.Click
+    Private Sub btGravarValorEfetivoLaudo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btGravarValorEfetivoLaudo.Click
         Dim frmAg As New frmAguarde
         frmAg.Show(Me)
 
@@ -1410,7 +1410,7 @@ Public Class frmManutencao
     ''' The box is read-only, so clicking it is the only way to pick a file; cancelling the dialog
     ''' keeps the current path.
     ''' </summary>
-    Private Sub TextBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCaminhoDePara.Click
+    Private Sub txtCaminhoDePara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCaminhoDePara.Click
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             txtCaminhoDePara.Text = OpenFileDialog1.FileName
         End If
