@@ -732,11 +732,11 @@ Public Class frmLancamentoCusto
         End If
     End Sub
 
-    Private Sub txtValorUnitarioProduto_GotFocus(sender As Object, e As EventArgs) Handles txtValorTotalProduto.GotFocus
+    Private Sub txtValorTotalProduto_GotFocus(sender As Object, e As EventArgs) Handles txtValorTotalProduto.GotFocus
         txtValorTotalProduto.SelectAll()
     End Sub
 
-    Private Sub txtValorUnitarioProduto_KeyDown(sender As Object, e As KeyEventArgs) Handles txtValorTotalProduto.KeyDown
+    Private Sub txtValorTotalProduto_KeyDown(sender As Object, e As KeyEventArgs) Handles txtValorTotalProduto.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
                 If txtValorTotalProduto.Text <> "" Then
@@ -746,11 +746,11 @@ Public Class frmLancamentoCusto
         End Select
     End Sub
 
-    Private Sub txtValorUnitarioProduto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorTotalProduto.KeyPress
+    Private Sub txtValorTotalProduto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValorTotalProduto.KeyPress
         somenteDouble(e.KeyChar, txtValorTotalProduto, False)
     End Sub
 
-    Private Sub txtValorUnitarioProduto_LostFocus(sender As Object, e As EventArgs) Handles txtValorTotalProduto.LostFocus
+    Private Sub txtValorTotalProduto_LostFocus(sender As Object, e As EventArgs) Handles txtValorTotalProduto.LostFocus
         If txtValorTotalProduto.Text = "" Then
             txtValorTotalProduto.Text = "0,00"
         Else

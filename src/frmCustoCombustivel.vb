@@ -268,11 +268,11 @@ Public Class frmCustoCombustivel
         Salvar()
     End Sub
 
-    Private Sub txtKmVelocimetro_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKmOdometro.GotFocus
+    Private Sub txtKmOdometro_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKmOdometro.GotFocus
         txtKmOdometro.SelectAll()
     End Sub
 
-    Private Sub txtKmVelocimetro_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtKmOdometro.KeyPress
+    Private Sub txtKmOdometro_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtKmOdometro.KeyPress
         somenteDouble(e.KeyChar, txtKmOdometro)
     End Sub
 
@@ -292,7 +292,7 @@ Public Class frmCustoCombustivel
         somenteDouble(e.KeyChar, txtValorUnitario)
     End Sub
 
-    Private Sub txtKmVelocimetro_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKmOdometro.Leave
+    Private Sub txtKmOdometro_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKmOdometro.Leave
         Try
             If Convert.ToDouble(txtKmOdometro.Text) < Convert.ToDouble(txtKmAtual.Text) Then
                 txtKm_rodado.Text = "0"

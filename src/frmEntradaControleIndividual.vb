@@ -422,7 +422,7 @@ Public Class frmEntradaControleIndividual
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles btLimparFabricante.Click
+    Private Sub btLimparFabricante_Click(sender As System.Object, e As System.EventArgs) Handles btLimparFabricante.Click
         Me.txtCodigoFabricante.Text = ""
         Me.txtDescrFabricante.Text = ""
     End Sub
