@@ -74,17 +74,17 @@ Public Class frmFechamentoDiarioVoltarDia
                 Format(txtMesAno.Value, "yyyyMM") & "') " & _
                 "ORDER BY `table_name` DESC "
 
-        Dim datax As Date
+        Dim dataTransito As Date
         If Consultar(sqstr, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 While Not rs.EOF
-                    datax = getData(rs.Fields("table_name").Value)
-                    For Each ItemXX As ListViewItem In listDia.Items
+                    dataTransito = getData(rs.Fields("table_name").Value)
+                    For Each itemDia As ListViewItem In listDia.Items
                         ' A transit snapshot is attached to the row with the same date; transit
                         ' snapshots with no listed day are ignored. Both dates come from getData
                         ' text, so this relies on the current culture reading dd/MM/yyyy.
-                        If Convert.ToDateTime(ItemXX.SubItems(1).Text) = datax Then
-                            ItemXX.SubItems(2).Text = rs.Fields("table_name").Value
+                        If Convert.ToDateTime(itemDia.SubItems(1).Text) = dataTransito Then
+                            itemDia.SubItems(2).Text = rs.Fields("table_name").Value
                         End If
                     Next
                     rs.MoveNext()
