@@ -309,7 +309,7 @@ Public Class frmImportacaoSistemaAntigo
         Dim tbl As String = ""
 
         Dim rs As New ADODB.Recordset
-        Dim totalized As Integer = 1
+        Dim proximoId As Integer = 1
 
         'IMPORTAÇÃO DO SISTEMA ALMOXWIN
 
@@ -377,7 +377,7 @@ Public Class frmImportacaoSistemaAntigo
 
             While rs.EOF <> True
 
-                If totalized >= CInt(rs.Fields(0).Value) Then
+                If proximoId >= CInt(rs.Fields(0).Value) Then
 
                     tbl = "INSERT INTO `fornecedor` SET "
 
@@ -415,9 +415,9 @@ Public Class frmImportacaoSistemaAntigo
 
                 End If
 
-                totalized += 1
+                proximoId += 1
 
-                GroupBox1.Text = "Progresso (" & totalized & " de " & ultimoID & ") "
+                GroupBox1.Text = "Progresso (" & proximoId & " de " & ultimoID & ") "
 
                 System.Windows.Forms.Application.DoEvents()
 
