@@ -539,7 +539,7 @@ Public Class frmImportacaoSistemaAntigo
 
     Private Function ConectarMDB(ByVal caminho As String, ByVal senha As String) As Boolean
         Try
-            If dbConnectionMDB.State <> 0 Then dbConnectionMDB.Close()
+            If dbConnectionMDB.State <> ADODB.ObjectStateEnum.adStateClosed Then dbConnectionMDB.Close()
             dbConnectionMDB.ConnectionString = "Driver={Microsoft Access Driver (*.mdb)};DBQ=" & caminho & ";Uid=Admin;Pwd=" & senha & ";"
             dbConnectionMDB.Open()
             Return True
