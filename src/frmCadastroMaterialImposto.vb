@@ -108,7 +108,7 @@ Public Class frmCadastroMaterialImposto
                 lvItem = lvMaterialImpostos.SelectedItems(0)
                 ' A row with no id text is ignored, and the groups keep whatever they showed
                 ' before.
-                If lvItem.Text.ToString = "" Then
+                If lvItem.Text = "" Then
                     Exit Sub
                 End If
 
@@ -117,7 +117,7 @@ Public Class frmCadastroMaterialImposto
                 sql = "Select *" &
                       " From material_imposto" &
                       " Where 1 = 1" &
-                      " And id = '" & CInt(lvItem.Text.ToString) & "' "
+                      " And id = '" & CInt(lvItem.Text) & "' "
 
 
                 If Consultar(sql, tabela, True, False) Then
@@ -344,7 +344,7 @@ Public Class frmCadastroMaterialImposto
 
             If lvMaterialImpostos.SelectedItems.Count > 0 Then
                 linha = lvMaterialImpostos.SelectedItems(0)
-                If linha.Text.ToString = "" Then
+                If linha.Text = "" Then
                     Exit Sub
                 End If
             Else
@@ -416,7 +416,7 @@ Public Class frmCadastroMaterialImposto
             sql = sql & "Where 1 = 1 " & vbNewLine
             ' The list shows the id padded, and CInt turns it back into a number. For example,
             ' "007" becomes 7.
-            sql = sql & "And `id` = '" & CInt(linha.Text.ToString) & "' " & vbNewLine
+            sql = sql & "And `id` = '" & CInt(linha.Text) & "' " & vbNewLine
 
             ' On failure, the transaction is rolled back before the message, so nothing stays
             ' pending.
@@ -428,7 +428,7 @@ Public Class frmCadastroMaterialImposto
 
 
             sql = "Insert Into `material_imposto_log` Set " & vbNewLine
-            sql = sql & "`id_material_imposto` = '" & CInt(linha.Text.ToString) & "', " & vbNewLine
+            sql = sql & "`id_material_imposto` = '" & CInt(linha.Text) & "', " & vbNewLine
             ' Backslashes are doubled and single quotes doubled, so the login cannot close the
             ' quoted SQL value early.
             sql = sql & "`usuario_atualizacao` = '" & Replace(Replace(usuario.login, "\", "\\"), "'", "''") & "', " & vbNewLine

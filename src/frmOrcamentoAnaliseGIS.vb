@@ -347,7 +347,7 @@ Public Class frmOrcamentoAnaliseGIS
 
             e.SuppressKeyPress = True
 
-            Call LocalizarOrcamento(txtCodigoOrcamentoString.Text.ToString)
+            Call LocalizarOrcamento(txtCodigoOrcamentoString.Text)
 
         Else
 
