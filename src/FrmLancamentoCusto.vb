@@ -101,7 +101,7 @@ Public Class frmLancamentoCusto
                     txtObservacoes.Text = vRegistros.Fields("observacoes").Value.ToString
                     lvVeiculos.Items.Add(Format(vRegistros.Fields("id_veiculo").Value, "00000"))
                     lvVeiculos.Items(lvVeiculos.Items.Count - 1).SubItems.Add(vRegistros.Fields("descricao_veiculo").Value.ToString)
-                    lvVeiculos.Items(lvVeiculos.Items.Count - 1).SubItems.Add(Format(vRegistros.Fields("Data").Value, "dd/MM/yyyy").ToString)
+                    lvVeiculos.Items(lvVeiculos.Items.Count - 1).SubItems.Add(Format(vRegistros.Fields("Data").Value, "dd/MM/yyyy"))
                     lvVeiculos.Items(lvVeiculos.Items.Count - 1).SubItems.Add(vRegistros.Fields("descricao_tipo_custo").Value)
                     lvVeiculos.Items(lvVeiculos.Items.Count - 1).SubItems.Add(Format(vRegistros.Fields("valor").Value, "Standard"))
 
