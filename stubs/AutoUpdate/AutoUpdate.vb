@@ -1,6 +1,6 @@
 ' Stand-in for AutoUpdate, the maker's update library (not to be had). Only the members that
-' Almox calls (frmPrincipal.2: "Gerar update.dat" and "Verificar atualizações") are here, doing
-' real work on local files:
+' Almox calls (frmPrincipal.MenusMovimentacoesRelatorios: "Gerar update.dat" and "Verificar
+' atualizações") are here, doing real work on local files:
 '  - modUpdate.MontaUpdateDat writes update.dat in the program folder, one file per line
 '    (relative path), leaving out the names given in the first argument (";"-separated).
 '  - modUpdate.IniciaVerificacao reads the version offered by the update folder (its version.dat,
