@@ -238,10 +238,8 @@ Public Class frmFechamentoDiario
                     dblDebito = 0
                     dblCredito = 0
                     dblSaldoAnterior = 0
-                    ' The first ByRef slot collects entries plus incoming transfers and the second
-                    ' collects outgoings, outgoing transfers and rateio. So dblDebito ends up
-                    ' holding the entry total and is written to `debito`, and dblCredito is
-                    ' written to `credito`.
+                    ' The first ByRef slot collects entries plus incoming transfers (written to
+                    ' `debito`) and the second outgoings, outgoing transfers and rateio (`credito`).
                     LocalizarValoresLanctos(dblDebito, dblCredito, dblSaldoAnterior, recLocal.Fields("almox").Value)
 
                     sqlLocal = "INSERT INTO `fechamento_diario` SET "
