@@ -2,7 +2,8 @@ Imports ADODB
 Imports System.Globalization
 Imports System.Threading
 
-''' The screens of issue 16 that the main menu opens, each driven from its menu item against
+''' Other screens the main menu opens, from exit cancelling and the ledgers to repairs, inventory,
+''' exports and the daily reprocessing, each driven from its menu item against
 ''' almox_matriz: the data it works on is put in by the test and taken out again.
 Public Class OutrasTelasTests
 
