@@ -1,7 +1,7 @@
 Imports ADODB
 Imports CrystalDecisions.CrystalReports.Engine
 ''' <summary>
-''' Parte comum das telas de relatório abertas pelo menu Relatórios que o primeiro commit nomeia:
+''' Parte comum das telas de relatório abertas pelo menu Relatórios:
 ''' o período do mês ativo, os filtros de almoxarifado e de ordem (valores como ?), a busca de um
 ''' código e a consulta levada ao relatório com o cabeçalho padrão, como em
 ''' frmRelatorioEntradaTipoCusto.ProcessarTipoCusto. frmFabricacao imports it by this name.

@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Reflection
 Imports System.Threading
 
-''' The report screens of the Relatórios menu that the first commit names and doesn't hold: each
+''' Report screens of the Relatórios menu, each
 ''' reached through its main menu item, fed rows (two inside its filter, one outside), Imprimir
 ''' clicked, and the rows its report got read back.
 Public Class RelatoriosTests
