@@ -27,7 +27,7 @@ Public Class frmRelatorio
 
     End Sub
 
-    Private Sub frmReportViewer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmRelatorio_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         crViewer.ReportSource = cryRpt
         Call HideCrystalViewerTab()
