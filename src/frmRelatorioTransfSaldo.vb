@@ -83,7 +83,7 @@ Public Class frmRelatorioTransfSaldo
         End If
     End Sub
 
-    Private Sub frmRelatorioEntradaTipoCusto_Key(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRelatorioTransfSaldo_Key(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.P Then
@@ -91,7 +91,7 @@ Public Class frmRelatorioTransfSaldo
         End If
     End Sub
 
-    Private Sub frmRelatorioEntradaTipoCusto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRelatorioTransfSaldo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Keeps the month and year of DataAtiva and swaps the day for 01, so 17/MM/yyyy becomes
         ' 01/MM/yyyy; parsing assumes a dd/MM culture.
         Dim DataInicial As Date = Convert.ToDateTime("01/" & Mid(Format(DataAtiva, "dd/MM/yyyy"), 4))

@@ -107,7 +107,7 @@ Public Class frmRelatorioTransfSucata
 
     End Sub
 
-    Private Sub frmRelatorioEntradaTipoCusto_Key(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmRelatorioTransfSucata_Key(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.Escape Then
             Me.Close()
@@ -117,7 +117,7 @@ Public Class frmRelatorioTransfSucata
 
     End Sub
 
-    Private Sub frmRelatorioEntradaTipoCusto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelatorioTransfSucata_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim data1, data2 As Date
 

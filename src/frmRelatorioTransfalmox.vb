@@ -110,7 +110,7 @@ Public Class frmRelatorioTransfalmox
 
     End Sub
 
-    Private Sub frmRelatorioEntradaTipoCusto_Key(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRelatorioTransfalmox_Key(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then
             Me.Close()
@@ -119,7 +119,7 @@ Public Class frmRelatorioTransfalmox
         End If
     End Sub
 
-    Private Sub frmRelatorioEntradaTipoCusto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRelatorioTransfalmox_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         '        1st day of current month:
         Dim primeiroDiaMes As Date
         ' Keeps the "MM/yyyy" tail of DataAtiva and prefixes "01/", so day 17 of month 03 becomes
