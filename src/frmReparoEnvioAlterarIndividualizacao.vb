@@ -16,7 +16,7 @@ Public Class frmReparoEnvioAlterarIndividualizacao
         Me.Close()
     End Sub
 
-    Private Sub btImprimir_Click(sender As Object, e As EventArgs) Handles btAlterar.Click
+    Private Sub btAlterar_Click(sender As Object, e As EventArgs) Handles btAlterar.Click
         ' A code typed without Enter is looked up first, so the exit passed on is that repair's.
         If Val(txtCodigoEPR.Text) <> id_reparo_localizado Then LocalizarEPR(Val(txtCodigoEPR.Text))
         If id_reparo_localizado = 0 Then Exit Sub
@@ -45,13 +45,13 @@ Public Class frmReparoEnvioAlterarIndividualizacao
 
     End Sub
 
-    Private Sub frmRelatorioReparoEnvioEspelho_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmReparoEnvioAlterarIndividualizacao_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Owner must be set when this form is shown, or this line throws.
         Me.Owner.BringToFront()
         Me.Dispose()
     End Sub
 
-    Private Sub frmRelatorioReparoEnvioEspelho_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmReparoEnvioAlterarIndividualizacao_Load(sender As Object, e As EventArgs) Handles Me.Load
 
     End Sub
 
