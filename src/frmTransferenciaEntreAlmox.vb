@@ -579,7 +579,7 @@ Public Class frmTransferenciaEntreAlmox
 
     End Sub
 
-    Private Sub frmTransferenciaEntreSaldos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTransferenciaEntreAlmox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call Limpar()
         Call LocalizarNatureza()
