@@ -560,7 +560,7 @@ Public Class frmTransferenciaParaSucata
         End If
     End Sub
 
-    Private Sub frmTransferenciaEntreSaldos_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmTransferenciaParaSucata_Load(sender As Object, e As EventArgs) Handles Me.Load
         Limpar()
     End Sub
 
@@ -682,7 +682,7 @@ Public Class frmTransferenciaParaSucata
 
     End Sub
 
-    Private Sub txtQtdeTransferir_KeyDown(sender As Object, e As KeyEventArgs) Handles txtQtdeOrigem.KeyDown
+    Private Sub txtQtdeOrigem_KeyDown(sender As Object, e As KeyEventArgs) Handles txtQtdeOrigem.KeyDown
 
         If e.KeyCode = Keys.Return Then
 
@@ -734,11 +734,11 @@ Public Class frmTransferenciaParaSucata
 
     End Sub
 
-    Private Sub txtQtdeTransferir_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQtdeOrigem.KeyPress
+    Private Sub txtQtdeOrigem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQtdeOrigem.KeyPress
         somenteDouble(e.KeyChar, sender)
     End Sub
 
-    Private Sub txtQtdeTransferir_LostFocus(sender As Object, e As EventArgs) Handles txtQtdeOrigem.LostFocus
+    Private Sub txtQtdeOrigem_LostFocus(sender As Object, e As EventArgs) Handles txtQtdeOrigem.LostFocus
         TrataValorTransferidoOrigem()
     End Sub
 

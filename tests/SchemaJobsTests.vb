@@ -383,7 +383,7 @@ Public Class SchemaJobsTests
             f.cmbAlmox.SelectedItem = f.cmbAlmox.Items.Cast(Of Object).First(Function(i) CStr(i).StartsWith(almox & " - "))
             f.LocalizarMaterialOrigem(origem)
             f.txtQtdeOrigem.Text = "1"
-            FecharMensagens(Sub() Tecla(f, "txtQtdeTransferir_KeyDown", f.txtQtdeOrigem, Keys.Return))
+            FecharMensagens(Sub() Tecla(f, "txtQtdeOrigem_KeyDown", f.txtQtdeOrigem, Keys.Return))
             f.LocalizarMaterialDestino(sucata)
             FecharMensagens(Sub() f.btSalvar.PerformClick())
             Dim idTransf As Integer = CInt(Valor("SELECT MAX(id) FROM transf_sucata WHERE id_origem = " & origem))
