@@ -429,16 +429,16 @@ Public Class frmTransferenciaEntreAlmox
     ''' </summary>
     Public Sub LocalizarMaterialOrigem(ByVal pIdMaterial As Integer)
 
-        Dim msg As String = ""
+        Dim sql As String = ""
         Dim rs As New Recordset
 
-        msg = "SELECT `descricao`, `saldo_fisico`, `preco_medio`, `saldo_financeiro` "
-        msg += "FROM `material`, `material_detalhe` "
-        msg += "WHERE `material`.`id` = " & CStr(pIdMaterial) & " "
-        msg += "AND `almox` = '" & Mid(cmbAlmox.SelectedItem, 1, 2) & "' "
-        msg += "AND `material`.`id` = `material_detalhe`.`id` "
-        msg += "AND `regional` = " & intRegional & " "
-        If Consultar(msg, rs, True, False) Then
+        sql = "SELECT `descricao`, `saldo_fisico`, `preco_medio`, `saldo_financeiro` "
+        sql += "FROM `material`, `material_detalhe` "
+        sql += "WHERE `material`.`id` = " & CStr(pIdMaterial) & " "
+        sql += "AND `almox` = '" & Mid(cmbAlmox.SelectedItem, 1, 2) & "' "
+        sql += "AND `material`.`id` = `material_detalhe`.`id` "
+        sql += "AND `regional` = " & intRegional & " "
+        If Consultar(sql, rs, True, False) Then
             If rs.RecordCount > 0 Then
                 txtDescricaoOrigem.Text = rs.Fields("descricao").Value.ToString
                 txtSaldoFisicoOrigem.Text = IIf(IsDBNull(rs.Fields("saldo_fisico").Value), "0,00", rs.Fields("saldo_fisico").Value)
@@ -449,10 +449,10 @@ Public Class frmTransferenciaEntreAlmox
                 ' second query.
                 If rs.State = 1 Then rs.Close()
                 ' Verificar se existe o Material mas não existe este almoxarifado na tabela material_detalhe
-                msg = "SELECT `descricao` "
-                msg += "FROM `material` "
-                msg += "WHERE `id` = " & CStr(pIdMaterial) & " "
-                If Consultar(msg, rs, True, False) Then
+                sql = "SELECT `descricao` "
+                sql += "FROM `material` "
+                sql += "WHERE `id` = " & CStr(pIdMaterial) & " "
+                If Consultar(sql, rs, True, False) Then
                     If rs.RecordCount > 0 Then
                         txtDescricaoOrigem.Text = rs.Fields("descricao").Value.ToString
                         txtSaldoFisicoOrigem.Text = "0,00"
