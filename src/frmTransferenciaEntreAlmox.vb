@@ -558,22 +558,22 @@ Public Class frmTransferenciaEntreAlmox
 
     ''' <summary>
     ''' KeyPreview is set in the designer, so these shortcuts reach the form before the focused
-    ''' control. 27 is Esc and closes the form; Ctrl+P prints, Ctrl+N starts a new transfer, Ctrl+S
+    ''' control. Esc closes the form; Ctrl+P prints, Ctrl+N starts a new transfer, Ctrl+S
     ''' saves and Ctrl+L searches.
     ''' </summary>
     Private Sub frmTransferenciaEntreAlmox_Key(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
-        If e.KeyCode = 27 Then
+        If e.KeyCode = Keys.Escape Then
             Me.Close()
-        ElseIf e.KeyCode = 80 And e.Control = True Then
+        ElseIf e.KeyCode = Keys.P And e.Control = True Then
             btImprimir.PerformClick()
-        ElseIf e.KeyCode = 78 And e.Control = True Then
+        ElseIf e.KeyCode = Keys.N And e.Control = True Then
             btNovo.PerformClick()
-        ElseIf e.KeyCode = 83 And e.Control = True Then
+        ElseIf e.KeyCode = Keys.S And e.Control = True Then
             btSalvar.PerformClick()
-        ElseIf e.KeyCode = 76 And e.Control = True Then
+        ElseIf e.KeyCode = Keys.L And e.Control = True Then
             btPesquisar.PerformClick()
-        ElseIf e.KeyCode = 80 And e.Control = True Then
+        ElseIf e.KeyCode = Keys.P And e.Control = True Then
             btImprimir.PerformClick()
         End If
 
@@ -622,7 +622,7 @@ Public Class frmTransferenciaEntreAlmox
     End Sub
 
     Private Sub txtCodigoOrigem_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigoOrigem.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ' MaxLength 5 keeps the code within Integer range, so CInt does not overflow.
             If Trim(txtCodigoOrigem.Text) <> "" Then Call LocalizarMaterialOrigem(CInt(txtCodigoOrigem.Text))
         ElseIf e.KeyCode = Keys.F3 Then
