@@ -445,9 +445,8 @@ Public Class frmTransferenciaEntreAlmox
                 txtPrecoMedioOrigem.Text = IIf(IsDBNull(rs.Fields("preco_medio").Value), "0,00", rs.Fields("preco_medio").Value)
                 saldo_financeiro_origem = IIf(IsDBNull(rs.Fields("saldo_financeiro").Value), 0, rs.Fields("saldo_financeiro").Value)
             Else
-                ' State 1 is adStateOpen. The recordset is closed before it is reused for the
-                ' second query.
-                If rs.State = 1 Then rs.Close()
+                ' The recordset is closed before it is reused for the second query.
+                If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
                 ' Verificar se existe o Material mas não existe este almoxarifado na tabela material_detalhe
                 sql = "SELECT `descricao` "
                 sql += "FROM `material` "
