@@ -113,7 +113,7 @@ Public Class frmRelatorioReparoEnvioEspelho
         End If
 
         '- Botão F3
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
 
             e.SuppressKeyPress = True
 
