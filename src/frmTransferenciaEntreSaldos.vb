@@ -375,7 +375,7 @@ Public Class frmTransferenciaEntreSaldos
     End Sub
 
     Private Sub txtCodigoOrigem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoOrigem.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Call LocalizarMaterialOrigem(txtCodigoOrigem.Text)
         End If
 
@@ -410,7 +410,7 @@ Public Class frmTransferenciaEntreSaldos
     End Sub
 
     Private Sub txtCodigoDestino_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoDestino.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Call LocalizarMaterialDestino(txtCodigoDestino.Text)
         End If
 
