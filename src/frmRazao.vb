@@ -111,7 +111,7 @@ Public Class frmRazao
         Try
             objReport.Load(My.Application.Info.DirectoryPath & "\Report\" & arquivo)
         Catch ex As Exception
-            MsgBox("Não foi possível localizar o arquivo `" & arquivo & "`!", 16)
+            MsgBox("Não foi possível localizar o arquivo `" & arquivo & "`!", MsgBoxStyle.Critical)
             Exit Sub
         End Try
         objReport.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio(titulo, getRegional(intRegional, False, False), tela))

@@ -47,7 +47,7 @@ Public Class frmRelatorioEntradaPorConta
                     ' user sees a message and the method stops.
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\repEntradaContaSimples.rpt")
                 Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repEntradaContaSimples.rpt`!", 16)
+                    MsgBox("Não foi possível localizar o arquivo `repEntradaContaSimples.rpt`!", MsgBoxStyle.Critical)
                     Exit Sub
                 End Try
 
@@ -115,7 +115,7 @@ Public Class frmRelatorioEntradaPorConta
                 Try
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\repEntradaPorConta.rpt")
                 Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repEntradaPorConta.rpt`!", 16)
+                    MsgBox("Não foi possível localizar o arquivo `repEntradaPorConta.rpt`!", MsgBoxStyle.Critical)
                     Exit Sub
                 End Try
 

@@ -36,7 +36,7 @@ Public Class frmRelatorioEntradaTipoCusto
                 Try
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\" & arquivoRpt & ".rpt")
                 Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `" & arquivoRpt & ".rpt`!", 16)
+                    MsgBox("Não foi possível localizar o arquivo `" & arquivoRpt & ".rpt`!", MsgBoxStyle.Critical)
                     Exit Sub
                 End Try
 

@@ -38,7 +38,7 @@ Public Class frmRelatorioFisicoFinanceiro
                 Try
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\repFisicoFinanceiro.rpt")
                 Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repFisicoFinanceiro.rpt`!", 16)
+                    MsgBox("Não foi possível localizar o arquivo `repFisicoFinanceiro.rpt`!", MsgBoxStyle.Critical)
                     Exit Sub
                 End Try
 

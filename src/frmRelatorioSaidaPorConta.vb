@@ -31,7 +31,7 @@ Public Class frmRelatorioSaidaPorConta
                     ' user sees a message and the method stops.
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\repSaidaContaSimples.rpt")
                 Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repSaidaContaSimples.rpt`!", 16)
+                    MsgBox("Não foi possível localizar o arquivo `repSaidaContaSimples.rpt`!", MsgBoxStyle.Critical)
                     Exit Sub
                 End Try
 
@@ -92,7 +92,7 @@ Public Class frmRelatorioSaidaPorConta
                 Try
                     objReport.Load(My.Application.Info.DirectoryPath & "\Report\repSaidaPorConta.rpt")
                 Catch ex As Exception
-                    MsgBox("Não foi possível localizar o arquivo `repSaidaPorConta.rpt`!", 16)
+                    MsgBox("Não foi possível localizar o arquivo `repSaidaPorConta.rpt`!", MsgBoxStyle.Critical)
                     Exit Sub
                 End Try
 

@@ -38,7 +38,7 @@ Public Class frmSelecionaCodigoVago
                             quant += 1
                         Next
                     Catch ex As Exception
-                        MsgBox(ex.Message, 16, "Erro")
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Erro")
                     End Try
                     rst.MoveNext()
                 Loop
@@ -54,7 +54,7 @@ Public Class frmSelecionaCodigoVago
                 End If
                 quant += 1
             Catch ex As Exception
-                MsgBox(ex.Message, 16, "Erro")
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Erro")
             End Try
         Next
     End Sub
@@ -71,7 +71,7 @@ Public Class frmSelecionaCodigoVago
     End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
-        MsgBox("Processo cancelado." & vbNewLine & "Selecione um código válido e tente novamente para salvar.", 64, "Atenção")
+        MsgBox("Processo cancelado." & vbNewLine & "Selecione um código válido e tente novamente para salvar.", MsgBoxStyle.Information, "Atenção")
         Me.Close()
     End Sub
 End Class
