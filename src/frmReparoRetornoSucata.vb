@@ -250,11 +250,10 @@ Public Class frmReparoRetornoSucata
     '
     Private Sub AddMaterial()
 
-        Dim True_ = True
         Dim SQL As String
 
         'Validações
-        Select Case True_
+        Select Case True
             ' Select Case True stops at the first true case. Because of that, the conversion in
             ' the last case never sees empty text. With no row selected it exits without a
             ' message.
