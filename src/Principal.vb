@@ -82,7 +82,6 @@ Partial Module modPrincipal
         Dim total As Integer = 0
         Dim modulo As Integer = 0
         Dim digitoAux As Integer = 0
-        Dim resto As Integer = 0
         ' Modulo 11: weights run 2 to 9 from the rightmost of the first 43 digits leftward, then
         ' restart at 2.
         For i As Integer = 42 To 0 Step -1
@@ -106,9 +105,7 @@ Partial Module modPrincipal
                 digitoAux = 11 - modulo
         End Select
 
-        resto = digitoAux
-
-        If digitoVerificador = resto Then
+        If digitoVerificador = digitoAux Then
             Return True
         Else
             Return False
