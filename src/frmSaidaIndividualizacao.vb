@@ -262,11 +262,11 @@ Public Class frmSaidaIndividualizacao
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         If lvMaterial.SelectedItems.Count = 1 Then
             'exibe frmReparoEnvioDet com o material selecionado
-            Dim item As New frmReparoEnvioDet
-            item.frmOrigem = Me
-            item.LocalizarMatReparo(CDbl(lvMaterial.SelectedItems(0).SubItems(0).Text))
+            Dim frm As New frmReparoEnvioDet
+            frm.frmOrigem = Me
+            frm.LocalizarMatReparo(CDbl(lvMaterial.SelectedItems(0).SubItems(0).Text))
             ' The dialog is modal, owned by this form, and receives it as frmOrigem.
-            item.ShowDialog(Me)
+            frm.ShowDialog(Me)
         End If
     End Sub
 End Class
