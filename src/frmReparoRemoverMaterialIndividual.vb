@@ -46,9 +46,6 @@ Public Class frmReparoRemoverMaterialIndividual
     End Sub
 
     Private Sub frmReparoRemoverMaterialIndividual_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Dim strSQL As String = ""
-        Dim rsConsultar As New Recordset
-
         Call Localizar()
     End Sub
 
