@@ -252,7 +252,7 @@ Public Class frmLogin
         End Try
         If Not File.Exists(My.Application.Info.DirectoryPath + "\AutoUpdateBatch.dll") Then
             ' Declare your source and destination file paths and names...
-            Dim Source As String = "http://www.fornecedor.example/setores/helpdesk/AutoUpdateBatch.dll"
+            Dim Source As String = "https://www.fornecedor.example/setores/helpdesk/AutoUpdateBatch.dll"
             Dim Destination As String = My.Application.Info.DirectoryPath + "\AutoUpdateBatch.dll"
             ' Now call the DownloadFile function to begin downloading your file.
             DownloadFile(Source, Destination, Nothing, Nothing, Nothing, GetProxyStatus, GetProxyHost() + ":" + GetProxyPort(), GetProxyUser(), GetProxyPass())
