@@ -469,8 +469,9 @@ Partial Public Class frmEntrada
         Dim rs As New ADODB.Recordset
         Dim sSQL As String = ""
 
-        ' A pair is checked only when both sides are filled. If either side is blank or still the
-        ' empty mask text, the pair is skipped and the function returns True with code 0.
+        ' A pair is checked only when both sides are filled. If both sides are blank or still the
+        ' empty mask text, the pair is skipped and the function returns True with code 0; if only
+        ' one side is, it returns False with code 4.
         If contaDebito <> "" And contaDebito <> "   .  . . .  .  .   " And contaCredito <> "" And contaCredito <> "   .  . . .  .  .   " Then
             ' Only the first tamanho_campo characters are compared. With 12, the text
             ' "111.22.3.4.55.66.777" is looked up as "111.22.3.4.5".
@@ -510,11 +511,9 @@ Partial Public Class frmEntrada
             End If
             rs.Close()
         Else
-            If contaDebito <> "" And contaCredito <> "" Then
-                If contaDebito <> "   .  . . .  .  .   " And contaCredito <> "   .  . . .  .  .   " Then
-                    retornoConta = 4
-                    retorno = False
-                End If
+            If (contaDebito <> "" And contaDebito <> "   .  . . .  .  .   ") Or (contaCredito <> "" And contaCredito <> "   .  . . .  .  .   ") Then
+                retornoConta = 4
+                retorno = False
             End If
         End If
 

@@ -402,6 +402,27 @@ Public Class IntegracoesTests
         End Using
     End Sub
 
+    ''' A DRM whose supplier pair holds the debit account alone is not effected: the user is told
+    ''' that an account is missing.
+    <Fact>
+    Public Sub DRMComSoADebitoDoFornecedorNaoEEfetivada()
+        Dim almox As String = "W" & id Mod 1000
+        Dim compra As Integer() = PrepararCompra(almox)
+        Sql("INSERT INTO entrada (data_drm, data_nf, almox, natureza, id_natureza, numero_nf, serie_nf, id_fornecedor, nome_fornecedor, valor_nf, regional, conta_deb, conta_cred, conta_deb_fornec) VALUES ('2026-12-08', '2026-12-07', '" & almox & "', 'Compras', " & compra(0) &
+            ", 'NF" & id & "', '1', " & id & ", 'Fornecedor " & id & "', 150, 1, '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', '1101.1.01.01.01.1.001')")
+        Dim entrada As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, valor_total_semimposto) VALUES (" & entrada & ", " & id & ", 'Cabo', 'M', 10, 15, 150, 150)")
+        Global.Almox.My.MyProject.Forms.frmPrincipal.almox_compras_projeto = "almox"
+        Using principal As New frmPrincipal
+            Dim tela = PeloMenu(Of frmEntrada)(principal, "EntradaToolStripMenuItem")
+            tela.txtCodigo.Text = CStr(entrada)
+            Enter(tela.txtCodigo)
+            Assert.Equal({"Faltando um conta (Fornecedor). Favor verificar!" & vbNewLine}, Mensagens(Sub() tela.btEfetivar.PerformClick()))
+            Assert.True(IsDBNull(Valor("SELECT data_entrada FROM entrada WHERE id = " & entrada)))
+            tela.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub DRMLSalvaComVencimentoGravaAContaAPagar()
         Dim almox As String = "W" & id Mod 1000
