@@ -316,7 +316,7 @@ Partial Public Class frmEntrada
 
         sql = "UPDATE `entrada` SET "
         sql = sql & "`conta_cred_fecp`='" & EscaparSql(contaIMP) & "',"
-        sql = sql & "`conta_deb_fecp`='" & EscaparSql(txtContaCredito.Text) & "'"
+        sql = sql & "`conta_deb_fecp`='" & EscaparSql(txtFornecedorDeb.Text) & "'"
 
         sql = sql & " WHERE `id` = '" & EscaparSql(txtCodigoAux.Text) & "' "
         Executar(sql, True, True, 0)

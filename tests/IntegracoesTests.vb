@@ -423,6 +423,27 @@ Public Class IntegracoesTests
         End Using
     End Sub
 
+    ''' A DRM with FECP and no FECP accounts yet, opened in the entry screen: the FECP debit stored
+    ''' is the supplier debit the screen shows.
+    <Fact>
+    Public Sub DRMComFECPAbertaNaEntradaGravaODebitoDoFECPQueATelaMostra()
+        Dim almox As String = "W" & id Mod 1000
+        Dim compra As Integer() = PrepararCompra(almox)
+        Inserir("INSERT INTO imposto (descricao, conta, tipo) VALUES ('FECP', '2101.1.01.01.01.1.001', 'C')", "imposto")
+        Sql("INSERT INTO entrada (data_drm, data_nf, almox, natureza, id_natureza, numero_nf, serie_nf, id_fornecedor, nome_fornecedor, valor_nf, regional, conta_deb, conta_cred, conta_deb_fornec, conta_cred_fornec) VALUES ('2026-12-08', '2026-12-07', '" & almox & "', 'Compras', " & compra(0) &
+            ", 'NF" & id & "', '1', " & id & ", 'Fornecedor " & id & "', 155, 1, '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001', '1101.1.01.01.01.1.001', '2101.1.01.01.01.1.001')")
+        Dim entrada As Integer = CInt(Valor("SELECT LAST_INSERT_ID()"))
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, unidade, quantidade, valor_unitario, valor_total, valor_total_semimposto, ValorFECP) VALUES (" & entrada & ", " & id & ", 'Cabo', 'M', 10, 15, 150, 150, 5)")
+        Using principal As New frmPrincipal
+            Dim tela = PeloMenu(Of frmEntrada)(principal, "EntradaToolStripMenuItem")
+            tela.txtCodigo.Text = CStr(entrada)
+            Enter(tela.txtCodigo)
+            Assert.Equal("1101.1.01.01.01.1.001", tela.txtDebitoFECP.Text)
+            Assert.Equal(tela.txtDebitoFECP.Text, Valor("SELECT conta_deb_fecp FROM entrada WHERE id = " & entrada))
+            tela.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub DRMLSalvaComVencimentoGravaAContaAPagar()
         Dim almox As String = "W" & id Mod 1000
