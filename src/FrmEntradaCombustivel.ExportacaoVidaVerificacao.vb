@@ -275,14 +275,15 @@ Partial Public Class FrmEntradaCombustivel
             mensagem = mensagem & "O campo codigo do centro de custo é obrigátorio!" & vbNewLine
         End If
 
-        ' Only the length of 44 is checked, not whether every character is a digit. An empty key
-        ' only adds a message; exec stays as it is.
+        ' Only the length of 44 is checked, not whether every character is a digit. The key is
+        ' required: an empty key fails the check too.
         If txtChaveEletronica.Text <> "" Then
             If txtChaveEletronica.Text.Length <> 44 Then
                 exec = False
                 mensagem = mensagem & "O campo Chave Eletrônica precisa ter 44 dígitos!" & vbNewLine
             End If
         Else
+            exec = False
             mensagem = mensagem & "O campo Chave Eletrônica é obrigátorio!" & vbNewLine
         End If
 

@@ -261,6 +261,11 @@ Public Class ComprasCombustivelAvaliacaoTests
                 frm.TxtCodigoCentroCusto.Text = "7"
                 frm.LocalizarOrdem(CStr(id))
                 Assert.Equal("ODC-" & id, frm.txtOrdem.Text)
+                ' Without its electronic key the complete note is refused, and nothing is saved.
+                frm.txtChaveEletronica.Text = ""
+                Assert.Equal({"O campo Chave Eletrônica é obrigátorio!" & vbNewLine}, Responder(Sub() frm.btSalvar.PerformClick()))
+                Assert.Equal("", frm.txtCodigoAux.Text)
+                frm.txtChaveEletronica.Text = chave
                 Dim textos = Responder(Sub() frm.btSalvar.PerformClick())
                 Assert.True(textos.Contains("Registro salvo e efetivado com sucesso!"), String.Join(" | ", textos))
                 Dim entrada As Integer = CInt(frm.txtCodigoAux.Text)
