@@ -255,6 +255,11 @@ Partial Public Class FrmEntradaCombustivel
 
     'Rateia o diferencial de alíquota e o FECP nos itens gravados, na proporção do valor de cada um (como na DRM)
     Private Sub btAtualizaMat_Click(sender As Object, e As EventArgs) Handles btAtualizaMat.Click
+        'O item já rateado volta ao valor de antes do rateio (guardado no Tag da coluna) e o total é somado de novo: rateia uma vez só
+        For Each item As ListViewItem In listMaterial.Items
+            If item.SubItems(4).Tag IsNot Nothing Then item.SubItems(4).Text = item.SubItems(4).Tag
+        Next
+        frmEntradaDRM.SomaMaterial(listMaterial, txtValorTotalMaterial)
         Dim vlTotal As Double = CDbl(txtValorTotalMaterial.Text)
         Dim vlTotalRat As Double = 0
         Dim TotalGeral As Double = Numero(txtValorDif.Text) + Numero(txtFECP.Text)
@@ -269,6 +274,7 @@ Partial Public Class FrmEntradaCombustivel
                 MsgBox("Houve um problema ao adicionar este material!", MsgBoxStyle.Critical)
                 Exit Sub
             End If
+            If item.SubItems(4).Tag Is Nothing Then item.SubItems(4).Tag = item.SubItems(4).Text
             item.SubItems(4).Text = Format(valPro, "standard")
             vlTotalRat = vlTotalRat + valPro
         Next

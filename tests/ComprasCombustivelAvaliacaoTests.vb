@@ -305,6 +305,25 @@ Public Class ComprasCombustivelAvaliacaoTests
     End Sub
 
     <Fact>
+    Public Sub EntradaCombustivel_AtualizarClicadoDuasVezes_RateiaODiferencialUmaVez()
+        Sql("INSERT INTO entrada (id, data_drm, natureza, numero_nf, valor_nf) VALUES (" & id & ", '2026-12-10', 'Compras', '" & id & "', 150)")
+        limpeza.Add("DELETE FROM entrada WHERE id = " & id)
+        Sql("INSERT INTO entrada_det (id_entrada, id_material, descricao, quantidade, valor_unitario, valor_total) VALUES " &
+            "(" & id & ", " & id & ", 'Diesel', 10, 10, 100), (" & id & ", " & id + 1 & ", 'Gasolina', 10, 5, 50)")
+        limpeza.Add("DELETE FROM entrada_det WHERE id_entrada = " & id)
+        Using frm As FrmEntradaCombustivel = AbrirCombustivel()
+            frm.LocalizarEntrada(CStr(id))
+            frm.txtValorDif.Text = "30"
+            For vez As Integer = 1 To 2
+                Assert.Equal({"Calculado com Sucesso!"}, Responder(Sub() frm.btAtualizaMat.PerformClick()))
+            Next
+            ' 100 and 50 take 20 and 10 of the 30, once.
+            Assert.Equal("120.0000|60.0000", Valor("SELECT GROUP_CONCAT(valor_total ORDER BY id_material SEPARATOR '|') FROM entrada_det WHERE id_entrada = " & id))
+            Assert.Equal("180,00", frm.txtValorTotalMaterial.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EntradaCombustivel_SalvarSemFornecedorENota_AvisaNadaGravaENaoDeixaTransacaoAberta()
         Dim antes As Object = Valor("SELECT MAX(id) FROM entrada")
         Using frm As FrmEntradaCombustivel = AbrirCombustivel()
