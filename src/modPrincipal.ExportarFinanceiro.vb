@@ -270,7 +270,7 @@ Partial Module modPrincipal
 
                 End If
 
-                If origem = "SERVICOS" Then
+                If origem = "SERVICOS" Or origem = "SERVICOS_M" Then
                     sSQL = "SELECT `e`.`valor_nf`, `e`.`codigo_centro_custo`, `c`.`descricao`, `c`.`id_string` FROM `entrada_servicos` e " & vbNewLine
                     sSQL = sSQL & "LEFT JOIN `" & Modulos.classPrincipal.strBD_Financeiro & "`.`centro_custo` c ON (`c`.`id` = `e`.`codigo_centro_custo`) " & vbNewLine
                     sSQL = sSQL & "WHERE `e`.`id` = " & id
@@ -479,6 +479,8 @@ Partial Module modPrincipal
 
                                 modMySQL.Executar(sSQL, True, True, 0)
 
+                                CentroCust = rsCentroCusto("id_centrocusto").Value
+
                             End If
 
                         End If
@@ -631,7 +633,8 @@ Partial Module modPrincipal
             ' ########
             ' Centro custo da entrada_servicos inseridos e vencimentos
             ' ########
-            If idLancamento <> "" Then
+            ' Only on a re-export: a first export inserted the note's own cost center with the header.
+            If resp = False Then
                 If origem = "SERVICOS" Or origem = "SERVICOS_M" Then
                     sSQL = "SELECT `e`.`valor_nf`, `e`.`codigo_centro_custo`, `c`.`descricao`, `c`.`id_string` FROM `entrada_servicos` e " & vbNewLine
                     sSQL = sSQL & "LEFT JOIN `" & Modulos.classPrincipal.strBD_Financeiro & "`.`centro_custo` c ON (`c`.`id` = `e`.`codigo_centro_custo`) " & vbNewLine

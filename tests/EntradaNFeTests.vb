@@ -3,9 +3,10 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Threading
 
-''' The NF-e entry (FrmEntradaNFe, opened by the main window's energy-notes button) and the fiscal
-''' editor of a saved DRM (FrmEditorFiscalDRM): one test per job, on rows seeded in almox_matriz and
-''' removed afterwards. The program runs under pt-BR (comma decimals).
+''' The NF-e entry (FrmEntradaNFe, opened by the main window's energy-notes button), the fiscal
+''' editor of a saved DRM (FrmEditorFiscalDRM) and the payable that an entry's save exports to the
+''' financial database: one test per job, on rows seeded in almox_matriz and removed afterwards. The
+''' program runs under pt-BR (comma decimals).
 Public Class EntradaNFeTests
     Implements IDisposable
 
@@ -430,6 +431,24 @@ Public Class EntradaNFeTests
             Assert.Equal({"Pelo menos um Material precisa estar selecionado para continuar."}, Responder(Sub() frm.Button1.PerformClick()))
             Assert.Equal("", frm.txtCodigoMaterial.Text)
         End Using
+    End Sub
+
+    ''' The payable of a saved DRM (exportarFinanceiro, as frmEntradaDRM.LanctoFinanceiro sends it) whose
+    ''' cost center is not the one of its supplier's account: each center takes the note once.
+    <Fact>
+    Public Sub Financeiro_CentroDaNotaDiferenteDoDaConta_UmRateioPorCentro()
+        InserirDrm()
+        Dim conta As String = "5300.1.01.01.01." & id
+        Sql("UPDATE entrada SET codigo_centro_custo = " & id + 1 & " WHERE id = " & id)
+        Sql("INSERT INTO financeiro_melvodex.centro_custo (id, id_string, descricao, conta_impressao) VALUES (" & id & ", 'CC" & id & "', 'Centro da conta', '" & conta & "'), (" & id + 1 & ", 'CC" & id + 1 & "', 'Centro da nota', NULL)")
+        Try
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 3, 10), "MATERIAL", conta, 0)))
+
+            Assert.Equal(id & "=100;" & id + 1 & "=100", Valor("SELECT GROUP_CONCAT(c.IdCentroCusto, '=', c.ValorCentroCusto ORDER BY c.id SEPARATOR ';') FROM financeiro_melvodex.pagarcentrocusto c " &
+                                                               "JOIN financeiro_melvodex.pagar p ON p.IdLancamento = c.IdLancamento WHERE p.id_origem = " & id))
+        Finally
+            Sql("DELETE FROM financeiro_melvodex.centro_custo WHERE id IN (" & id & ", " & id + 1 & ")")
+        End Try
     End Sub
 
 End Class
