@@ -369,7 +369,7 @@ Partial Module modPrincipal
                 ' Cabeçalho
                 ' ########
                 sSQL = "Update " & Modulos.classPrincipal.strBD_Financeiro & ".pagar p, "
-                If origem = "SERVICOS" Then
+                If origem = "SERVICOS" Or origem = "SERVICOS_M" Then
                     sSQL = sSQL & "entrada_servicos e SET "
                     sSQL = sSQL & "p.DataLancamento = e.data_lancamento, "
                 Else

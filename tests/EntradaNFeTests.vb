@@ -451,4 +451,24 @@ Public Class EntradaNFeTests
         End Try
     End Sub
 
+    ''' A services note of accounting-only costs (Lançamento de Serviços, "SERVICOS_M") sent again
+    ''' after its number changed: the payable's header takes the new number.
+    <Fact>
+    Public Sub Financeiro_ServicosReenviados_CabecalhoLidoDaNotaDeServicos()
+        entradas.Add(id)
+        Sql("INSERT INTO entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, id_fornecedor, historico_nf, valor_nf) VALUES (" & id & ", 'S1', '1', '2026-03-09', '2026-03-10', " & id & ", 'Serviço', 300)")
+        Sql("INSERT INTO entrada_servico_contas (id_entrada, tipo_conta, valor) VALUES (" & id & ", 'D', 300)")
+        Sql("INSERT INTO entrada_det_nf (id_entrada, numero_nf, data_vencimento, valor, tipo) VALUES (" & id & ", 'S1', '2026-04-10', 300, 'S')")
+        Try
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS_M", "", 300)))
+            Sql("UPDATE entrada_servicos SET numero_nf = 'S2' WHERE id = " & id)
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS_M", "", 300)))
+
+            Assert.Equal("S2", Valor("SELECT NumeroDocumento FROM financeiro_melvodex.pagar WHERE id_origem = " & id))
+        Finally
+            Sql("DELETE FROM entrada_servico_contas WHERE id_entrada = " & id)
+            Sql("DELETE FROM entrada_servicos WHERE id = " & id)
+        End Try
+    End Sub
+
 End Class
