@@ -86,6 +86,8 @@ Partial Module modPrincipal
             Dim strSQL As String = ""
             Dim rsLancamento As New Recordset
             Dim validaEdicao As Boolean = True
+            ' The note's own fields come from entrada_servicos for services, from entrada otherwise.
+            Dim tabelaNota As String = IIf(origem = "SERVICOS", "entrada_servicos", "entrada")
 
             ' A non-empty result means the invoice was already sent. In that case the old rows are
             ' replaced instead of inserted fresh.
@@ -110,14 +112,14 @@ Partial Module modPrincipal
                 ' This builds one payable per source row. For services that means one per
                 ' entrada_det_custo line, covering the document line and each tax line, and each
                 ' carries its own value and supplier.
-                strSQL = "Select (SELECT numero_nf FROM entrada_servicos WHERE id = id_entrada) AS NumeroDocumento, "
+                strSQL = "Select (SELECT numero_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS NumeroDocumento, "
                 strSQL += " '" & Format(dataLancamento, "yyyy-MM-dd") & "' As DataLancamento, "
                 ' DOC and DES lines bill the invoice's own supplier. Every other cost type bills
                 ' the supplier registered for that tax in the tipo_custo table. That table sits in
                 ' the schema written literally here, not in strBD_Financeiro.
-                strSQL += " CASE WHEN (tipo_custo <> 'DOC' AND tipo_custo <> 'DES') THEN (SELECT id_fornecedor FROM financeiro_melvodex.`tipo_custo` WHERE id = id_custo) ELSE (SELECT id_fornecedor FROM entrada_servicos WHERE id = id_entrada) END AS fornecedor, "
-                strSQL += " (SELECT historico_nf FROM entrada_servicos WHERE id = id_entrada) AS Descricao, "
-                strSQL += " (SELECT data_nf FROM entrada_servicos WHERE id = id_entrada) AS DataEmissao, "
+                strSQL += " CASE WHEN (tipo_custo <> 'DOC' AND tipo_custo <> 'DES') THEN (SELECT id_fornecedor FROM financeiro_melvodex.`tipo_custo` WHERE id = id_custo) ELSE (SELECT id_fornecedor FROM " & tabelaNota & " WHERE id = id_entrada) END AS fornecedor, "
+                strSQL += " (SELECT historico_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS Descricao, "
+                strSQL += " (SELECT data_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS DataEmissao, "
                 strSQL += " '1' AS tipo,"
                 strSQL += " valor AS ValorDocumento, "
                 strSQL += " 'N' AS Simples, "
@@ -125,14 +127,14 @@ Partial Module modPrincipal
                 ' due-date query further down uses the same mapping.
                 strSQL += " CASE WHEN tipo_custo = 'DOC' then '31' else '52' end AS TipoDocumento, "
                 ' An empty series is stored as 0.
-                strSQL += " (SELECT CASE WHEN serie_nf = '' THEN 0 ELSE serie_nf END AS serie_nf FROM entrada_servicos WHERE id = id_entrada) AS serie,"
-                strSQL += " (SELECT case when base_icms is null then 0 else base_icms end FROM entrada_servicos WHERE id = id_entrada) AS icms, "
-                strSQL += " (SELECT case when valor_icms is null then 0 else valor_icms end FROM entrada_servicos WHERE id = id_entrada) AS descicms, "
-                strSQL += " (SELECT case when cfop is null then 0 else cfop end FROM entrada_servicos WHERE id = id_entrada) AS cfop, "
-                strSQL += " (SELECT chave_eletronica_nf FROM entrada_servicos WHERE id = id_entrada) AS chave,"
-                strSQL += " (SELECT case when aliquota_icms_dif is null then 0 else aliquota_icms_dif end FROM entrada_servicos WHERE id = id_entrada) AS Difaliquota, "
-                strSQL += " (SELECT case when valor_icms_dif is null then 0 else valor_icms_dif end FROM entrada_servicos WHERE id = id_entrada) AS valordif, "
-                strSQL += " (SELECT id FROM entrada_servicos WHERE id = id_entrada) AS id_origem,"
+                strSQL += " (SELECT CASE WHEN serie_nf = '' THEN 0 ELSE serie_nf END AS serie_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS serie,"
+                strSQL += " (SELECT case when base_icms is null then 0 else base_icms end FROM " & tabelaNota & " WHERE id = id_entrada) AS icms, "
+                strSQL += " (SELECT case when valor_icms is null then 0 else valor_icms end FROM " & tabelaNota & " WHERE id = id_entrada) AS descicms, "
+                strSQL += " (SELECT case when cfop is null then 0 else cfop end FROM " & tabelaNota & " WHERE id = id_entrada) AS cfop, "
+                strSQL += " (SELECT chave_eletronica_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS chave,"
+                strSQL += " (SELECT case when aliquota_icms_dif is null then 0 else aliquota_icms_dif end FROM " & tabelaNota & " WHERE id = id_entrada) AS Difaliquota, "
+                strSQL += " (SELECT case when valor_icms_dif is null then 0 else valor_icms_dif end FROM " & tabelaNota & " WHERE id = id_entrada) AS valordif, "
+                strSQL += " (SELECT id FROM " & tabelaNota & " WHERE id = id_entrada) AS id_origem,"
                 strSQL += " 'Compras' AS origem, "
                 strSQL += " 'pg' AS TipoLacto, "
                 strSQL += "'" & usuario.id & "' AS IdUsuario, "
@@ -141,7 +143,8 @@ Partial Module modPrincipal
                 If origem = "SERVICOS" Then
                     strSQL += "From entrada_det_custo "
                 Else
-                    strSQL += "From entrada "
+                    ' A stock-room note is sent as a single DOC line of its whole value.
+                    strSQL += "From (SELECT id AS id_entrada, 0 AS id_custo, 'DOC' AS tipo_custo, valor_nf AS valor FROM entrada) AS nota "
                 End If
                 strSQL += "WHERE id_entrada = " & id
                 If Consultar(strSQL, rsLancamento, True, False) Then
@@ -225,7 +228,7 @@ Partial Module modPrincipal
                     ' For the stock-room path, IdLancamento is the highest IdLancamento found
                     ' anywhere in the pagar table.
                     strSQL += "Select '1' As IdChave, 'VALOR DOCUMENTO' As Custo, '+' As Sinal, "
-                    strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, case when valor is null then 0 else valor end As Valor, "
+                    strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, case when valor_nf is null then 0 else valor_nf end As Valor, "
                 End If
                 strSQL += "'" & usuario.id & "' AS IdUsuario, "
                 strSQL += "CURRENT_TIMESTAMP AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
@@ -248,7 +251,7 @@ Partial Module modPrincipal
                     strSQL += "SELECT DISTINCT b.IdLancamento AS IdLancamento, '1' AS IdChave, 'VALOR DOCUMENTO'  AS Custo, '+' AS Sinal, case when valor is null then 0 else valor end As Valor, "
                 Else
                     strSQL += "Select '1' As IdChave, 'VALOR DOCUMENTO' As Custo, '+' As Sinal, "
-                    strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, case when valor is null then 0 else valor end As Valor, "
+                    strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, case when valor_nf is null then 0 else valor_nf end As Valor, "
                 End If
                 strSQL += "'" & usuario.id & "' AS IdUsuario, "
                 strSQL += "CURRENT_TIMESTAMP AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
@@ -387,23 +390,23 @@ Partial Module modPrincipal
                 executar("DELETE from " & strBD_Financeiro & ".pagar where Id_origem=" & id, True, True, 0)
 
                 '======================================================lançamento documento============================================================ 
-                strSQL = "Select (SELECT numero_nf FROM entrada_servicos WHERE id = id_entrada) AS NumeroDocumento, "
+                strSQL = "Select (SELECT numero_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS NumeroDocumento, "
                 strSQL += " '" & Format(dataLancamento, "yyyy-MM-dd") & "' As DataLancamento, "
-                strSQL += " CASE WHEN (tipo_custo <> 'DOC' AND tipo_custo <> 'DES') THEN (SELECT id_fornecedor FROM financeiro_melvodex.`tipo_custo` WHERE id = id_custo) ELSE (SELECT id_fornecedor FROM entrada_servicos WHERE id = id_entrada) END AS fornecedor, "
-                strSQL += " (SELECT historico_nf FROM entrada_servicos WHERE id = id_entrada) AS Descricao, "
-                strSQL += " (SELECT data_nf FROM entrada_servicos WHERE id = id_entrada) AS DataEmissao, "
+                strSQL += " CASE WHEN (tipo_custo <> 'DOC' AND tipo_custo <> 'DES') THEN (SELECT id_fornecedor FROM financeiro_melvodex.`tipo_custo` WHERE id = id_custo) ELSE (SELECT id_fornecedor FROM " & tabelaNota & " WHERE id = id_entrada) END AS fornecedor, "
+                strSQL += " (SELECT historico_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS Descricao, "
+                strSQL += " (SELECT data_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS DataEmissao, "
                 strSQL += " '1' AS tipo,"
                 strSQL += " valor AS ValorDocumento, "
                 strSQL += " 'N' AS Simples, "
                 strSQL += " CASE WHEN tipo_custo = 'DOC' then '31' else '52' end AS TipoDocumento, "
-                strSQL += " (SELECT CASE WHEN serie_nf = '' THEN 0 ELSE serie_nf END AS serie_nf FROM entrada_servicos WHERE id = id_entrada) AS serie,"
-                strSQL += " (SELECT case when base_icms is null then 0 else base_icms end FROM entrada_servicos WHERE id = id_entrada) AS icms, "
-                strSQL += " (SELECT case when valor_icms is null then 0 else valor_icms end FROM entrada_servicos WHERE id = id_entrada) AS descicms, "
-                strSQL += " (SELECT case when cfop is null then 0 else cfop end FROM entrada_servicos WHERE id = id_entrada) AS cfop, "
-                strSQL += " (SELECT chave_eletronica_nf FROM entrada_servicos WHERE id = id_entrada) AS chave,"
-                strSQL += " (SELECT case when aliquota_icms_dif is null then 0 else aliquota_icms_dif end FROM entrada_servicos WHERE id = id_entrada) AS Difaliquota, "
-                strSQL += " (SELECT case when valor_icms_dif is null then 0 else valor_icms_dif end FROM entrada_servicos WHERE id = id_entrada) AS valordif, "
-                strSQL += " (SELECT id FROM entrada_servicos WHERE id = id_entrada) AS id_origem,"
+                strSQL += " (SELECT CASE WHEN serie_nf = '' THEN 0 ELSE serie_nf END AS serie_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS serie,"
+                strSQL += " (SELECT case when base_icms is null then 0 else base_icms end FROM " & tabelaNota & " WHERE id = id_entrada) AS icms, "
+                strSQL += " (SELECT case when valor_icms is null then 0 else valor_icms end FROM " & tabelaNota & " WHERE id = id_entrada) AS descicms, "
+                strSQL += " (SELECT case when cfop is null then 0 else cfop end FROM " & tabelaNota & " WHERE id = id_entrada) AS cfop, "
+                strSQL += " (SELECT chave_eletronica_nf FROM " & tabelaNota & " WHERE id = id_entrada) AS chave,"
+                strSQL += " (SELECT case when aliquota_icms_dif is null then 0 else aliquota_icms_dif end FROM " & tabelaNota & " WHERE id = id_entrada) AS Difaliquota, "
+                strSQL += " (SELECT case when valor_icms_dif is null then 0 else valor_icms_dif end FROM " & tabelaNota & " WHERE id = id_entrada) AS valordif, "
+                strSQL += " (SELECT id FROM " & tabelaNota & " WHERE id = id_entrada) AS id_origem,"
                 strSQL += " 'Compras' AS origem, "
                 strSQL += " 'pg' AS TipoLacto, "
                 strSQL += "'" & usuario.id & "' AS IdUsuario, "
@@ -412,7 +415,8 @@ Partial Module modPrincipal
                 If origem = "SERVICOS" Then
                     strSQL += "From entrada_det_custo "
                 Else
-                    strSQL += "From entrada "
+                    ' A stock-room note is sent as a single DOC line of its whole value.
+                    strSQL += "From (SELECT id AS id_entrada, 0 AS id_custo, 'DOC' AS tipo_custo, valor_nf AS valor FROM entrada) AS nota "
                 End If
                 strSQL += "WHERE id_entrada = " & id
                 If Consultar(strSQL, rsLancamento, True, False) Then

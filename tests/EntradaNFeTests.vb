@@ -471,4 +471,14 @@ Public Class EntradaNFeTests
         End Try
     End Sub
 
+    ''' A stock-room note (any origin but "SERVICOS") sent by exportarFinanceiroItens: its payable is read
+    ''' from entrada.
+    <Fact>
+    Public Sub FinanceiroItens_NotaDoAlmoxarifado_PagarLidoDaEntrada()
+        InserirDrm()
+        Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiroItens(CStr(id), New Date(2026, 3, 10), "MATERIAL")))
+
+        Assert.Equal("123|100|" & id & "|31", Valor("SELECT CONCAT_WS('|', NumeroDocumento, ValorDocumento, Fornecedor, TipoDocumento) FROM financeiro_melvodex.pagar WHERE id_origem = " & id))
+    End Sub
+
 End Class
