@@ -244,8 +244,9 @@ Partial Module modPrincipal
 
 
                 ' The second half adds a 'VALOR DOCUMENTO' line with IdChave 1 under each
-                ' payable's own IdLancamento.
-                strSQL += " UNION ALL "
+                ' payable's own IdLancamento. For the stock room both halves give the same
+                ' document line, which UNION keeps once.
+                strSQL += IIf(origem = "SERVICOS", " UNION ALL ", " UNION ")
 
                 If origem = "SERVICOS" Then 'contas a pagar e contas a pagar valores nesse caso deverão ter apenas 1 registro
                     strSQL += "SELECT DISTINCT b.IdLancamento AS IdLancamento, '1' AS IdChave, 'VALOR DOCUMENTO'  AS Custo, '+' AS Sinal, case when valor is null then 0 else valor end As Valor, "

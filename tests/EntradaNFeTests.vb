@@ -472,13 +472,14 @@ Public Class EntradaNFeTests
     End Sub
 
     ''' A stock-room note (any origin but "SERVICOS") sent by exportarFinanceiroItens: its payable is read
-    ''' from entrada.
+    ''' from entrada, with one value line of the note's value.
     <Fact>
     Public Sub FinanceiroItens_NotaDoAlmoxarifado_PagarLidoDaEntrada()
         InserirDrm()
         Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiroItens(CStr(id), New Date(2026, 3, 10), "MATERIAL")))
 
         Assert.Equal("123|100|" & id & "|31", Valor("SELECT CONCAT_WS('|', NumeroDocumento, ValorDocumento, Fornecedor, TipoDocumento) FROM financeiro_melvodex.pagar WHERE id_origem = " & id))
+        Assert.Equal(100.0, CDbl(Valor("SELECT SUM(v.Valor) FROM financeiro_melvodex.pagarvalor v JOIN financeiro_melvodex.pagar p ON p.IdLancamento = v.IdLancamento WHERE p.id_origem = " & id)))
     End Sub
 
 End Class
