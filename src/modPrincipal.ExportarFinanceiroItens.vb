@@ -591,7 +591,7 @@ Partial Module modPrincipal
                 strSQL = strSQL & "p.IdUsuario= '" & usuario.Id & "', "
                 strSQL = strSQL & "p.DataAlteracao = CURRENT_TIMESTAMP "
 
-                strSQL = strSQL & "WHERE p.idLancamento IN (" & idsLancamentoAntigos & ")"
+                strSQL = strSQL & "WHERE p.idLancamento IN (" & idsLancamentoAntigos & ") AND e.id = " & id
                 executar(strSQL, True, True, 0)
                 strSQL = ""
             End If

@@ -472,14 +472,21 @@ Public Class EntradaNFeTests
     End Sub
 
     ''' A stock-room note (any origin but "SERVICOS") sent by exportarFinanceiroItens: its payable is read
-    ''' from entrada, with one value line of the note's value.
+    ''' from entrada, with one value line of the note's value; sent again after its value changed, the
+    ''' cost-center line takes the new value of this note, beside another entry.
     <Fact>
     Public Sub FinanceiroItens_NotaDoAlmoxarifado_PagarLidoDaEntrada()
         InserirDrm()
+        entradas.Add(id - 1)
+        Sql("INSERT INTO entrada (id, valor_nf) VALUES (" & id - 1 & ", 1)")
         Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiroItens(CStr(id), New Date(2026, 3, 10), "MATERIAL")))
 
         Assert.Equal("123|100|" & id & "|31", Valor("SELECT CONCAT_WS('|', NumeroDocumento, ValorDocumento, Fornecedor, TipoDocumento) FROM financeiro_melvodex.pagar WHERE id_origem = " & id))
         Assert.Equal(100.0, CDbl(Valor("SELECT SUM(v.Valor) FROM financeiro_melvodex.pagarvalor v JOIN financeiro_melvodex.pagar p ON p.IdLancamento = v.IdLancamento WHERE p.id_origem = " & id)))
+
+        Sql("UPDATE entrada SET valor_nf = 150 WHERE id = " & id)
+        Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiroItens(CStr(id), New Date(2026, 3, 10), "MATERIAL")))
+        Assert.Equal("150", Valor("SELECT GROUP_CONCAT(c.ValorCentroCusto) FROM financeiro_melvodex.pagarcentrocusto c JOIN financeiro_melvodex.pagar p ON p.IdLancamento = c.IdLancamento WHERE p.id_origem = " & id))
     End Sub
 
 End Class
