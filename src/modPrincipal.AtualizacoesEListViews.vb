@@ -384,10 +384,12 @@ Partial Module modPrincipal
                                         sql = sql & "WHERE `codigo` = " & rs.Fields("id_a" & i).Value & " "
                                         sql = sql & "AND `tabela` = '" & Replace(Replace(rs_det.Fields("a" & i).Value.ToString, "\", "\\"), "'", "''") & "' "
                                         If Consultar(sql, rs_desc, True, False) Then
-                                            sql = "UPDATE `reparo_det` SET "
-                                            sql = sql & "`descricao_a" & i & "` = '" & Replace(Replace(rs_desc.Fields("descricao").Value.ToString, "\", "\\"), "'", "''") & "' "
-                                            sql = sql & "WHERE `id` = " & id_det_reparo & " "
-                                            Executar(sql, True, True, 0)
+                                            If rs_desc.RecordCount > 0 Then
+                                                sql = "UPDATE `reparo_det` SET "
+                                                sql = sql & "`descricao_a" & i & "` = '" & Replace(Replace(rs_desc.Fields("descricao").Value.ToString, "\", "\\"), "'", "''") & "' "
+                                                sql = sql & "WHERE `id` = " & id_det_reparo & " "
+                                                Executar(sql, True, True, 0)
+                                            End If
                                             rs_desc.Close()
                                         End If
                                     End If

@@ -2,7 +2,8 @@ Imports ADODB
 Imports System.Globalization
 Imports System.Threading
 
-''' The search dialog as a form's search button opens it, and the column sorter of the lists.
+''' The search dialog as a form's search button opens it, the column sorter of the lists, and the
+''' repair detail's classification copied from the asset system (AtualizaDetCalssVida).
 Public Class SharedCodeTests
 
     <Fact>
@@ -50,6 +51,30 @@ Public Class SharedCodeTests
         sorter.Order = SortOrder.Descending
         lista.Sort()
         Assert.Equal({"100", "10", "9"}, lista.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray())
+    End Sub
+
+    ''' An attribute whose code has no description in vida.cad_tabela is left without one, and the
+    ''' next attribute still gets its own.
+    <Fact>
+    Public Sub AtualizaDetCalssVida_AtributoSemDescricao_SegueParaOsOutros()
+        BancoTeste.Conectar()
+        Dim id As Integer = 900000 + New Random().Next(99999)
+        Dim tabela As String = "ATRIB" & id
+        modMySQL.Executar("INSERT INTO vida.material (id, uc, forma_cadast, tipo_uc, tipo_bem, a2, a3) VALUES (" & id & ", 0, 'M', " & id & ", " & id & ", 7, 8)", False, False, 0)
+        modMySQL.Executar("INSERT INTO vida.cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, a2, a3) VALUES (" & id & ", " & id & ", '" & tabela & "2', '" & tabela & "3')", False, False, 0)
+        modMySQL.Executar("INSERT INTO vida.cad_tabela (codigo, tabela, descricao) VALUES (8, '" & tabela & "3', 'Trifásico')", False, False, 0)
+        modMySQL.Executar("INSERT INTO reparo_det (id_reparo, id_material) VALUES (" & id & ", " & id & ")", False, False, 0)
+        Dim detalhe As Integer = CInt(Valor("SELECT id FROM reparo_det WHERE id_reparo = " & id))
+        Try
+            modPrincipal.AtualizaDetCalssVida(detalhe)
+
+            Assert.Equal("|Trifásico", Valor("SELECT CONCAT_WS('|', IFNULL(descricao_a2, ''), descricao_a3) FROM reparo_det WHERE id = " & detalhe))
+        Finally
+            modMySQL.Executar("DELETE FROM reparo_det WHERE id_reparo = " & id, False, False, 0)
+            modMySQL.Executar("DELETE FROM vida.cad_tabela WHERE tabela LIKE '" & tabela & "_'", False, False, 0)
+            modMySQL.Executar("DELETE FROM vida.cad_tipo_bem WHERE cod_tipo_bem = " & id, False, False, 0)
+            modMySQL.Executar("DELETE FROM vida.material WHERE id = " & id, False, False, 0)
+        End Try
     End Sub
 
 End Class
