@@ -583,8 +583,10 @@ Partial Module modPrincipal
 
                         If rs.RecordCount > 0 Then
                             ' The first other regional with a matching row ends the search, even
-                            ' if its price is zero.
-                            preco_medio = rs.Fields("preco_medio").Value
+                            ' if its price is zero or NULL (taken as zero, as above).
+                            If Not IsDBNull(rs.Fields("preco_medio").Value) Then
+                                preco_medio = rs.Fields("preco_medio").Value
+                            End If
                             Exit While
                         End If
                         rs.Close()
