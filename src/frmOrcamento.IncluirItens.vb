@@ -289,7 +289,7 @@ Partial Public Class frmOrcamento
             End If
         End If
 
-        SalvarServicoTerceirosDet(CInt(txtCodigoORC.Text), pCodigo, pDescricao, pQtde, lHomemHora, pValorHomemHoraPrestador, pTipo, pSubTipo, pPonto)
+        SalvarServicoTerceirosDet(CInt(txtCodigoORC.Text), pCodigo, pDescricao, pQtde, lHomemHora, pValorHomemHoraPrestador, pTipo, pSubTipo, pPonto, pCodigoPrestador)
 
         'Parte Grafica do Codigo
         pListServico.Items.Add(Format(pCodigo, "00000"))

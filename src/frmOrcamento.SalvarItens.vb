@@ -123,16 +123,14 @@ Partial Public Class frmOrcamento
 
     Private Sub SalvarServicoTerceirosDet(ByVal id_orcamento As Integer, ByVal id_servico As Integer, ByVal descricao As String, ByVal quantidade As Double, _
                                               ByVal pValorUnitario As Double, ByVal pValorHomemHoraPrestador As Double, ByVal tipo As String, _
-                                              ByVal pSubTipo As String, ByVal pPonto As Integer)
+                                              ByVal pSubTipo As String, ByVal pPonto As Integer, ByVal pCodigoPrestador As Integer)
 
         Dim strSQL As String = ""
 
         strSQL = "INSERT INTO `orcamento_det` SET "
         strSQL = strSQL & "`id_orcamento` = " & id_orcamento & ", "
         strSQL = strSQL & "`id_variavel` = " & id_servico & ", "
-        ' This requires listPrestador to have at least one row. The first row's text is taken as
-        ' the provider id, and an empty list makes Items(0) throw.
-        strSQL = strSQL & "`id_variavel_det` = " & listPrestador.Items(0).Text & ", "
+        strSQL = strSQL & "`id_variavel_det` = " & pCodigoPrestador & ", "
         strSQL = strSQL & "`descricao` = '" & modPrincipal.SetStringMySql(descricao) & "', "
         strSQL = strSQL & "`unidade` = '', "
         strSQL = strSQL & "`valor_unitario` = " & Replace(Replace(pValorUnitario, ".", ""), ",", ".") & ", "

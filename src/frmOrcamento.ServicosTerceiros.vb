@@ -16,10 +16,13 @@ Partial Public Class frmOrcamento
 
         If listPrestador.Items.Count > 0 And IsNumeric(txtCodigoServTerceiro.Text) And IsNumeric(txtQuantServTerceiros.Text) Then
 
+            'O prestador selecionado no list (o primeiro, se nenhum estiver selecionado)
+            Dim prestador As ListViewItem = If(listPrestador.SelectedItems.Count > 0, listPrestador.SelectedItems(0), listPrestador.Items(0))
+
             If TabControl2.SelectedIndex = 0 Then
-                addServicoTerceirosList(listServTerceirosAplicado, listPrestador.Items(0).Text, txtCodigoServTerceiro.Text, txtDescrServTerceiros.Text, cmbLinha.SelectedItem, txtQuantServTerceiros.Text, IIf(cmbLinha.SelectedItem.ToString = "Linha Morta", listPrestador.Items(0).SubItems(2).Text, listPrestador.Items(0).SubItems(3).Text), "STA", txtPontoST.Value)
+                addServicoTerceirosList(listServTerceirosAplicado, prestador.Text, txtCodigoServTerceiro.Text, txtDescrServTerceiros.Text, cmbLinha.SelectedItem, txtQuantServTerceiros.Text, IIf(cmbLinha.SelectedItem.ToString = "Linha Morta", prestador.SubItems(2).Text, prestador.SubItems(3).Text), "STA", txtPontoST.Value)
             Else
-                addServicoTerceirosList(listServTerceirosRetirado, listPrestador.Items(0).Text, txtCodigoServTerceiro.Text, txtDescrServTerceiros.Text, cmbLinha.SelectedItem, txtQuantServTerceiros.Text, IIf(cmbLinha.SelectedItem.ToString = "Linha Morta", listPrestador.Items(0).SubItems(2).Text, listPrestador.Items(0).SubItems(3).Text), "STR", txtPontoST.Value)
+                addServicoTerceirosList(listServTerceirosRetirado, prestador.Text, txtCodigoServTerceiro.Text, txtDescrServTerceiros.Text, cmbLinha.SelectedItem, txtQuantServTerceiros.Text, IIf(cmbLinha.SelectedItem.ToString = "Linha Morta", prestador.SubItems(2).Text, prestador.SubItems(3).Text), "STR", txtPontoST.Value)
             End If
             txtCodigoServTerceiro.Select()
         End If

@@ -263,6 +263,30 @@ Public Class OrcamentoTests
         Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM orcamento_det WHERE id_orcamento = " & id & " AND tipo IN ('STA', 'STR')")))
     End Sub
 
+    ''' The second of two providers, seeded at 70 per hour.
+    Private Function DoisPrestadores(frm As frmOrcamento) As Integer
+        Sql("INSERT INTO prestador_servico (id, nome, valor_homem_hora, valor_homem_hora_linha_viva) VALUES (" & idPrestador + 1 & ", 'Empreiteira B " & sufixo & "', 70, 90)",
+            "DELETE FROM prestador_servico WHERE id = " & idPrestador + 1)
+        frm.TabControl1.SelectedTab = frm.tabServicosTerceiros
+        For Each p As Integer In {idPrestador, idPrestador + 1}
+            frm.LocalizarPrestadorServico(CStr(p))
+            frm.btAddPrestador.PerformClick()
+        Next
+        Return idPrestador + 1
+    End Function
+
+    <Fact>
+    Public Sub ServicoDeTerceiroVaiParaOPrestadorSelecionado()
+        Dim frm As frmOrcamento = OrcamentoSalvo()
+        Dim segundo As Integer = DoisPrestadores(frm)
+        frm.listPrestador.Items(1).Selected = True
+        frm.cmbLinha.SelectedItem = "Linha Morta"
+        frm.LocalizarServicoTerceiro(idServico)
+        frm.txtQuantServTerceiros.Text = "2"
+        frm.btAddServTerceiros.PerformClick()
+        Assert.Equal(210.0, CDbl(Valor("SELECT valor_total_monetario FROM orcamento_det WHERE id_orcamento = " & IdOrcamento() & " AND tipo = 'STA' AND id_variavel_det = " & segundo)))
+    End Sub
+
     <Fact>
     Public Sub ProcessarGravaTransporteETotaisEAParticipacaoFinanceira()
         Configurar("orcamento.valor.erd.pronto", "N")
