@@ -250,7 +250,7 @@ Partial Public Class frmOrcamento
             sSQL = "SELECT `id_variavel`, `descricao`, `valor_total_monetario`, `tipo`, `sub_tipo`, `quantidade` "
             sSQL &= "FROM `orcamento_det` "
             sSQL &= "WHERE `id_orcamento` = " & txtCodigoORC.Text & " "
-            sSQL &= "AND `id_variavel_det` = " & listPrestador.Items(0).Text & " "
+            sSQL &= "AND `id_variavel_det` = " & If(listPrestador.SelectedItems.Count > 0, listPrestador.SelectedItems(0), listPrestador.Items(0)).Text & " "
             sSQL &= "AND `tipo` IN('STA', 'STR') "
             sSQL &= "AND `ponto` = " & txtPontoST.Value & " "
 

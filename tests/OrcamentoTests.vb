@@ -288,6 +288,19 @@ Public Class OrcamentoTests
     End Sub
 
     <Fact>
+    Public Sub SelecionarOutroPrestadorListaOsServicosDele()
+        Dim frm As frmOrcamento = OrcamentoSalvo()
+        DoisPrestadores(frm)
+        frm.cmbLinha.SelectedItem = "Linha Morta"
+        frm.LocalizarServicoTerceiro(idServico)
+        frm.txtQuantServTerceiros.Text = "2"
+        frm.btAddServTerceiros.PerformClick()
+        Assert.Equal(1, frm.listServTerceirosAplicado.Items.Count)
+        frm.listPrestador.Items(1).Selected = True
+        Assert.Empty(frm.listServTerceirosAplicado.Items)
+    End Sub
+
+    <Fact>
     Public Sub ProcessarGravaTransporteETotaisEAParticipacaoFinanceira()
         Configurar("orcamento.valor.erd.pronto", "N")
         Configurar("orcamento.valor.erd.pronto.b1", "10")
