@@ -30,7 +30,8 @@ Public Class frmRelatorioInventarioRegistro
         End If
 
         strSQL = "SELECT * "
-        strSQL = strSQL & "FROM `material`, `material_detalhe` d "
+        ' A base date before the active date reads the balances that the daily closing of that date kept.
+        strSQL = strSQL & "FROM `material`, " & IIf(txtData.Value.Date < DataAtiva.Date, "`almox`.`material_" & LCase(strNomeEmpresa) & "_" & Format(intRegional, "00") & "_" & Format(txtData.Value, "yyyyMMdd") & "`", "`material_detalhe`") & " d "
         strSQL = strSQL & "WHERE `material`.`id` = `d`.`id` "
         strSQL = strSQL & "AND `d`.`saldo_fisico` > 0 "
 

@@ -312,6 +312,24 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub RegistroDeInventarioNumaDataPassadaListaOsSaldosDoFechamentoDela()
+        Saldos()
+        modPrincipal.strNomeEmpresa = "matriz"
+        limpar.Add("DROP TABLE IF EXISTS almox.material_matriz_01_20261130")
+        Sql("DROP TABLE IF EXISTS almox.material_matriz_01_20261130",
+            "CREATE TABLE almox.material_matriz_01_20261130 AS SELECT * FROM material_detalhe WHERE id IN (" & Mat1 & ", " & Mat2 & ") AND regional = 1",
+            "UPDATE almox.material_matriz_01_20261130 SET saldo_fisico = IF(id = " & Mat1 & ", 6, 0)")
+        Dim dados = Imprimir(Of frmRelatorioInventarioRegistro)(Function(p) p.RegistroDeInventárioToolStripMenuItem1,
+                                                                 Sub(t)
+                                                                     t.txtData.Value = New Date(2026, 11, 30)
+                                                                     t.txtLivro.Text = "1"
+                                                                     t.txtPag.Text = "1"
+                                                                 End Sub)
+        Assert.Equal({CStr(Mat1)}, Valores(dados, "id"))
+        Assert.Equal({"6"}, Valores(dados, "saldo_fisico"))
+    End Sub
+
+    <Fact>
     Public Sub DiferencasDoInventarioListaOsSaldosQueNaoFecham()
         Saldos()
         Sql("UPDATE material_detalhe SET almox = '" & Almox1 & "', saldo_financeiro = 6 WHERE id = " & Mat3 & " AND regional = 1")
