@@ -34,8 +34,9 @@ Public Class frmRelatorioInventarioRegistro
         strSQL = strSQL & "FROM `material`, " & IIf(txtData.Value.Date < DataAtiva.Date, "`almox`.`material_" & LCase(strNomeEmpresa) & "_" & Format(intRegional, "00") & "_" & Format(txtData.Value, "yyyyMMdd") & "`", "`material_detalhe`") & " d "
         strSQL = strSQL & "WHERE `material`.`id` = `d`.`id` "
         strSQL = strSQL & "AND `d`.`saldo_fisico` > 0 "
+        strSQL = strSQL & "AND `d`.`regional` = ? "
 
-        If Consultar(strSQL, rsCabec, True, False) Then
+        If Consultar(strSQL, New Object() {intRegional}, rsCabec, True, False) Then
             ' When no material has stock above zero, no report opens and no message is shown.
             If rsCabec.RecordCount > 0 Then
                 Try

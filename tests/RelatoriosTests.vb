@@ -319,15 +319,29 @@ Public Class RelatoriosTests
         Sql("DROP TABLE IF EXISTS almox.material_matriz_01_20261130",
             "CREATE TABLE almox.material_matriz_01_20261130 AS SELECT * FROM material_detalhe WHERE id IN (" & Mat1 & ", " & Mat2 & ") AND regional = 1",
             "UPDATE almox.material_matriz_01_20261130 SET saldo_fisico = IF(id = " & Mat1 & ", 6, 0)")
-        Dim dados = Imprimir(Of frmRelatorioInventarioRegistro)(Function(p) p.RegistroDeInventárioToolStripMenuItem1,
-                                                                 Sub(t)
-                                                                     t.txtData.Value = New Date(2026, 11, 30)
-                                                                     t.txtLivro.Text = "1"
-                                                                     t.txtPag.Text = "1"
-                                                                 End Sub)
+        Dim dados = RegistroDeInventario(New Date(2026, 11, 30))
         Assert.Equal({CStr(Mat1)}, Valores(dados, "id"))
         Assert.Equal({"6"}, Valores(dados, "saldo_fisico"))
     End Sub
+
+    <Fact>
+    Public Sub RegistroDeInventarioListaSoOsSaldosDaRegional()
+        Sql("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico) VALUES (" & Mat1 & ", '" & Almox1 & "', 1, 10), (" & Mat2 & ", '" & Almox1 & "', 2, 4)")
+        limpar.Add("DELETE FROM material_detalhe WHERE id IN (" & Mat1 & ", " & Mat2 & ")")
+        Dim ids = Valores(RegistroDeInventario(modPrincipal.DataAtiva), "id")
+        Assert.Contains(CStr(Mat1), ids)
+        Assert.DoesNotContain(CStr(Mat2), ids)
+    End Sub
+
+    ''' Relatórios > Inventário > Registro de Inventário printed for the base date, book 1 from page 1.
+    Private Function RegistroDeInventario(data As Date) As DataTable
+        Return Imprimir(Of frmRelatorioInventarioRegistro)(Function(p) p.RegistroDeInventárioToolStripMenuItem1,
+                                                            Sub(t)
+                                                                t.txtData.Value = data
+                                                                t.txtLivro.Text = "1"
+                                                                t.txtPag.Text = "1"
+                                                            End Sub)
+    End Function
 
     <Fact>
     Public Sub DiferencasDoInventarioListaOsSaldosQueNaoFecham()
