@@ -245,7 +245,7 @@ Public Class frmSelecionarRegional
     End Sub
 
     Private Sub listRegional_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles listRegional.ItemSelectionChanged
-        Me.btSelecionar.Enabled = True
+        Me.btSelecionar.Enabled = e.IsSelected
     End Sub
 
     Public Function GetLogoEmpresa(ByVal pNomeEmpresa As String) As Image

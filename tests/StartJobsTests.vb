@@ -118,6 +118,22 @@ Public Class StartJobsTests
     End Sub
 
     <Fact>
+    Public Sub TrocarEmpresaRegional_ARegionalDesmarcadaNaoSeSeleciona()
+        Dim principal As frmPrincipal = Entrar(NovoLogin())
+        modMySQL.Executar("INSERT INTO regional (id, descricao) VALUES (9, 'Regional Teste')", False, False, 0)
+        Try
+            principal.MenuTrocarEmpresaRegional.PerformClick()
+            Dim escolha As frmSelecionarRegional = principal.OwnedForms.OfType(Of frmSelecionarRegional).Single()
+            escolha.listRegional.Items(0).Selected = True
+            escolha.listRegional.Items(0).Selected = False
+            ' Under Mono PerformClick runs even a disabled button, which the user cannot click.
+            Assert.False(escolha.btSelecionar.Enabled)
+        Finally
+            modMySQL.Executar("DELETE FROM regional WHERE id = 9", False, False, 0)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TrocarUsuario_VoltaAoLoginQueEntraDeNovo()
         Dim principal As frmPrincipal = Entrar(NovoLogin())
 
