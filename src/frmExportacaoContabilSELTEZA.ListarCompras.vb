@@ -530,11 +530,12 @@ Partial Public Class frmExportacaoContabilSELTEZA
 
                             ' When the row has a tax amount, the item value is the item sum plus
                             ' that tax. For example, items of 1000.00 and valor_imp of 180.00 give
-                            ' 1180.00.
+                            ' 1180.00. A row of tipo "S", or one whose entry has no items, has no
+                            ' item sum: the journal's valor read first takes its place.
                             If rsDocto("valor_imp").Value > 0 Then
                                 vlrItem = rsDocto("valor").Value
                                 VlrTotalImposto = rsDocto("valor_imp").Value
-                                vlrItem = vlrTotalSemImposto + VlrTotalImposto
+                                vlrItem = If(vlrTotalSemImposto > 0, vlrTotalSemImposto, vlrItem) + VlrTotalImposto
                             Else
                                 ' For the company code tested here, a positive item sum takes
                                 ' precedence over the journal's own valor. Every other company

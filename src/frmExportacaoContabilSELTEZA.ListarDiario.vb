@@ -118,13 +118,14 @@ Partial Public Class frmExportacaoContabilSELTEZA
 
                     End If
                     ' With a positive tax value, the main amount is the receipt total plus the
-                    ' tax. For example, 1000.00 + 150.00 = 1150.00, and the value read on the line
-                    ' before is replaced.
+                    ' tax. For example, 1000.00 + 150.00 = 1150.00. A row of type S, or one whose
+                    ' receipt has no detail lines, has no receipt total: the journal value read on
+                    ' the line before takes its place.
                     If Not IsDBNull(RSD.Fields("valor_imp").Value) Then
                         If RSD.Fields("valor_imp").Value > 0 Then
                             TotalSemImposto = Math.Round(RSD.Fields("valor").Value, 2)
                             ValorImpostoDiario = RSD.Fields("valor_imp").Value
-                            TotalSemImposto = ValorDiario + ValorImpostoDiario
+                            TotalSemImposto = If(ValorDiario > 0, ValorDiario, TotalSemImposto) + ValorImpostoDiario
                         Else
                             ' For this company code only, the receipt total is preferred over the
                             ' journal value when it is positive. Every other company uses the

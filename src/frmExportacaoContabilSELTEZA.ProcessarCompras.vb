@@ -593,12 +593,13 @@ Partial Public Class frmExportacaoContabilSELTEZA
                         'Icms
                         If Not IsDBNull(o.Fields("valor_imp").Value) Then
                             ' With a positive valor_imp, valor is the untaxed entrada sum plus the
-                            ' tax: 1000 + 150 gives 1150. Otherwise valor comes from the diario
-                            ' row. The exception is one sigla.empresa value, where a positive
-                            ' entrada sum is used instead.
+                            ' tax: 1000 + 150 gives 1150. A row of tipo S, or one whose entrada has
+                            ' no items, has no sum: the diario row's valor takes its place.
+                            ' Otherwise valor comes from the diario row. The exception is one
+                            ' sigla.empresa value, where a positive entrada sum is used instead.
                             If o.Fields("valor_imp").Value > 0 Then
                                 valor_imp = o.Fields("valor_imp").Value
-                                valor = vlrSemImposto + valor_imp
+                                valor = If(vlrSemImposto > 0, vlrSemImposto, CDbl(o.Fields("valor").Value)) + valor_imp
                             Else
                                 If sigla = "pribenia" Then
                                     If vlrSemImposto > 0 Then

@@ -166,4 +166,33 @@ Public Class OtherFormsTests
         Assert.Equal(New Date(2026, 12, 5), CDate(Valor("SELECT data_exportacao FROM diario_compras WHERE id_docto = " & idDocto)))
     End Sub
 
+    <Fact>
+    Public Sub ExportacaoContabil_ImpostoSemItensDaEntrada_ListaEExportaOValorDoDiarioMaisOImposto()
+        Dim data As Date = New Date(2032, 1, 1).AddDays(sufixo Mod 3000)
+        Dim idDocto As Integer = 900000000 + sufixo
+        ' A purchase's journal row whose receipt has no detail lines: 1000,00 and 150,00 of tax.
+        Inserir("INSERT INTO diario (id_natureza, natureza, id_docto, data, tipo, valor, conta_deb, conta_cred, conta_deb_imp, conta_cred_imp, valor_imp, id_ordem) " &
+                "VALUES (0, 'Compras', " & idDocto & ", '" & Format(data, "yyyy-MM-dd") & "', 'E', 1000, '1.1.01', '2.1.01', '1.1.02', '2.1.02', 150, 0)", "diario")
+        limpeza.Add("DELETE FROM contab.diario WHERE data = '" & Format(data, "yyyy-MM-dd") & "'")
+        limpeza.Add("DELETE FROM contab.ctb_lote WHERE cod_lote = '" & Format(data, "MMyyyy") & "'")
+        Dim principal = Function(f As frmExportacaoContabilSELTEZA) CDbl(f.ltNaoExportado.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = idDocto.ToString And i.SubItems(5).Text = "1.1.01").SubItems(4).Text)
+
+        Using f As New frmExportacaoContabilSELTEZA
+            f.Show()
+            f.dt1.Value = data
+            f.dt2.Value = data
+            ' Listar, its question on the accounts unknown to the accounting database closed.
+            FecharMensagens(Sub() f.btListar.PerformClick())
+            Assert.Equal(1150.0, principal(f))
+
+            ' The journal listing alone, which no button of the screen calls.
+            GetType(frmExportacaoContabilSELTEZA).GetMethod("Listar_v2015", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+            Assert.Equal(1150.0, principal(f))
+
+            FecharMensagens(Sub() f.btProcessar.PerformClick())
+        End Using
+
+        Assert.Equal(1150.0, CDbl(Valor("SELECT valor FROM contab.diario WHERE data = '" & Format(data, "yyyy-MM-dd") & "' AND conta = '1.1.01'")))
+    End Sub
+
 End Class
