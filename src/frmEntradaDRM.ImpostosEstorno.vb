@@ -12,6 +12,13 @@ Partial Public Class frmEntradaDRM
     Private Sub btAtualizaMat_Click(sender As Object, e As EventArgs) Handles btAtualizaMat.Click
         Dim strSQL As String = ""
         Dim valPro As Double = 0
+        ' An item already spread gets back its value before the spread, kept in the Tag of its value
+        ' column below, and the total is summed again, so a second click, or a retry after a failed
+        ' update, spreads the surcharges once and not on top of the spread values.
+        For Each item As ListViewItem In listMaterial.Items
+            If item.SubItems(4).Tag IsNot Nothing Then item.SubItems(4).Text = item.SubItems(4).Tag
+        Next
+        SomaMaterial(listMaterial, txtValorTotalMaterial, txtValorFreteNota.Text)
         Dim vlTotal As Double = CDbl(txtValorTotalMaterial.Text)
         Dim vlTotalRat As Double = 0
         Dim idEntrada As Double = 0
@@ -49,8 +56,8 @@ Partial Public Class frmEntradaDRM
                 Exit Sub
             Else
                 ' The spread value is written back to the list, and the new sum replaces the
-                ' material total. Running this again spreads the surcharges a second time on top
-                ' of the already spread values.
+                ' material total. The value before the first spread stays in the column's Tag.
+                If listMaterial.Items.Item(i).SubItems(4).Tag Is Nothing Then listMaterial.Items.Item(i).SubItems(4).Tag = listMaterial.Items.Item(i).SubItems(4).Text
                 listMaterial.Items.Item(i).SubItems(4).Text = Format(valPro, "standard")
                 vlTotalRat = vlTotalRat + valPro
             End If

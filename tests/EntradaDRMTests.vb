@@ -329,6 +329,24 @@ Public Class EntradaDRMTests
     End Sub
 
     <Fact>
+    Public Sub CalcularImposto_ClicadoDuasVezes_RateiaODiferencialUmaVez()
+        SeedDRM("N" & id)
+        Abrir()
+        frm.LocalizarEntrada(CStr(id))
+        frm.txtValorDif.Text = "30"
+
+        ' The button and its fields are hidden on the screen: its Click raised as a click would.
+        For vez As Integer = 1 To 2
+            Assert.Equal({"Sucesso!"}, Responder(DialogResult.OK, Sub() Evento(frm.btAtualizaMat, "OnClick", EventArgs.Empty)).ToArray())
+        Next
+
+        ' 100 and 50 take 20 and 10 of the 30.
+        Assert.Equal(120.0, CDbl(Valor("SELECT valor_total FROM entrada_det WHERE id_entrada = " & id & " AND id_material = " & id)))
+        Assert.Equal(60.0, CDbl(Valor("SELECT valor_total FROM entrada_det WHERE id_entrada = " & id & " AND id_material = " & id + 1)))
+        Assert.Equal(180.0, CDbl(frm.txtValorTotalMaterial.Text))
+    End Sub
+
+    <Fact>
     Public Sub NovaDRM_MaterialRemovidoAntesDeSalvar_SaiDaListaSemMensagem()
         Abrir()
         frm.btNovo.PerformClick()
