@@ -311,7 +311,7 @@ Public Class frmTransferenciaEntreAlmox
         saldo_financeiro_origem = 0
         novo_saldo_financeiro_destino = 0
         novo_saldo_financeiro_origem = 0
-        Call LocalizarContas(Mid(cmbNatureza.Text, 1, 5))
+        Call LocalizarContas(Val(Mid(cmbNatureza.Text, 1, 5)))
 
         ' Travar ou destravar a tela.
         Call Travar(True)
@@ -763,7 +763,7 @@ Public Class frmTransferenciaEntreAlmox
     Private Sub cmbAlmox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAlmox.SelectedIndexChanged
 
         Call LocalizarNatureza()
-        Call LocalizarContas(Mid(cmbNatureza.Text, 1, 5))
+        Call LocalizarContas(Val(Mid(cmbNatureza.Text, 1, 5)))
         ' The destination is flipped before the material lookups because LocalizarMaterialDestino
         ' filters by txtAlmoxDestino. Any origin other than OB sends to OB.
         If Mid(cmbAlmox.Text, 1, 2) = "OB" Then

@@ -342,6 +342,22 @@ Public Class SchemaJobsTests
     End Sub
 
     <Fact>
+    Public Sub TransferenciaEntreAlmoxarifadosAbreNaRegionalSemNaturezaDeTransferencia()
+        modPrincipal.intRegional = sufixo
+        Almoxarifados("OB", "Obras", "ME", "Manutenção")
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaEntreAlmox
+            f.Show(dono)
+            Assert.Equal("OB - Obras", f.cmbAlmox.Text)
+            Assert.Equal(0, f.cmbNatureza.Items.Count)
+            ' Load goes on past Limpar to fill the destination's almoxarifados.
+            Assert.NotEmpty(f.txtAlmoxDestino.Items)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TransferenciaEntreSaldosPassaOFisicoDeUmMaterialAOutro()
         Dim almox As String = NovoAlmox()
         Dim origem As Integer = NovoMaterial("Poste teste", "UN", almox, 8, 3)
