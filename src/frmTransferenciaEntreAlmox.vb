@@ -93,6 +93,11 @@ Public Class frmTransferenciaEntreAlmox
             txtCodigoDestino.Focus()
             Exit Sub
         End If
+        If cmbNatureza.Text = "" Then
+            MsgBox("Natureza não informada!", MsgBoxStyle.Critical)
+            cmbNatureza.Focus()
+            Exit Sub
+        End If
 
         If CDbl(txtQtdeTransferir.Text) = 0 Then
             If CDbl(txtSaldoFisicoOrigem.Text) > 0 Then

@@ -342,8 +342,10 @@ Public Class SchemaJobsTests
     End Sub
 
     <Fact>
-    Public Sub TransferenciaEntreAlmoxarifadosAbreNaRegionalSemNaturezaDeTransferencia()
+    Public Sub TransferenciaEntreAlmoxarifadosNaRegionalSemNaturezaAbreENaoGrava()
         modPrincipal.intRegional = sufixo
+        Dim id As Integer = NovoMaterial("Cabo teste", "M")
+        Executar("INSERT INTO material_detalhe (id, almox, regional, saldo_fisico, preco_medio, saldo_financeiro) VALUES (" & id & ", 'OB', " & sufixo & ", 10, 4, 40)", "")
         Almoxarifados("OB", "Obras", "ME", "Manutenção")
         Using dono As New Form
             dono.Show()
@@ -353,6 +355,11 @@ Public Class SchemaJobsTests
             Assert.Equal(0, f.cmbNatureza.Items.Count)
             ' Load goes on past Limpar to fill the destination's almoxarifados.
             Assert.NotEmpty(f.txtAlmoxDestino.Items)
+            f.LocalizarMaterialOrigem(id)
+            f.txtQtdeTransferir.Text = "5"
+            Assert.Contains("Natureza não informada!", FecharMensagens(Sub() f.btSalvar.PerformClick()))
+            Assert.Equal(10.0, CDbl(Valor("SELECT saldo_fisico FROM material_detalhe WHERE almox = 'OB' AND id = " & id)))
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM transf_almox WHERE id_origem = " & id)))
             f.Close()
         End Using
     End Sub
