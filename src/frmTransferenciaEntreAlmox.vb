@@ -99,9 +99,9 @@ Public Class frmTransferenciaEntreAlmox
             Exit Sub
         End If
 
-        If CDbl(txtQtdeTransferir.Text) = 0 Then
+        If CDbl(txtQtdeTransferir.Text) = 0 Or CDbl(txtQtdeTransferir.Text) > CDbl(txtSaldoFisicoOrigem.Text) Then
             If CDbl(txtSaldoFisicoOrigem.Text) > 0 Then
-                MsgBox("A quantidade a transferir deve ser maior que 0 e maior ou igual a " & txtSaldoFisicoOrigem.Text & "!", MsgBoxStyle.Critical)
+                MsgBox("A quantidade a transferir deve ser maior que 0 e menor ou igual a " & txtSaldoFisicoOrigem.Text & "!", MsgBoxStyle.Critical)
             Else
                 MsgBox("A quantidade a transferir deve ser maior que zero, porém o saldo físico é zero!", MsgBoxStyle.Critical)
             End If

@@ -342,6 +342,28 @@ Public Class SchemaJobsTests
     End Sub
 
     <Fact>
+    Public Sub TransferenciaEntreAlmoxarifadosAcimaDoSaldoNaoEGravada()
+        Dim id As Integer = NovoMaterial("Cabo teste", "M", "OB", 10, 4, "ME", 10, 2)
+        Executar("INSERT INTO natureza (descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES ('Transf teste " & sufixo & "', 'Entre Almox', 'OB', 'T', 1, '1.1.2', '1.1.1')",
+                 "DELETE FROM natureza WHERE descricao = 'Transf teste " & sufixo & "'")
+        Almoxarifados("OB", "Obras", "ME", "Manutenção")
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaEntreAlmox
+            f.Show(dono)
+            f.LocalizarMaterialOrigem(id)
+            f.txtQtdeTransferir.Text = "12"
+            limpeza.Add("DELETE FROM transf_almox WHERE id_origem = " & id)
+            limpeza.Add("DELETE FROM ordem_proc WHERE tipo = 'TA' AND id_docto IN (SELECT id FROM transf_almox WHERE id_origem = " & id & ")")
+            limpeza.Add("DELETE FROM diario WHERE tipo = 'TA' AND id_docto IN (SELECT id FROM transf_almox WHERE id_origem = " & id & ")")
+            Assert.Contains("A quantidade a transferir deve ser maior que 0 e menor ou igual a 10!", FecharMensagens(Sub() f.btSalvar.PerformClick()))
+            Assert.Equal({10.0, 40.0, 4.0}, Saldo(id, "OB"))
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM transf_almox WHERE id_origem = " & id)))
+            FecharMensagens(Sub() f.Close())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TransferenciaEntreAlmoxarifadosNaRegionalSemNaturezaAbreENaoGrava()
         modPrincipal.intRegional = sufixo
         Dim id As Integer = NovoMaterial("Cabo teste", "M")
