@@ -230,7 +230,6 @@ Public Class frmTransferenciaEntreAlmox
                 sql = "select last_insert_id() as id from transf_almox"
                 Consultar(sql, rs, True, False)
                 txtCodigo.Text = rs.Fields("id").Value
-                LancamentoDiario(CDbl(txtCodigo.Text))
                 rs.Close()
             End If
             ' The number is zero-padded to five digits, so 42 becomes 00042.

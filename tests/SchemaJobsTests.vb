@@ -342,6 +342,35 @@ Public Class SchemaJobsTests
     End Sub
 
     <Fact>
+    Public Sub TransferenciaEntreAlmoxarifadosContabilizadaNaOrigemLancaUmaVez()
+        Dim id As Integer = NovoMaterial("Cabo teste", "M", "OB", 10, 4, "ME", 10, 2)
+        Executar("INSERT INTO natureza (descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES ('Transf teste " & sufixo & "', 'Entre Almox', 'OB', 'T', 1, '1.1.2', '1.1.1')",
+                 "DELETE FROM natureza WHERE descricao = 'Transf teste " & sufixo & "'")
+        Executar("INSERT INTO configuracao (parametro, valor, descricao) VALUES ('integracao.bd.contab.contabliza_na_origem', 'S', 'teste " & sufixo & "')",
+                 "DELETE FROM configuracao WHERE parametro = 'integracao.bd.contab.contabliza_na_origem' AND descricao = 'teste " & sufixo & "'")
+        If CLng(Valor("SELECT COUNT(*) FROM contab.CTB_LOG_LCTO_BALANCETE WHERE tipo = 'LCTO'")) = 0 Then limpeza.Add("DELETE FROM contab.CTB_LOG_LCTO_BALANCETE WHERE tipo = 'LCTO'")
+        Almoxarifados("OB", "Obras", "ME", "Manutenção")
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaEntreAlmox
+            f.Show(dono)
+            f.LocalizarMaterialOrigem(id)
+            f.txtQtdeTransferir.Text = "5"
+            FecharMensagens(Sub() f.btSalvar.PerformClick())
+            Dim idTransf As Integer = CInt(Valor("SELECT MAX(id) FROM transf_almox WHERE id_origem = " & id))
+            Dim lancamento As String = "cod_lcto_ident = 'TA_" & Format(idTransf, "00000") & "'"
+            limpeza.Add("DELETE FROM transf_almox WHERE id = " & idTransf)
+            limpeza.Add("DELETE FROM contab.ctb_diario_header WHERE " & lancamento)
+            limpeza.Add("DELETE FROM contab.ctb_diario_details WHERE id_header IN (SELECT id_header FROM contab.ctb_diario_header WHERE " & lancamento & ")")
+            DesfazerDocumento("TA", idTransf, "Transferência entre Almox")
+            ' One credit to OB and one debit to ME, each with its header.
+            Assert.Equal(2L, CLng(Valor("SELECT COUNT(*) FROM contab.ctb_diario_header WHERE " & lancamento)))
+            UltimoRelatorio()
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TransferenciaEntreAlmoxarifadosAcimaDoSaldoNaoEGravada()
         Dim id As Integer = NovoMaterial("Cabo teste", "M", "OB", 10, 4, "ME", 10, 2)
         Executar("INSERT INTO natureza (descricao, tipo, almox, movimento, regional, conta_deb, conta_cred) VALUES ('Transf teste " & sufixo & "', 'Entre Almox', 'OB', 'T', 1, '1.1.2', '1.1.1')",
