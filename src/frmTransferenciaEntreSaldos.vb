@@ -48,8 +48,10 @@ Public Class frmTransferenciaEntreSaldos
         Calcular()
 
         strSQL = "UPDATE `material` `m`, `material_detalhe` `d` SET "
-        strSQL &= "`saldo_fisico` = " & Replace(Replace((txtSaldoFisicoOrigem.Text - txtQtdeTransferir.Text), ".", ""), ",", ".") & ", "
-        strSQL &= "`saldo_financeiro` = " & Replace(Replace((txtSaldoFisicoOrigem.Text - txtQtdeTransferir.Text), ".", ""), ",", ".") & " * `preco_medio` "
+        ' From the stored balance, not the one on screen; saldo_financeiro comes first so that it
+        ' reads the balance before this update, whichever order the server assigns them in.
+        strSQL &= "`saldo_financeiro` = (`saldo_fisico` - " & Replace(Replace(CDbl(txtQtdeTransferir.Text), ".", ""), ",", ".") & ") * `preco_medio`, "
+        strSQL &= "`saldo_fisico` = `saldo_fisico` - " & Replace(Replace(CDbl(txtQtdeTransferir.Text), ".", ""), ",", ".") & " "
         strSQL &= "WHERE `m`.`id` = `d`.`id` "
         strSQL &= "AND `d`.`id` = " & intCodigoOrigem & " "
         strSQL &= "AND `d`.`almox` = '" & Microsoft.VisualBasic.Left(cmbAlmox.Text, 2) & "' "
@@ -58,7 +60,7 @@ Public Class frmTransferenciaEntreSaldos
         Call modMySQL.Executar(strSQL, True, True, 0)
 
         strSQL = "UPDATE `material` `m`, `material_detalhe` `d` SET "
-        strSQL &= "`saldo_fisico` = " & Replace(Replace((CDbl(txtSaldoFisicoDestino.Text) + CDbl(txtQtdeTransferir.Text)), ".", ""), ",", ".") & ", "
+        strSQL &= "`saldo_fisico` = `saldo_fisico` + " & Replace(Replace(CDbl(txtQtdeTransferir.Text), ".", ""), ",", ".") & ", "
         strSQL &= "`preco_medio` = " & Replace(Replace(dblNovoPrecoMedio, ".", ""), ",", ".") & " "
         strSQL &= "WHERE `m`.`id` = `d`.`id` "
         strSQL &= "AND `d`.`id` = " & intCodigoDestino & " "

@@ -444,6 +444,33 @@ Public Class SchemaJobsTests
     End Sub
 
     <Fact>
+    Public Sub TransferenciaEntreSaldosGuardaOQueSeMoveuDepoisDeAbrir()
+        Dim almox As String = NovoAlmox()
+        Dim origem As Integer = NovoMaterial("Poste teste", "UN", almox, 8, 3)
+        Dim destino As Integer = NovoMaterial("Poste teste B", "UN", almox, 2, 6)
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaEntreSaldos
+            f.Show(dono)
+            f.cmbAlmox.SelectedItem = f.cmbAlmox.Items.Cast(Of Object).First(Function(i) CStr(i).StartsWith(almox & " - "))
+            f.LocalizarMaterialOrigem(origem)
+            f.LocalizarMaterialDestino(destino)
+            f.txtQtdeTransferir.Text = "2"
+            ' Other movements while the screen is open: 3 leave the origin, 1 enters the destination.
+            Executar("UPDATE material_detalhe SET saldo_fisico = 5, saldo_financeiro = 15 WHERE id = " & origem, "")
+            Executar("UPDATE material_detalhe SET saldo_fisico = 3, saldo_financeiro = 18 WHERE id = " & destino, "")
+            FecharMensagens(Sub() f.btSalvar.PerformClick())
+            Dim idTransf As Integer = CInt(Valor("SELECT MAX(id) FROM transf_saldo WHERE id_origem = " & origem))
+            limpeza.Add("DELETE FROM transf_saldo WHERE id = " & idTransf)
+            DesfazerDocumento("TD", idTransf, "Transferência entre Saldos")
+            Assert.Equal({3.0, 9.0, 3.0}, Saldo(origem, almox))
+            Assert.Equal(5.0, Saldo(destino, almox)(0))
+            UltimoRelatorio()
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TransferenciaParaSucataLevaOMaterialAoMS()
         Dim almox As String = NovoAlmox()
         Dim origem As Integer = NovoMaterial("Transformador teste", "UN", almox, 3, 100)
