@@ -348,7 +348,7 @@ Public Class frmTransferenciaEntreAlmox
         Dim rs As New Recordset
 
         sql = "select * from transf_almox where id=" & codigo
-        If Consultar(sql, rs, True, False) Then
+        If Consultar(sql, rs, True, False) AndAlso rs.RecordCount > 0 Then
             ' Each SelectedIndex assignment fires cmbAlmox_SelectedIndexChanged. That handler
             ' reloads the naturezas, flips the destination almoxarifado and re-runs the material
             ' lookups, and the fields below then overwrite what those lookups wrote.

@@ -416,6 +416,19 @@ Public Class SchemaJobsTests
     End Sub
 
     <Fact>
+    Public Sub TransferenciaEntreAlmoxarifadosCodigoInexistenteLimpaATela()
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaEntreAlmox
+            f.Show(dono)
+            f.txtCodigo.Text = CStr(CLng(Valor("SELECT IFNULL(MAX(id), 0) + 1000 FROM transf_almox")))
+            Tecla(f, "txtCodigo_KeyDown", f.txtCodigo, Keys.Enter)
+            Assert.Equal("", f.txtCodigo.Text)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TransferenciaEntreSaldosPassaOFisicoDeUmMaterialAOutro()
         Dim almox As String = NovoAlmox()
         Dim origem As Integer = NovoMaterial("Poste teste", "UN", almox, 8, 3)
