@@ -377,7 +377,7 @@ Public Class frmTransferenciaEntreSaldos
     End Sub
 
     Private Sub txtCodigoOrigem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoOrigem.KeyPress
-        If e.KeyChar = ChrW(Keys.Enter) Then
+        If e.KeyChar = ChrW(Keys.Enter) AndAlso txtCodigoOrigem.Text.Length > 0 Then
             Call LocalizarMaterialOrigem(txtCodigoOrigem.Text)
         End If
 
@@ -412,7 +412,7 @@ Public Class frmTransferenciaEntreSaldos
     End Sub
 
     Private Sub txtCodigoDestino_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigoDestino.KeyPress
-        If e.KeyChar = ChrW(Keys.Enter) Then
+        If e.KeyChar = ChrW(Keys.Enter) AndAlso txtCodigoDestino.Text.Length > 0 Then
             Call LocalizarMaterialDestino(txtCodigoDestino.Text)
         End If
 

@@ -484,6 +484,20 @@ Public Class SchemaJobsTests
     End Sub
 
     <Fact>
+    Public Sub TransferenciaEntreSaldosEnterNosCodigosVazios()
+        Using dono As New Form
+            dono.Show()
+            Dim f As New frmTransferenciaEntreSaldos
+            f.Show(dono)
+            For Each campo As String In {"txtCodigoOrigem", "txtCodigoDestino"}
+                f.GetType().GetMethod(campo & "_KeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {f.Controls.Find(campo, True)(0), New KeyPressEventArgs(ChrW(Keys.Enter))})
+            Next
+            Assert.Equal("", f.txtCodigoOrigem.Text & f.txtCodigoDestino.Text)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TransferenciaParaSucataLevaOMaterialAoMS()
         Dim almox As String = NovoAlmox()
         Dim origem As Integer = NovoMaterial("Transformador teste", "UN", almox, 3, 100)
