@@ -50,7 +50,7 @@ Partial Public Class FrmEntradaCombustivel
         End If
 
         'Compara os valores totais da NF e dos vencimentos
-        If txtNumeroNF.Text <> "" And CDbl(txtValorTotalNF.Text) > 0 Then
+        If txtNumeroNF.Text <> "" And Numero(txtValorTotalNF.Text) > 0 Then
             If CDbl(txtValorTotalNF.Text) <> CDbl(txtTotalVencimentoNF.Text) And lvVencimentoNF.Items.Count > 0 Then
                 If MsgBox("O valor total da Nota Fiscal é diferente do valor total dos vencimentos!" & vbNewLine & vbNewLine & "Deseja continuar?", vbQuestion + vbYesNo) = vbNo Then
                     _continue = False
