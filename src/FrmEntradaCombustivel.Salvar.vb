@@ -51,7 +51,7 @@ Partial Public Class FrmEntradaCombustivel
 
         'Compara os valores totais da NF e dos vencimentos
         If txtNumeroNF.Text <> "" And Numero(txtValorTotalNF.Text) > 0 Then
-            If CDbl(txtValorTotalNF.Text) <> CDbl(txtTotalVencimentoNF.Text) And lvVencimentoNF.Items.Count > 0 Then
+            If CDbl(txtValorTotalNF.Text) <> Numero(txtTotalVencimentoNF.Text) And lvVencimentoNF.Items.Count > 0 Then
                 If MsgBox("O valor total da Nota Fiscal é diferente do valor total dos vencimentos!" & vbNewLine & vbNewLine & "Deseja continuar?", vbQuestion + vbYesNo) = vbNo Then
                     _continue = False
                 End If
@@ -143,7 +143,7 @@ Partial Public Class FrmEntradaCombustivel
                 End If
             End If
 
-            If CDbl(txtTotalVencimentoNF.Text) > 0 Then
+            If Numero(txtTotalVencimentoNF.Text) > 0 Then
                 If Not frmEntradaDRM.LanctoFinanceiro(id_entrada, dtpDataRecebimento.Value) Then
                     MsgBox("Ocorreu um erro na gravação das informações no financeiro!", MsgBoxStyle.Critical, "Informação requerida")
                     'Rollback

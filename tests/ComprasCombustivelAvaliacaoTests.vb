@@ -298,6 +298,23 @@ Public Class ComprasCombustivelAvaliacaoTests
                              Responder(Sub() frm.btExcluir.PerformClick(), "Yes"))
                 Assert.Equal(0, CInt(Valor("SELECT (SELECT COUNT(*) FROM entrada WHERE id = " & entrada & ") + (SELECT COUNT(*) FROM entrada_det WHERE id_entrada = " & entrada & ") + (SELECT COUNT(*) FROM entrada_det_nf WHERE id_entrada = " & entrada & ")")))
                 Assert.Equal("", frm.txtCodigoAux.Text)
+
+                ' Imported again, its due date removed and Total Vencimentos left empty: saved with no due dates.
+                Responder(Sub() frm.btImportarXML.PerformClick(), noModal:=
+                    Sub(f)
+                        Campo(Of ComboBox)(frm.ofd, "fileNameComboBox").Text = arquivo
+                        Campo(Of Button)(frm.ofd, "openSaveButton").PerformClick()
+                    End Sub)
+                frm.cmbAlmox.SelectedIndex = frm.cmbAlmox.FindString(almox & " - ")
+                frm.TxtCodigoCentroCusto.Text = "7"
+                frm.LocalizarOrdem(CStr(id))
+                frm.lvVencimentoNF.Items(0).Selected = True
+                frm.btRemoveVencimento.PerformClick()
+                frm.txtTotalVencimentoNF.Text = ""
+                textos = Responder(Sub() frm.btSalvar.PerformClick())
+                Assert.True(textos.Contains("Registro salvo e efetivado com sucesso!"), String.Join(" | ", textos))
+                Assert.Equal("0.0000|0", Valor("SELECT CONCAT_WS('|', valor_total_financeiro, (SELECT COUNT(*) FROM entrada_det_nf WHERE id_entrada = " & frm.txtCodigoAux.Text & ")) FROM entrada WHERE id = " & frm.txtCodigoAux.Text))
+                Assert.Equal(0, CInt(Valor("SELECT @@in_transaction")))
             End Using
         Finally
             File.Delete(arquivo)
@@ -339,6 +356,7 @@ Public Class ComprasCombustivelAvaliacaoTests
 
     <Theory>
     <InlineData("", "0,00")>
+    <InlineData("100,00", "")>
     Public Sub EntradaCombustivel_SalvarComNotaETotalVazio_AvisaNadaGravaENaoDeixaTransacaoAberta(valorNF As String, totalVencimentos As String)
         Dim antes As Object = Valor("SELECT MAX(id) FROM entrada")
         Using frm As FrmEntradaCombustivel = AbrirCombustivel()
