@@ -520,7 +520,7 @@ Partial Module modPrincipal
 
                                 If origem = "SERVICOS" Or origem = "SERVICOS_M" Then
                                     sSQL = "INSERT INTO " & Modulos.classPrincipal.strBD_Financeiro & ".pagarcentrocusto SET "
-                                    sSQL = sSQL & "ValorCentroCusto = " & rsCentroCusto("valor_nf").Value & ", "
+                                    sSQL = sSQL & "ValorCentroCusto = " & Replace(rsCentroCusto("valor_nf").Value, ",", ".") & ", "
                                 Else
 
                                     sSQL = "INSERT INTO " & Modulos.classPrincipal.strBD_Financeiro & ".pagarcentrocusto SET "

@@ -471,6 +471,26 @@ Public Class EntradaNFeTests
         End Try
     End Sub
 
+    ''' A services note ("SERVICOS") sent again, as its second due date sends it, with a value in cents
+    ''' and the cost center of its account: the center keeps the note's value.
+    <Fact>
+    Public Sub Financeiro_ServicosReenviados_CentroDaContaComValorEmCentavos()
+        entradas.Add(id)
+        Dim conta As String = "5300.1.01.01.01." & id
+        Sql("INSERT INTO entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, id_fornecedor, historico_nf, valor_nf) VALUES (" & id & ", 'S1', '1', '2026-03-09', '2026-03-10', " & id & ", 'Serviço', 300.5)")
+        Sql("INSERT INTO financeiro_melvodex.centro_custo (id, id_string, descricao, conta_impressao) VALUES (" & id & ", 'CC" & id & "', 'Centro da conta', '" & conta & "')")
+        Try
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS", conta, 300.5)))
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS", conta, 300.5)))
+
+            Assert.Equal(id & "=300.5", Valor("SELECT GROUP_CONCAT(c.IdCentroCusto, '=', c.ValorCentroCusto ORDER BY c.id SEPARATOR ';') FROM financeiro_melvodex.pagarcentrocusto c " &
+                                               "JOIN financeiro_melvodex.pagar p ON p.IdLancamento = c.IdLancamento WHERE p.id_origem = " & id))
+        Finally
+            Sql("DELETE FROM financeiro_melvodex.centro_custo WHERE id = " & id)
+            Sql("DELETE FROM entrada_servicos WHERE id = " & id)
+        End Try
+    End Sub
+
     ''' A stock-room note (any origin but "SERVICOS") sent by exportarFinanceiroItens: its payable is read
     ''' from entrada, with one value line of the note's value; sent again after its value changed, the
     ''' cost-center line takes the new value of this note, beside another entry.
