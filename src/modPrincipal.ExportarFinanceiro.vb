@@ -409,7 +409,7 @@ Partial Module modPrincipal
                 ' DOCUMENTO
                 ' ########
                 If origem = "SERVICOS" Or origem = "SERVICOS_M" Then
-                    sSQL = "Update " & Modulos.classPrincipal.strBD_Financeiro & ".pagarvalor p, entrada_det_custo e Set "
+                    sSQL = "Update " & Modulos.classPrincipal.strBD_Financeiro & ".pagarvalor p, " & IIf(origem = "SERVICOS_M", "entrada_servico_contas", "entrada_det_custo") & " e Set "
                     sSQL = sSQL & "p.IdChave = '1', "
                     sSQL = sSQL & "p.Custo = 'VALOR DOCUMENTO', "
                     sSQL = sSQL & "p.Sinal = '+', "
@@ -417,7 +417,7 @@ Partial Module modPrincipal
                     sSQL = sSQL & "p.Valor = e.valor, "
                     sSQL = sSQL & "p.IdUsuario= '" & usuario.id & "', "
                     sSQL = sSQL & "p.DataAlteracao = CURRENT_TIMESTAMP "
-                    sSQL = sSQL & "WHERE p.idLancamento = " & idLancamento & " and e.id_entrada= " & id & " and p.IdChave = 1 "
+                    sSQL = sSQL & "WHERE p.idLancamento = " & idLancamento & " and e.id_entrada= " & id & " and p.IdChave = 1 " & IIf(origem = "SERVICOS_M", "and e.tipo_conta = 'D' ", "")
                 Else
                     sSQL = "Update " & Modulos.classPrincipal.strBD_Financeiro & ".pagarvalor p, entrada e Set "
                     sSQL = sSQL & "IdChave = '1', "

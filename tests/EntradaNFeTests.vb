@@ -491,6 +491,25 @@ Public Class EntradaNFeTests
         End Try
     End Sub
 
+    ''' A services note of accounting-only costs ("SERVICOS_M") sent again after its debit value changed:
+    ''' the payable's document value is read from the note's accounts, as the first export read it.
+    <Fact>
+    Public Sub Financeiro_ServicosReenviados_ValorDoDocumentoLidoDasContasDaNota()
+        entradas.Add(id)
+        Sql("INSERT INTO entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, id_fornecedor, historico_nf, valor_nf) VALUES (" & id & ", 'S1', '1', '2026-03-09', '2026-03-10', " & id & ", 'Serviço', 300)")
+        Sql("INSERT INTO entrada_servico_contas (id_entrada, tipo_conta, valor) VALUES (" & id & ", 'D', 300)")
+        Try
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS_M", "", 300)))
+            Sql("UPDATE entrada_servico_contas SET valor = 350 WHERE id_entrada = " & id)
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS_M", "", 350)))
+
+            Assert.Equal("350", Valor("SELECT GROUP_CONCAT(v.Valor) FROM financeiro_melvodex.pagarvalor v JOIN financeiro_melvodex.pagar p ON p.IdLancamento = v.IdLancamento WHERE p.id_origem = " & id))
+        Finally
+            Sql("DELETE FROM entrada_servico_contas WHERE id_entrada = " & id)
+            Sql("DELETE FROM entrada_servicos WHERE id = " & id)
+        End Try
+    End Sub
+
     ''' A stock-room note (any origin but "SERVICOS") sent by exportarFinanceiroItens: its payable is read
     ''' from entrada, with one value line of the note's value; sent again after its value changed, the
     ''' cost-center line takes the new value of this note, beside another entry.
