@@ -417,7 +417,7 @@ Partial Module modPrincipal
                     sSQL = sSQL & "p.Valor = e.valor, "
                     sSQL = sSQL & "p.IdUsuario= '" & usuario.id & "', "
                     sSQL = sSQL & "p.DataAlteracao = CURRENT_TIMESTAMP "
-                    sSQL = sSQL & "WHERE p.idLancamento = " & idLancamento & " and e.id_entrada= " & id & " and p.IdChave = 1 " & IIf(origem = "SERVICOS_M", "and e.tipo_conta = 'D' ", "")
+                    sSQL = sSQL & "WHERE p.idLancamento = " & idLancamento & " and e.id_entrada= " & id & " and p.IdChave = 1 " & IIf(origem = "SERVICOS_M", "and e.tipo_conta = 'D' ", "and e.id_custo = 1 ")
                 Else
                     sSQL = "Update " & Modulos.classPrincipal.strBD_Financeiro & ".pagarvalor p, entrada e Set "
                     sSQL = sSQL & "IdChave = '1', "

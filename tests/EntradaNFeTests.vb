@@ -510,6 +510,25 @@ Public Class EntradaNFeTests
         End Try
     End Sub
 
+    ''' A services note ("SERVICOS") sent again after its document value changed, its retention line
+    ''' entered before the document line: the document value is read from the document line.
+    <Fact>
+    Public Sub Financeiro_ServicosReenviados_ValorDoDocumentoLidoDaLinhaDoDocumento()
+        entradas.Add(id)
+        Sql("INSERT INTO entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, id_fornecedor, historico_nf, valor_nf) VALUES (" & id & ", 'S1', '1', '2026-03-09', '2026-03-10', " & id & ", 'Serviço', 1000)")
+        Sql("INSERT INTO entrada_det_custo (id_entrada, id_custo, descricao_custo, sinal, valor) VALUES (" & id & ", 77, 'ISS', '-', 50), (" & id & ", 1, 'VALOR DOCUMENTO', '+', 1000)")
+        Try
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS", "", 1000)))
+            Sql("UPDATE entrada_det_custo SET valor = 1200 WHERE id_custo = 1 AND id_entrada = " & id)
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS", "", 1200)))
+
+            Assert.Equal("1=1200;77=50", Valor("SELECT GROUP_CONCAT(v.IdChave, '=', v.Valor ORDER BY v.IdChave SEPARATOR ';') FROM financeiro_melvodex.pagarvalor v JOIN financeiro_melvodex.pagar p ON p.IdLancamento = v.IdLancamento WHERE p.id_origem = " & id))
+        Finally
+            Sql("DELETE FROM entrada_det_custo WHERE id_entrada = " & id)
+            Sql("DELETE FROM entrada_servicos WHERE id = " & id)
+        End Try
+    End Sub
+
     ''' A stock-room note (any origin but "SERVICOS") sent by exportarFinanceiroItens: its payable is read
     ''' from entrada, with one value line of the note's value; sent again after its value changed, the
     ''' cost-center line takes the new value of this note, beside another entry.
