@@ -225,10 +225,10 @@ Partial Module modPrincipal
                     "id_custo AS IdChave, descricao_custo  AS Custo, sinal AS Sinal, case when valor is null then 0 else valor end As Valor, "
 
                 Else
-                    ' For the stock-room path, IdLancamento is the highest IdLancamento found
-                    ' anywhere in the pagar table.
+                    ' For the stock-room path, IdLancamento is the payable just inserted for the
+                    ' invoice.
                     strSQL += "Select '1' As IdChave, 'VALOR DOCUMENTO' As Custo, '+' As Sinal, "
-                    strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, case when valor_nf is null then 0 else valor_nf end As Valor, "
+                    strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar WHERE id_origem = " & id & ") As IdLancamento, case when valor_nf is null then 0 else valor_nf end As Valor, "
                 End If
                 strSQL += "'" & usuario.id & "' AS IdUsuario, "
                 strSQL += "CURRENT_TIMESTAMP AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
@@ -252,7 +252,7 @@ Partial Module modPrincipal
                     strSQL += "SELECT DISTINCT b.IdLancamento AS IdLancamento, '1' AS IdChave, 'VALOR DOCUMENTO'  AS Custo, '+' AS Sinal, case when valor is null then 0 else valor end As Valor, "
                 Else
                     strSQL += "Select '1' As IdChave, 'VALOR DOCUMENTO' As Custo, '+' As Sinal, "
-                    strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, case when valor_nf is null then 0 else valor_nf end As Valor, "
+                    strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar WHERE id_origem = " & id & ") As IdLancamento, case when valor_nf is null then 0 else valor_nf end As Valor, "
                 End If
                 strSQL += "'" & usuario.id & "' AS IdUsuario, "
                 strSQL += "CURRENT_TIMESTAMP AS DataInclusao, CURRENT_TIMESTAMP AS DataAlteracao "
