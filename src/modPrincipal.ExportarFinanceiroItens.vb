@@ -331,9 +331,9 @@ Partial Module modPrincipal
                     strSQL = strSQL & "'MATERIAIS' As descricao, "
                 End If
 
-                ' The allocation attaches to the highest IdLancamento in pagar and carries the
+                ' The allocation attaches to the highest payable of the invoice and carries the
                 ' whole invoice value valor_nf as one line.
-                strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar) As IdLancamento, "
+                strSQL += "(Select MAX(IdLancamento) FROM " & strBD_Financeiro & ".pagar WHERE id_origem = " & id & ") As IdLancamento, "
 
                 strSQL += " case when valor_nf is null then 0 else valor_nf end AS ValorCentroCusto, "
 
