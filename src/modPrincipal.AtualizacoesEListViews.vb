@@ -374,13 +374,13 @@ Partial Module modPrincipal
                                 ' Column a<i> of cad_tipo_bem names the cad_tabela table that
                                 ' holds the description for that attribute code.
                                 sql = "SELECT `a" & i & "` "
-                                sql = sql & "FROM `vida`.`cad_tipo_bem` "
+                                sql = sql & "FROM `" & nomeBD_VIDA & "`.`cad_tipo_bem` "
                                 sql = sql & "WHERE `cod_tipo_bem` = " & rs.Fields("id_tipo_bem").Value & " "
                                 sql = sql & "AND `cod_tipo_uc` = " & rs.Fields("id_tipo_uc").Value & " "
                                 If Consultar(sql, rs_det, True, False) Then
                                     If rs_det.RecordCount > 0 Then
                                         sql = "SELECT `descricao` "
-                                        sql = sql & "FROM `vida`.`cad_tabela` "
+                                        sql = sql & "FROM `" & nomeBD_VIDA & "`.`cad_tabela` "
                                         sql = sql & "WHERE `codigo` = " & rs.Fields("id_a" & i).Value & " "
                                         sql = sql & "AND `tabela` = '" & Replace(Replace(rs_det.Fields("a" & i).Value.ToString, "\", "\\"), "'", "''") & "' "
                                         If Consultar(sql, rs_desc, True, False) Then
@@ -413,6 +413,7 @@ Partial Module modPrincipal
         Dim sql As String
         Dim rs As New ADODB.Recordset
         Dim rs_desc As New ADODB.Recordset
+        Dim nomeBD_VIDA As String = Replace(getConfig("integracao.bd.vida", ""), "`", "``")
 
         sql = ""
 
@@ -425,7 +426,7 @@ Partial Module modPrincipal
                     'Busca a descricao de id_tipo_uc
                     If Not IsDBNull(rs.Fields("id_tipo_uc").Value) AndAlso rs.Fields("id_tipo_uc").Value > 0 Then
                         sql = "SELECT `descricao` "
-                        sql = sql & "FROM `vida`.`cad_tipo_uc` "
+                        sql = sql & "FROM `" & nomeBD_VIDA & "`.`cad_tipo_uc` "
                         sql = sql & "WHERE `cod_tipo_uc` = " & rs.Fields("id_tipo_uc").Value & " "
                         If Consultar(sql, rs_desc, True, False) Then
                             If rs_desc.RecordCount > 0 Then
@@ -443,7 +444,7 @@ Partial Module modPrincipal
                     If Not IsDBNull(rs.Fields("id_tipo_bem").Value) Then
                         If rs.Fields("id_tipo_bem").Value > 0 Then
                             sql = "SELECT `descricao` "
-                            sql = sql & "FROM `vida`.`cad_tipo_bem` "
+                            sql = sql & "FROM `" & nomeBD_VIDA & "`.`cad_tipo_bem` "
                             ' Asset-type descriptions are keyed by both UC type and asset type, so
                             ' the same asset code can differ per UC type.
                             sql = sql & "WHERE `cod_tipo_uc` = " & rs.Fields("id_tipo_uc").Value & " "

@@ -77,4 +77,35 @@ Public Class SharedCodeTests
         End Try
     End Sub
 
+    ''' With integracao.bd.vida naming another schema, the repair detail's attribute, UC type and
+    ''' asset type descriptions come from that schema.
+    <Fact>
+    Public Sub AtualizaDetVida_DescricoesDoBancoConfigurado()
+        BancoTeste.Conectar()
+        Dim id As Integer = 900000 + New Random().Next(99999)
+        Dim banco As String = "vida_teste" & id
+        Dim anterior As String = CStr(Valor("SELECT valor FROM configuracao WHERE parametro = 'integracao.bd.vida'"))
+        modMySQL.Executar("CREATE DATABASE " & banco, False, False, 0)
+        For Each tabela As String In {"material", "cad_tipo_uc", "cad_tipo_bem", "cad_tabela", "cad_ordem"}
+            modMySQL.Executar("CREATE TABLE " & banco & "." & tabela & " LIKE vida." & tabela, False, False, 0)
+        Next
+        modMySQL.Executar("INSERT INTO " & banco & ".material (id, uc, forma_cadast, tipo_uc, tipo_bem, a2) VALUES (" & id & ", 0, 'M', " & id & ", " & id & ", 8)", False, False, 0)
+        modMySQL.Executar("INSERT INTO " & banco & ".cad_tipo_uc (cod_tipo_uc, descricao) VALUES (" & id & ", 'Religador')", False, False, 0)
+        modMySQL.Executar("INSERT INTO " & banco & ".cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, descricao, a2) VALUES (" & id & ", " & id & ", 'Chave', 'FASES')", False, False, 0)
+        modMySQL.Executar("INSERT INTO " & banco & ".cad_tabela (codigo, tabela, descricao) VALUES (8, 'FASES', 'Trifásico')", False, False, 0)
+        modMySQL.Executar("INSERT INTO reparo_det (id_reparo, id_material) VALUES (" & id & ", " & id & ")", False, False, 0)
+        Dim detalhe As Integer = CInt(Valor("SELECT id FROM reparo_det WHERE id_reparo = " & id))
+        Try
+            modMySQL.Executar("UPDATE configuracao SET valor = '" & banco & "' WHERE parametro = 'integracao.bd.vida'", False, False, 0)
+            modPrincipal.AtualizaDetCalssVida(detalhe)
+            modPrincipal.AtualizaDetDescrVida(id, 0)
+
+            Assert.Equal("Trifásico|Religador|Chave", Valor("SELECT CONCAT_WS('|', descricao_a2, descricao_tipo_uc, descricao_tipo_bem) FROM reparo_det WHERE id = " & detalhe))
+        Finally
+            modMySQL.Executar("UPDATE configuracao SET valor = '" & anterior & "' WHERE parametro = 'integracao.bd.vida'", False, False, 0)
+            modMySQL.Executar("DELETE FROM reparo_det WHERE id_reparo = " & id, False, False, 0)
+            modMySQL.Executar("DROP DATABASE " & banco, False, False, 0)
+        End Try
+    End Sub
+
 End Class
