@@ -236,7 +236,7 @@ Partial Public Class frmCadastroMaterial
         Dim rs As New Recordset
         TabelaAtributo = ""
         If Not IsNumeric(txtCodigoTipoBem.Text) Or Not IsNumeric(txtCodigoTipoUC.Text) Then Exit Function
-        If Consultar("SELECT `a" & i & "` FROM `vida`.`cad_tipo_bem` WHERE `cod_tipo_bem` = ? AND `cod_tipo_uc` = ?", New Object() {CLng(txtCodigoTipoBem.Text), CLng(txtCodigoTipoUC.Text)}, rs, True, False) Then
+        If Consultar("SELECT `a" & i & "` FROM `" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_tipo_bem` WHERE `cod_tipo_bem` = ? AND `cod_tipo_uc` = ?", New Object() {CLng(txtCodigoTipoBem.Text), CLng(txtCodigoTipoUC.Text)}, rs, True, False) Then
             If rs.RecordCount > 0 Then TabelaAtributo = rs.Fields("a" & i).Value & ""
             rs.Close()
         End If
@@ -245,7 +245,7 @@ Partial Public Class frmCadastroMaterial
     Private Sub LocalizarAtributo(ByVal i As Integer, ByVal codigo As String, ByVal txtCodigo As TextBox, ByVal txtDescr As TextBox)
         If Not IsNumeric(codigo) Then Exit Sub
         txtCodigo.Text = codigo
-        txtDescr.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_tabela` WHERE `codigo` = ? AND `tabela` = ?", New Object() {CLng(codigo), TabelaAtributo(i)})
+        txtDescr.Text = DescricaoClassificacao("SELECT `descricao` FROM `" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_tabela` WHERE `codigo` = ? AND `tabela` = ?", New Object() {CLng(codigo), TabelaAtributo(i)})
     End Sub
 
     Public Sub LocalizarA2(ByVal codigo As String)
@@ -286,24 +286,24 @@ Partial Public Class frmCadastroMaterial
 
     Private Sub btPesA_Click(sender As Object, e As EventArgs) Handles btPesA2.Click, btPesA3.Click, btPesA4.Click, btPesA5.Click, btPesA6.Click
         Dim i As Integer = CInt(Strings.Right(CType(sender, Button).Name, 1))
-        AbrirPesquisaVida("LocalizarA" & i, "`vida`.`cad_tabela`", "`tabela` = '" & TabelaAtributo(i).Replace("\", "\\").Replace("'", "''") & "'", p6Atributo, p7Atributo, p8Atributo)
+        AbrirPesquisaVida("LocalizarA" & i, "`" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_tabela`", "`tabela` = '" & TabelaAtributo(i).Replace("\", "\\").Replace("'", "''") & "'", p6Atributo, p7Atributo, p8Atributo)
     End Sub
 
     Private Sub btPesTipoBem_Click(sender As Object, e As EventArgs) Handles btPesTipoBem.Click
-        AbrirPesquisaVida("LocalizarTipoBem", "`vida`.`cad_tipo_bem`", IIf(IsNumeric(txtCodigoTipoUC.Text), "`cod_tipo_uc` = " & Val(txtCodigoTipoUC.Text), ""), p6TipoBem, p7TipoBem, p8TipoBem)
+        AbrirPesquisaVida("LocalizarTipoBem", "`" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_tipo_bem`", IIf(IsNumeric(txtCodigoTipoUC.Text), "`cod_tipo_uc` = " & Val(txtCodigoTipoUC.Text), ""), p6TipoBem, p7TipoBem, p8TipoBem)
     End Sub
 
     Private Sub btPesTipoUC_Click(sender As Object, e As EventArgs) Handles btPesTipoUC.Click, btPesTipoUC2.Click, btPesTipoUC3.Click
         Dim metodo As String = "LocalizarTipoUC"
         If sender Is btPesTipoUC2 Then metodo = "LocalizarTipoUC2"
         If sender Is btPesTipoUC3 Then metodo = "LocalizarTipoUC3"
-        AbrirPesquisaVida(metodo, "`vida`.`cad_tipo_uc`", "", p6TipoUC, p7TipoUC, p8TipoUC)
+        AbrirPesquisaVida(metodo, "`" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_tipo_uc`", "", p6TipoUC, p7TipoUC, p8TipoUC)
     End Sub
 
     Private Sub btPesUAR_Click(sender As Object, e As EventArgs) Handles btPesUAR.Click
         ' cad_uar is keyed by cod_uar and cod_tipo_uc, as LocalizarUAR reads it.
         Dim colunas As String() = {"cod_uar", "cod_tipo_uc", "descricao"}
-        AbrirPesquisaVida("LocalizarUAR", "`vida`.`cad_uar`", IIf(IsNumeric(txtCodigoTipoUC.Text), "`cod_tipo_uc` = " & Val(txtCodigoTipoUC.Text), ""), p6UAR, colunas, colunas)
+        AbrirPesquisaVida("LocalizarUAR", "`" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_uar`", IIf(IsNumeric(txtCodigoTipoUC.Text), "`cod_tipo_uc` = " & Val(txtCodigoTipoUC.Text), ""), p6UAR, colunas, colunas)
     End Sub
 
     Private Sub txtCodigoClassificacao_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodigoA2.KeyDown, txtCodigoA3.KeyDown, txtCodigoA4.KeyDown, txtCodigoA5.KeyDown, txtCodigoA6.KeyDown, txtCodigoTipoBem.KeyDown, txtCodigoTipoUC.KeyDown, txtCodigoTipoUC2.KeyDown, txtCodigoTipoUC3.KeyDown, txtCodigoUAR.KeyDown

@@ -18,19 +18,19 @@ Partial Public Class frmCadastroMaterial
     Public Sub LocalizarTipoUC(ByVal codigo As String)
         If Not IsNumeric(codigo) Then Exit Sub
         txtCodigoTipoUC.Text = codigo
-        txtDescrTipoUC.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_tipo_uc` WHERE `cod_tipo_uc` = ?", New Object() {CLng(codigo)})
+        txtDescrTipoUC.Text = DescricaoClassificacao("SELECT `descricao` FROM `" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_tipo_uc` WHERE `cod_tipo_uc` = ?", New Object() {CLng(codigo)})
     End Sub
 
     Public Sub LocalizarTipoUC2(ByVal codigo As String)
         If Not IsNumeric(codigo) Then Exit Sub
         txtCodigoTipoUC2.Text = codigo
-        txtDescrTipoUC2.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_tipo_uc` WHERE `cod_tipo_uc` = ?", New Object() {CLng(codigo)})
+        txtDescrTipoUC2.Text = DescricaoClassificacao("SELECT `descricao` FROM `" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_tipo_uc` WHERE `cod_tipo_uc` = ?", New Object() {CLng(codigo)})
     End Sub
 
     Public Sub LocalizarTipoUC3(ByVal codigo As String)
         If Not IsNumeric(codigo) Then Exit Sub
         txtCodigoTipoUC3.Text = codigo
-        txtDescrTipoUC3.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_tipo_uc` WHERE `cod_tipo_uc` = ?", New Object() {CLng(codigo)})
+        txtDescrTipoUC3.Text = DescricaoClassificacao("SELECT `descricao` FROM `" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_tipo_uc` WHERE `cod_tipo_uc` = ?", New Object() {CLng(codigo)})
     End Sub
 
     ''' <summary>
@@ -39,13 +39,13 @@ Partial Public Class frmCadastroMaterial
     Public Sub LocalizarTipoBem(ByVal codigo As String)
         If Not IsNumeric(codigo) Or Not IsNumeric(txtCodigoTipoUC.Text) Then Exit Sub
         txtCodigoTipoBem.Text = codigo
-        txtDescrTipoBem.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_tipo_bem` WHERE `cod_tipo_bem` = ? AND `cod_tipo_uc` = ?", New Object() {CLng(codigo), CLng(txtCodigoTipoUC.Text)})
+        txtDescrTipoBem.Text = DescricaoClassificacao("SELECT `descricao` FROM `" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_tipo_bem` WHERE `cod_tipo_bem` = ? AND `cod_tipo_uc` = ?", New Object() {CLng(codigo), CLng(txtCodigoTipoUC.Text)})
     End Sub
 
     Public Sub LocalizarUAR(ByVal codigo As String)
         If Not IsNumeric(codigo) Or Not IsNumeric(txtCodigoTipoUC.Text) Then Exit Sub
         txtCodigoUAR.Text = codigo
-        txtDescrUAR.Text = DescricaoClassificacao("SELECT `descricao` FROM `vida`.`cad_uar` WHERE `cod_uar` = ? AND `cod_tipo_uc` = ?", New Object() {CLng(codigo), CLng(txtCodigoTipoUC.Text)})
+        txtDescrUAR.Text = DescricaoClassificacao("SELECT `descricao` FROM `" & getConfig("integracao.bd.vida", "").Replace("`", "``") & "`.`cad_uar` WHERE `cod_uar` = ? AND `cod_tipo_uc` = ?", New Object() {CLng(codigo), CLng(txtCodigoTipoUC.Text)})
     End Sub
 
 End Class

@@ -194,6 +194,37 @@ Public Class CadastrosTests
         f.Close()
     End Sub
 
+    ''' The classification's lookups read the schema that integracao.bd.vida names.
+    <Fact>
+    Public Sub Material_ClassificacaoLidaDoBancoVidaConfigurado()
+        Dim banco As String = "vida_teste" & sufixo
+        Executar("CREATE DATABASE " & banco, "DROP DATABASE " & banco)
+        For Each tabela As String In {"cad_tipo_uc", "cad_tipo_bem", "cad_tabela"}
+            Executar("CREATE TABLE " & banco & "." & tabela & " LIKE vida." & tabela, "")
+        Next
+        Configurar("integracao.bd.vida", banco)
+        Executar("INSERT INTO " & banco & ".cad_tipo_uc (cod_tipo_uc, descricao) VALUES (" & sufixo & ", 'Transformador " & sufixo & "')", "")
+        Executar("INSERT INTO " & banco & ".cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, descricao, a2) VALUES (7, " & sufixo & ", 'Trafo de distribuição', 'ATR')", "")
+        Executar("INSERT INTO " & banco & ".cad_tabela (codigo, tabela, descricao) VALUES (3, 'ATR', 'Trifásico')", "")
+
+        Dim f As New frmCadastroMaterial
+        f.Show(dono)
+        f.TabControl1.SelectedTab = f.TabPage2
+        f.txtCodigoTipoUC.Text = sufixo.ToString
+        Tecla(f.txtCodigoTipoUC, Keys.Enter)
+        f.txtCodigoTipoBem.Text = "7"
+        Tecla(f.txtCodigoTipoBem, Keys.Enter)
+        f.txtCodigoA2.Text = "3"
+        Tecla(f.txtCodigoA2, Keys.Enter)
+        Assert.Equal({"Transformador " & sufixo, "Trafo de distribuição", "Trifásico"}, {f.txtDescrTipoUC.Text, f.txtDescrTipoBem.Text, f.txtDescrA2.Text})
+
+        f.btPesTipoUC.PerformClick()
+        Dim pesquisa As frmPesquisaSimples = f.OwnedForms.OfType(Of frmPesquisaSimples)().Single()
+        Assert.Equal({"Transformador " & sufixo}, pesquisa.ltResultado.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray())
+        pesquisa.Close()
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub Material_FornecedorIncluidoERemovido()
         Dim id As Integer = NovoMaterial(9100000 + New Random().Next(99999))
