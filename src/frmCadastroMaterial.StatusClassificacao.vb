@@ -122,13 +122,13 @@ Partial Public Class frmCadastroMaterial
                     For i = 2 To 6
                         If Not IsDBNull(rst.Fields("a" & i).Value) Then
                             If rst.Fields("a" & i).Value > 0 Then
-                                strQuery = "select a" & i & " from vida.cad_tipo_bem where cod_tipo_bem=" & rst.Fields("tipo_bem").Value & " and cod_tipo_uc=" & rst.Fields("tipo_uc").Value
+                                strQuery = "select a" & i & " from " & nomeBDclassificadora & ".cad_tipo_bem where cod_tipo_bem=" & rst.Fields("tipo_bem").Value & " and cod_tipo_uc=" & rst.Fields("tipo_uc").Value
                                 If Consultar(strQuery, rstTipoBem, True, False) Then
                                     If rstTipoBem.RecordCount > 0 Then
                                         ' The table name goes inside a quoted SQL literal, so
                                         ' backslashes and single quotes are doubled first.
                                         Dim nomeTabela As String = (rstTipoBem.Fields("a" & i).Value & "").Replace("\", "\\").Replace("'", "''")
-                                        strQuery = "select descricao from vida.cad_tabela where codigo=" & rst.Fields("a" & i).Value & " and tabela='" & nomeTabela & "'"
+                                        strQuery = "select descricao from " & nomeBDclassificadora & ".cad_tabela where codigo=" & rst.Fields("a" & i).Value & " and tabela='" & nomeTabela & "'"
                                         If Consultar(strQuery, rstAux, True, False) Then
                                             If rstAux.RecordCount > 0 Then
                                                 Select Case i

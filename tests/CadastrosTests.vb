@@ -222,6 +222,13 @@ Public Class CadastrosTests
         Dim pesquisa As frmPesquisaSimples = f.OwnedForms.OfType(Of frmPesquisaSimples)().Single()
         Assert.Equal({"Transformador " & sufixo}, pesquisa.ltResultado.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray())
         pesquisa.Close()
+
+        Dim id As Integer = NovoMaterial(9100000 + New Random().Next(99999))
+        Executar("CREATE TABLE " & banco & ".material LIKE vida.material", "")
+        Executar("INSERT INTO " & banco & ".material (id, uc, forma_cadast, a2, tipo_bem, tipo_uc) VALUES (" & id & ", 1, 'I', 3, 7, " & sufixo & ")", "")
+        f.txtCodigoComposto.Text = id.ToString
+        Tecla(f.txtCodigoComposto, Keys.Enter)
+        Assert.Equal("Trifásico", f.txtDescrA2.Text)
         f.Close()
     End Sub
 
