@@ -296,6 +296,11 @@ Public Class EntradaNFeTests
             "VALUES (" & id & ", " & id & ", 'Energia elétrica', 'KWH', 200, 0.5, 100, '27160000', '40', 1102, 1.65, 1.65)")
     End Sub
 
+    Private Sub InserirNotaDeServicos(valor As String)
+        entradas.Add(id)
+        Sql("INSERT INTO entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, id_fornecedor, historico_nf, valor_nf) VALUES (" & id & ", 'S1', '1', '2026-03-09', '2026-03-10', " & id & ", 'Serviço', " & valor & ")")
+    End Sub
+
     <Fact>
     Public Sub EditorFiscal_AbertoPeloEditarDadosFiscaisDaDRM()
         InserirDrm()
@@ -452,19 +457,21 @@ Public Class EntradaNFeTests
     End Sub
 
     ''' A services note of accounting-only costs (Lançamento de Serviços, "SERVICOS_M") sent again
-    ''' after its number changed: the payable's header takes the new number.
+    ''' after its number and debit value changed: the payable's header takes the new number, and its
+    ''' document value is read from the note's accounts, as the first export read it.
     <Fact>
     Public Sub Financeiro_ServicosReenviados_CabecalhoLidoDaNotaDeServicos()
-        entradas.Add(id)
-        Sql("INSERT INTO entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, id_fornecedor, historico_nf, valor_nf) VALUES (" & id & ", 'S1', '1', '2026-03-09', '2026-03-10', " & id & ", 'Serviço', 300)")
+        InserirNotaDeServicos("300")
         Sql("INSERT INTO entrada_servico_contas (id_entrada, tipo_conta, valor) VALUES (" & id & ", 'D', 300)")
         Sql("INSERT INTO entrada_det_nf (id_entrada, numero_nf, data_vencimento, valor, tipo) VALUES (" & id & ", 'S1', '2026-04-10', 300, 'S')")
         Try
             Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS_M", "", 300)))
             Sql("UPDATE entrada_servicos SET numero_nf = 'S2' WHERE id = " & id)
-            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS_M", "", 300)))
+            Sql("UPDATE entrada_servico_contas SET valor = 350 WHERE id_entrada = " & id)
+            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS_M", "", 350)))
 
             Assert.Equal("S2", Valor("SELECT NumeroDocumento FROM financeiro_melvodex.pagar WHERE id_origem = " & id))
+            Assert.Equal("350", Valor("SELECT GROUP_CONCAT(v.Valor) FROM financeiro_melvodex.pagarvalor v JOIN financeiro_melvodex.pagar p ON p.IdLancamento = v.IdLancamento WHERE p.id_origem = " & id))
         Finally
             Sql("DELETE FROM entrada_servico_contas WHERE id_entrada = " & id)
             Sql("DELETE FROM entrada_servicos WHERE id = " & id)
@@ -475,9 +482,8 @@ Public Class EntradaNFeTests
     ''' and the cost center of its account: the center keeps the note's value.
     <Fact>
     Public Sub Financeiro_ServicosReenviados_CentroDaContaComValorEmCentavos()
-        entradas.Add(id)
+        InserirNotaDeServicos("300.5")
         Dim conta As String = "5300.1.01.01.01." & id
-        Sql("INSERT INTO entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, id_fornecedor, historico_nf, valor_nf) VALUES (" & id & ", 'S1', '1', '2026-03-09', '2026-03-10', " & id & ", 'Serviço', 300.5)")
         Sql("INSERT INTO financeiro_melvodex.centro_custo (id, id_string, descricao, conta_impressao) VALUES (" & id & ", 'CC" & id & "', 'Centro da conta', '" & conta & "')")
         Try
             Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS", conta, 300.5)))
@@ -491,31 +497,11 @@ Public Class EntradaNFeTests
         End Try
     End Sub
 
-    ''' A services note of accounting-only costs ("SERVICOS_M") sent again after its debit value changed:
-    ''' the payable's document value is read from the note's accounts, as the first export read it.
-    <Fact>
-    Public Sub Financeiro_ServicosReenviados_ValorDoDocumentoLidoDasContasDaNota()
-        entradas.Add(id)
-        Sql("INSERT INTO entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, id_fornecedor, historico_nf, valor_nf) VALUES (" & id & ", 'S1', '1', '2026-03-09', '2026-03-10', " & id & ", 'Serviço', 300)")
-        Sql("INSERT INTO entrada_servico_contas (id_entrada, tipo_conta, valor) VALUES (" & id & ", 'D', 300)")
-        Try
-            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS_M", "", 300)))
-            Sql("UPDATE entrada_servico_contas SET valor = 350 WHERE id_entrada = " & id)
-            Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS_M", "", 350)))
-
-            Assert.Equal("350", Valor("SELECT GROUP_CONCAT(v.Valor) FROM financeiro_melvodex.pagarvalor v JOIN financeiro_melvodex.pagar p ON p.IdLancamento = v.IdLancamento WHERE p.id_origem = " & id))
-        Finally
-            Sql("DELETE FROM entrada_servico_contas WHERE id_entrada = " & id)
-            Sql("DELETE FROM entrada_servicos WHERE id = " & id)
-        End Try
-    End Sub
-
     ''' A services note ("SERVICOS") sent again after its document value changed, its retention line
     ''' entered before the document line: the document value is read from the document line.
     <Fact>
     Public Sub Financeiro_ServicosReenviados_ValorDoDocumentoLidoDaLinhaDoDocumento()
-        entradas.Add(id)
-        Sql("INSERT INTO entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, id_fornecedor, historico_nf, valor_nf) VALUES (" & id & ", 'S1', '1', '2026-03-09', '2026-03-10', " & id & ", 'Serviço', 1000)")
+        InserirNotaDeServicos("1000")
         Sql("INSERT INTO entrada_det_custo (id_entrada, id_custo, descricao_custo, sinal, valor) VALUES (" & id & ", 77, 'ISS', '-', 50), (" & id & ", 1, 'VALOR DOCUMENTO', '+', 1000)")
         Try
             Assert.Empty(Responder(Sub() modPrincipal.exportarFinanceiro(CStr(id), New Date(2026, 4, 10), "SERVICOS", "", 1000)))

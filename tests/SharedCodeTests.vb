@@ -53,32 +53,9 @@ Public Class SharedCodeTests
         Assert.Equal({"100", "10", "9"}, lista.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray())
     End Sub
 
-    ''' An attribute whose code has no description in vida.cad_tabela is left without one, and the
-    ''' next attribute still gets its own.
-    <Fact>
-    Public Sub AtualizaDetCalssVida_AtributoSemDescricao_SegueParaOsOutros()
-        BancoTeste.Conectar()
-        Dim id As Integer = 900000 + New Random().Next(99999)
-        Dim tabela As String = "ATRIB" & id
-        modMySQL.Executar("INSERT INTO vida.material (id, uc, forma_cadast, tipo_uc, tipo_bem, a2, a3) VALUES (" & id & ", 0, 'M', " & id & ", " & id & ", 7, 8)", False, False, 0)
-        modMySQL.Executar("INSERT INTO vida.cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, a2, a3) VALUES (" & id & ", " & id & ", '" & tabela & "2', '" & tabela & "3')", False, False, 0)
-        modMySQL.Executar("INSERT INTO vida.cad_tabela (codigo, tabela, descricao) VALUES (8, '" & tabela & "3', 'Trifásico')", False, False, 0)
-        modMySQL.Executar("INSERT INTO reparo_det (id_reparo, id_material) VALUES (" & id & ", " & id & ")", False, False, 0)
-        Dim detalhe As Integer = CInt(Valor("SELECT id FROM reparo_det WHERE id_reparo = " & id))
-        Try
-            modPrincipal.AtualizaDetCalssVida(detalhe)
-
-            Assert.Equal("|Trifásico", Valor("SELECT CONCAT_WS('|', IFNULL(descricao_a2, ''), descricao_a3) FROM reparo_det WHERE id = " & detalhe))
-        Finally
-            modMySQL.Executar("DELETE FROM reparo_det WHERE id_reparo = " & id, False, False, 0)
-            modMySQL.Executar("DELETE FROM vida.cad_tabela WHERE tabela LIKE '" & tabela & "_'", False, False, 0)
-            modMySQL.Executar("DELETE FROM vida.cad_tipo_bem WHERE cod_tipo_bem = " & id, False, False, 0)
-            modMySQL.Executar("DELETE FROM vida.material WHERE id = " & id, False, False, 0)
-        End Try
-    End Sub
-
     ''' With integracao.bd.vida naming another schema, the repair detail's attribute, UC type and
-    ''' asset type descriptions come from that schema.
+    ''' asset type descriptions come from that schema; an attribute whose code has no description
+    ''' there is left without one, and the next attribute still gets its own.
     <Fact>
     Public Sub AtualizaDetVida_DescricoesDoBancoConfigurado()
         BancoTeste.Conectar()
@@ -89,9 +66,9 @@ Public Class SharedCodeTests
         For Each tabela As String In {"material", "cad_tipo_uc", "cad_tipo_bem", "cad_tabela", "cad_ordem"}
             modMySQL.Executar("CREATE TABLE " & banco & "." & tabela & " LIKE vida." & tabela, False, False, 0)
         Next
-        modMySQL.Executar("INSERT INTO " & banco & ".material (id, uc, forma_cadast, tipo_uc, tipo_bem, a2) VALUES (" & id & ", 0, 'M', " & id & ", " & id & ", 8)", False, False, 0)
+        modMySQL.Executar("INSERT INTO " & banco & ".material (id, uc, forma_cadast, tipo_uc, tipo_bem, a2, a3) VALUES (" & id & ", 0, 'M', " & id & ", " & id & ", 7, 8)", False, False, 0)
         modMySQL.Executar("INSERT INTO " & banco & ".cad_tipo_uc (cod_tipo_uc, descricao) VALUES (" & id & ", 'Religador')", False, False, 0)
-        modMySQL.Executar("INSERT INTO " & banco & ".cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, descricao, a2) VALUES (" & id & ", " & id & ", 'Chave', 'FASES')", False, False, 0)
+        modMySQL.Executar("INSERT INTO " & banco & ".cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, descricao, a2, a3) VALUES (" & id & ", " & id & ", 'Chave', 'FASES', 'FASES')", False, False, 0)
         modMySQL.Executar("INSERT INTO " & banco & ".cad_tabela (codigo, tabela, descricao) VALUES (8, 'FASES', 'Trifásico')", False, False, 0)
         modMySQL.Executar("INSERT INTO reparo_det (id_reparo, id_material) VALUES (" & id & ", " & id & ")", False, False, 0)
         Dim detalhe As Integer = CInt(Valor("SELECT id FROM reparo_det WHERE id_reparo = " & id))
@@ -100,7 +77,7 @@ Public Class SharedCodeTests
             modPrincipal.AtualizaDetCalssVida(detalhe)
             modPrincipal.AtualizaDetDescrVida(id, 0)
 
-            Assert.Equal("Trifásico|Religador|Chave", Valor("SELECT CONCAT_WS('|', descricao_a2, descricao_tipo_uc, descricao_tipo_bem) FROM reparo_det WHERE id = " & detalhe))
+            Assert.Equal("|Trifásico|Religador|Chave", Valor("SELECT CONCAT_WS('|', IFNULL(descricao_a2, ''), descricao_a3, descricao_tipo_uc, descricao_tipo_bem) FROM reparo_det WHERE id = " & detalhe))
         Finally
             modMySQL.Executar("UPDATE configuracao SET valor = '" & anterior & "' WHERE parametro = 'integracao.bd.vida'", False, False, 0)
             modMySQL.Executar("DELETE FROM reparo_det WHERE id_reparo = " & id, False, False, 0)
