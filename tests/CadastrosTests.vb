@@ -155,16 +155,20 @@ Public Class CadastrosTests
         f.Close()
     End Sub
 
+    ''' The classification is looked up, searched, saved and shown again in the schema that
+    ''' integracao.bd.vida names.
     <Fact>
     Public Sub Material_ClassificacaoVidaGravada()
-        Configurar("integracao.bd.vida", "vida")
+        Dim banco As String = "vida_teste" & sufixo
+        Executar("CREATE DATABASE " & banco, "DROP DATABASE " & banco)
+        For Each tabela As String In {"material", "cad_tipo_uc", "cad_tipo_bem", "cad_tabela"}
+            Executar("CREATE TABLE " & banco & "." & tabela & " LIKE vida." & tabela, "")
+        Next
+        Configurar("integracao.bd.vida", banco)
         Dim id As Integer = NovoMaterial(9100000 + New Random().Next(99999))
-        Dim tipoUc As Integer = 9000 + New Random().Next(999)
-        Dim tabela As String = "ATR" & sufixo
-        Executar("INSERT INTO vida.cad_tipo_uc (cod_tipo_uc, descricao) VALUES (" & tipoUc & ", 'Transformador " & sufixo & "')", "DELETE FROM vida.cad_tipo_uc WHERE cod_tipo_uc = " & tipoUc)
-        Executar("INSERT INTO vida.cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, descricao, a2) VALUES (7, " & tipoUc & ", 'Trafo de distribuição', '" & tabela & "')", "DELETE FROM vida.cad_tipo_bem WHERE cod_tipo_uc = " & tipoUc)
-        Executar("INSERT INTO vida.cad_tabela (codigo, tabela, descricao) VALUES (3, '" & tabela & "', 'Trifásico')", "DELETE FROM vida.cad_tabela WHERE tabela = '" & tabela & "'")
-        limpeza.Add("DELETE FROM vida.material WHERE id = " & id)
+        Executar("INSERT INTO " & banco & ".cad_tipo_uc (cod_tipo_uc, descricao) VALUES (" & sufixo & ", 'Transformador " & sufixo & "')", "")
+        Executar("INSERT INTO " & banco & ".cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, descricao, a2) VALUES (7, " & sufixo & ", 'Trafo de distribuição', 'ATR')", "")
+        Executar("INSERT INTO " & banco & ".cad_tabela (codigo, tabela, descricao) VALUES (3, 'ATR', 'Trifásico')", "")
 
         Dim f As New frmCadastroMaterial
         f.Show(dono)
@@ -175,41 +179,6 @@ Public Class CadastrosTests
         f.TabControl1.SelectedTab = f.TabPage2
 
         f.cmbFormaCadast.SelectedIndex = 1
-        f.txtCodigoTipoUC.Text = tipoUc.ToString
-        Tecla(f.txtCodigoTipoUC, Keys.Enter)
-        f.txtCodigoTipoBem.Text = "7"
-        Tecla(f.txtCodigoTipoBem, Keys.Enter)
-        f.txtCodigoA2.Text = "3"
-        Tecla(f.txtCodigoA2, Keys.Enter)
-        Assert.Equal("Transformador " & sufixo, f.txtDescrTipoUC.Text)
-        Assert.Equal("Trafo de distribuição", f.txtDescrTipoBem.Text)
-        Assert.Equal("Trifásico", f.txtDescrA2.Text)
-
-        Assert.Equal({"Classificação gravada com sucesso!"}, Mensagens(Sub() f.btSalvarClassificacao.PerformClick()).ToArray())
-        Assert.Equal("I", Valor("SELECT forma_cadast FROM vida.material WHERE id = " & id & " AND uc = 1"))
-        Assert.Equal(tipoUc, CInt(Valor("SELECT tipo_uc FROM vida.material WHERE id = " & id & " AND uc = 1")))
-        Assert.Equal(3, CInt(Valor("SELECT a2 FROM vida.material WHERE id = " & id & " AND uc = 1")))
-        Assert.Equal("Material classificado.", f.lblStatus.Text)
-        Assert.Equal("Trifásico", f.txtDescrA2.Text)
-        f.Close()
-    End Sub
-
-    ''' The classification's lookups read the schema that integracao.bd.vida names.
-    <Fact>
-    Public Sub Material_ClassificacaoLidaDoBancoVidaConfigurado()
-        Dim banco As String = "vida_teste" & sufixo
-        Executar("CREATE DATABASE " & banco, "DROP DATABASE " & banco)
-        For Each tabela As String In {"cad_tipo_uc", "cad_tipo_bem", "cad_tabela"}
-            Executar("CREATE TABLE " & banco & "." & tabela & " LIKE vida." & tabela, "")
-        Next
-        Configurar("integracao.bd.vida", banco)
-        Executar("INSERT INTO " & banco & ".cad_tipo_uc (cod_tipo_uc, descricao) VALUES (" & sufixo & ", 'Transformador " & sufixo & "')", "")
-        Executar("INSERT INTO " & banco & ".cad_tipo_bem (cod_tipo_bem, cod_tipo_uc, descricao, a2) VALUES (7, " & sufixo & ", 'Trafo de distribuição', 'ATR')", "")
-        Executar("INSERT INTO " & banco & ".cad_tabela (codigo, tabela, descricao) VALUES (3, 'ATR', 'Trifásico')", "")
-
-        Dim f As New frmCadastroMaterial
-        f.Show(dono)
-        f.TabControl1.SelectedTab = f.TabPage2
         f.txtCodigoTipoUC.Text = sufixo.ToString
         Tecla(f.txtCodigoTipoUC, Keys.Enter)
         f.txtCodigoTipoBem.Text = "7"
@@ -223,11 +192,11 @@ Public Class CadastrosTests
         Assert.Equal({"Transformador " & sufixo}, pesquisa.ltResultado.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray())
         pesquisa.Close()
 
-        Dim id As Integer = NovoMaterial(9100000 + New Random().Next(99999))
-        Executar("CREATE TABLE " & banco & ".material LIKE vida.material", "")
-        Executar("INSERT INTO " & banco & ".material (id, uc, forma_cadast, a2, tipo_bem, tipo_uc) VALUES (" & id & ", 1, 'I', 3, 7, " & sufixo & ")", "")
-        f.txtCodigoComposto.Text = id.ToString
-        Tecla(f.txtCodigoComposto, Keys.Enter)
+        Assert.Equal({"Classificação gravada com sucesso!"}, Mensagens(Sub() f.btSalvarClassificacao.PerformClick()).ToArray())
+        Assert.Equal("I", Valor("SELECT forma_cadast FROM " & banco & ".material WHERE id = " & id & " AND uc = 1"))
+        Assert.Equal(sufixo, CInt(Valor("SELECT tipo_uc FROM " & banco & ".material WHERE id = " & id & " AND uc = 1")))
+        Assert.Equal(3, CInt(Valor("SELECT a2 FROM " & banco & ".material WHERE id = " & id & " AND uc = 1")))
+        Assert.Equal("Material classificado.", f.lblStatus.Text)
         Assert.Equal("Trifásico", f.txtDescrA2.Text)
         f.Close()
     End Sub
