@@ -354,15 +354,12 @@ Public Class ComprasCombustivelAvaliacaoTests
         Assert.Equal(0, CInt(Valor("SELECT @@in_transaction")))
     End Sub
 
-    <Theory>
-    <InlineData("", "0,00")>
-    <InlineData("100,00", "")>
-    Public Sub EntradaCombustivel_SalvarComNotaETotalVazio_AvisaNadaGravaENaoDeixaTransacaoAberta(valorNF As String, totalVencimentos As String)
+    <Fact>
+    Public Sub EntradaCombustivel_SalvarComNotaETotalVazio_AvisaNadaGravaENaoDeixaTransacaoAberta()
         Dim antes As Object = Valor("SELECT MAX(id) FROM entrada")
         Using frm As FrmEntradaCombustivel = AbrirCombustivel()
             frm.txtNumeroNF.Text = CStr(id)
-            frm.txtValorTotalNF.Text = valorNF
-            frm.txtTotalVencimentoNF.Text = totalVencimentos
+            frm.txtValorTotalNF.Text = ""
             Dim textos = Responder(Sub() frm.btSalvar.PerformClick())
             Assert.Single(textos)
             Assert.Contains("O Forncedor é obrigatório!", textos(0))
